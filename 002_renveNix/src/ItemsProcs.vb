@@ -1,0 +1,95 @@
+''' <summary>
+''' Checks and lookups on ItemsMain. Read errors are logged and swallowed, so the defaults below are
+''' returned.
+''' </summary>
+Public Class ItemsProcs
+    Private Property ConnectionString As String
+
+    Public Sub New(ByVal classconnectionString As String)
+        ConnectionString = classconnectionString
+    End Sub
+
+    ''' <summary>
+    ''' Returns False and shows one message when the item name is already used. It returns True
+    ''' otherwise, including when the read fails.
+    ''' </summary>
+    Public Function PassItemNameCodeValidation(ByVal itemName_1 As Boolean, ByVal itemNameOrCode_1 As String) As Boolean
+        Dim ItemNameCoodeValidation As Boolean = True
+        Dim sql As String = String.Empty
+        Dim errorType As String = String.Empty
+
+        If itemName_1 Then
+            sql = "SELECT ID, ItemName from ItemsMain where ItemName='" & Replace(itemNameOrCode_1, "'", "''") & "'"
+            errorType = "Name"
+        Else
+            errorType = "Code"
+        End If
+
+        Try
+            Dim gData As New GetData(ConnectionString)
+            Dim ds As New DataSet
+            ds = gData.ReadData(sql)
+            For Each dr As DataRow In ds.Tables(0).Rows
+                ItemNameCoodeValidation = False
+                MsgBox("Invalid " & errorType & ". Item exists.")
+                ' Exit For keeps it to a single message even when several rows share the name.
+                Exit For
+            Next
+        Catch ex As Exception
+            Dim gErrorLogging As New ErrorLogging
+            Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
+            gErrorLogging.LogError(assemblyName, MethodName, ex.Message.ToString())
+        End Try
+
+        Return ItemNameCoodeValidation
+    End Function
+
+    ''' <summary>
+    ''' Returns True when at least one item of the type exists, and False when none exist or the
+    ''' read fails.
+    ''' </summary>
+    Public Function ItemsExist(ByVal itemType_1 As Integer) As Boolean
+        Dim ItemsFound As Boolean = False
+        Dim sql As String = "select ID from ItemsMain where ItemType=" & itemType_1
+        Try
+            Dim gData As New GetData(ConnectionString)
+            Dim ds As New DataSet
+            ds = gData.ReadData(sql)
+
+            If ds.Tables(0).Rows.Count > 0 Then
+                ItemsFound = True
+            End If
+        Catch ex As Exception
+            Dim gErrorLogging As New ErrorLogging
+            Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
+            gErrorLogging.LogError(assemblyName, MethodName, ex.Message.ToString())
+        End Try
+        Return ItemsFound
+    End Function
+
+    ''' <summary>
+    ''' Adds up Price over the package's content rows. It returns 0 when there are no rows or the
+    ''' read fails.
+    ''' </summary>
+    Public Function GetActualPrice(ByVal itemID_1 As Integer) As Double
+        Dim actualPrice As Double = 0
+        Dim sql As String = "select ID, ServiceID from ServicePackagesContents where ServicePackID = " & itemID_1
+        Try
+            Dim gData As New GetData(ConnectionString)
+            Dim ds As New DataSet
+            ds = gData.ReadData(sql)
+            For Each dr As DataRow In ds.Tables(0).Rows
+                actualPrice += CDbl(Val("" & dr.Item("Price")))
+            Next
+        Catch ex As Exception
+            Dim gErrorLogging As New ErrorLogging
+            Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
+            gErrorLogging.LogError(assemblyName, MethodName, ex.Message.ToString())
+        End Try
+        Return actualPrice
+    End Function
+
+End Class

@@ -1,0 +1,184 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class ApptEmployeeSchedule
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim ReportDataSource1 As Microsoft.Reporting.WinForms.ReportDataSource = New Microsoft.Reporting.WinForms.ReportDataSource()
+        Me.rptApptSingleEmployeeScheduleBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.SYSAFENAppsDataSet = New Reports.SYSAFENAppsDataSet()
+        Me.btnGenerate = New System.Windows.Forms.Button()
+        Me.lblEndDate = New System.Windows.Forms.Label()
+        Me.dtEndDate = New System.Windows.Forms.DateTimePicker()
+        Me.lblStartDate = New System.Windows.Forms.Label()
+        Me.dtStartDate = New System.Windows.Forms.DateTimePicker()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.ComboBox1 = New System.Windows.Forms.ComboBox()
+        Me.btnClose = New System.Windows.Forms.Button()
+        Me.ReportViewer1 = New Microsoft.Reporting.WinForms.ReportViewer()
+        Me.rptApptSingleEmployeeScheduleTableAdapter = New Reports.SYSAFENAppsDataSetTableAdapters.rptApptSingleEmployeeScheduleTableAdapter()
+        CType(Me.rptApptSingleEmployeeScheduleBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SYSAFENAppsDataSet, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'rptApptSingleEmployeeScheduleBindingSource
+        '
+        Me.rptApptSingleEmployeeScheduleBindingSource.DataMember = "rptApptSingleEmployeeSchedule"
+        Me.rptApptSingleEmployeeScheduleBindingSource.DataSource = Me.SYSAFENAppsDataSet
+        '
+        'SYSAFENAppsDataSet
+        '
+        Me.SYSAFENAppsDataSet.DataSetName = "SYSAFENAppsDataSet"
+        Me.SYSAFENAppsDataSet.SchemaSerializationMode = System.Data.SchemaSerializationMode.IncludeSchema
+        '
+        'btnGenerate
+        '
+        Me.btnGenerate.Image = My.Resources.Resources.process
+        Me.btnGenerate.Location = New System.Drawing.Point(420, 21)
+        Me.btnGenerate.Name = "btnGenerate"
+        Me.btnGenerate.Size = New System.Drawing.Size(112, 43)
+        Me.btnGenerate.TabIndex = 62
+        Me.btnGenerate.Text = "Generate Report"
+        Me.btnGenerate.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnGenerate.UseVisualStyleBackColor = True
+        '
+        'lblEndDate
+        '
+        Me.lblEndDate.AutoSize = True
+        Me.lblEndDate.BackColor = System.Drawing.Color.Transparent
+        Me.lblEndDate.Location = New System.Drawing.Point(284, 14)
+        Me.lblEndDate.Name = "lblEndDate"
+        Me.lblEndDate.Size = New System.Drawing.Size(52, 13)
+        Me.lblEndDate.TabIndex = 61
+        Me.lblEndDate.Text = "End Date"
+        '
+        'dtEndDate
+        '
+        Me.dtEndDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtEndDate.Location = New System.Drawing.Point(287, 30)
+        Me.dtEndDate.Name = "dtEndDate"
+        Me.dtEndDate.Size = New System.Drawing.Size(117, 20)
+        Me.dtEndDate.TabIndex = 60
+        '
+        'lblStartDate
+        '
+        Me.lblStartDate.AutoSize = True
+        Me.lblStartDate.BackColor = System.Drawing.Color.Transparent
+        Me.lblStartDate.Location = New System.Drawing.Point(149, 14)
+        Me.lblStartDate.Name = "lblStartDate"
+        Me.lblStartDate.Size = New System.Drawing.Size(55, 13)
+        Me.lblStartDate.TabIndex = 59
+        Me.lblStartDate.Text = "Start Date"
+        '
+        'dtStartDate
+        '
+        Me.dtStartDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtStartDate.Location = New System.Drawing.Point(152, 30)
+        Me.dtStartDate.Name = "dtStartDate"
+        Me.dtStartDate.Size = New System.Drawing.Size(117, 20)
+        Me.dtStartDate.TabIndex = 58
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Location = New System.Drawing.Point(11, 13)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(53, 13)
+        Me.Label1.TabIndex = 57
+        Me.Label1.Text = "Employee"
+        '
+        'ComboBox1
+        '
+        Me.ComboBox1.FormattingEnabled = True
+        Me.ComboBox1.Location = New System.Drawing.Point(12, 29)
+        Me.ComboBox1.Name = "ComboBox1"
+        Me.ComboBox1.Size = New System.Drawing.Size(121, 21)
+        Me.ComboBox1.TabIndex = 56
+        '
+        'btnClose
+        '
+        Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnClose.Image = My.Resources.Resources._1001_cancel
+        Me.btnClose.Location = New System.Drawing.Point(538, 21)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(112, 43)
+        Me.btnClose.TabIndex = 55
+        Me.btnClose.Text = "Close"
+        Me.btnClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnClose.UseVisualStyleBackColor = True
+        '
+        'ReportViewer1
+        '
+        Me.ReportViewer1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        ReportDataSource1.Name = "SYSAFENAppsDataSet_rptApptSingleEmployeeSchedule"
+        ReportDataSource1.Value = Me.rptApptSingleEmployeeScheduleBindingSource
+        Me.ReportViewer1.LocalReport.DataSources.Add(ReportDataSource1)
+        Me.ReportViewer1.LocalReport.ReportEmbeddedResource = "Reports.ApptEmployeeSchedule.rdlc"
+        Me.ReportViewer1.Location = New System.Drawing.Point(2, 67)
+        Me.ReportViewer1.Name = "ReportViewer1"
+        Me.ReportViewer1.Size = New System.Drawing.Size(817, 324)
+        Me.ReportViewer1.TabIndex = 63
+        '
+        'rptApptSingleEmployeeScheduleTableAdapter
+        '
+        Me.rptApptSingleEmployeeScheduleTableAdapter.ClearBeforeFill = True
+        '
+        'ApptEmployeeSchedule
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(816, 388)
+        Me.Controls.Add(Me.ReportViewer1)
+        Me.Controls.Add(Me.btnGenerate)
+        Me.Controls.Add(Me.lblEndDate)
+        Me.Controls.Add(Me.dtEndDate)
+        Me.Controls.Add(Me.lblStartDate)
+        Me.Controls.Add(Me.dtStartDate)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.ComboBox1)
+        Me.Controls.Add(Me.btnClose)
+        Me.Name = "ApptEmployeeSchedule"
+        Me.Text = "ApptEmployeeSchedule"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        CType(Me.rptApptSingleEmployeeScheduleBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SYSAFENAppsDataSet, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents btnGenerate As System.Windows.Forms.Button
+    Friend WithEvents lblEndDate As System.Windows.Forms.Label
+    Friend WithEvents dtEndDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblStartDate As System.Windows.Forms.Label
+    Friend WithEvents dtStartDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents ReportViewer1 As Microsoft.Reporting.WinForms.ReportViewer
+    Friend WithEvents rptApptSingleEmployeeScheduleBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents SYSAFENAppsDataSet As Reports.SYSAFENAppsDataSet
+    Friend WithEvents rptApptSingleEmployeeScheduleTableAdapter As Reports.SYSAFENAppsDataSetTableAdapters.rptApptSingleEmployeeScheduleTableAdapter
+End Class

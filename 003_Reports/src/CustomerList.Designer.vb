@@ -1,0 +1,98 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class CustomerList
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim ReportDataSource3 As Microsoft.Reporting.WinForms.ReportDataSource = New Microsoft.Reporting.WinForms.ReportDataSource
+        Me.rptCustomerListBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.SYSAFENAppsDataSet = New Reports.SYSAFENAppsDataSet
+        Me.ReportViewer1 = New Microsoft.Reporting.WinForms.ReportViewer
+        Me.rptCustomerListTableAdapter = New Reports.SYSAFENAppsDataSetTableAdapters.rptCustomerListTableAdapter
+        Me.btnClose = New System.Windows.Forms.Button
+        CType(Me.rptCustomerListBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SYSAFENAppsDataSet, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'rptCustomerListBindingSource
+        '
+        Me.rptCustomerListBindingSource.DataMember = "rptCustomerList"
+        Me.rptCustomerListBindingSource.DataSource = Me.SYSAFENAppsDataSet
+        '
+        'SYSAFENAppsDataSet
+        '
+        Me.SYSAFENAppsDataSet.DataSetName = "SYSAFENAppsDataSet"
+        Me.SYSAFENAppsDataSet.SchemaSerializationMode = System.Data.SchemaSerializationMode.IncludeSchema
+        '
+        'ReportViewer1
+        '
+        Me.ReportViewer1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        ReportDataSource3.Name = "SYSAFENAppsDataSet_rptCustomerList"
+        ReportDataSource3.Value = Me.rptCustomerListBindingSource
+        Me.ReportViewer1.LocalReport.DataSources.Add(ReportDataSource3)
+        Me.ReportViewer1.LocalReport.ReportEmbeddedResource = "Reports.CustomerList.rdlc"
+        Me.ReportViewer1.Location = New System.Drawing.Point(0, 58)
+        Me.ReportViewer1.Name = "ReportViewer1"
+        Me.ReportViewer1.Size = New System.Drawing.Size(450, 311)
+        Me.ReportViewer1.TabIndex = 0
+        '
+        'rptCustomerListTableAdapter
+        '
+        Me.rptCustomerListTableAdapter.ClearBeforeFill = True
+        '
+        'btnClose
+        '
+        Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnClose.Image = My.Resources.Resources._1001_cancel
+        Me.btnClose.Location = New System.Drawing.Point(12, 12)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(112, 40)
+        Me.btnClose.TabIndex = 106
+        Me.btnClose.Text = "Close"
+        Me.btnClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnClose.UseVisualStyleBackColor = True
+        '
+        'CustomerList
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(449, 366)
+        Me.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.ReportViewer1)
+        Me.Name = "CustomerList"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "CustomerList"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        CType(Me.rptCustomerListBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SYSAFENAppsDataSet, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents ReportViewer1 As Microsoft.Reporting.WinForms.ReportViewer
+    Friend WithEvents rptCustomerListBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents SYSAFENAppsDataSet As Reports.SYSAFENAppsDataSet
+    Friend WithEvents rptCustomerListTableAdapter As Reports.SYSAFENAppsDataSetTableAdapters.rptCustomerListTableAdapter
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+End Class

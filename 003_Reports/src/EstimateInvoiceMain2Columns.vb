@@ -1,0 +1,6 @@
+''' <summary>
+''' Empty form; the designer part sets only scaling and the title.
+''' </summary>
+Public Class EstimateInvoiceMain2Columns
+
+End Class

@@ -1,0 +1,109 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmEmployees
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.btnList = New System.Windows.Forms.Button
+        Me.btnSalesByEmployee = New System.Windows.Forms.Button
+        Me.btnOpenAppointments = New System.Windows.Forms.Button
+        Me.btnClose = New System.Windows.Forms.Button
+        Me.GroupBox1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.btnList)
+        Me.GroupBox1.Controls.Add(Me.btnSalesByEmployee)
+        Me.GroupBox1.Controls.Add(Me.btnOpenAppointments)
+        Me.GroupBox1.Location = New System.Drawing.Point(12, 12)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(229, 210)
+        Me.GroupBox1.TabIndex = 129
+        Me.GroupBox1.TabStop = False
+        '
+        'btnList
+        '
+        Me.btnList.Image = My.Resources.Resources._0197_report
+        Me.btnList.Location = New System.Drawing.Point(6, 19)
+        Me.btnList.Name = "btnList"
+        Me.btnList.Size = New System.Drawing.Size(214, 56)
+        Me.btnList.TabIndex = 2
+        Me.btnList.Text = "List"
+        Me.btnList.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnList.UseVisualStyleBackColor = True
+        '
+        'btnSalesByEmployee
+        '
+        Me.btnSalesByEmployee.Enabled = False
+        Me.btnSalesByEmployee.Image = My.Resources.Resources._0197_report
+        Me.btnSalesByEmployee.Location = New System.Drawing.Point(6, 143)
+        Me.btnSalesByEmployee.Name = "btnSalesByEmployee"
+        Me.btnSalesByEmployee.Size = New System.Drawing.Size(214, 56)
+        Me.btnSalesByEmployee.TabIndex = 1
+        Me.btnSalesByEmployee.Text = "Sales by Employee"
+        Me.btnSalesByEmployee.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnSalesByEmployee.UseVisualStyleBackColor = True
+        '
+        'btnOpenAppointments
+        '
+        Me.btnOpenAppointments.Image = My.Resources.Resources._0197_report
+        Me.btnOpenAppointments.Location = New System.Drawing.Point(6, 81)
+        Me.btnOpenAppointments.Name = "btnOpenAppointments"
+        Me.btnOpenAppointments.Size = New System.Drawing.Size(214, 56)
+        Me.btnOpenAppointments.TabIndex = 0
+        Me.btnOpenAppointments.Text = "Open Appointments"
+        Me.btnOpenAppointments.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnOpenAppointments.UseVisualStyleBackColor = True
+        '
+        'btnClose
+        '
+        Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnClose.Image = My.Resources.Resources._1001_cancel
+        Me.btnClose.Location = New System.Drawing.Point(129, 228)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(112, 41)
+        Me.btnClose.TabIndex = 130
+        Me.btnClose.Text = "Close"
+        Me.btnClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnClose.UseVisualStyleBackColor = True
+        '
+        'frmEmployees
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(247, 277)
+        Me.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Name = "frmEmployees"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "frmEmployees"
+        Me.GroupBox1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnList As System.Windows.Forms.Button
+    Friend WithEvents btnSalesByEmployee As System.Windows.Forms.Button
+    Friend WithEvents btnOpenAppointments As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Controls and layout are built in InitializeComponent in frmMod.Designer.vb.
+''' </summary>
+Public Class frmMod
+
+End Class

@@ -1,0 +1,106 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmApptMsg
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmApptMsg))
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.txtApptMsg = New System.Windows.Forms.TextBox
+        Me.btnSaveAndClose = New System.Windows.Forms.Button
+        Me.btnClose = New System.Windows.Forms.Button
+        Me.GroupBox1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.txtApptMsg)
+        Me.GroupBox1.Location = New System.Drawing.Point(3, 12)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(366, 185)
+        Me.GroupBox1.TabIndex = 1
+        Me.GroupBox1.TabStop = False
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(7, 20)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(141, 13)
+        Me.Label1.TabIndex = 1
+        Me.Label1.Text = "Client Appointment Message"
+        '
+        'txtApptMsg
+        '
+        Me.txtApptMsg.Location = New System.Drawing.Point(7, 36)
+        Me.txtApptMsg.Multiline = True
+        Me.txtApptMsg.Name = "txtApptMsg"
+        Me.txtApptMsg.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.txtApptMsg.Size = New System.Drawing.Size(344, 132)
+        Me.txtApptMsg.TabIndex = 0
+        '
+        'btnSaveAndClose
+        '
+        Me.btnSaveAndClose.Image = My.Resources.Resources.ok
+        Me.btnSaveAndClose.Location = New System.Drawing.Point(169, 203)
+        Me.btnSaveAndClose.Name = "btnSaveAndClose"
+        Me.btnSaveAndClose.Size = New System.Drawing.Size(97, 41)
+        Me.btnSaveAndClose.TabIndex = 163
+        Me.btnSaveAndClose.Text = "Save and Close"
+        Me.btnSaveAndClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnSaveAndClose.UseVisualStyleBackColor = True
+        '
+        'btnClose
+        '
+        Me.btnClose.Image = CType(resources.GetObject("btnClose.Image"), System.Drawing.Image)
+        Me.btnClose.Location = New System.Drawing.Point(272, 203)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(97, 41)
+        Me.btnClose.TabIndex = 162
+        Me.btnClose.Text = "Close"
+        Me.btnClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnClose.UseVisualStyleBackColor = True
+        '
+        'frmApptMsg
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(381, 250)
+        Me.Controls.Add(Me.btnSaveAndClose)
+        Me.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Name = "frmApptMsg"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Appointment Message"
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtApptMsg As System.Windows.Forms.TextBox
+    Friend WithEvents btnSaveAndClose As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,124 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmFindPictureCustomerVehicle
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmFindPictureCustomerVehicle))
+        Me.btnRemove = New System.Windows.Forms.Button
+        Me.btnSaveAndClose = New System.Windows.Forms.Button
+        Me.btnClose = New System.Windows.Forms.Button
+        Me.btnFindPicture = New System.Windows.Forms.Button
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'btnRemove
+        '
+        Me.btnRemove.Image = CType(resources.GetObject("btnRemove.Image"), System.Drawing.Image)
+        Me.btnRemove.Location = New System.Drawing.Point(13, 311)
+        Me.btnRemove.Name = "btnRemove"
+        Me.btnRemove.Size = New System.Drawing.Size(102, 41)
+        Me.btnRemove.TabIndex = 48
+        Me.btnRemove.Text = "Remove"
+        Me.btnRemove.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnRemove.UseVisualStyleBackColor = True
+        '
+        'btnSaveAndClose
+        '
+        Me.btnSaveAndClose.Image = My.Resources.Resources.ok
+        Me.btnSaveAndClose.Location = New System.Drawing.Point(121, 311)
+        Me.btnSaveAndClose.Name = "btnSaveAndClose"
+        Me.btnSaveAndClose.Size = New System.Drawing.Size(112, 41)
+        Me.btnSaveAndClose.TabIndex = 49
+        Me.btnSaveAndClose.Text = "Save And Close"
+        Me.btnSaveAndClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnSaveAndClose.UseVisualStyleBackColor = True
+        '
+        'btnClose
+        '
+        Me.btnClose.Image = My.Resources.Resources._1001_cancel
+        Me.btnClose.Location = New System.Drawing.Point(239, 311)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(112, 41)
+        Me.btnClose.TabIndex = 50
+        Me.btnClose.Text = "Close"
+        Me.btnClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnClose.UseVisualStyleBackColor = True
+        '
+        'btnFindPicture
+        '
+        Me.btnFindPicture.Image = My.Resources.Resources.find
+        Me.btnFindPicture.Location = New System.Drawing.Point(15, 8)
+        Me.btnFindPicture.Name = "btnFindPicture"
+        Me.btnFindPicture.Size = New System.Drawing.Size(336, 38)
+        Me.btnFindPicture.TabIndex = 47
+        Me.btnFindPicture.Text = "Find Picture"
+        Me.btnFindPicture.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnFindPicture.UseVisualStyleBackColor = True
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.BackColor = System.Drawing.Color.Transparent
+        Me.GroupBox1.Controls.Add(Me.PictureBox1)
+        Me.GroupBox1.Location = New System.Drawing.Point(13, 46)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(339, 258)
+        Me.GroupBox1.TabIndex = 51
+        Me.GroupBox1.TabStop = False
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PictureBox1.Location = New System.Drawing.Point(15, 19)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(317, 233)
+        Me.PictureBox1.TabIndex = 48
+        Me.PictureBox1.TabStop = False
+        '
+        'frmFindPictureCustomerVehicle
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(364, 361)
+        Me.Controls.Add(Me.btnRemove)
+        Me.Controls.Add(Me.btnSaveAndClose)
+        Me.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.btnFindPicture)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Name = "frmFindPictureCustomerVehicle"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "frmFindPictureCustomerVehicle"
+        Me.GroupBox1.ResumeLayout(False)
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents btnRemove As System.Windows.Forms.Button
+    Friend WithEvents btnSaveAndClose As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnFindPicture As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+End Class

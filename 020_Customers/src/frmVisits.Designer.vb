@@ -1,0 +1,152 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmVisits
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.btnClose = New System.Windows.Forms.Button
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.txtDetail = New System.Windows.Forms.TextBox
+        Me.radNoShows = New System.Windows.Forms.RadioButton
+        Me.radFutureVisits = New System.Windows.Forms.RadioButton
+        Me.radPreviousVisits = New System.Windows.Forms.RadioButton
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'btnClose
+        '
+        Me.btnClose.Image = My.Resources.Resources._1001_cancel
+        Me.btnClose.Location = New System.Drawing.Point(364, 541)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(112, 41)
+        Me.btnClose.TabIndex = 161
+        Me.btnClose.Text = "Close"
+        Me.btnClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnClose.UseVisualStyleBackColor = True
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.txtDetail)
+        Me.GroupBox1.Controls.Add(Me.radNoShows)
+        Me.GroupBox1.Controls.Add(Me.radFutureVisits)
+        Me.GroupBox1.Controls.Add(Me.radPreviousVisits)
+        Me.GroupBox1.Controls.Add(Me.DataGridView1)
+        Me.GroupBox1.Location = New System.Drawing.Point(6, 7)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(470, 528)
+        Me.GroupBox1.TabIndex = 160
+        Me.GroupBox1.TabStop = False
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(14, 316)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(34, 13)
+        Me.Label1.TabIndex = 158
+        Me.Label1.Text = "Detail"
+        '
+        'txtDetail
+        '
+        Me.txtDetail.Location = New System.Drawing.Point(14, 335)
+        Me.txtDetail.Multiline = True
+        Me.txtDetail.Name = "txtDetail"
+        Me.txtDetail.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.txtDetail.Size = New System.Drawing.Size(440, 132)
+        Me.txtDetail.TabIndex = 157
+        '
+        'radNoShows
+        '
+        Me.radNoShows.AutoSize = True
+        Me.radNoShows.Location = New System.Drawing.Point(209, 485)
+        Me.radNoShows.Name = "radNoShows"
+        Me.radNoShows.Size = New System.Drawing.Size(74, 17)
+        Me.radNoShows.TabIndex = 155
+        Me.radNoShows.TabStop = True
+        Me.radNoShows.Text = "No Shows"
+        Me.radNoShows.UseVisualStyleBackColor = True
+        '
+        'radFutureVisits
+        '
+        Me.radFutureVisits.AutoSize = True
+        Me.radFutureVisits.Location = New System.Drawing.Point(121, 485)
+        Me.radFutureVisits.Name = "radFutureVisits"
+        Me.radFutureVisits.Size = New System.Drawing.Size(82, 17)
+        Me.radFutureVisits.TabIndex = 154
+        Me.radFutureVisits.TabStop = True
+        Me.radFutureVisits.Text = "Future Visits"
+        Me.radFutureVisits.UseVisualStyleBackColor = True
+        '
+        'radPreviousVisits
+        '
+        Me.radPreviousVisits.AutoSize = True
+        Me.radPreviousVisits.Location = New System.Drawing.Point(14, 485)
+        Me.radPreviousVisits.Name = "radPreviousVisits"
+        Me.radPreviousVisits.Size = New System.Drawing.Size(93, 17)
+        Me.radPreviousVisits.TabIndex = 153
+        Me.radPreviousVisits.TabStop = True
+        Me.radPreviousVisits.Text = "Previous Visits"
+        Me.radPreviousVisits.UseVisualStyleBackColor = True
+        '
+        'DataGridView1
+        '
+        Me.DataGridView1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DataGridView1.BackgroundColor = System.Drawing.Color.White
+        Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DataGridView1.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
+        Me.DataGridView1.Location = New System.Drawing.Point(17, 28)
+        Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.DataGridView1.Size = New System.Drawing.Size(437, 276)
+        Me.DataGridView1.TabIndex = 152
+        '
+        'frmVisits
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(483, 592)
+        Me.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Name = "frmVisits"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Visits"
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtDetail As System.Windows.Forms.TextBox
+    Friend WithEvents radNoShows As System.Windows.Forms.RadioButton
+    Friend WithEvents radFutureVisits As System.Windows.Forms.RadioButton
+    Friend WithEvents radPreviousVisits As System.Windows.Forms.RadioButton
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+End Class

@@ -1,0 +1,224 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
+        Me.btnPurchaseOrders = New System.Windows.Forms.Button
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.btnSuppliers = New System.Windows.Forms.Button
+        Me.cmbFind = New System.Windows.Forms.ComboBox
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView
+        Me.btnClose = New System.Windows.Forms.Button
+        Me.btnAdvancedFind = New System.Windows.Forms.Button
+        Me.btnServiceCategories = New System.Windows.Forms.Button
+        Me.btnFind = New System.Windows.Forms.Button
+        Me.btnDelete = New System.Windows.Forms.Button
+        Me.btnEdit = New System.Windows.Forms.Button
+        Me.btnAdd = New System.Windows.Forms.Button
+        Me.Label2 = New System.Windows.Forms.Label
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'btnPurchaseOrders
+        '
+        Me.btnPurchaseOrders.Location = New System.Drawing.Point(12, 334)
+        Me.btnPurchaseOrders.Name = "btnPurchaseOrders"
+        Me.btnPurchaseOrders.Size = New System.Drawing.Size(112, 41)
+        Me.btnPurchaseOrders.TabIndex = 145
+        Me.btnPurchaseOrders.Text = "Purchase Orders"
+        Me.btnPurchaseOrders.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnPurchaseOrders.UseVisualStyleBackColor = True
+        Me.btnPurchaseOrders.Visible = False
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.ForeColor = System.Drawing.Color.White
+        Me.Label1.Location = New System.Drawing.Point(9, 197)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(27, 13)
+        Me.Label1.TabIndex = 143
+        Me.Label1.Text = "Find"
+        '
+        'btnSuppliers
+        '
+        Me.btnSuppliers.Location = New System.Drawing.Point(12, 153)
+        Me.btnSuppliers.Name = "btnSuppliers"
+        Me.btnSuppliers.Size = New System.Drawing.Size(112, 41)
+        Me.btnSuppliers.TabIndex = 142
+        Me.btnSuppliers.Text = "Suppliers"
+        Me.btnSuppliers.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnSuppliers.UseVisualStyleBackColor = True
+        Me.btnSuppliers.Visible = False
+        '
+        'cmbFind
+        '
+        Me.cmbFind.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
+        Me.cmbFind.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.cmbFind.FormattingEnabled = True
+        Me.cmbFind.Location = New System.Drawing.Point(12, 213)
+        Me.cmbFind.Name = "cmbFind"
+        Me.cmbFind.Size = New System.Drawing.Size(112, 21)
+        Me.cmbFind.TabIndex = 139
+        '
+        'DataGridView1
+        '
+        Me.DataGridView1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DataGridView1.BackgroundColor = System.Drawing.Color.White
+        Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DataGridView1.Location = New System.Drawing.Point(130, 12)
+        Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.Size = New System.Drawing.Size(576, 407)
+        Me.DataGridView1.TabIndex = 146
+        '
+        'btnClose
+        '
+        Me.btnClose.Image = My.Resources.Resources._1001_cancel
+        Me.btnClose.Location = New System.Drawing.Point(12, 378)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(112, 41)
+        Me.btnClose.TabIndex = 147
+        Me.btnClose.Text = "Close"
+        Me.btnClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnClose.UseVisualStyleBackColor = True
+        '
+        'btnAdvancedFind
+        '
+        Me.btnAdvancedFind.Image = My.Resources.Resources.find1
+        Me.btnAdvancedFind.Location = New System.Drawing.Point(12, 287)
+        Me.btnAdvancedFind.Name = "btnAdvancedFind"
+        Me.btnAdvancedFind.Size = New System.Drawing.Size(112, 41)
+        Me.btnAdvancedFind.TabIndex = 144
+        Me.btnAdvancedFind.Text = "Advanced Find"
+        Me.btnAdvancedFind.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnAdvancedFind.UseVisualStyleBackColor = True
+        '
+        'btnServiceCategories
+        '
+        Me.btnServiceCategories.Image = CType(resources.GetObject("btnServiceCategories.Image"), System.Drawing.Image)
+        Me.btnServiceCategories.Location = New System.Drawing.Point(12, 153)
+        Me.btnServiceCategories.Name = "btnServiceCategories"
+        Me.btnServiceCategories.Size = New System.Drawing.Size(112, 41)
+        Me.btnServiceCategories.TabIndex = 141
+        Me.btnServiceCategories.Text = "Service Categories"
+        Me.btnServiceCategories.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnServiceCategories.UseVisualStyleBackColor = True
+        Me.btnServiceCategories.Visible = False
+        '
+        'btnFind
+        '
+        Me.btnFind.Image = My.Resources.Resources.find
+        Me.btnFind.Location = New System.Drawing.Point(12, 240)
+        Me.btnFind.Name = "btnFind"
+        Me.btnFind.Size = New System.Drawing.Size(112, 41)
+        Me.btnFind.TabIndex = 140
+        Me.btnFind.Text = "Find"
+        Me.btnFind.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnFind.UseVisualStyleBackColor = True
+        '
+        'btnDelete
+        '
+        Me.btnDelete.Image = My.Resources.Resources.delete
+        Me.btnDelete.Location = New System.Drawing.Point(12, 106)
+        Me.btnDelete.Name = "btnDelete"
+        Me.btnDelete.Size = New System.Drawing.Size(112, 41)
+        Me.btnDelete.TabIndex = 138
+        Me.btnDelete.Text = "Delete"
+        Me.btnDelete.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnDelete.UseVisualStyleBackColor = True
+        '
+        'btnEdit
+        '
+        Me.btnEdit.Image = My.Resources.Resources.document2
+        Me.btnEdit.Location = New System.Drawing.Point(12, 59)
+        Me.btnEdit.Name = "btnEdit"
+        Me.btnEdit.Size = New System.Drawing.Size(112, 41)
+        Me.btnEdit.TabIndex = 137
+        Me.btnEdit.Text = "Edit"
+        Me.btnEdit.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnEdit.UseVisualStyleBackColor = True
+        '
+        'btnAdd
+        '
+        Me.btnAdd.Image = My.Resources.Resources.add
+        Me.btnAdd.Location = New System.Drawing.Point(12, 12)
+        Me.btnAdd.Name = "btnAdd"
+        Me.btnAdd.Size = New System.Drawing.Size(112, 41)
+        Me.btnAdd.TabIndex = 136
+        Me.btnAdd.Text = "Add"
+        Me.btnAdd.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnAdd.UseVisualStyleBackColor = True
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(12, 197)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(27, 13)
+        Me.Label2.TabIndex = 148
+        Me.Label2.Text = "Find"
+        '
+        'frmMain
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(718, 425)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.DataGridView1)
+        Me.Controls.Add(Me.btnPurchaseOrders)
+        Me.Controls.Add(Me.btnAdvancedFind)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.btnSuppliers)
+        Me.Controls.Add(Me.btnServiceCategories)
+        Me.Controls.Add(Me.btnFind)
+        Me.Controls.Add(Me.cmbFind)
+        Me.Controls.Add(Me.btnDelete)
+        Me.Controls.Add(Me.btnEdit)
+        Me.Controls.Add(Me.btnAdd)
+        Me.Name = "frmMain"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Items"
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents btnPurchaseOrders As System.Windows.Forms.Button
+    Friend WithEvents btnAdvancedFind As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btnSuppliers As System.Windows.Forms.Button
+    Friend WithEvents btnServiceCategories As System.Windows.Forms.Button
+    Friend WithEvents btnFind As System.Windows.Forms.Button
+    Friend WithEvents cmbFind As System.Windows.Forms.ComboBox
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents btnEdit As System.Windows.Forms.Button
+    Friend WithEvents btnAdd As System.Windows.Forms.Button
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,388 @@
+Imports System.Data.OleDb
+
+
+Partial Public Class frmPartsMod
+    Inherits System.Windows.Forms.Form
+
+    Private Sub SetupTaxation()
+
+        Dim Settings As New renveNix.DBGetSetSettings(PublicVars.PublicConnectionString)
+        Settings.GetInfo()
+
+        ' Only the exact setting value "multi line" enables the second tax flag, and only when two
+        ' tax levels are configured. In that case the current checked states are left as loaded.
+        ' Any other taxation type forces the part to be taxed on the first level only.
+        If Settings.TaxationType = "multi line" Then
+            Dim TaxProcs As New renveNix.TaxProcs(PublicVars.PublicConnectionString)
+            chkTax1.Visible = True
+            chkTax2.Visible = TaxProcs.GetTwoLevelsTaxation
+        Else
+            chkTax1.Visible = True
+            chkTax1.Checked = True
+            chkTax2.Visible = False
+            chkTax2.Checked = False
+        End If
+
+    End Sub
+    Private Sub btnGetPicture_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim ImageForm As New ImageTracking.frmMain(PublicVars.PublicConnectionString, _
+                                                        PublicVars.PublicAppInitials, PublicVars.PublicLoginID, _
+                                                        frmMain.EnumImages.PartPictures, frmMain.intItemID)
+        ImageForm.ShowDialog()
+        ' ShowDialog blocks until the image screen closes, so the picture is reloaded only after
+        ' any change made there.
+        LoadPicture(frmMain.intItemID)
+    End Sub
+    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter
+
+
+    End Sub
+    Private Sub btnSuppliers_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim Supp As New Suppliers.frmMain(PublicVars.PublicConnectionString, _
+                                       PublicVars.PublicAppInitials, PublicVars.PublicLoginID)
+        ' The supplier screen is modal. The combo is not repopulated when it closes, so suppliers
+        ' added there appear only after a refresh.
+        Supp.ShowDialog()
+
+    End Sub
+    Private Sub EnableDisableCategoryCombos()
+        ' The category combos are usable only when categories are turned on and the software type
+        ' is 5. Otherwise both stay disabled, even if they hold values.
+        If frmMain.booUseCategories = True And PublicVars.PublicSoftwareType = 5 Then
+            cmbCategory.Enabled = True
+            cmbSubCategory.Enabled = True
+        Else
+            cmbCategory.Enabled = False
+            cmbSubCategory.Enabled = False
+        End If
+    End Sub
+    Private Sub txtMarkup4Price_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+        txtMarkup4Price.Text = FormattingProcs.FormatNumber2(Val(txtMarkup4Price.Text))
+    End Sub
+    Private Sub txtMarkup4Price_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+    Private Sub txtMarkup5Price_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+        txtMarkup5Price.Text = FormattingProcs.FormatNumber2(Val(txtMarkup5Price.Text))
+    End Sub
+    Private Sub txtMarkup5Price_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+    Private Sub txtCost_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Only the margin labels are refreshed after a cost change. Markup prices that were
+        ' already entered keep their amounts until their percentage boxes lose focus again.
+        txtCost.Text = FormattingProcs.FormatNumber2(Val(txtCost.Text))
+        GetMarkupProfitPercentages()
+
+    End Sub
+    Private Sub txtCost_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+    Private Sub txtPrice_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+        txtPrice.Text = FormattingProcs.FormatNumber2(Val(txtPrice.Text))
+
+    End Sub
+    Private Sub txtPrice_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+    Private Sub txtLoc2QtyOnHand_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoc2QtyOnHand.LostFocus
+        ' Val reads only the leading number and always uses '.' as the decimal point, whatever the
+        ' culture. So "12abc" becomes 12, "1,234" becomes 1, and blank or non-numeric text becomes
+        ' 0. The totals are recomputed from these normalised values.
+        txtLoc2QtyOnHand.Text = Val(txtLoc2QtyOnHand.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtLoc2QtyOnHand_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc2QtyOnHand.TextChanged
+
+    End Sub
+    Private Sub txtLoc3QtyOnHand_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoc3QtyOnHand.LostFocus
+        ' The text is normalised here the same way as at the other locations, but the totals are
+        ' not recomputed.
+        txtLoc3QtyOnHand.Text = Val(txtLoc3QtyOnHand.Text)
+
+    End Sub
+    Private Sub txtLoc3QtyOnHand_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc3QtyOnHand.TextChanged
+
+    End Sub
+    Private Sub txtLoc4QtyOnHand_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoc4QtyOnHand.LostFocus
+        txtLoc4QtyOnHand.Text = Val(txtLoc4QtyOnHand.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtLoc4QtyOnHand_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc4QtyOnHand.TextChanged
+
+    End Sub
+    Private Sub txtLoc5QtyOnHand_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoc5QtyOnHand.LostFocus
+        txtLoc5QtyOnHand.Text = Val(txtLoc5QtyOnHand.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtLoc5QtyOnHand_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc5QtyOnHand.TextChanged
+
+    End Sub
+    Private Sub txtLoc2QtyBackOrdered_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoc2QtyBackOrdered.LostFocus
+        txtLoc2QtyBackOrdered.Text = Val(txtLoc2QtyBackOrdered.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtLoc2QtyBackOrdered_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc2QtyBackOrdered.TextChanged
+
+    End Sub
+    Private Sub txtLoc3QtyBackOrdered_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoc3QtyBackOrdered.LostFocus
+        txtLoc3QtyBackOrdered.Text = Val(txtLoc3QtyBackOrdered.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtLoc3QtyBackOrdered_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc3QtyBackOrdered.TextChanged
+
+    End Sub
+    Private Sub txtLoc4QtyBackOrdered_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoc4QtyBackOrdered.LostFocus
+        txtLoc4QtyBackOrdered.Text = Val(txtLoc4QtyBackOrdered.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtLoc4QtyBackOrdered_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc4QtyBackOrdered.TextChanged
+
+    End Sub
+    Private Sub txtLoc5QtyBackOrdered_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoc5QtyBackOrdered.LostFocus
+        txtLoc5QtyBackOrdered.Text = Val(txtLoc5QtyBackOrdered.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtLoc5QtyBackOrdered_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc5QtyBackOrdered.TextChanged
+
+    End Sub
+    Private Sub txtLoc6QtyOnHand_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoc6QtyOnHand.LostFocus
+        txtLoc6QtyOnHand.Text = Val(txtLoc6QtyOnHand.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtloc7QtyOnHand_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtloc7QtyOnHand.LostFocus
+        txtloc7QtyOnHand.Text = Val(txtloc7QtyOnHand.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtLoc8QtyOnHand_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoc8QtyOnHand.LostFocus
+        txtLoc8QtyOnHand.Text = Val(txtLoc8QtyOnHand.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtLoc9QtyOnHand_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoc9QtyOnHand.LostFocus
+        txtLoc9QtyOnHand.Text = Val(txtLoc9QtyOnHand.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtLoc10QtyOnHand_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoc10QtyOnHand.LostFocus
+        txtLoc10QtyOnHand.Text = Val(txtLoc10QtyOnHand.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtLoc6QtyBackOrdered_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc6QtyBackOrdered.TextChanged
+        ' This runs on every keystroke, not when focus leaves. A blank box becomes "0" at once,
+        ' and trailing non-numeric text is cut off as it is typed. Writing Text raises TextChanged
+        ' again only when the value differs, and the second pass makes no change, so it settles.
+        txtLoc6QtyBackOrdered.Text = Val(txtLoc6QtyBackOrdered.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtLoc7QtyBackOrdered_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc7QtyBackOrdered.TextChanged
+        txtLoc7QtyBackOrdered.Text = Val(txtLoc7QtyBackOrdered.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtLoc8QtyBackOrdered_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc8QtyBackOrdered.TextChanged
+        txtLoc8QtyBackOrdered.Text = Val(txtLoc8QtyBackOrdered.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtLoc9QtyBackOrdered_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc9QtyBackOrdered.TextChanged
+        txtLoc9QtyBackOrdered.Text = Val(txtLoc9QtyBackOrdered.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtLoc10QtyBackOrdered_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc10QtyBackOrdered.TextChanged
+        txtLoc10QtyBackOrdered.Text = Val(txtLoc10QtyBackOrdered.Text)
+        TotalQuantities()
+    End Sub
+    Private Sub txtCoreCharge_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+        ' This opens the image screen for the PhotoPic kind rather than PartPictures. The
+        ' displayed picture is not reloaded afterwards.
+        Dim ImageForm As New ImageTracking.frmMain(PublicVars.PublicConnectionString, _
+                                            PublicVars.PublicAppInitials, PublicVars.PublicLoginID, _
+                                            frmMain.EnumImages.PhotoPic, frmMain.intItemID)
+        ImageForm.ShowDialog()
+    End Sub
+    ''' <summary>
+    ''' Disables markups, locations 2 to 10, pictures, categories and the margin display. Location
+    ''' 1, cost, price, tax flags and supplier are not touched here and stay editable.
+    ''' </summary>
+    Private Sub ExpressDisables()
+        grpMarkups.Enabled = False
+
+        lblPartLoc2.Enabled = False
+        lblPartLoc3.Enabled = False
+        lblPartLoc4.Enabled = False
+        lblPartLoc5.Enabled = False
+        lblPartLoc6.Enabled = False
+        lblPartLoc7.Enabled = False
+        lblPartLoc8.Enabled = False
+        lblPartLoc9.Enabled = False
+        lblPartLoc10.Enabled = False
+
+        txtLoc2QtyOnHand.Enabled = False
+        txtLoc3QtyOnHand.Enabled = False
+        txtLoc4QtyOnHand.Enabled = False
+        txtLoc5QtyOnHand.Enabled = False
+        txtLoc6QtyOnHand.Enabled = False
+        txtloc7QtyOnHand.Enabled = False
+        txtLoc8QtyOnHand.Enabled = False
+        txtLoc9QtyOnHand.Enabled = False
+        txtLoc10QtyOnHand.Enabled = False
+
+        txtLoc2QtyBackOrdered.Enabled = False
+        txtLoc3QtyBackOrdered.Enabled = False
+        txtLoc4QtyBackOrdered.Enabled = False
+        txtLoc5QtyBackOrdered.Enabled = False
+        txtLoc6QtyBackOrdered.Enabled = False
+        txtLoc7QtyBackOrdered.Enabled = False
+        txtLoc8QtyBackOrdered.Enabled = False
+        txtLoc9QtyBackOrdered.Enabled = False
+        txtLoc10QtyBackOrdered.Enabled = False
+
+        btnGetPicture.Enabled = False
+
+        cmbCategory.Enabled = False
+        cmbSubCategory.Enabled = False
+
+        grpMarkupProfitPercentages.Enabled = False
+
+    End Sub
+    Private Sub GetMarkupProfitPercentages()
+        Dim Val1, Val2, val3 As Integer
+        Val1 = Val(txtMarkup1Price.Text) - Val(txtCost.Text)
+
+        ' The margin is taken on the selling price, not the cost. For example, cost 10.00 and
+        ' price 12.50 give (12.50 - 10.00) / 12.50 * 100 = 20%. The result is not rounded, so cost
+        ' 10 and price 15 shows 33.3333333333333%. Val returns Double, so a zero or blank price
+        ' does not raise an error; the label shows the culture's infinity or NaN text instead.
+        lblMarkupProfit1.Text = ((Val(txtMarkup1Price.Text) - Val(txtCost.Text)) / Val(txtMarkup1Price.Text)) * 100 & "%"
+        lblMarkupProfit2.Text = ((Val(txtMarkup2Price.Text) - Val(txtCost.Text)) / Val(txtMarkup2Price.Text)) * 100 & "%"
+        lblMarkupProfit3.Text = ((Val(txtMarkup3Price.Text) - Val(txtCost.Text)) / Val(txtMarkup3Price.Text)) * 100 & "%"
+        lblMarkupProfit4.Text = ((Val(txtMarkup4Price.Text) - Val(txtCost.Text)) / Val(txtMarkup4Price.Text)) * 100 & "%"
+        lblMarkupProfit5.Text = ((Val(txtMarkup5Price.Text) - Val(txtCost.Text)) / Val(txtMarkup5Price.Text)) * 100 & "%"
+    End Sub
+    Private Sub txtMarkup1Percentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' The markup percentage is applied to cost, so price = cost + cost * pct / 100, rounded to
+        ' 2 places. For example, cost 10.00 at 25 gives 12.50. Its margin is 20% because the
+        ' margin labels divide by price. A blank or non-numeric percentage reads as 0, so the
+        ' price equals the cost.
+        txtMarkup1Price.Text = FormattingProcs.FormatNumber2(Math.Round(((Val(txtCost.Text) * ((Val(txtMarkup1Percentage.Text) * 0.01))) + Val(txtCost.Text)), 2))
+    End Sub
+    Private Sub txtMarkup2Percentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+        txtMarkup2Price.Text = FormattingProcs.FormatNumber2(Math.Round(((Val(txtCost.Text) * ((Val(txtMarkup2Percentage.Text) * 0.01))) + Val(txtCost.Text)), 2))
+    End Sub
+    Private Sub txtMarkup3Percentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+        txtMarkup3Price.Text = FormattingProcs.FormatNumber2(Math.Round(((Val(txtCost.Text) * ((Val(txtMarkup3Percentage.Text) * 0.01))) + Val(txtCost.Text)), 2))
+    End Sub
+    Private Sub txtMarkup4Percentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+        txtMarkup4Price.Text = FormattingProcs.FormatNumber2(Math.Round(((Val(txtCost.Text) * ((Val(txtMarkup4Percentage.Text) * 0.01))) + Val(txtCost.Text)), 2))
+    End Sub
+    Private Sub txtMarkup5Percentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+        txtMarkup5Price.Text = FormattingProcs.FormatNumber2(Math.Round(((Val(txtCost.Text) * ((Val(txtMarkup5Percentage.Text) * 0.01))) + Val(txtCost.Text)), 2))
+    End Sub
+    Private Sub DisableEnableMarkupPercentages(ByVal Enable As Boolean)
+        ' The five percentage boxes are always switched together, so either all markups are
+        ' derived from percentages or none are.
+        If Enable = True Then
+            txtMarkup1Percentage.Enabled = True
+            txtMarkup2Percentage.Enabled = True
+            txtMarkup3Percentage.Enabled = True
+            txtMarkup4Percentage.Enabled = True
+            txtMarkup5Percentage.Enabled = True
+
+        Else
+            txtMarkup1Percentage.Enabled = False
+            txtMarkup2Percentage.Enabled = False
+            txtMarkup3Percentage.Enabled = False
+            txtMarkup4Percentage.Enabled = False
+            txtMarkup5Percentage.Enabled = False
+
+        End If
+
+    End Sub
+    Private Sub cmbCategory_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+    Private Sub cmbCategory_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+    Private Sub cmbSupplier_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            ' intSupplierID is Shared, so every open instance of this form reads and writes the
+            ' same value. If SelectedItem is Nothing or is not a VDPair, the exception is
+            ' swallowed and the previous supplier ID stays in place.
+            intSupplierID = CType(cmbSupplier.SelectedItem, VDPair).Value
+        Catch ex As Exception
+        End Try
+    End Sub
+
+
+    Private Sub txtMarkup1Percentage_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+    Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+    Private Sub Label27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblQtyBackOrdered.Click
+
+    End Sub
+    Private Sub btnAppliesTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAppliesTo.Click
+        Dim freq As New frmItemPartsAppliesTo
+        ' A new applies-to dialog is created on every click. It gets no arguments here, so it must
+        ' find the current item by other means.
+        freq.ShowDialog()
+    End Sub
+    Private Sub ValidateSecurity()
+        ' When login validation is off, the buttons keep whatever enabled state they already have.
+        ' Nothing is forced on or off.
+        If CBool(PublicValidateLogin) = False Then Exit Sub
+        Dim oSec As New renveNix.Security(PublicConnectionString)
+
+        ' Only the save, suppliers and applies-to buttons are gated by permission. The input
+        ' fields stay editable, but without save rights the changes cannot be stored from this
+        ' dialog.
+        If oSec.AllowModify(frmMain.GetItemType(PublicItemType), PublicLoginID) Then
+            btnSaveAndClose.Enabled = True
+            btnSuppliers.Enabled = True
+            btnAppliesTo.Enabled = True
+        Else
+            btnSaveAndClose.Enabled = False
+            btnSuppliers.Enabled = False
+            btnAppliesTo.Enabled = False
+        End If
+
+    End Sub
+    Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Rebuilding the supplier list can change SelectedIndex, which runs the supplier handler
+        ' and may update the shared supplier ID.
+        PopulateSupplierCombo()
+    End Sub
+    Private Sub txtItemName_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim oFormatting As New renveNix.FormattingProcs
+        ' Runs when focus leaves the box. The cleaned text replaces what was typed, so the user
+        ' sees the stored form before saving.
+        txtItemName.Text = oFormatting.RemoveNonAlpha(txtItemName.Text)
+
+    End Sub
+    Private Sub txtItemName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+    Private Sub txtItemCode_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim oFormatting As New renveNix.FormattingProcs
+        txtItemCode.Text = oFormatting.RemoveNonAlpha(txtItemCode.Text)
+
+    End Sub
+    Private Sub txtItemCode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+    Private Sub txtItemCode2_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtItemCode2.Leave
+        Dim oFormatting As New renveNix.FormattingProcs
+        txtItemCode2.Text = oFormatting.RemoveNonAlpha(txtItemCode2.Text)
+
+    End Sub
+    Private Sub txtItemCode2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtItemCode2.TextChanged
+
+    End Sub
+
+#Region "Designer Procedures"
+#End Region
+
+End Class

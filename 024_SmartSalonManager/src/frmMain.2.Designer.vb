@@ -1,0 +1,52 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButtonScheduling As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonCustomers As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonServices As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonServicePackages As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonEmployees As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonProducts As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonSalesTickets As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonSuppliers As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonGiftCerts As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonMarketing As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonReminders As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReportsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AppointmentReportsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NoShowsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EmployeeScheduleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClientReportsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClientListToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LastVisitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VisitsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClientLabelsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeletedAppointmentsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EmployeeReportsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenAppointmentsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProductReportsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProductListToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProductReorderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SupplierListToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BarCodeLabelsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ServicesReportsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ServicesListToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FinancialReportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TotalsReportsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DayCloseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EndOfDayToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TotalTipsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesTaxToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AllTaxToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Tax1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Tax2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DailySalesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WeeklySalesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MonthlySalesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents QuarterlySalesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents YearlySalesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LastCalendarMonthToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LastCalendarYearToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProductSalesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesTicketsContainingASpecificProductToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesTicketsContainingASpecificServiceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CommissionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PayrollToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesByCategoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LoyaltyPointSettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SoftwareActivationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelectDatabaseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DisplayDatabasePathToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EmployeeMessagingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RemindersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimeClockToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClockInOutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddEditEmployeeTimeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SecurityToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SecuritySettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ModuleAccessToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReindexAppointmentsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ManualToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AppointmentSchedulingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClientsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EmployeesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ServicePackagesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProductsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesTicketsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GiftCertificatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SecuritySettingsToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SettingsToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OnlineBookingToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+End Class
