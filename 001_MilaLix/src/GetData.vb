@@ -13,7 +13,7 @@ Public Class GetData
         Try
             ' Any exception from GetDataSet is rethrown to the caller, so no partial data set is
             ' returned.
-            ds = GetDataSet(SQL)
+            ds = GetDataSet(SQL, strPublicConnectionString)
         Catch ex As Exception
             'Not handling this here.
             Throw ex
@@ -29,7 +29,7 @@ Public Class GetData
         Try
             ' Runs through the same GetDataSet call as ReadData, so it returns a data set rather
             ' than a row count.
-            ds = GetDataSet(SQL)
+            ds = GetDataSet(SQL, strPublicConnectionString)
         Catch ex As Exception
             'Not handling this here.
             Throw ex

@@ -548,7 +548,7 @@ System.DateTime
                 Dim dbCustomer As New DBGetSetCustomers(ConnectionString)
                 dbCustomer.GetInfo(CInt(Val("" & pRow("CustomerID"))))
 
-                Dim frmSendEmail As New Tools.frmSendEmail(ConnectionString, appInitials, dbSettings.AppointmentReminderMessageSubject, dbSettings.AppointmentReminderMessageBody, dbCustomer.Email)
+                Dim frmSendEmail As Object = Activator.CreateInstance(Type.GetType("Tools.frmSendEmail, Tools", True), ConnectionString, appInitials, dbSettings.AppointmentReminderMessageSubject, dbSettings.AppointmentReminderMessageBody, dbCustomer.Email)
                 frmSendEmail.ShowDialog()
             Next
         Catch ex As Exception
@@ -617,7 +617,7 @@ System.DateTime
                 Dim dbCustomer As New DBGetSetCustomers(ConnectionString)
                 dbCustomer.GetInfo(CInt(Val("" & pRow("CustomerID"))))
 
-                Dim frmSendEmail As New Tools.frmSendEmail(ConnectionString, appInitials_1, dbSettings.AppointmentReminderMessageSubject, dbSettings.AppointmentReminderMessageBody, dbCustomer.Email)
+                Dim frmSendEmail As Object = Activator.CreateInstance(Type.GetType("Tools.frmSendEmail, Tools", True), ConnectionString, appInitials_1, dbSettings.AppointmentReminderMessageSubject, dbSettings.AppointmentReminderMessageBody, dbCustomer.Email)
                 frmSendEmail.ShowDialog()
 
             Next

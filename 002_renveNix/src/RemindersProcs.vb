@@ -20,7 +20,7 @@ Public Class RemindersProcs
         sql = sql & "Detail"
         sql = sql & ") Values ( "
 
-        sql = sql & "" & ReminderType.Maintenance & ","
+        sql = sql & "" & Enums.ReminderTypes.Maintenance & ","
             sql = sql & "" & customerID & ","
             sql = sql & "" & equipmentID & ","
             ' Apostrophes are doubled so the detail text is stored as typed.
@@ -65,7 +65,7 @@ Public Class RemindersProcs
         Dim strReminders As String = String.Empty
         Dim dal As New DBGetSetCommon(ConnectionString)
         If dal.GetRecordCount("select * from RemindersMain where LoginID='" & Replace(loginID_1, "'", "''") & "' and Dismissed=0 and DateTimeToRemind<'" & Date.Now & "'") > 0 Then
-            Dim frm As New Reminders.frmPopup(ConnectionString, appInitials_1, loginID_1)
+            Dim frm As Object = Activator.CreateInstance(Type.GetType("Reminders.frmPopup, Reminders", True), ConnectionString, appInitials_1, loginID_1)
             frm.ShowDialog()
         End If
 

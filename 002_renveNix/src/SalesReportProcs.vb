@@ -3,7 +3,7 @@ Public Class SalesReportProcs
 #Region " Methods " '**********************************************************************************************************************
 
     ''' <summary>
-    ''' Maps a SalesReportNameEnum value to the first date the report covers. Any other value leaves
+    ''' Maps a ReportNames.TotalSales* value to the first date the report covers. Any other value leaves
     ''' the start at the current date and time.
     ''' </summary>
     Public Function GetSalesReportStartDate(ByVal salesReportName As Int32) As DateTime
@@ -12,23 +12,23 @@ Public Class SalesReportProcs
         Dim myDateTranslator As New TranslateDates
 
         Select Case salesReportName
-            Case SalesReportNameEnum.QuarterlyByAdvisor
+            Case Enums.ReportNames.TotalSalesQuarterlySales
                 reportStartDate = GetQuarterlySalesStartDate()
-            Case SalesReportNameEnum.MonthlyByAdvisor
+            Case Enums.ReportNames.TotalSalesMonthlySales
                 ' ToShortDateString followed by CDate drops the time, giving today at midnight.
                 ' AddMonths clamps the day, so March 31 becomes the last day of February.
                 reportStartDate = CDate(Now.ToShortDateString).AddMonths(-1)
-            Case SalesReportNameEnum.WeeklyByAdvisor
+            Case Enums.ReportNames.TotalSalesWeeklySales
                 reportStartDate = GetWeeklySalesStartDate()
-            Case SalesReportNameEnum.YearlyByAdvisor
+            Case Enums.ReportNames.TotalSalesYearlySales
                 reportStartDate = CDate(Now.ToShortDateString).AddYears(-1)
-            Case SalesReportNameEnum.LastYearByAdvisor
+            Case Enums.ReportNames.TotalSalesLastCalendarYear
                 ' CDate reads these strings in the current culture's date order, so month-first
                 ' order is assumed here. This case gives January 1 of the previous year.
                 reportStartDate = CDate("1/1/" & Now.Year.ToString).AddYears(-1)
-            Case SalesReportNameEnum.MonthToDateByAdvisor
+            Case Enums.ReportNames.TotalSalesLastCalendarMonth
                 reportStartDate = CDate(Now.Month.ToString & "/1/" & Now.Year.ToString)
-            Case SalesReportNameEnum.DailyByAdvisor
+            Case Enums.ReportNames.TotalSalesDailySales
                 reportStartDate = CDate(Now.ToShortDateString)
         End Select
 

@@ -1,0 +1,24 @@
+Imports Xunit
+
+''' <summary>
+''' Rules of 002_renveNix that the jobs rest on.
+''' </summary>
+Public Class RenveNixRulesTests
+
+    <Fact>
+    Public Sub MakeUSDateKeepsMonthFirstDateUnderUSShortDatePattern()
+        ' The machine's short-date pattern is the one Windows keeps in the registry (README).
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", "M/d/yyyy")
+        Dim dates As New renveNix.TranslateDates
+        Assert.Equal("12/14/2026", dates.MakeUSDate("12/14/2026 1:05:00 PM"))
+    End Sub
+
+    <Fact>
+    Public Sub WildCardReplacementFillsEveryWildCard()
+        Dim f As New renveNix.FormattingProcs
+        Dim text As String = f.WildCardReplacement("<**customer**>: <**service**> on <**date**> at <**time**> with <**employee**>, call <**phone**> or <**email**>",
+                                                   "1/2/2027", "9:00 AM", "Ann Lee", "Bo", "Cut", "555-0100", "a@b.example")
+        Assert.Equal("Ann Lee: Cut on 1/2/2027 at 9:00 AM with Bo, call 555-0100 or a@b.example", text)
+    End Sub
+
+End Class
