@@ -8,7 +8,7 @@ Option Strict On
 ''' called in any order. Inside a step the calls run top to bottom, and the drop, scale and
 ''' conversion calls depend on that order.
 ''' </summary>
-Module modCheckTables
+Public Module modCheckTables
 
     ''' <summary>
     ''' Holds the table name for the step that is running. Every public step sets it first and then
@@ -2646,4 +2646,91 @@ Module modCheckTables
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Runs every step above, in the order written, on the database that the connection string names. The
+    ''' launchers call it at start, before their first read, so a new, empty database gets every table.
+    ''' </summary>
+    Public Sub CheckAllTables(ByVal connectionString As String)
+        strPublicConnectionString = connectionString
+        AppointmentsServices()
+        CustomersNotes()
+        CustomersMain()
+        CustomerNotes()
+        EquipmentMain()
+        DepartmentsMain()
+        EmployeesComments()
+        EmployeesMain()
+        EstimatesSymptoms()
+        EstimatesItems()
+        EstimatesMain()
+        InvoicesSymptoms()
+        InvoicesItems()
+        OpenInvoicesItems()
+        InvoicesMain()
+        OpenInvoicesMain()
+        InvoicesMainOpen()
+        GiftCertsMain()
+        GiftCerting()
+        WaitingListMain()
+        WaitingListInService()
+        TipsMain()
+        ItemsMain()
+        EquipmentMakesModels()
+        LiveLogins()
+        OrdersDeposits()
+        OrdersItems()
+        OrdersMain()
+        OrdersSymptoms()
+        PostCardsMain()
+        PurchaseOrdersItems()
+        PurchaseOrdersMain()
+        ReceivablesMain()
+        SalesItems()
+        SalesMain()
+        SecuritySettings()
+        ServiceCategoriesMain()
+        ServicePackagesContents()
+        ServicePackagesMain()
+        Settings2()
+        SettingsMain()
+        SettingsRepairStatus()
+        SuppliersMain()
+        SymptomsMain()
+        FleetVehiclesMain()
+        EmployeesServiceExclusions()
+        SsEmployeesServiceExclusions()
+        FuelLogMain()
+        FleetMaintenanceMain()
+        FleetMaintenanceItems()
+        EstimatesInvoicesMain()
+        EstimatesInvoicesItems()
+        JobPacksMain()
+        JobPacksContents()
+        EmployeePersonnelNotes()
+        PostCards()
+        BaysMain()
+        Authorizations()
+        EquipmentMaintenance()
+        SettingsEquipmentMaintSched()
+        AppointmentsMain()
+        TimeTransactions()
+        OrdersTimeTransactionsMain()
+        OrdersTimeTransactionsItems()
+        OrdersTimeTransactionsItemsSe()
+        ExpensesMain()
+        RemindersMain()
+        OrdersFees()
+        ModuleArguments()
+        PartAppliesTo()
+        TransactionsMain()
+        LaborPackagesContents()
+        RecurringAppointments()
+        JobsMain()
+        HandToolsMain()
+        ImagesMain()
+        TasksMain()
+        NotesMain()
+        ToolTipsMain()
+        EmployeesSchedules()
+    End Sub
 End Module

@@ -1,0 +1,86 @@
+Imports System.Windows.Forms
+
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Drives the program's own forms from a test: finds their controls by name, clicks them, and answers the
+''' modal forms and message boxes that the code opens while a click runs.
+''' </summary>
+Public Module UI
+
+    ''' <summary>The text of every message box answered so far.</summary>
+    Public ReadOnly Messages As New List(Of String)
+
+    ''' <summary>The control of that name anywhere on the form.</summary>
+    Public Function Ctl(Of T As Control)(ByVal owner As Control, ByVal name As String) As T
+        Dim found As Control() = owner.Controls.Find(name, True)
+        If found.Length = 0 Then Throw New ArgumentException(name & " is not on " & owner.Name)
+        Return DirectCast(found(0), T)
+    End Function
+
+    Public Sub SetText(ByVal owner As Control, ByVal name As String, ByVal text As String)
+        Ctl(Of Control)(owner, name).Text = text
+    End Sub
+
+    ''' <summary>
+    ''' Shows the form (its Load runs) and answers what its Load opens.
+    ''' </summary>
+    Public Sub Open(ByVal form As Form, ByVal ParamArray onDialogs() As Action(Of Form))
+        Run(Sub() form.Show(), onDialogs)
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Clicks the button. Each form that opens modally while its handler runs goes, in turn, to the next of
+    ''' the actions given (which fills it in and clicks on it, or closes it); a message box is answered with
+    ''' its first button ("Yes" / "OK"), or with the button whose text is given as answer, and its text kept
+    ''' in Messages.
+    ''' </summary>
+    Public Sub Click(ByVal owner As Control, ByVal name As String, ByVal ParamArray onDialogs() As Action(Of Form))
+        Run(Sub() Ctl(Of Control)(owner, name).GetType().GetMethod("PerformClick").Invoke(Ctl(Of Control)(owner, name), Nothing), onDialogs)
+    End Sub
+
+    ''' <summary>The answer given to the message boxes that come next ("Yes", "No", "OK", "Cancel").</summary>
+    Public Answer As String = String.Empty
+
+    Private ReadOnly pending As New Queue(Of Action(Of Form))
+    Private ReadOnly seen As New HashSet(Of Form)
+
+    Public Sub Run(ByVal work As Action, ByVal onDialogs() As Action(Of Form))
+        For Each a In onDialogs
+            pending.Enqueue(a)
+        Next
+        For Each f As Form In Application.OpenForms
+            seen.Add(f)
+        Next
+        Dim t As New Timer With {.Interval = 30}
+        AddHandler t.Tick, AddressOf Tick
+        t.Start()
+        Try
+            work()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+    End Sub
+
+    Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If seen.Contains(f) OrElse Not f.Visible OrElse Not f.Modal Then Continue For
+            seen.Add(f)
+            If f.GetType().Name.Contains("MessageBox") Then
+                Dim textField = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Messages.Add(If(textField Is Nothing, f.Text, CStr(textField.GetValue(f))))
+                Dim buttons = f.Controls.OfType(Of Button)().ToList()
+                Dim chosen = buttons.FirstOrDefault(Function(b) Answer <> "" AndAlso b.Text.Replace("&", "") = Answer)
+                If chosen Is Nothing Then chosen = buttons.OrderBy(Function(b) b.Left).FirstOrDefault()
+                If chosen Is Nothing Then f.Close() Else chosen.PerformClick()
+            ElseIf pending.Count > 0 Then
+                pending.Dequeue()(f)
+            Else
+                f.Close()
+            End If
+        Next
+    End Sub
+
+End Module
