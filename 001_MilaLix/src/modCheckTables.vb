@@ -1424,6 +1424,42 @@ Public Module modCheckTables
             BooleanField(strTableName, "ReportsRun")
             BooleanField(strTableName, "WebsiteModify")
 
+            ' The salon edition's module access form keeps these rights as well.
+            BooleanField(strTableName, "ClientIDView")
+
+            BooleanField(strTableName, "PackagesView")
+            BooleanField(strTableName, "PackagesModify")
+
+            BooleanField(strTableName, "TanApptsView")
+            BooleanField(strTableName, "TanApptsModify")
+
+            BooleanField(strTableName, "TanSvcesView")
+            BooleanField(strTableName, "TanSvcesModify")
+
+            BooleanField(strTableName, "TanPkgsView")
+            BooleanField(strTableName, "TanPkgsModify")
+
+            BooleanField(strTableName, "TanBedsView")
+            BooleanField(strTableName, "TanBedsModify")
+
+            BooleanField(strTableName, "ResourcesView")
+            BooleanField(strTableName, "ResourcesModify")
+
+            BooleanField(strTableName, "ResourceApptsView")
+            BooleanField(strTableName, "ResourceApptsModify")
+
+            BooleanField(strTableName, "GiftCertsView")
+            BooleanField(strTableName, "GiftCertsModify")
+
+            BooleanField(strTableName, "MarketingView")
+            BooleanField(strTableName, "MarketingModify")
+
+            BooleanField(strTableName, "OnlineView")
+            BooleanField(strTableName, "OnlineModify")
+
+            BooleanField(strTableName, "FinancialReportsView")
+            BooleanField(strTableName, "OtherReportsView")
+
         Catch ex As Exception
             LogError("modCheckTables: " & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
         End Try

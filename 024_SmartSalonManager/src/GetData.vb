@@ -8,7 +8,7 @@ Public Class GetData
         Dim recChange As Integer = 0 'Don't require calls to SaveChanges
         Dim dstTemp As New DataSet
         Try
-            dstTemp = GetDataSet(SQL)
+            dstTemp = GetDataSet(SQL, strPublicConnectionString)
         Catch ex As Exception
             Throw ex
         End Try
@@ -20,7 +20,7 @@ Public Class GetData
         Dim recChange As Integer = 0 'Don't need calls to SaveChanges
         Dim dstTemp As New DataSet
         Try
-            dstTemp = GetDataSet(SQL)
+            dstTemp = GetDataSet(SQL, strPublicConnectionString)
         Catch ex As Exception
             Throw ex
         End Try

@@ -7,6 +7,15 @@ Module PublicVars
 
     'Master defaults
     Public strPublicConnectionString As String
+    'The name that frmAbout and frmToolsSelectAccessDatabase use for strPublicConnectionString
+    Public Property PublicConnectionString As String
+        Get
+            Return strPublicConnectionString
+        End Get
+        Set(ByVal value As String)
+            strPublicConnectionString = value
+        End Set
+    End Property
     ''' <summary>
     ''' RunSQL and RunSQLNoError open strPublicConnectionString, not this one. RunOnlineSQL takes
     ''' its connection string as an argument.

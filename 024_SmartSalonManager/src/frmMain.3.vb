@@ -122,7 +122,7 @@ Partial Public Class frmMain
         End If
     End Sub
     Private Sub AboutToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AboutToolStripMenuItem.Click
-        frmToolsAbout.ShowDialog()
+        frmAbout.ShowDialog()
 
     End Sub
 

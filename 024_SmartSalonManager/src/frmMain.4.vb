@@ -3,7 +3,7 @@ Partial Public Class frmMain
 
     Private Sub ServicesListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ServicesListToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
-        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.UserType.SupportUser)
+        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
         aModuleArguments.LoadReportModule(20, "Labor")
     End Sub
 
@@ -25,49 +25,49 @@ Partial Public Class frmMain
 
     Private Sub ProductSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductSalesToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
-        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.UserType.SupportUser)
+        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
         aModuleArguments.LoadReportModule(42)
     End Sub
 
     Private Sub DailySalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DailySalesToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
-        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.UserType.SupportUser)
+        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
         aModuleArguments.LoadReportModule(160)
     End Sub
 
     Private Sub WeeklySalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WeeklySalesToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
-        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.UserType.SupportUser)
+        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
         aModuleArguments.LoadReportModule(165)
     End Sub
 
     Private Sub MonthlySalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MonthlySalesToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
-        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.UserType.SupportUser)
+        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
         aModuleArguments.LoadReportModule(170)
     End Sub
 
     Private Sub QuarterlySalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuarterlySalesToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
-        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.UserType.SupportUser)
+        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
         aModuleArguments.LoadReportModule(175)
     End Sub
 
     Private Sub YearlySalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles YearlySalesToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
-        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.UserType.SupportUser)
+        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
         aModuleArguments.LoadReportModule(180)
     End Sub
 
     Private Sub LastCalendarMonthToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LastCalendarMonthToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
-        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.UserType.SupportUser)
+        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
         aModuleArguments.LoadReportModule(185)
     End Sub
 
     Private Sub LastCalendarYearToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LastCalendarYearToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
-        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.UserType.SupportUser)
+        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
         aModuleArguments.LoadReportModule(190)
     End Sub
 
@@ -86,31 +86,31 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ClientsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClientsToolStripMenuItem.Click
-        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, renveNix.Enums.UserType.SupportUser)
+        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         aModuleArguments.WriteSingleIntegerItem("Option1Numeric", 5)
         aModuleArguments.LoadModule("Help")
     End Sub
 
     Private Sub EmployeesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmployeesToolStripMenuItem.Click
-        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, renveNix.Enums.UserType.SupportUser)
+        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         aModuleArguments.WriteSingleIntegerItem("Option1Numeric", 10)
         aModuleArguments.LoadModule("Help")
     End Sub
 
     Private Sub ProductsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductsToolStripMenuItem.Click
-        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, renveNix.Enums.UserType.SupportUser)
+        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         aModuleArguments.WriteSingleIntegerItem("Option1Numeric", 25)
         aModuleArguments.LoadModule("Help")
     End Sub
 
     Private Sub ServicesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ServicesToolStripMenuItem.Click
-        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, renveNix.Enums.UserType.SupportUser)
+        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         aModuleArguments.WriteSingleIntegerItem("Option1Numeric", 20)
         aModuleArguments.LoadModule("Help")
     End Sub
 
     Private Sub SuppliersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SuppliersToolStripMenuItem.Click
-        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, renveNix.Enums.UserType.SupportUser)
+        Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         aModuleArguments.WriteSingleIntegerItem("Option1Numeric", 40)
         aModuleArguments.LoadModule("Help")
     End Sub

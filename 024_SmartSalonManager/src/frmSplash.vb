@@ -76,6 +76,7 @@ Public Class frmSplash
         Else
             GetDB()
         End If
+        MilaLix.modCheckTables.CheckAllTables(PublicVars.strPublicConnectionString)
 
         SetupExpirationDate()
 
@@ -177,7 +178,7 @@ Public Class frmSplash
         PublicVars.strPublicConnectionString = My.Settings.PathToData
 
         While DBGetSet.ValidDBConnection(PublicVars.strPublicConnectionString) = False
-            frmSelectAccessDatabase.ShowDialog()
+            frmToolsSelectAccessDatabase.ShowDialog()
         End While
 
     End Sub

@@ -131,6 +131,6 @@ Public Class frmToolsLogin
     End Sub
 
     Private Sub btnSelectDB_Click(sender As Object, e As EventArgs) Handles btnSelectDB.Click
-        frmSelectAccessDatabase.ShowDialog()
+        frmToolsSelectAccessDatabase.ShowDialog()
     End Sub
 End Class

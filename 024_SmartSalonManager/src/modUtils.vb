@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 Imports renveNix.CommonMethods
 Imports renveNix.Enums
 Module modUtils
-    Private DBGetSet As New renveNix.DBGetSet
+    Private DBGetSet As New DBGetSet
     Private TranslateDates As New renveNix.TranslateDates
     Private strExistingAppID As String
     Private booExitFirstRun As Boolean
@@ -704,7 +704,7 @@ Module modUtils
         GetLocationPartQty = 0
         Try
             Dim strSQL As String
-            strSQL = "Select ID, Loc1QtyOnHand, Loc2QtyOnHand, Loc3QtyOnHand, Loc4QtyOnHand, Loc5QtyOnHand from ItemsMain where ItemCode=? and ItemType=" & ItemTypes.Part
+            strSQL = "Select ID, Loc1QtyOnHand, Loc2QtyOnHand, Loc3QtyOnHand, Loc4QtyOnHand, Loc5QtyOnHand from ItemsMain where ItemCode=? and ItemType=" & ItemTypes.Parts
             Dim cnItems As New System.Data.OleDb.OleDbConnection(strPublicConnectionString)
             cnItems.Open()
             Dim myCommand As New System.Data.OleDb.OleDbCommand(strSQL, cnItems)
@@ -1032,8 +1032,8 @@ Module modUtils
                 intNumberOfLicensedProductsServices = 10000
             End If
             Dim intProductsServicesInDatabase As Integer = 0
-            intProductsServicesInDatabase = DBGetSet.GetRecordCount("select ID from ItemsMain where ItemType=" & ItemTypes.Part)
-            intProductsServicesInDatabase = intProductsServicesInDatabase + DBGetSet.GetRecordCount("select ID from ItemsMain where ItemType=" & ItemTypes.Service)
+            intProductsServicesInDatabase = DBGetSet.GetRecordCount("select ID from ItemsMain where ItemType=" & ItemTypes.Parts)
+            intProductsServicesInDatabase = intProductsServicesInDatabase + DBGetSet.GetRecordCount("select ID from ItemsMain where ItemType=" & ItemTypes.Labor)
 
             If intProductsServicesInDatabase > intNumberOfLicensedProductsServices Then
                 MsgBox("You have entered " & intProductsServicesInDatabase & " Products/Services." & vbNewLine _
