@@ -71,7 +71,7 @@ Partial Public Class frmActivation
 
     Private Sub SetUIChanges()
         Me.lblActivationCode.Text = rm.GetString("484")
-        Me.lblCustomerCodeBusinessName.Text = rm.GetString("484")
+        Me.lblCustomerCodeBusinessName.Text = rm.GetString("483")
         Me.btnActivate.Text = rm.GetString("485")
         Me.btnClose.Text = rm.GetString("3")
         Me.btnCopyToClipBoard.Text = rm.GetString("486")
