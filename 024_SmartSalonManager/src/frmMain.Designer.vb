@@ -664,7 +664,6 @@ Partial Class frmMain
         Me.SecurityToolStripMenuItem1.Name = "SecurityToolStripMenuItem1"
         Me.SecurityToolStripMenuItem1.Size = New System.Drawing.Size(194, 22)
         Me.SecurityToolStripMenuItem1.Text = "&Security"
-        Me.SecurityToolStripMenuItem1.Visible = False
         '
         'SecuritySettingsToolStripMenuItem
         '

@@ -213,8 +213,8 @@ Public Class frmSecuritySettingsModuleAccess
             tmpDR = tmpCom.ExecuteReader()
             Do While tmpDR.Read
                 ' populate the checkboxes.
-                If Not IsDBNull(tmpDR("appointmentsview")) Or Trim("" & tmpDR("appointmentsview")) <> "" Then
-                    If tmpDR("appointmentsview") = True Then
+                If Not IsDBNull(tmpDR("SchedulingView")) Or Trim("" & tmpDR("SchedulingView")) <> "" Then
+                    If tmpDR("SchedulingView") = True Then
                         chkAppointmentsView.Checked = True
                     Else
                         chkAppointmentsView.Checked = False
@@ -222,8 +222,8 @@ Public Class frmSecuritySettingsModuleAccess
                 Else
                     chkAppointmentsView.Checked = False
                 End If
-                If Not IsDBNull(tmpDR("appointmentsmodify")) Or Trim("" & tmpDR("appointmentsmodify")) <> "" Then
-                    If tmpDR("appointmentsmodify") = True Then
+                If Not IsDBNull(tmpDR("SchedulingModify")) Or Trim("" & tmpDR("SchedulingModify")) <> "" Then
+                    If tmpDR("SchedulingModify") = True Then
                         chkAppointmentsModify.Checked = True
                     Else
                         chkAppointmentsModify.Checked = False
@@ -231,8 +231,8 @@ Public Class frmSecuritySettingsModuleAccess
                 Else
                     chkAppointmentsModify.Checked = False
                 End If
-                If Not IsDBNull(tmpDR("ClientsModify")) Or Trim("" & tmpDR("ClientsModify")) <> "" Then
-                    If tmpDR("ClientsModify") = True Then
+                If Not IsDBNull(tmpDR("CustomersModify")) Or Trim("" & tmpDR("CustomersModify")) <> "" Then
+                    If tmpDR("CustomersModify") = True Then
                         chkClientsModify.Checked = True
                     Else
                         chkClientsModify.Checked = False
@@ -240,8 +240,8 @@ Public Class frmSecuritySettingsModuleAccess
                 Else
                     chkClientsModify.Checked = False
                 End If
-                If Not IsDBNull(tmpDR("ClientsView")) Or Trim("" & tmpDR("ClientsView")) <> "" Then
-                    If tmpDR("ClientsView") = True Then
+                If Not IsDBNull(tmpDR("CustomersView")) Or Trim("" & tmpDR("CustomersView")) <> "" Then
+                    If tmpDR("CustomersView") = True Then
                         chkClientsView.Checked = True
                     Else
                         chkClientsView.Checked = False
@@ -276,8 +276,8 @@ Public Class frmSecuritySettingsModuleAccess
                 Else
                     chkClientIDView.Checked = False
                 End If
-                If Not IsDBNull(tmpDR("ServicesView")) Or Trim("" & tmpDR("ServicesView")) <> "" Then
-                    If tmpDR("ServicesView") = True Then
+                If Not IsDBNull(tmpDR("LaborView")) Or Trim("" & tmpDR("LaborView")) <> "" Then
+                    If tmpDR("LaborView") = True Then
                         chkServicesView.Checked = True
                     Else
                         chkServicesView.Checked = False
@@ -285,8 +285,8 @@ Public Class frmSecuritySettingsModuleAccess
                 Else
                     chkServicesView.Checked = False
                 End If
-                If Not IsDBNull(tmpDR("ServicesModify")) Or Trim("" & tmpDR("ServicesModify")) <> "" Then
-                    If tmpDR("ServicesModify") = True Then
+                If Not IsDBNull(tmpDR("LaborModify")) Or Trim("" & tmpDR("LaborModify")) <> "" Then
+                    If tmpDR("LaborModify") = True Then
                         chkServicesModify.Checked = True
                     Else
                         chkServicesModify.Checked = False
@@ -331,8 +331,8 @@ Public Class frmSecuritySettingsModuleAccess
                 Else
                     chkEmployeesView.Checked = False
                 End If
-                If Not IsDBNull(tmpDR("ProductsModify")) Or Trim("" & tmpDR("ProductsModify")) <> "" Then
-                    If tmpDR("ProductsModify") = True Then
+                If Not IsDBNull(tmpDR("PartsModify")) Or Trim("" & tmpDR("PartsModify")) <> "" Then
+                    If tmpDR("PartsModify") = True Then
                         chkProductsModify.Checked = True
                     Else
                         chkProductsModify.Checked = False
@@ -340,8 +340,8 @@ Public Class frmSecuritySettingsModuleAccess
                 Else
                     chkProductsModify.Checked = False
                 End If
-                If Not IsDBNull(tmpDR("ProductsView")) Or Trim("" & tmpDR("ProductsView")) <> "" Then
-                    If tmpDR("ProductsView") = True Then
+                If Not IsDBNull(tmpDR("PartsView")) Or Trim("" & tmpDR("PartsView")) <> "" Then
+                    If tmpDR("PartsView") = True Then
                         chkProductsView.Checked = True
                     Else
                         chkProductsView.Checked = False
@@ -460,8 +460,8 @@ Public Class frmSecuritySettingsModuleAccess
                 Else
                     chkResApptsView.Checked = False
                 End If
-                If Not IsDBNull(tmpDR("SalesModify")) Or Trim("" & tmpDR("SalesModify")) <> "" Then
-                    If tmpDR("SalesModify") = True Then
+                If Not IsDBNull(tmpDR("SalesTicketsModify")) Or Trim("" & tmpDR("SalesTicketsModify")) <> "" Then
+                    If tmpDR("SalesTicketsModify") = True Then
                         chkSalesModify.Checked = True
                     Else
                         chkSalesModify.Checked = False
@@ -469,8 +469,8 @@ Public Class frmSecuritySettingsModuleAccess
                 Else
                     chkSalesModify.Checked = False
                 End If
-                If Not IsDBNull(tmpDR("SalesView")) Or Trim("" & tmpDR("SalesView")) <> "" Then
-                    If tmpDR("SalesView") = True Then
+                If Not IsDBNull(tmpDR("SalesTicketsView")) Or Trim("" & tmpDR("SalesTicketsView")) <> "" Then
+                    If tmpDR("SalesTicketsView") = True Then
                         chkSalesView.Checked = True
                     Else
                         chkSalesView.Checked = False
@@ -593,23 +593,23 @@ Public Class frmSecuritySettingsModuleAccess
         PublicVars.strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod.Name
         Dim strSQL As String
         ' CheckState concatenates as its numeric value, so each column gets 0 for Unchecked or 1
-        ' for Checked, e.g. "appointmentsview=1, ClientsView=0, ". None of these boxes is
+        ' for Checked, e.g. "SchedulingView=1, CustomersView=0, ". None of these boxes is
         ' three-state in the designer, so 2 (Indeterminate) cannot come from a click.
         strSQL = "Update SecuritySettings SET "
         ' Update the data.
-        strSQL = strSQL & "appointmentsview=" & chkAppointmentsView.CheckState & ", "
-        strSQL = strSQL & "appointmentsmodify=" & chkAppointmentsModify.CheckState & ", "
-        strSQL = strSQL & "ClientsView=" & chkClientsView.CheckState & ", "
-        strSQL = strSQL & "ClientsModify=" & chkClientsModify.CheckState & ", "
+        strSQL = strSQL & "SchedulingView=" & chkAppointmentsView.CheckState & ", "
+        strSQL = strSQL & "SchedulingModify=" & chkAppointmentsModify.CheckState & ", "
+        strSQL = strSQL & "CustomersView=" & chkClientsView.CheckState & ", "
+        strSQL = strSQL & "CustomersModify=" & chkClientsModify.CheckState & ", "
         strSQL = strSQL & "ClientIDView=" & chkClientIDView.CheckState & ", "
         strSQL = strSQL & "PackagesModify=" & chkPackagesModify.CheckState & ", "
         strSQL = strSQL & "PackagesView=" & chkPackagesView.CheckState & ", "
-        strSQL = strSQL & "ServicesView=" & chkServicesView.CheckState & ", "
-        strSQL = strSQL & "ServicesModify=" & chkServicesModify.CheckState & ", "
+        strSQL = strSQL & "LaborView=" & chkServicesView.CheckState & ", "
+        strSQL = strSQL & "LaborModify=" & chkServicesModify.CheckState & ", "
         strSQL = strSQL & "EmployeesView=" & chkEmployeesView.CheckState & ", "
         strSQL = strSQL & "EmployeesModify=" & chkEmployeesModify.CheckState & ", "
-        strSQL = strSQL & "ProductsView=" & chkProductsView.CheckState & ", "
-        strSQL = strSQL & "ProductsModify=" & chkProductsModify.CheckState & ", "
+        strSQL = strSQL & "PartsView=" & chkProductsView.CheckState & ", "
+        strSQL = strSQL & "PartsModify=" & chkProductsModify.CheckState & ", "
 
         strSQL = strSQL & "TanApptsView=" & chkTanApptsView.CheckState & ", "
         strSQL = strSQL & "TanApptsModify=" & chkTanApptsModify.CheckState & ", "
@@ -628,8 +628,8 @@ Public Class frmSecuritySettingsModuleAccess
         strSQL = strSQL & "ResourceApptsModify=" & chkResApptsModify.CheckState & ", "
 
 
-        strSQL = strSQL & "SalesView=" & chkSalesView.CheckState & ", "
-        strSQL = strSQL & "SalesModify=" & chkSalesModify.CheckState & ", "
+        strSQL = strSQL & "SalesTicketsView=" & chkSalesView.CheckState & ", "
+        strSQL = strSQL & "SalesTicketsModify=" & chkSalesModify.CheckState & ", "
         strSQL = strSQL & "SuppliersView=" & chkSuppliersView.CheckState & ", "
         strSQL = strSQL & "SuppliersModify=" & chkSuppliersModify.CheckState & ", "
         strSQL = strSQL & "GiftCertsView=" & chkGiftCertsView.CheckState & ", "
