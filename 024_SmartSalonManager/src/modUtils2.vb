@@ -224,8 +224,10 @@ Module modUtils2
 
             strfso = strfso.Replace(":", "")
 
-            strBackupFromFileName = "C:\SYSAFENApps\db\SYSAFENApps.sdf"
-            strBackupToFileName = strLocation & "\SYSAFENAppsBackup" & strfso & ".sdf"
+            ' The database in use is the connection string's Data Source.
+            Dim dataSource As New System.Data.Common.DbConnectionStringBuilder With {.ConnectionString = strPublicConnectionString}
+            strBackupFromFileName = CStr(dataSource("Data Source")).Replace("\"c, Path.DirectorySeparatorChar)
+            strBackupToFileName = (strLocation & "\SYSAFENAppsBackup" & strfso & Path.GetExtension(strBackupFromFileName)).Replace("\"c, Path.DirectorySeparatorChar)
             If File.Exists(strBackupFromFileName) Then
                 ' Copy does not overwrite, so a second backup within the same second throws. The
                 ' Catch swallows that, as it does a missing backup folder.
