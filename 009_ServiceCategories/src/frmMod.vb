@@ -62,10 +62,11 @@ Public Class frmMod
         End Try
     End Sub
     Private Sub ReadData()
-        Dim ReadDBInfo As DBGetSet = New DBGetSet
+        Dim ReadDBInfo As DBGetSetServiceCategories = New DBGetSetServiceCategories(PublicConnectionString)
         ReadDBInfo.GetInfoByID(frmMain.intCategoryID)
         strSQL = "SELECT * from ServiceCategoriesMain where ID=" & frmMain.intCategoryID
         txtCategoryName.Text = ReadDBInfo.CategoryName
+        intColor = ReadDBInfo.Color
         PictureBox1.BackColor = System.Drawing.Color.FromArgb(ReadDBInfo.Color)
     End Sub
     Private Sub btnShowSavedColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -140,7 +141,7 @@ Public Class frmMod
         End If
     End Sub
     Private Sub WriteData()
-        Dim WriteDBInfo As DBGetSet = New DBGetSet
+        Dim WriteDBInfo As DBGetSetServiceCategories = New DBGetSetServiceCategories(PublicConnectionString)
         WriteDBInfo.WriteData(intCategoryID, txtCategoryName.Text, intColor, PublicConnectionString)
         Dim Utils2 As renveNix.Utils = New renveNix.Utils
         Utils2.PauseTime(0)
