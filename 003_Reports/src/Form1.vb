@@ -21,9 +21,37 @@ Public Class Form1
         Dim clsEnums As New Enums
         Dim clsProcs As New ReportProcs
 
+        Dim report As Form = Nothing
         Select Case CType(reportName, ReportNames)
-
+            Case ReportNames.CustomerList
+                report = New CustomerList(ConnectionString, PublicVars.AppInitials)
+            Case ReportNames.EmployeeList
+                report = New EmployeeList(ConnectionString, PublicVars.AppInitials)
+            Case ReportNames.ItemsList
+                ' The launcher sends the kind of item as the report type: "Parts" or "Labor".
+                report = New ItemsList(ConnectionString, PublicVars.AppInitials, If(PublicVars.strPublicReportType = "Labor", ItemTypes.Labor, ItemTypes.Parts))
+            Case ReportNames.PartsReorder
+                report = New PartsReorder(ConnectionString, PublicVars.AppInitials)
+            Case ReportNames.PartsSales
+                report = New Sales(ConnectionString, PublicVars.AppInitials, reportName)
+            Case ReportNames.NoShow
+                report = New NoShows(ConnectionString, PublicVars.AppInitials)
+            Case ReportNames.LastVisit
+                report = New LastVisit(ConnectionString, PublicVars.AppInitials)
+            Case ReportNames.DeletedAppointments
+                report = New DeletedAppointments(ConnectionString, PublicVars.AppInitials)
+            Case ReportNames.Visits
+                report = New Visits(ConnectionString, PublicVars.AppInitials)
+            Case ReportNames.EmployeeSchedule
+                report = New ApptEmployeeSchedule(ConnectionString, PublicVars.AppInitials)
+            Case ReportNames.OpenAppointments
+                report = New OpenAppointments(ConnectionString, PublicVars.AppInitials)
+            Case ReportNames.TotalSalesDailySales To ReportNames.TotalSalesLastCalendarYear
+                ' TotalSales sets its dates from PublicReportName.
+                report = New TotalSales(ConnectionString, PublicVars.AppInitials)
         End Select
+        If report IsNot Nothing Then report.ShowDialog()
+        Me.Close()
 
     End Sub
 

@@ -54,9 +54,9 @@ Public Class ItemsList
     End Sub
 
     Private Sub UpdateData()
-        ' Only items with ItemType 10 are read, sorted by name descending; ReportItemType decides
-        ' only whether stock is totalled.
-        Dim strSQL As String = "select * from ItemsMain where ItemType=" & 10 & " order by ItemName DESC"
+        ' Items of the report's type are read, sorted by name descending; stock is totalled for
+        ' parts only.
+        Dim strSQL As String = "select * from ItemsMain where ItemType=" & ReportItemType & " order by ItemName DESC"
         Dim TotalAmountInStock As Integer = 0
 
         Try

@@ -54,7 +54,7 @@ Public Class PartsReorder
         Dim CompanyName As String = classDBGetSetSettings.BusinessName
 
         Dim mySQL As String
-        mySQL = "select * from ItemsMain where ItemType=" & CType(sysafenSecurity.eIcType.Product, Integer)
+        mySQL = "select * from ItemsMain where ItemType=" & CType(ItemTypes.Parts, Integer)
         Try
             Dim classGetData As New GetData(ConnectionString)
             Dim rsData = New DataSet

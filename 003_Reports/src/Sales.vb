@@ -68,7 +68,7 @@ ByVal classEndDate As Date)
 
         Dim X As New renveNix.Enums
 
-        If ReportName = X.enumReportNumber.SalesProductOverallReport Then
+        If ReportName = ReportNames.PartsSales Then
             ' Every report kind filters sales the same way; only the item filter in PopulateTable2
             ' differs. The end date gets one extra day so sales later on the end day, which carry
             ' a time, still count. For 3/1 to 3/5 the range is #3/1# to #3/6#. BETWEEN is
@@ -77,22 +77,22 @@ ByVal classEndDate As Date)
         TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# and #" & _
         TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & _
         "# order by DateOfSale"
-        ElseIf ReportName = X.enumReportNumber.SalesVehicleOverallReport Then
+        ElseIf ReportName = ReportNames.ServicesSales Then
             strSQL = "select * from SalesMain where  DateOfSale between #" & _
         TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# and #" & _
         TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & _
         "# order by DateOfSale"
-        ElseIf ReportName = X.enumReportNumber.SalesCleaningOverallReport Then
+        ElseIf ReportName = ReportNames.SubletsSales Then
             strSQL = "select * from SalesMain where  DateOfSale between #" & _
         TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# and #" & _
         TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & _
         "# order by DateOfSale"
-        ElseIf ReportName = X.enumReportNumber.SalesHotelOverallReport Then
+        ElseIf ReportName = ReportNames.MiscItemsSales Then
             strSQL = "select * from SalesMain where  DateOfSale between #" & _
         TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# and #" & _
         TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & _
         "# order by DateOfSale"
-        ElseIf ReportName = X.enumReportNumber.SalesTicketOverallReport Then
+        ElseIf ReportName = ReportNames.FuelOilSales Then
             strSQL = "select * from SalesMain where  DateOfSale between #" & _
         TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# and #" & _
         TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & _
@@ -135,22 +135,22 @@ ByVal classEndDate As Date)
 
         ' Detailed and unknown report kinds take every item; the overall kinds keep only one
         ' ItemType. A sale with no matching items adds no rows.
-        If ReportName = X.enumReportNumber.DetailedSalesReport Then
+        If ReportName = ReportNames.AllSales Then
             strSQL = "select * from SalesItems where SalesID=" & ID
-        ElseIf ReportName = X.enumReportNumber.SalesProductOverallReport Then
-            strSQL = "select * from SalesItems where ItemType=" & X.enumObjectType.Product & " and SalesID=" & ID
+        ElseIf ReportName = ReportNames.PartsSales Then
+            strSQL = "select * from SalesItems where ItemType=" & ItemTypes.Parts & " and SalesID=" & ID
 
-        ElseIf ReportName = X.enumReportNumber.SalesCleaningOverallReport Then
-            strSQL = "select * from SalesItems where ItemType=" & X.enumObjectType.Cleaning & " and SalesID=" & ID
+        ElseIf ReportName = ReportNames.SubletsSales Then
+            strSQL = "select * from SalesItems where ItemType=" & ItemTypes.Sublets & " and SalesID=" & ID
 
-        ElseIf ReportName = X.enumReportNumber.SalesVehicleOverallReport Then
-            strSQL = "select * from SalesItems where ItemType=" & X.enumObjectType.Vehicle & " and SalesID=" & ID
+        ElseIf ReportName = ReportNames.ServicesSales Then
+            strSQL = "select * from SalesItems where ItemType=" & ItemTypes.Labor & " and SalesID=" & ID
 
-        ElseIf ReportName = X.enumReportNumber.SalesHotelOverallReport Then
-            strSQL = "select * from SalesItems where ItemType=" & X.enumObjectType.Hotel & " and SalesID=" & ID
+        ElseIf ReportName = ReportNames.MiscItemsSales Then
+            strSQL = "select * from SalesItems where ItemType=" & ItemTypes.MiscItems & " and SalesID=" & ID
 
-        ElseIf ReportName = X.enumReportNumber.SalesTicketOverallReport Then
-            strSQL = "select * from SalesItems where ItemType=" & X.enumObjectType.Ticket & " and SalesID=" & ID
+        ElseIf ReportName = ReportNames.FuelOilSales Then
+            strSQL = "select * from SalesItems where ItemType=" & ItemTypes.FuelOil & " and SalesID=" & ID
         Else
             strSQL = "select * from SalesItems where SalesID=" & ID
         End If

@@ -32,10 +32,10 @@ Public Class SalesTicketsContaining
         Label1.Text = "Items"
 
         ' Any report value other than the product report falls back to services.
-        If ReportNameEnum = ReportNames.SalesTicketsContainingProduct Then
-            ItemType = ItemTypes.Product
+        If ReportNameEnum = ReportNames.SalesTicketsContainingSpecificProduct Then
+            ItemType = ItemTypes.Parts
         Else
-            ItemType = ItemTypes.Service
+            ItemType = ItemTypes.Labor
         End If
 
         PopulateCombos()

@@ -47,22 +47,22 @@ Public Class TotalSales
         Dim rptprocs As New ReportProcs
         ' Any other report name leaves the pickers at their defaults.
         Select Case PublicReportName
-            Case renveNix.Enums.Reports.Daily
+            Case renveNix.Enums.ReportNames.TotalSalesDailySales
                 dtStartDate.Value = DateTime.Now
                 dtEndDate.Value = DateTime.Now
-            Case renveNix.Enums.Reports.Weekly
+            Case renveNix.Enums.ReportNames.TotalSalesWeeklySales
                 dtStartDate.Value = DateTime.Now.AddDays(-7)
                 dtEndDate.Value = DateTime.Now
-            Case renveNix.Enums.Reports.Monthly
+            Case renveNix.Enums.ReportNames.TotalSalesMonthlySales
                 ' Monthly is a rolling month back from today, unlike LastCalendarMonth.
                 dtStartDate.Value = DateTime.Now.AddMonths(-1)
                 dtEndDate.Value = DateTime.Now
-            Case renveNix.Enums.Reports.Yearly
+            Case renveNix.Enums.ReportNames.TotalSalesYearlySales
                 dtStartDate.Value = DateTime.Now.AddYears(-1)
                 dtEndDate.Value = DateTime.Now
-            Case renveNix.Enums.Reports.LastCalendarMonth
+            Case renveNix.Enums.ReportNames.TotalSalesLastCalendarMonth
                 GetLastCalendarMonth()
-            Case renveNix.Enums.Reports.LastCalendarYear
+            Case renveNix.Enums.ReportNames.TotalSalesLastCalendarYear
                 GetLastCalendarYear()
         End Select
     End Sub

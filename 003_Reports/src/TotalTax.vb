@@ -44,17 +44,17 @@ Public Class TotalTax
             ds = New DataSet
             ds = gData.ReadData(Sql)
             For Each row In ds.Tables(0).Rows
-                If ReportNameEnum = renveNix.SharedEnums.RptNameEnum.TotalTax Then
+                If ReportNameEnum = renveNix.Enums.ReportNames.TaxAll Then
                     ' Prefixing "" turns a null field into an empty string, which Val reads as 0.
                     TotalTax1 = Val("" & row("TotalTax1"))
                     TotalTax2 = Val("" & row("TotalTax2"))
-                ElseIf ReportNameEnum = renveNix.SharedEnums.RptNameEnum.TotalTax5Percent Then
+                ElseIf ReportNameEnum = renveNix.Enums.ReportNames.Tax1 Then
                     TotalTax1 = Val("" & row("TotalTax1"))
                     TotalTax2 = 0
                 Else
                     ' Any other value is treated as the 11 percent report and is overwritten, so
                     ' later rows take this branch too.
-                    ReportNameEnum = renveNix.SharedEnums.RptNameEnum.TotalTax11Percent
+                    ReportNameEnum = renveNix.Enums.ReportNames.Tax2
                     TotalTax1 = 0
                     TotalTax2 = Val("" & row("TotalTax2"))
                 End If

@@ -38,7 +38,7 @@ Public Class frmInventory
     End Sub
 
     Private Sub btnList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnList.Click
-        Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppInitials, Reports.ItemsList.ItemType.Part)
+        Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ItemTypes.Parts)
         ' Modal: this menu waits until the report window closes.
         frmIL.ShowDialog()
     End Sub

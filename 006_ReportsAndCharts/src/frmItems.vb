@@ -52,28 +52,28 @@ Public Class frmItems
     End Sub
 
     Private Sub btnParts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnParts.Click
-        Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppEnumID, Reports.ItemsList.ItemType.Part)
+        Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppEnumID, renveNix.Enums.ItemTypes.Parts)
         ' Modal: the menu waits until the list window closes.
         frmIL.ShowDialog()
     End Sub
 
     Private Sub btnLabor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLabor.Click
-        Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppEnumID, Reports.ItemsList.ItemType.Labor)
+        Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppEnumID, renveNix.Enums.ItemTypes.Labor)
         frmIL.ShowDialog()
     End Sub
 
     Private Sub btnSublets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSublets.Click
-        Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppEnumID, Reports.ItemsList.ItemType.Sublet)
+        Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppEnumID, renveNix.Enums.ItemTypes.Sublets)
         frmIL.ShowDialog()
     End Sub
 
     Private Sub btnFuelOil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFuelOil.Click
-        Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppEnumID, Reports.ItemsList.ItemType.FuelOil)
+        Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppEnumID, renveNix.Enums.ItemTypes.FuelOil)
         frmIL.ShowDialog()
     End Sub
 
     Private Sub btnMiscItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMiscItems.Click
-        Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppEnumID, Reports.ItemsList.ItemType.Misc)
+        Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppEnumID, renveNix.Enums.ItemTypes.MiscItems)
         frmIL.ShowDialog()
     End Sub
 End Class
