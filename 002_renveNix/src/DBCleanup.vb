@@ -12,7 +12,7 @@ Public Class DBCleanup
         Me.ConnectionString = classConnectionString
         Me.LoginID = classLoginID
     End Sub
-    Private Sub Cleanup()
+    Public Sub Cleanup()
         '
         '   get rid of Equipment with *User Added
         '

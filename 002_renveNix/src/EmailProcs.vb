@@ -47,7 +47,7 @@ Public Class EmailProcs
                        ByVal subject As String, ByVal body As String, ByVal smtpHost As String)
     Try
       Dim oMsg As MailMessage = New MailMessage
-      Dim oSmtp As SmtpClient = New SmtpClient(smtpHost)
+      Dim oSmtp As SmtpClient = New SmtpClient(smtpHost, New DBGetSetSettings(ConnectionString).EmailOutgoingPortNumber)
       Dim credentials As NetworkCredential = New NetworkCredential(fromEmailAddress, fromEmailPassword)
 
       ' Order matters: setting UseDefaultCredentials resets Credentials, so it must come before

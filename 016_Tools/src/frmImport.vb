@@ -138,7 +138,6 @@ Public Class frmImport
         sql &= "where ID=" & ID
         Dim RunSql As New RunSql(ConnectionString)
         RunSql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
-        intImportCount = intImportCount + 1
 
     End Sub
     Private Sub ImportPartsNumber2(ByVal FieldName As String, ByVal Data As Double, ByVal ID As Integer)
@@ -202,7 +201,6 @@ Public Class frmImport
         sql &= "where ID=" & ID
         Dim RunSql As New RunSql(ConnectionString)
         RunSql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
-        intImportCount = intImportCount + 1
 
     End Sub
     Private Sub ImportParts(ByVal ItemCode As String, ByVal ItemName As String, ByVal Price As Double, ByVal Cost As Double, ByVal QtyOnHand As Integer, ByVal QtyBackOrdered As Integer)
@@ -446,10 +444,11 @@ Public Class frmImport
                 strPhone = FormattingProcs.RemoveNonAlpha(ItemData)
                 Call ImportCustomers2("Phone", strPhone, ID)
             ElseIf ItemNumber = 8 Then
-                strEmail = FormattingProcs.RemoveNonAlpha(ItemData)
+                strEmail = ItemData
                 Call ImportCustomers2("Email", strEmail, ID)
                 strFullName = strFirstName & " " & strLastName
                 Call ImportCustomers2("FullName", strFullName, ID)
+                intImportCount = intImportCount + 1
             End If
         ElseIf radParts.Checked Then
             'Parts
@@ -477,6 +476,7 @@ Public Class frmImport
             ElseIf ItemNumber = 6 Then
                 strQtyBackOrdered = ItemData
                 Call ImportPartsNumber2("Loc1QtyBackOrdered", Val(strQtyBackOrdered), ID)
+                intImportCount = intImportCount + 1
             End If
         ElseIf radLabor.Checked Then
             If ItemNumber = 1 Then

@@ -56,6 +56,8 @@ Public Class frmPerformMaintenance
     End Sub
 
     Private Sub btnPerformMaintenance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPerformMaintenance.Click
+        Dim cleanup As New renveNix.DBCleanup(ConnectionString, PublicVars.PublicLoginID)
+        cleanup.Cleanup()
         MsgBox("Maintenance is complete.")
     End Sub
 
