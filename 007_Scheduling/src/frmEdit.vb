@@ -275,7 +275,7 @@ Public Class frmEdit
             Dim dbCmd As OleDbCommand
             Dim dbRead As OleDbDataReader
             Dim strSql As String
-            strSql = "select ID, ItemName from ItemsMain where ItemType=" & renveNix.ItemType.Services & " order by ItemName"
+            strSql = "select ID, ItemName from ItemsMain where ItemType=" & renveNix.Enums.ItemTypes.Labor & " order by ItemName"
             Dim dbConn As New OleDb.OleDbConnection(PublicVars.PublicConnectionString)
             dbConn.Open()
             dbCmd = New OleDbCommand(strSql, dbConn)
@@ -304,7 +304,7 @@ Public Class frmEdit
                 Dim dbCmd As OleDbCommand
                 Dim dbRead As OleDbDataReader
                 Dim strSql As String
-                strSql = "select ID, ItemName from ItemsMain where ItemType=" & renveNix.ItemType.ServicePackage & " order by ItemName"
+                strSql = "select ID, ItemName from ItemsMain where ItemType=" & renveNix.Enums.ItemTypes.LaborPackages & " order by ItemName"
                 Dim dbConn As New OleDb.OleDbConnection(PublicVars.PublicConnectionString)
                 dbConn.Open()
                 dbCmd = New OleDbCommand(strSql, dbConn)
@@ -362,7 +362,7 @@ Public Class frmEdit
             objMain = dbGetMain.GetMainID("AppointmentsMain", "Notes", PublicVars.PublicLoginID)
             ' The add path takes its duration from intDurationAdd, which the duration and service
             ' handlers keep updated. The edit path below reads the combo text directly.
-            apptProcs.UpdateApptRecord(False, objMain, frmMainPage1.strRefID, frmMainPage1.dtStartDate.ToString("s"), frmMainPage1.dtStartTime, frmMainPage1.intCustomerIDAdd, cmbCustomerName.Text, frmMainPage1.intEmployeeID, frmMainPage1.strRoom, cat.Color, frmMainPage1.intDurationAdd, False, renveNix.Appt_Status.Scheduled, False, False, frmMainPage1.intServiceCategory1ID, frmMainPage1.intService1IDAdd, frmMainPage1.strService1NameAdd, frmMainPage1.intService2IDAdd, frmMainPage1.strService2NameAdd, frmMainPage1.intService3IDAdd, frmMainPage1.strService3NameAdd, frmMainPage1.intService4IDAdd, frmMainPage1.strService4NameAdd, frmMainPage1.intService5IDAdd, frmMainPage1.strService5NameAdd, False, False, False, intEquipmentID, txtNotes.Text, strContactJoin, False)
+            apptProcs.UpdateApptRecord(False, objMain, frmMainPage1.strRefID, frmMainPage1.dtStartDate.ToString("s"), frmMainPage1.dtStartTime, frmMainPage1.intCustomerIDAdd, cmbCustomerName.Text, frmMainPage1.intEmployeeID, frmMainPage1.strRoom, cat.Color, frmMainPage1.intDurationAdd, False, renveNix.Enums.AppointmentTypes.Normal, False, False, frmMainPage1.intServiceCategory1ID, frmMainPage1.intService1IDAdd, frmMainPage1.strService1NameAdd, frmMainPage1.intService2IDAdd, frmMainPage1.strService2NameAdd, frmMainPage1.intService3IDAdd, frmMainPage1.strService3NameAdd, frmMainPage1.intService4IDAdd, frmMainPage1.strService4NameAdd, frmMainPage1.intService5IDAdd, frmMainPage1.strService5NameAdd, False, False, False, intEquipmentID, txtNotes.Text, strContactJoin, False)
 
         Else
             Dim strContactJoin As String = frmMainPage1.dtStartTime.ToString("t") & " " & cmbCustomerName.Text & " " & frmMainPage1.strService1NameAdd
@@ -538,7 +538,7 @@ Public Class frmEdit
             Exit Sub
         End If
         Dim strSql As String
-        strSql = "Select * from ItemsMain where ItemType=" & renveNix.ItemType.Services & " and ItemName='" & value.Replace("'", "''") & "'"
+        strSql = "Select * from ItemsMain where ItemType=" & renveNix.Enums.ItemTypes.Labor & " and ItemName='" & value.Replace("'", "''") & "'"
         Try
             Dim dbRead As New renveNix.GetData(PublicVars.PublicConnectionString)
             Dim dbDataSet As New DataSet
@@ -743,7 +743,7 @@ Public Class frmEdit
             Dim dbCmd As OleDbCommand
             Dim dbRead As OleDbDataReader
             Dim strSql As String
-            strSql = "select ID, EnableCustomerApptMsg, CustomerApptMessage from CustomersMain where ID=" & frmMainPage1.intCustomerID
+            strSql = "select ID, EnableCustomerApptMsg, CustomerApptMessage from CustomersMain where ID=" & frmMainPage1.intCustomerIDAdd
             Dim dbConn As New OleDb.OleDbConnection(PublicVars.PublicConnectionString)
             dbConn.Open()
             dbCmd = New OleDbCommand(strSql, dbConn)
@@ -790,7 +790,7 @@ Public Class frmEdit
 
     Private Sub btnCategoryReference_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCategoryReference.Click
         Dim frmCategoryReference As New frmCategoryReference
-        PublicVars.PublicCategoryReferenceItemType = renveNix.ItemType.Services
+        PublicVars.PublicCategoryReferenceItemType = renveNix.Enums.ItemTypes.Labor
         frmCategoryReference.ShowDialog()
     End Sub
 
@@ -897,7 +897,7 @@ Public Class frmEdit
             Exit Sub
         End If
 
-        Dim frmEquipmentQuickAdd As New frmEquipmentQuickAdd
+        Dim frmEquipmentQuickAdd As New Orders.frmEquipmentQuickAdd
         frmEquipmentQuickAdd.ShowDialog()
     End Sub
 
@@ -917,10 +917,10 @@ Public Class frmEdit
     ''' </summary>
     Private Sub SetVehicleEquipmentOptions(ByVal applicationEnum As Integer)
         Select Case applicationEnum
-            Case renveNix.ApplicationCode.moValet
+            Case renveNix.Enums.ApplicationName.AutoShop
                 lblEquipmentVehicle.Text = "Vehicle"
                 btnAddEditVehicleEquipment.Text = "Add/Edit Vehicle"
-            Case renveNix.ApplicationCode.moFieldServ
+            Case renveNix.Enums.ApplicationName.EquipmentRepair
                 lblEquipmentVehicle.Text = "Equipment"
                 btnAddEditVehicleEquipment.Text = "Add/Edit Equipment"
         End Select

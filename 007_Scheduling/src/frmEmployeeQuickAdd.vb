@@ -17,7 +17,7 @@ Public Class frmEmployeeQuickAdd
 
         Me.Text = "Add Employee"
 
-        Dim dbGetSetCommon As New renveNix.DBGetSetCommon(PublicAppInitials)
+        Dim dbGetSetCommon As New renveNix.DBGetSetCommon(PublicConnectionString)
         ' The ID found here picks the row that WriteData updates. This dialog never inserts, so
         ' that row must already exist.
         intEmployeeID = CInt(dbGetSetCommon.GetMainID("EmployeesMain", "FullName", PublicLoginID))

@@ -72,7 +72,7 @@ Public Class frmWaitingListAdd
         '-------- populate Items ------------------------------------------------------
         cmbService.Items.Clear()
         ' Only items whose ItemType is Treatment are offered as services.
-        strSQL = "SELECT ID, ItemName from ItemsMain where ItemType=" & ItemType.Treatment & " order by ItemName"
+        strSQL = "SELECT ID, ItemName from ItemsMain where ItemType=" & renveNix.Enums.ItemTypes.Labor & " order by ItemName"
         Try
             Dim Data As New renveNix.GetData(PublicVars.PublicConnectionString)
             Dim MyDataSet As New DataSet

@@ -12,9 +12,9 @@ Public Class frmWaitingListMain
     Private intInServiceID As Integer
     ''' <summary>
     ''' ID of the selected WaitingListMain row. 0 means nothing is selected, and btnStartService
-    ''' checks for that.
+    ''' checks for that. Shared, so the start-service form reads it through an instance of its own.
     ''' </summary>
-    Public intWaitingListMainID As Integer
+    Public Shared intWaitingListMainID As Integer
     Public intCustomerID As Integer
     Private strSQL As String
 
@@ -305,6 +305,7 @@ Public Class frmWaitingListMain
         If intWaitingListMainID > 0 Then
             Dim frm = New Scheduling.frmWaitingListStartService
             frm.ShowDialog()
+            FillDataGrids()
         End If
 
     End Sub

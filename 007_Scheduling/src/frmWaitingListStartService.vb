@@ -222,6 +222,15 @@ Public Class frmWaitingListStartService
         ' Single quotes are doubled so the ID can sit inside an SQL string literal.
         strApptSQL &= "where RefID='" & Replace(refID, "'", "''") & "'"
         tmpSQL.RunQuery(strApptSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        ' The in-service list finds the entry to return to waiting through the appointment's
+        ' WaitingListID.
+        Dim dbConn As New Data.OleDb.OleDbConnection(PublicConnectionString)
+        dbConn.Open()
+        Dim dbCmd As New Data.OleDb.OleDbCommand("Update AppointmentsMain SET WaitingListID=? where RefID=?", dbConn)
+        dbCmd.Parameters.AddWithValue("@WaitingListID", waitApptID.intWaitingListMainID)
+        dbCmd.Parameters.AddWithValue("@RefID", refID)
+        dbCmd.ExecuteNonQuery()
+        dbConn.Close()
     End Sub
 #End Region
 
