@@ -224,6 +224,7 @@ Public Class Enums
     Express = 10
     Free = 15
     Uno = 20
+    BoatBusinesTools = 25
   End Enum
   Public Enum TaskTypes
     JobSpecific = 5

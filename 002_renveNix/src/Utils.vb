@@ -11,7 +11,7 @@ Public Class Utils
     ''' Thread.Sleep takes milliseconds as Integer, so values above about 2,147,483 seconds fail on
     ''' conversion. The method always returns 0.
     ''' </summary>
-    Public Function PauseTime(ByVal Seconds As Long)
+    Public Function PauseTime(Optional ByVal Seconds As Long = 0)
         Dim ReturnValue As Object = 0
         System.Threading.Thread.Sleep(Seconds * 1000)
         Return ReturnValue

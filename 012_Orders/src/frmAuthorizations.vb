@@ -79,7 +79,7 @@ Public Class frmAuthorizations
 
         cmbAuthorizedServiceDescription.Items.Clear()
         ' Only labour charge items of the current order are offered, sorted by name.
-        strSQL = "select ID, ItemName from OrdersItems where ItemType=" & PublicVars.EnumItemType.LaborCharges & " and OrderID=" & frmMain.intOrderID & " order by ItemName"
+        strSQL = "select ID, ItemName from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.Labor & " and OrderID=" & frmMain.intOrderID & " order by ItemName"
         Try
             Dim oGetData As New renveNix.GetData(PublicVars.PublicConnectionString)
             Dim dsList As New DataSet
@@ -258,7 +258,7 @@ Public Class frmAuthorizations
         ClearFields()
     End Sub
     Private Sub ReadData()
-        Dim oDBGetSet As New DBGetSet
+        Dim oDBGetSet As New renveNix.DBGetSetEmployees(PublicVars.PublicConnectionString)
         strSQL = "select * from Authorizations where ID=" & intAuthorizationID
         Try
             Dim oGetData As New renveNix.GetData(PublicVars.PublicConnectionString)
@@ -270,7 +270,8 @@ Public Class frmAuthorizations
                 txtAuthorizedAmount.Text = FormattingProcs.FormatNumber2("" & row.Item("AuthorizedAmount"))
                 txtApprovedBy.Text = "" & row.Item("ApprovedBy")
                 cmbApprovalMethod.Text = "" & row.Item("ApprovalMethod")
-                cmbEmployee.Text = oDBGetSet.GetEmployeeName(row.Item("EmployeeID"))
+                oDBGetSet.GetInfoByID(Val("" & row.Item("EmployeeID")))
+                cmbEmployee.Text = oDBGetSet.FullName
                 ' A null DateApproved throws here. The error is logged, and the fields below keep
                 ' whatever values they held before.
                 dtDateApproved.Value = row.Item("DateApproved")

@@ -13,7 +13,7 @@ Public Class frmChooseInventoryLocations
     ''' <summary>
     ''' The namespace-qualified Orders.frmLineItems used below names the type, not this field.
     ''' </summary>
-    Dim frmLineItems As New frmLineItems
+    Dim frmLineItems As frmLineItems
 
     ''' <summary>
     ''' Order matters here. Setting on-hand quantities fires the TextChanged handlers for locations
@@ -21,6 +21,7 @@ Public Class frmChooseInventoryLocations
     ''' from the stored values.
     ''' </summary>
     Private Sub frmChooseInventoryLocations_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        frmLineItems = Owner
         SetFormProperties()
         ' Escape clicks btnClose, so it goes through the same clearing and closing path as the
         ' button.
@@ -175,7 +176,7 @@ Public Class frmChooseInventoryLocations
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub PopulateLocationAmounts()
-        Dim f As New frmLineItems
+        Dim f As frmLineItems = frmLineItems
 
         ' Doubling apostrophes keeps the item name inside the quoted SQL literal.
         strSQL = "select * from ItemsMain where ItemName='" & Replace(f.cmbDescription.Text, "'", "''") & _

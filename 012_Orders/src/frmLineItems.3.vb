@@ -20,13 +20,13 @@ Partial Public Class frmLineItems
             For Each dr In ds.Tables(0).Rows
                 intLineItemRecordCount = intLineItemRecordCount + 1
 
-                If PublicVars.PublicSoftwareType = renveNix.Enums.SoftwareTypes.BoatBusinesTools Then
+                If PublicVars.PublicSoftwareType = renveNix.Enums.SoftwareType.BoatBusinesTools Then
 
                     strUpdateSql = "Update ItemsMain SET "
                     ' For this software type only location 1 is adjusted, by the whole quantity
                     ' typed in; for example, 5 on hand and a quantity of 2 writes Loc1QtyOnHand=3.
                     strUpdateSql = strUpdateSql & "Loc1QtyOnHand=" & MyInventoryProcs.GetLocationPartQty(txtItemCode.Text, 1) - Val(txtQty.Text) & " "
-                    strUpdateSql = strUpdateSql & "where ItemType=" & renveNix.Enums.ItemTypes.OEMParts & " and ItemCode='" & Replace(txtItemCode.Text, "'", "''") & "'"
+                    strUpdateSql = strUpdateSql & "where ItemType=" & renveNix.Enums.ItemTypes.Parts & " and ItemCode='" & Replace(txtItemCode.Text, "'", "''") & "'"
                     Dim MyRunSql As New renveNix.RunSql(PublicVars.PublicConnectionString)
                     MyRunSql.RunQuery(strUpdateSql, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
                 Else
@@ -44,7 +44,7 @@ Partial Public Class frmLineItems
                     strUpdateSql = strUpdateSql & "Loc8QtyOnHand=" & MyInventoryProcs.GetLocationPartQty(dr("ItemCode"), 8) - intLoc8PartQty & ", "
                     strUpdateSql = strUpdateSql & "Loc9QtyOnHand=" & MyInventoryProcs.GetLocationPartQty(dr("ItemCode"), 9) - intLoc9PartQty & ", "
                     strUpdateSql = strUpdateSql & "Loc10QtyOnHand=" & MyInventoryProcs.GetLocationPartQty(dr("ItemCode"), 10) - intLoc10PartQty & " "
-                    strUpdateSql = strUpdateSql & "where ItemType=" & renveNix.Enums.ItemTypes.OEMParts & " and ItemCode='" & Replace(txtItemCode.Text, "'", "''") & "'"
+                    strUpdateSql = strUpdateSql & "where ItemType=" & renveNix.Enums.ItemTypes.Parts & " and ItemCode='" & Replace(txtItemCode.Text, "'", "''") & "'"
                     Dim MyRunSql As New renveNix.RunSql(PublicVars.PublicConnectionString)
                     MyRunSql.RunQuery(strUpdateSql, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
                 End If
@@ -96,7 +96,7 @@ Partial Public Class frmLineItems
         Dim strCondtion As String = ""
         ' Part condition only applies to parts; for every other type, or when no condition button
         ' is checked, an empty string is stored.
-        If frmMain.ItemType = renveNix.Enums.ItemTypes.OEMParts Then
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then
             If radNewNonOEM.Checked = True Then
                 strCondtion = "New Non OEM"
             ElseIf radNewOEM.Checked = True Then
@@ -112,12 +112,12 @@ Partial Public Class frmLineItems
             Dim dblPrice As Double = Val(txtPrice.Text)
             Dim MyDBGetSetCommon As New renveNix.DBGetSetCommon(PublicVars.PublicConnectionString)
             Dim strSql As String = String.Empty
-            If frmMain.ItemType = renveNix.Enums.ItemTypes.OEMParts Then
+            If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then
                 strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, SinglePrice, TotalPrice, " & _
                          "PartCondition, Tax1, Tax2, NonInventoriedPart, Loc1PartQty, " & _
                          "Loc2PartQty, Loc3PartQty, Loc4PartQty, Loc5PartQty, Loc6PartQty, Loc7PartQty, " & _
                          "Loc8PartQty, Loc9PartQty, Loc10PartQty, OrderClosed, DateClosed, Cost, ExtendedDescription " & _
-                         "from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.OEMParts & " and ItemCode='" & Replace(txtItemCode.Text, "'", "''") & "' and OrderID=" & frmMain.intOrderID
+                         "from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.Parts & " and ItemCode='" & Replace(txtItemCode.Text, "'", "''") & "' and OrderID=" & frmMain.intOrderID
             Else
                 If frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
                     strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, LaborHours, SinglePrice, " & _
@@ -125,12 +125,12 @@ Partial Public Class frmLineItems
                              "from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.Labor & " and OrderID=" & frmMain.intOrderID
                 ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.JobPacks Then
                     strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, SinglePrice, TotalPrice, Tax1, Tax2, Cost, ExtendedDescription from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.JobPacks & " and OrderID=" & frmMain.intOrderID
-                ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Misc Then
-                    strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, Qty, SinglePrice, TotalPrice, Tax1, Tax2, Cost, ExtendedDescription from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.Misc & " and OrderID=" & frmMain.intOrderID
-                ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.SubletLabor Then
-                    strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, Qty, SinglePrice, TotalPrice, Tax1, Tax2, Cost, ExtendedDescription from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.SubletLabor & " and OrderID=" & frmMain.intOrderID
-                ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.OtherNonTax Then
-                    strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, Qty, SinglePrice, TotalPrice, Tax1, Tax2, Cost, ExtendedDescription from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.OtherNonTax & " and OrderID=" & frmMain.intOrderID
+                ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.MiscItems Then
+                    strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, Qty, SinglePrice, TotalPrice, Tax1, Tax2, Cost, ExtendedDescription from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.MiscItems & " and OrderID=" & frmMain.intOrderID
+                ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Sublets Then
+                    strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, Qty, SinglePrice, TotalPrice, Tax1, Tax2, Cost, ExtendedDescription from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.Sublets & " and OrderID=" & frmMain.intOrderID
+                ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.FuelOil Then
+                    strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, Qty, SinglePrice, TotalPrice, Tax1, Tax2, Cost, ExtendedDescription from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.FuelOil & " and OrderID=" & frmMain.intOrderID
                 End If
 
 
@@ -154,9 +154,9 @@ Partial Public Class frmLineItems
             Dim intQty As Integer = 1
             ' Only parts, misc and sublet lines carry a quantity; every other type is taxed and
             ' priced as one unit.
-            If frmMain.ItemType = renveNix.Enums.ItemTypes.OEMParts _
-            Or frmMain.ItemType = renveNix.Enums.ItemTypes.Misc _
-            Or frmMain.ItemType = renveNix.Enums.ItemTypes.SubletLabor Then
+            If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts _
+            Or frmMain.ItemType = renveNix.Enums.ItemTypes.MiscItems _
+            Or frmMain.ItemType = renveNix.Enums.ItemTypes.Sublets Then
                 intQty = Val(txtQty.Text)
             Else
                 intQty = 1
@@ -173,7 +173,7 @@ Partial Public Class frmLineItems
                 dblTax2 = TaxProcs.GetTax2(dblPrice * intQty)
             End If
 
-            If frmMain.ItemType = renveNix.Enums.ItemTypes.OtherNonTax Then
+            If frmMain.ItemType = renveNix.Enums.ItemTypes.FuelOil Then
                 ' Zeroed first so that, when neither tax box is checked, no amounts from an
                 ' earlier item are left in these fields.
                 dblJobPackTax1Amt = 0
@@ -190,7 +190,7 @@ Partial Public Class frmLineItems
 
             Dim MyUtils = New renveNix.Utils
 
-            If frmMain.ItemType = renveNix.Enums.ItemTypes.OEMParts Then
+            If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then
                 ' A non-inventoried part has its whole quantity recorded against location 1.
                 If booNonInventoriedPart = True Then
                     intLoc1PartQty = Val(txtQty.Text)
@@ -210,7 +210,7 @@ Partial Public Class frmLineItems
                 ' left for the database; OleDbCommandBuilder builds the INSERT from that SELECT,
                 ' so adding, removing or reordering a column there shifts every index here.
                 drow = ds.Tables(0).NewRow()
-                drow(1) = renveNix.Enums.ItemTypes.OEMParts
+                drow(1) = renveNix.Enums.ItemTypes.Parts
                 drow(2) = frmMain.intOrderID
                 drow(3) = txtItemCode.Text
                 drow(4) = cmbDescription.Text
@@ -275,9 +275,9 @@ Partial Public Class frmLineItems
                     drow(10) = txtExtendedDescription.Text
                     ds.Tables(0).Rows.Add(drow)
                     da.Update(ds, "test1")
-                ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.SubletLabor Then
+                ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Sublets Then
                     drow = ds.Tables(0).NewRow()
-                    drow(1) = renveNix.Enums.ItemTypes.SubletLabor
+                    drow(1) = renveNix.Enums.ItemTypes.Sublets
                     drow(2) = frmMain.intOrderID
                     drow(3) = txtItemCode.Text
                     drow(4) = cmbDescription.Text
@@ -291,9 +291,9 @@ Partial Public Class frmLineItems
                     drow(11) = txtExtendedDescription.Text
                     ds.Tables(0).Rows.Add(drow)
                     da.Update(ds, "test1")
-                ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Misc Then
+                ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.MiscItems Then
                     drow = ds.Tables(0).NewRow()
-                    drow(1) = renveNix.Enums.ItemTypes.Misc
+                    drow(1) = renveNix.Enums.ItemTypes.MiscItems
                     drow(2) = frmMain.intOrderID
                     drow(3) = txtItemCode.Text
                     drow(4) = cmbDescription.Text
@@ -306,9 +306,9 @@ Partial Public Class frmLineItems
                     drow(11) = txtExtendedDescription.Text
                     ds.Tables(0).Rows.Add(drow)
                     da.Update(ds, "test1")
-                ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.OtherNonTax Then
+                ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.FuelOil Then
                     drow = ds.Tables(0).NewRow()
-                    drow(1) = renveNix.Enums.ItemTypes.OtherNonTax
+                    drow(1) = renveNix.Enums.ItemTypes.FuelOil
                     drow(2) = frmMain.intOrderID
                     drow(3) = txtItemCode.Text
                     drow(4) = cmbDescription.Text
@@ -408,24 +408,24 @@ Partial Public Class frmLineItems
 
         ' The SELECT follows the current item type; when the type matches none of these, strSql
         ' stays empty and the read fails and is only logged.
-        If frmMain.ItemType = renveNix.Enums.ItemTypes.OEMParts Then
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then
             strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, SinglePrice, TotalPrice, " & _
                      "PartCondition, Tax1, Tax2, NoninventoriedPart, Loc1PartQty, " & _
                      "Loc2PartQty, Loc3PartQty, Loc4PartQty, Loc5PartQty, Loc6PartQty, Loc7PartQty, " & _
                      "Loc8PartQty, Loc9PartQty, Loc10PartQty, OrderClosed, DateClosed, Cost, " & _
                      "Qty, PartCondition, ExtendedDescription " & _
-                     "from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.OEMParts & " and OrderID=" & frmMain.intOrderID
+                     "from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.Parts & " and OrderID=" & frmMain.intOrderID
         ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
             strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, LaborHours, SinglePrice, TotalPrice, Comments, " & _
                      "Tax1, Tax2, Cost,ExtendedDescription from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.Labor & " and OrderID=" & frmMain.intOrderID
         ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.JobPacks Then
             strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, SinglePrice, TotalPrice, Tax1, Tax2, Cost, ExtendedDescription from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.JobPacks & " and OrderID=" & frmMain.intOrderID
-        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Misc Then
-            strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, Qty, SinglePrice, TotalPrice, Tax1, Tax2, Cost, ExtendedDescription from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.Misc & " and OrderID=" & frmMain.intOrderID
-        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.SubletLabor Then
-            strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, Qty, SinglePrice, TotalPrice, Tax1, Tax2, Cost, ExtendedDescription from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.SubletLabor & " and OrderID=" & frmMain.intOrderID
-        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.OtherNonTax Then
-            strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, Qty, SinglePrice, TotalPrice, Tax1, Tax2, Cost, ExtendedDescription from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.OtherNonTax & " and OrderID=" & frmMain.intOrderID
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.MiscItems Then
+            strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, Qty, SinglePrice, TotalPrice, Tax1, Tax2, Cost, ExtendedDescription from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.MiscItems & " and OrderID=" & frmMain.intOrderID
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Sublets Then
+            strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, Qty, SinglePrice, TotalPrice, Tax1, Tax2, Cost, ExtendedDescription from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.Sublets & " and OrderID=" & frmMain.intOrderID
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.FuelOil Then
+            strSql = "select ID, ItemType, OrderID, ItemCode, ItemName, Qty, SinglePrice, TotalPrice, Tax1, Tax2, Cost, ExtendedDescription from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.FuelOil & " and OrderID=" & frmMain.intOrderID
         End If
 
         Try
@@ -460,9 +460,9 @@ Partial Public Class frmLineItems
         ElseIf txtItemCode.Text = "" Then
             blnPassValidations = False
             MsgBox("Invalid Item Code.")
-        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.OEMParts _
-        Or frmMain.ItemType = renveNix.Enums.ItemTypes.SubletLabor _
-        Or frmMain.ItemType = renveNix.Enums.ItemTypes.Misc Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Parts _
+        Or frmMain.ItemType = renveNix.Enums.ItemTypes.Sublets _
+        Or frmMain.ItemType = renveNix.Enums.ItemTypes.MiscItems Then
             ' Val gives 0 for text that is not a number, so a quantity such as "abc" is rejected
             ' here.
             If Val(txtQty.Text) < 1 Then

@@ -64,10 +64,10 @@ Partial Public Class frmLineItems
         ' The grand total is the subtotal plus both taxes. For example, 200.00 + 10.00 + 5.50 =
         ' 215.50.
         dblGrandTotal = dblSubTotal + (dblTTLTax1 + dblTTLTax2)
-        txtSubTotal.Text = FormatNumber2(dblSubTotal)
-        txtTotalTax1.Text = FormatNumber2(dblTTLTax1)
-        txtTotalTax2.Text = FormatNumber2(dblTTLTax2)
-        txtGrandTotal.Text = FormatNumber2(dblGrandTotal)
+        txtSubTotal.Text = FormattingProcs.FormatNumber2(dblSubTotal)
+        txtTotalTax1.Text = FormattingProcs.FormatNumber2(dblTTLTax1)
+        txtTotalTax2.Text = FormattingProcs.FormatNumber2(dblTTLTax2)
+        txtGrandTotal.Text = FormattingProcs.FormatNumber2(dblGrandTotal)
     End Sub
 
     Private Function GetTotals2() As Object

@@ -302,7 +302,7 @@ Public Class frmMain
             strSQL = "DELETE FROM SalesMain where OrderID=" & intCurrentRowDBID
             objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
 
-            objDBGetSetTransactions.DeleteTransaction(intCurrentRowDBID, objEnums.ReferenceTypes.Orders)
+            objDBGetSetTransactions.DeleteTransaction(intCurrentRowDBID, Enums.TransactionTypes.Order)
         End If
         ' Runs whether or not the delete was confirmed.
         FillDataGrid()
@@ -592,7 +592,7 @@ Public Class frmMain
                 If RowAdapter("ItemType") = Enums.ItemTypes.JobPacks Then
                     objInventoryAdjustment.AddPartBackToInventoryJobPacks1(RowAdapter("ItemCode"))
                 ElseIf RowAdapter("ItemType") = Enums.ItemTypes.parts Then
-                    objInventoryAdjustment.AddPartBackToInventory(RowAdapter("ItemCode"), RowAdapter("ID"), "Orders", "Parts")
+                    objInventoryAdjustment.AddPartBackToInventory(RowAdapter("ItemCode"), RowAdapter("ID"), "Orders", Enums.ItemTypes.Parts)
                 End If
             Next
         Catch ex As Exception

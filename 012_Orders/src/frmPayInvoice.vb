@@ -373,7 +373,7 @@ Public Class frmPayInvoice
         Dim DBGetSetCommon As renveNix.DBGetSetCommon
         Dim DBGetSetCustomers As renveNix.DBGetSetCustomers
         Dim EstimatesInvoicesMain As renveNix.DBGetSetEstimatesInvoices
-        Dim DBGetSet As DBGetSet
+        Dim DBGetSet As renveNix.DBGetSetEmployees
         Dim DBGetSetSales As renveNix.DBGetSetSales
         Dim DBGetSetTransactions As renveNix.DBGetSetTransactions
         Dim dblBeforeTax As Double
@@ -467,7 +467,8 @@ Public Class frmPayInvoice
                 ' for this order.
                 DBGetSetCustomers.GetInfo(CInt("" & dRow("CustomerID")))
                 strAddress = DBGetSetSettings.City & ", " & DBGetSetSettings.State & " " & DBGetSetSettings.PostalCode
-                DBGetSet = New DBGetSet
+                DBGetSet = New renveNix.DBGetSetEmployees(PublicVars.PublicConnectionString)
+                DBGetSet.GetInfoByID(Val("" & dRow("Employee1ID")))
 
                 EstimatesInvoicesMain = New renveNix.DBGetSetEstimatesInvoices(PublicVars.PublicConnectionString)
                 EstimatesInvoicesMain.WriteEstimatesOrInvoicesMain(EstimatesInvoicesMain.DoNotWriteDate("InvoicesMain", Val(dRow("ID"))), _
@@ -475,7 +476,7 @@ Public Class frmPayInvoice
                                                                dRow("EquipmentID"), DBGetSetCustomers.FullName, DBGetSetCustomers.Street, _
                                                                 DBGetSetCustomers.GetCityStatePostalCode(Val("" & dRow("CustomerID"))), _
                                                                DBGetSetCustomers.Email, DBGetSetCustomers.ContactPhone, _
-                                                               DBGetSet.GetEmployeeName(Val("" & dRow("Employee1ID"))), strEquipmentName, _
+                                                               DBGetSet.FullName, strEquipmentName, _
                                                                strEIN, strTagNumber, DBGetSetSettings.Tax1Name, DBGetSetSettings.Tax2Name, _
                                                                DBGetSetSettings.BusinessName, DBGetSetSettings.Street, DBGetSetSettings.GetCityStatePostalCode(), _
                                                               DBGetSetSettings.Phone, DBGetSetSettings.EmailAddress, DBGetSetSettings.Website, _
@@ -546,7 +547,7 @@ Public Class frmPayInvoice
         Dim DBGetSet As New renveNix.DBGetSetCommon(PublicVars.PublicConnectionString)
 
         'Write Payment Plan Data to ReceivablesMain
-        ReceivablesMain.WriteData(DBGetSet.GetMainID("ReceivablesMain", "Description", PublicVars.PublicLoginID), Date.Now, Enums.ReceivablesTransactionTypes.ServiceBillingFinalInvoice, OrdersMainRefID, 0, _
+        ReceivablesMain.WriteData(DBGetSet.GetMainID("ReceivablesMain", "Description", PublicVars.PublicLoginID), Date.Now, Enums.ReceivablesTransactionTypes.TotalAmountOfInvoice, OrdersMainRefID, 0, _
                                                    Val(txtAmountDue.Text), 0, "Invoice Total Owed", False)
 
         Dim Utils As New renveNix.Utils
@@ -555,7 +556,7 @@ Public Class frmPayInvoice
         ' This ID belongs to the payment row and is handed to the partial payment receipt report.
         ReceivablesPaymentsID = DBGetSet.GetMainID("ReceivablesMain", "Description", PublicVars.PublicLoginID)
 
-        ReceivablesMain.WriteData(ReceivablesPaymentsID, Date.Now, Enums.ReceivablesTransactionTypes.Payments, OrdersMainRefID, 0, _
+        ReceivablesMain.WriteData(ReceivablesPaymentsID, Date.Now, Enums.ReceivablesTransactionTypes.PartialPaymentInvoice, OrdersMainRefID, 0, _
                            0, Val(txtAmountTendered.Text), "Invoice Initial Payment", False)
 
     End Sub

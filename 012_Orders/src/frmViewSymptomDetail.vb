@@ -14,7 +14,7 @@ Public Class frmViewSymptomDetail
     End Sub
 
     Private Sub ReadData()
-        Dim fm As New frmMod
+        Dim fm As frmMod = Owner
 
         ' Single quotes in the symptom name are doubled so the name stays inside the SQL string
         ' literal.
