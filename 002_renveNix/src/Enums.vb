@@ -23,6 +23,9 @@ Public Class Enums
     FreeInvoicer = 40
     PunchClock = 45
   End Enum
+  Public Enum AppType
+    Salon = 15
+  End Enum
   Public Enum EquipmentTypes
     Vehicle = 5
     Equipment = 10
@@ -224,6 +227,7 @@ Public Class Enums
     Express = 10
     Free = 15
     Uno = 20
+    BoatBusinesTools = 25
   End Enum
   Public Enum TaskTypes
     JobSpecific = 5
