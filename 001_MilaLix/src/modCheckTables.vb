@@ -1445,8 +1445,8 @@ Public Module modCheckTables
             BooleanField(strTableName, "ResourcesView")
             BooleanField(strTableName, "ResourcesModify")
 
-            BooleanField(strTableName, "ResourceApptsView")
-            BooleanField(strTableName, "ResourceApptsModify")
+            BooleanField(strTableName, "ResourcesApptsView")
+            BooleanField(strTableName, "ResourcesApptsModify")
 
             BooleanField(strTableName, "GiftCertsView")
             BooleanField(strTableName, "GiftCertsModify")

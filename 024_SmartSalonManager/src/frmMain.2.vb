@@ -18,9 +18,6 @@ Partial Public Class frmMain
         '   Get MultiUser Status
         GetMultiUserAndSoftwareType()
 
-        '   Login System
-        LogIn()
-
         '   If Admin then don't validate
         If strPublicLoginID = "melraVio" Or strPublicLoginID = "admin" Then
             booPublicSecurityAllowModify = True
@@ -28,6 +25,9 @@ Partial Public Class frmMain
 
         '   Validate the Login
         ValidateLogin()
+
+        '   Login System
+        LogIn()
 
         '   Setup the Caption
         SetupCaption()
@@ -141,7 +141,7 @@ Partial Public Class frmMain
         strSQL = strSQL & "LoginID, "
         strSQL = strSQL & "MachineName "
         strSQL = strSQL & ") Values ("
-        strSQL = strSQL & "'" & objTranslatedDates.MakeUSDate(Date.Now) & "',"
+        strSQL = strSQL & "'" & objTranslatedDates.MakeUSDateLongDate(Date.Now) & "',"
         strSQL = strSQL & "'" & Replace(strPublicLoginID, "'", "''") & "',"
         strSQL = strSQL & "'" & Environment.MachineName.ToString & "'"
         strSQL = strSQL & ")"

@@ -624,8 +624,8 @@ Public Class frmSecuritySettingsModuleAccess
         strSQL = strSQL & "ResourcesView=" & chkResourcesView.CheckState & ", "
         strSQL = strSQL & "ResourcesModify=" & chkResourcesModify.CheckState & ", "
 
-        strSQL = strSQL & "ResourceApptsView=" & chkResApptsView.CheckState & ", "
-        strSQL = strSQL & "ResourceApptsModify=" & chkResApptsModify.CheckState & ", "
+        strSQL = strSQL & "ResourcesApptsView=" & chkResApptsView.CheckState & ", "
+        strSQL = strSQL & "ResourcesApptsModify=" & chkResApptsModify.CheckState & ", "
 
 
         strSQL = strSQL & "SalesTicketsView=" & chkSalesView.CheckState & ", "
