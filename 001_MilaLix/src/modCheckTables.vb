@@ -2647,6 +2647,23 @@ Public Module modCheckTables
     End Sub
 
     ''' <summary>
+    ''' The columns of the appointment book: each employee or resource, found through ReferenceID and
+    ''' ProviderType (renveNix DBGetSetAppointmentProviders).
+    ''' </summary>
+    Public Sub AppointmentProviders()
+        Try
+            strTableName = "AppointmentProviders"
+            CreateTable(strTableName)
+            TextField(strTableName, "ProviderName", 50)
+            NumericField(strTableName, "ProviderType")
+            NumericField(strTableName, "ReferenceID")
+            NumericField(strTableName, "NotebookSortOrder")
+        Catch ex As Exception
+            LogError("modCheckTables: " & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Runs every step above, in the order written, on the database that the connection string names. The
     ''' launchers call it at start, before their first read, so a new, empty database gets every table.
     ''' </summary>
@@ -2732,5 +2749,6 @@ Public Module modCheckTables
         NotesMain()
         ToolTipsMain()
         EmployeesSchedules()
+        AppointmentProviders()
     End Sub
 End Module

@@ -3,8 +3,8 @@ Public Class frmDepartmentsMain
     ''' intDepartmentID holds the last selected ID. strButtonClicked is set to Add, Edit or Delete
     ''' before the matching action.
     ''' </summary>
-    Public intDepartmentID As Integer
-    Public strButtonClicked As String
+    Public Shared intDepartmentID As Integer
+    Public Shared strButtonClicked As String
     Public booGridClicked As Boolean
     Public strSQL As String
 

@@ -294,7 +294,7 @@ Public Class frmMain
 
         Dim securityManager As New renveNix.Security(modPublicVars.PublicConnectionString)
 
-        If securityManager.AllowModify("EmployeesMain", PublicLoginID) Then
+        If securityManager.AllowModify("Employees", PublicLoginID) Then
             btnAdd.Enabled = True
             btnDelete.Enabled = True
         Else
@@ -309,7 +309,7 @@ Public Class frmMain
         frm.ShowDialog()
     End Sub
 
-    Private Sub GetArguments()
+    Friend Shared Sub GetArguments()
         Dim args() As String
 
         args = System.Environment.GetCommandLineArgs()
@@ -325,6 +325,7 @@ Public Class frmMain
         PublicLoginID = args(2)
         Dim objArguments As New renveNix.ModuleArguments(modPublicVars.PublicConnectionString, PublicLoginID)
         objArguments.GetModuleArguments()
+        PublicAppInitials = objArguments.AppInitials
 
     End Sub
 

@@ -97,6 +97,8 @@ Public Class frmMod
                 txtEmail.Text = "" & myRow.Item("Email")
                 txtLoginID.Text = "" & myRow.Item("LoginID")
                 txtPassword.Text = "" & myRow.Item("TechPassword")
+                txtServiceCommission.Text = "" & myRow.Item("ServiceCommission")
+                txtProductCommission.Text = "" & myRow.Item("ProductCommission")
                 strImageName = "" & myRow.Item("ImageName")
                 If IsDBNull(myRow.Item("IncludeInApptNotebook")) = False Then
                     If "" & myRow.Item("IncludeInApptNotebook") = True Then

@@ -46,9 +46,9 @@ Public Class frmServiceExclusionsAdd
         sysafen.PauseTime(0.0)
         CheckedListBox1.Items.Clear()
 
-        ' Benefit items come first, then worker types, each sorted by name; the separate Try
+        ' Services come first, then service packages, each sorted by name; the separate Try
         ' blocks let one group load when the other query fails.
-        Dim strSQL As String = ("select ID, ItemName from ItemsMain where ItemType=" & ItemType.EmployeeBenefit & " order by ItemName")
+        Dim strSQL As String = ("select ID, ItemName from ItemsMain where ItemType=" & renveNix.Enums.ItemTypes.Labor & " order by ItemName")
         Try
             Dim data As New renveNix.GetData(PublicConnectionString)
             Dim ds As New DataSet
@@ -66,7 +66,7 @@ Public Class frmServiceExclusionsAdd
                         ex.Message.ToString)
 
         End Try
-        strSQL = ("select ID, ItemName from ItemsMain where ItemType=" & ItemType.EmployeeWorkerType & " order by ItemName")
+        strSQL = ("select ID, ItemName from ItemsMain where ItemType=" & renveNix.Enums.ItemTypes.LaborPackages & " order by ItemName")
         Try
             Dim data As New renveNix.GetData(PublicConnectionString)
             Dim ds As New DataSet
