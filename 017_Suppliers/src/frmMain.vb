@@ -70,11 +70,11 @@ Public Class frmMain
         End Try
     End Sub
 
-    Public Sub FillListBox()
+    Public Sub FillListBox(Optional ByVal listSQL As String = "select ID, CompanyName from SuppliersMain order by CompanyName")
         ' Cleared before reading, so after a failed read the list stays empty and the error is
         ' logged as "frmMain: FillListBox: message".
         ListBox1.Items.Clear()
-        strSQL = "select ID, CompanyName from SuppliersMain order by CompanyName"
+        strSQL = listSQL
         Try
             Dim objReadData As New renveNix.GetData(PublicVars.PublicConnectionString)
             Dim objDataSetTables As New DataSet
@@ -222,7 +222,7 @@ Public Class frmMain
 
         btnEdit.Enabled = False
 
-        FillListBox()
+        FillListBox(strSQL)
 
     End Sub
 
@@ -230,7 +230,7 @@ Public Class frmMain
     Private Sub ValidateSecurity()
 
         Dim objSecurity As New renveNix.Security(PublicVars.PublicConnectionString)
-        If objSecurity.AllowModify("SuppliersMain", PublicVars.PublicLoginID) Then
+        If objSecurity.AllowModify("Suppliers", PublicVars.PublicLoginID) Then
             btnAdd.Enabled = True
             btnDelete.Enabled = True
         Else
@@ -240,7 +240,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub GetArguments()
+    Friend Shared Sub GetArguments()
 
         ' Read arguments from the command line. Arguments should be are:
         ' 1) Connection string.
