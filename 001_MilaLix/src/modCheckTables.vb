@@ -1747,6 +1747,8 @@ Public Module modCheckTables
             MemoField(strTableName, "ImageName")
             TextField(strTableName, "AppID", 50)
             TextField(strTableName, "Website", 100)
+            BooleanField(strTableName, "Tax1")
+            BooleanField(strTableName, "Tax2")
 
         Catch ex As Exception
             LogError("modCheckTables: " & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
