@@ -22,7 +22,7 @@ Public Class CreateEquipment
     ''' The defaults are vehicles for every application type, so each is written with the
     ''' Vehicle equipment type.
     ''' </summary>
-    Public Sub CreateEquipmentMakesAndModels(ByVal applicationType As Enums.AppType)
+    Public Sub CreateEquipmentMakesAndModels(ByVal applicationType As Enums.ApplicationName)
         Dim equipment As New EquipmentProcs
         For Each makeModel As String In DefaultMakesModels
             Dim pair() As String = makeModel.Split(","c)

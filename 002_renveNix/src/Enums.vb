@@ -23,9 +23,6 @@ Public Class Enums
     FreeInvoicer = 40
     PunchClock = 45
   End Enum
-  Public Enum AppType
-    Salon = 15
-  End Enum
   Public Enum EquipmentTypes
     Vehicle = 5
     Equipment = 10

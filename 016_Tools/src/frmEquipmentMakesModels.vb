@@ -249,7 +249,7 @@ Public Class frmEquipmentMakesModels
             Me.btnUpdateMakesModels.Cursor = Cursors.WaitCursor
             myEnums = New renveNix.Enums()
             ' Always passes the Salon app type, whatever AppInitials holds.
-            intEquipmentMakesModelsFile.CreateEquipmentMakesAndModels(myEnums.AppType.Salon)
+            intEquipmentMakesModelsFile.CreateEquipmentMakesAndModels(myEnums.ApplicationName.Salon)
             Me.btnUpdateMakesModels.Cursor = Cursors.Default
             MsgBox("Update is complete.")
             FillDataGrid()
