@@ -1028,6 +1028,7 @@ Public Module modCheckTables
             DateField(strTableName, "LastPing")
             TextField(strTableName, "LoginID", 50)
             TextField(strTableName, "MachineName", 50)
+            NumericField(strTableName, "UsersLoggedIn")
         Catch ex As Exception
             LogError("modCheckTables: " & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
         End Try
@@ -1423,6 +1424,10 @@ Public Module modCheckTables
 
             BooleanField(strTableName, "ReportsRun")
             BooleanField(strTableName, "WebsiteModify")
+            ' Security reads JobPacks (not JobPacksView) for the Job Packs module, and ReportsModify
+            ' for the reports.
+            BooleanField(strTableName, "JobPacks")
+            BooleanField(strTableName, "ReportsModify")
 
         Catch ex As Exception
             LogError("modCheckTables: " & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
@@ -1747,6 +1752,8 @@ Public Module modCheckTables
             MemoField(strTableName, "ImageName")
             TextField(strTableName, "AppID", 50)
             TextField(strTableName, "Website", 100)
+            BooleanField(strTableName, "Tax1")
+            BooleanField(strTableName, "Tax2")
 
         Catch ex As Exception
             LogError("modCheckTables: " & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
@@ -2647,6 +2654,23 @@ Public Module modCheckTables
     End Sub
 
     ''' <summary>
+    ''' The providers shown in the appointment notebook: an employee (ProviderType 5) or a resource,
+    ''' found by ReferenceID, ordered by NotebookSortOrder.
+    ''' </summary>
+    Public Sub AppointmentProviders()
+        Try
+            strTableName = "AppointmentProviders"
+            CreateTable(strTableName)
+            TextField(strTableName, "ProviderName", 100)
+            NumericField(strTableName, "ProviderType")
+            NumericField(strTableName, "ReferenceID")
+            NumericField(strTableName, "NotebookSortOrder")
+        Catch ex As Exception
+            LogError("modCheckTables: " & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Runs every step above, in the order written, on the database that the connection string names. The
     ''' launchers call it at start, before their first read, so a new, empty database gets every table.
     ''' </summary>
@@ -2732,5 +2756,6 @@ Public Module modCheckTables
         NotesMain()
         ToolTipsMain()
         EmployeesSchedules()
+        AppointmentProviders()
     End Sub
 End Module

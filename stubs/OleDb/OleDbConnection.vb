@@ -16,6 +16,9 @@ Namespace Global.System.Data.OleDb
 
         Private strConnectionString As String = String.Empty
         Friend Inner As SqliteConnection
+        ' One connection stays open for each database file, so that SQLite keeps its WAL files between the
+        ' code's connections (it opens one for each statement) instead of making them anew each time.
+        Private Shared ReadOnly KeptOpen As New Dictionary(Of String, SqliteConnection)
 
         Public Sub New()
         End Sub
@@ -64,8 +67,15 @@ Namespace Global.System.Data.OleDb
             Dim folder As String = Path.GetDirectoryName(dbFile)
             If folder <> String.Empty Then Directory.CreateDirectory(folder)
             ' WAL lets a reader that the code leaves open stand beside other connections' writes, as in Access.
-            Inner = New SqliteConnection("Data Source=" & dbFile & ";Journal Mode=WAL")
+            Dim settings As String = "Data Source=" & dbFile & ";Journal Mode=WAL"
+            Inner = New SqliteConnection(settings)
             Inner.Open()
+            SyncLock KeptOpen
+                If Not KeptOpen.ContainsKey(dbFile) Then
+                    KeptOpen(dbFile) = New SqliteConnection(settings)
+                    KeptOpen(dbFile).Open()
+                End If
+            End SyncLock
         End Sub
 
         Public Overrides Sub Close()
