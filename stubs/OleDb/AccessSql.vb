@@ -94,28 +94,31 @@ Namespace Global.System.Data.OleDb
                     End While
                 End Using
             End Using
-            Dim pairs As New List(Of KeyValuePair(Of String, String))
+            Dim asDate = Sub(column As String, index As String)
+                             Dim text As Object = values(CInt(index))
+                             If dateColumns.Contains(column) AndAlso IsDateText(text) Then
+                                 values(CInt(index)) = If(CStr(text).Trim() = String.Empty, DBNull.Value, ParseDate(CStr(text)))
+                             End If
+                         End Sub
             Dim marked As String = Marker & "(\d+)" & Marker
+            ' column = value, column BETWEEN value AND value, value > column
             For Each comparison As Match In Regex.Matches(code, "(\w+)\]?\s*(?:[<>=]+|\sbetween\s)\s*" & marked & "(?:\s+and\s+" & marked & ")?", Options)
-                pairs.Add(New KeyValuePair(Of String, String)(comparison.Groups(1).Value, comparison.Groups(2).Value))
-                If comparison.Groups(3).Success Then pairs.Add(New KeyValuePair(Of String, String)(comparison.Groups(1).Value, comparison.Groups(3).Value))
+                asDate(comparison.Groups(1).Value, comparison.Groups(2).Value)
+                If comparison.Groups(3).Success Then asDate(comparison.Groups(1).Value, comparison.Groups(3).Value)
             Next
+            For Each comparison As Match In Regex.Matches(code, marked & "\s*[<>=]+\s*(?:\w+\.)?\[?(\w+)", Options)
+                asDate(comparison.Groups(2).Value, comparison.Groups(1).Value)
+            Next
+            ' INSERT INTO table (columns) VALUES (values)
             Dim insert As Match = Regex.Match(code, "^\s*insert\s+into\s+[^(]+\(([^)]*)\)\s*values\s*\((.*)\)\s*;?\s*$", Options)
             If insert.Success Then
                 Dim columns() As String = insert.Groups(1).Value.Split(","c)
                 Dim items() As String = insert.Groups(2).Value.Split(","c)
                 For i As Integer = 0 To Math.Min(columns.Length, items.Length) - 1
                     Dim item As Match = Regex.Match(items(i), "^\s*" & marked & "\s*$")
-                    If item.Success Then pairs.Add(New KeyValuePair(Of String, String)(columns(i).Trim(" "c, "["c, "]"c), item.Groups(1).Value))
+                    If item.Success Then asDate(columns(i).Trim(" "c, "["c, "]"c), item.Groups(1).Value)
                 Next
             End If
-            For Each pair As KeyValuePair(Of String, String) In pairs
-                Dim index As Integer = CInt(pair.Value)
-                If dateColumns.Contains(pair.Key) AndAlso IsDateText(values(index)) Then
-                    Dim text As String = CStr(values(index))
-                    values(index) = If(text.Trim() = String.Empty, DBNull.Value, ParseDate(text))
-                End If
-            Next
         End Sub
 
         Private Function IsDateText(ByVal value As Object) As Boolean
