@@ -20,7 +20,7 @@ Namespace Global.System.Data.OleDb
 
     Friend Module AccessSql
 
-        Friend Const DateForm As String = "yyyy-MM-dd HH:mm:ss"
+        Private Const DateForm As String = "yyyy-MM-dd HH:mm:ss"
         ''' <summary>The last AutoNumber an INSERT gave in this program: SELECT @@IDENTITY reads it, as on Access's pooled session.</summary>
         Friend LastIdentity As Long
         ' Stands in the SQL text for the value it numbers: a string literal, a #date# or a parameter.
