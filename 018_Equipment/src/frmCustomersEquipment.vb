@@ -137,7 +137,7 @@ Public Class frmCustomersEquipment
         FillMaintenanceDataGrid()
     End Sub
     Private Sub btnAddMaintRecord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddMaintRecord.Click
-        Dim x As New Reminders.frmAddMaintenance(PublicVars.PublicConnectionString, CustomerID, EquipmentID)
+        Dim x As New Reminders.frmAddMaintenance(PublicVars.PublicConnectionString, CustomerID, EquipmentID, PublicVars.PublicAppInitials)
         x.ShowDialog()
         GetMaintenance()
     End Sub
