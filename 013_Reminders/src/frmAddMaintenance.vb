@@ -64,6 +64,12 @@ Public Class frmAddMaintenance
             IntervalType = 5
         End If
         Dim CurrentMileage As Double = GetCurrentMileage(EquipmentID)
+        ' Next due is the current mileage plus the interval, or today plus the months.
+        If IntervalType = 10 Then
+            dbSet.WriteRunTimeMaintenanceRecord(MaintSchedServiceID, Val(txtMileageInterval.Text), CurrentMileage, CurrentMileage + Val(txtMileageInterval.Text), EquipmentID, IntervalType)
+        Else
+            dbSet.WriteMonthsMaintenanceRecord(MaintSchedServiceID, CInt(Val(cmbMonthsInterval.Text)), Date.Today, Date.Today.AddMonths(CInt(Val(cmbMonthsInterval.Text))), EquipmentID, IntervalType)
+        End If
     End Sub
 
     Private Function GetCurrentMileage(ByVal VehicleID As Integer) As Double

@@ -62,7 +62,7 @@ Public Class frmModGeneral
         ' Converting through the short date string removes the stored time part; the time goes
         ' into the other picker.
         dtDateToRemind.Value = CDate(dbGet.DateTimeToRemind.ToShortDateString)
-        dtTimeToRemind.Value = CDate(dbGet.DateTimeToRemind.ToShortTimeString)
+        dtTimeToRemind.Value = dbGet.DateTimeToRemind
 
     End Sub
 
@@ -90,6 +90,14 @@ Public Class frmModGeneral
                             dateTimeToRemindString, _
                             txtSubject.Text, txtDetail.Text, _
                             False)
+            ' frmMain and the popup list the reminders of one login, so the row carries it.
+            Dim dbConn As New OleDb.OleDbConnection(ConnectionString)
+            dbConn.Open()
+            Dim dbCmd As New OleDb.OleDbCommand("Update RemindersMain SET LoginID=? where ID=?", dbConn)
+            dbCmd.Parameters.AddWithValue("@LoginID", LoginID)
+            dbCmd.Parameters.AddWithValue("@ID", ReminderID)
+            dbCmd.ExecuteNonQuery()
+            dbConn.Close()
             Me.Close()
         End If
     End Sub

@@ -33,6 +33,7 @@ Public Class frmMain1
         SoftwareType = classSoftwareType
         AppInitials = classAppInitials
         AppEnumID = classAppEnumID
+        LoginID = classLoginID
     End Sub
 
 
@@ -394,6 +395,11 @@ Public Class frmMain1
 
     Private Sub btnAdditionalPayReceiptFields_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdditionalPayReceiptFields.Click
 
+    End Sub
+
+    Private Sub btnReminders_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReminders.Click
+        Dim frm1 As New Reminders.frmMain(ConnectionString, AppInitials, LoginID)
+        frm1.ShowDialog()
     End Sub
 
     Private Sub btnSchedulingSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSchedulingSettings.Click
