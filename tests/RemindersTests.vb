@@ -164,4 +164,29 @@ Public Class RemindersTests
         Assert.Empty(Rows(cs, "select * from EquipmentMaintenance"))
     End Sub
 
+    <Fact>
+    Public Sub AppointmentReminderByEmailIsHandedToTools()
+        Dim cs = TestDb.NewDatabase("ss")
+        Dim templates As New Settings.frmApptReminderMessage(cs)
+        UI.Open(templates)
+        UI.SetText(templates, "txtSubject", "Your visit on <**date**>")
+        UI.SetText(templates, "txtBody", "See you at <**time**>.")
+        UI.Click(templates, "btnSaveAndClose")
+
+        Dim form As New Reminders.frmSchedulingMod(cs, "ss", False, 0, "admin")
+        UI.Open(form)
+        UI.Ctl(Of DateTimePicker)(form, "dtAppointmentDate").Value = New Date(2030, 5, 6)
+        UI.Ctl(Of DateTimePicker)(form, "dtAppointmentTime").Value = New Date(2030, 5, 6, 14, 30, 0)
+        UI.Ctl(Of RadioButton)(form, "radEmail").Checked = True
+        form.GetType().GetMethod("ReplaceSubjectDetailWildCards", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, Nothing)
+        ' Tools.exe is not beside the test's folder: the start is refused and logged, the hand-over stays.
+        Dim folder = Environment.CurrentDirectory
+        Environment.CurrentDirectory = IO.Path.GetTempPath()
+        UI.Click(form, "btnSend")
+        Environment.CurrentDirectory = folder
+        form.Close()
+        Dim row = Rows(cs, "select LoadForm, Option1, Option2 from ModuleArguments where LoginID='admin'").Single()
+        Assert.Equal({"frmSendEmail", "Your visit on " & New Date(2030, 5, 6).ToShortDateString(), "See you at " & New Date(2030, 5, 6, 14, 30, 0).ToShortTimeString() & "."}, row.ItemArray.Select(Function(v) CStr(v)))
+    End Sub
+
 End Class

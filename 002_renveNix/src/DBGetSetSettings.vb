@@ -447,6 +447,8 @@ Public Class DBGetSetSettings
                 Me.PostalCode = "" & r("PostalCode")
                 Me.Phone = "" & r("Phone")
                 Me.EmailAddress = "" & r("EmailAddress")
+                Me.AppointmentReminderMessageSubject = "" & r("AppointmentReminderMessageSubject")
+                Me.AppointmentReminderMessageBody = "" & r("AppointmentReminderMessageBody")
                 Me.SMTPHost = "" & r("SMTPHost")
                 Me.EmailPassword = "" & r("EmailPassword")
                 Me.AutoBackupLocation = "" & r("AutoBackupLocation")

@@ -83,8 +83,7 @@ Public Class frmMain
                 ' Column 0 is ID, from the select order; it stays hidden but CellClick reads it.
                 .Columns(0).Visible = False
                 .Columns(1).Visible = True
-                .Columns(2).Visible = True
-                .Columns(2).Width = 175
+                .Columns(1).Width = 175
                 .MultiSelect = False
                 .ReadOnly = True
             End With
