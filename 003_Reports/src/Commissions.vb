@@ -97,7 +97,7 @@ Public Class Commissions
             rdr = com.ExecuteReader
             While rdr.Read
                 dcCustomers.GetInfo(Val("" & rdr("CustomerID")))
-                WriteReportInfo(rdr("DateOfSale"), dcCustomers.FullName, "", "", 0, 0, 0, 0, Val("" & rdr("Employee1Commission")), "", BusinessName, "")
+                WriteReportInfo(rdr("DateOfSale"), dcCustomers.FullName, "", "", 0, 0, 0, 0, Val("" & rdr("Employee2Commission")), "", BusinessName, "")
             End While
             rdr.Close()
             con.Close()

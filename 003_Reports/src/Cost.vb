@@ -49,7 +49,7 @@ Public Class Cost
         Dim ThisDataRow As DataRow
         ' Both dates go between # delimiters in US format, and BETWEEN includes both ends. Sales
         ' are visited newest first, so their lines are inserted in that order.
-        strSQL = "select * from SalesMain where DateOfSale between #" & TranslateDates.MakeUSDate(dtStartDate.Value) & "# and #" & TranslateDates.MakeUSDate(dtEndDate.Value) & "# order by DateOfSale DESC"
+        strSQL = "select * from SalesMain where DateOfSale between #" & TranslateDates.MakeUSDate(dtStartDate.Value) & "# and #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1)) & "# order by DateOfSale DESC"
         Try
             dbCommon = New renveNix.GetData(ConnectionString)
             ds = New DataSet
@@ -105,7 +105,7 @@ Public Class Cost
             strSQL = "select * from SalesItems where SalesID=" & SalesMainID
         Else
             If cmbItem.Text = "All Items" Then
-                strSQL = "select * from SalesItems where SalesID=" & SalesMainID & " and ItemType=" & ItemType & " and ItemCode='" & Replace(ItemCode, "'", "''") & "'"
+                strSQL = "select * from SalesItems where SalesID=" & SalesMainID & " and ItemType=" & ItemType
             ElseIf ItemType = 5 Or ItemType = 10 Or ItemType = 25 Or ItemType = 15 Then
                 strSQL = "select * from SalesItems where SalesID=" & SalesMainID & " and ItemType=" & ItemType
             Else
