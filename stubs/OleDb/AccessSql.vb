@@ -7,9 +7,10 @@
 ' - True and False become -1 and 0, as Access keeps Yes/No values;
 ' - @@IDENTITY becomes the last AutoNumber given;
 ' - "?" and "@name" markers become numbered parameters, bound in the order the code added them;
-' - DDL: AUTOINCREMENT (or COUNTER, or [INTEGER] IDENTITY(1,1)) keys become SQLite's; text columns compare without regard to case, as
-'   in Access; Yes/No (bit) columns start as 0 and are never null; ALTER COLUMN changes the column's type
-'   in the table's CREATE text, the only place where SQLite keeps it.
+' - DDL: AUTOINCREMENT, COUNTER and IDENTITY(1,1) keys become SQLite's; NUMBER is a double; text
+'   columns compare without regard to case, as in Access; Yes/No (bit) columns start as 0 and are never
+'   null; ALTER COLUMN changes the column's type in the table's CREATE text, the only place where SQLite
+'   keeps it.
 ' Values go in the same forms: a Date as 'yyyy-MM-dd HH:mm:ss', a Boolean as -1 or 0.
 Imports System.Globalization
 Imports System.Text.RegularExpressions
@@ -19,7 +20,7 @@ Namespace Global.System.Data.OleDb
 
     Friend Module AccessSql
 
-        Friend Const DateForm As String = "yyyy-MM-dd HH:mm:ss"
+        Private Const DateForm As String = "yyyy-MM-dd HH:mm:ss"
         ''' <summary>The last AutoNumber an INSERT gave in this program: SELECT @@IDENTITY reads it, as on Access's pooled session.</summary>
         Friend LastIdentity As Long
         ' Stands in the SQL text for the value it numbers: a string literal, a #date# or a parameter.
@@ -93,28 +94,31 @@ Namespace Global.System.Data.OleDb
                     End While
                 End Using
             End Using
-            Dim pairs As New List(Of KeyValuePair(Of String, String))
+            Dim asDate = Sub(column As String, index As String)
+                             Dim text As Object = values(CInt(index))
+                             If dateColumns.Contains(column) AndAlso IsDateText(text) Then
+                                 values(CInt(index)) = If(CStr(text).Trim() = String.Empty, DBNull.Value, ParseDate(CStr(text)))
+                             End If
+                         End Sub
             Dim marked As String = Marker & "(\d+)" & Marker
+            ' column = value, column BETWEEN value AND value, value > column
             For Each comparison As Match In Regex.Matches(code, "(\w+)\]?\s*(?:[<>=]+|\sbetween\s)\s*" & marked & "(?:\s+and\s+" & marked & ")?", Options)
-                pairs.Add(New KeyValuePair(Of String, String)(comparison.Groups(1).Value, comparison.Groups(2).Value))
-                If comparison.Groups(3).Success Then pairs.Add(New KeyValuePair(Of String, String)(comparison.Groups(1).Value, comparison.Groups(3).Value))
+                asDate(comparison.Groups(1).Value, comparison.Groups(2).Value)
+                If comparison.Groups(3).Success Then asDate(comparison.Groups(1).Value, comparison.Groups(3).Value)
             Next
+            For Each comparison As Match In Regex.Matches(code, marked & "\s*[<>=]+\s*(?:\w+\.)?\[?(\w+)", Options)
+                asDate(comparison.Groups(2).Value, comparison.Groups(1).Value)
+            Next
+            ' INSERT INTO table (columns) VALUES (values)
             Dim insert As Match = Regex.Match(code, "^\s*insert\s+into\s+[^(]+\(([^)]*)\)\s*values\s*\((.*)\)\s*;?\s*$", Options)
             If insert.Success Then
                 Dim columns() As String = insert.Groups(1).Value.Split(","c)
                 Dim items() As String = insert.Groups(2).Value.Split(","c)
                 For i As Integer = 0 To Math.Min(columns.Length, items.Length) - 1
                     Dim item As Match = Regex.Match(items(i), "^\s*" & marked & "\s*$")
-                    If item.Success Then pairs.Add(New KeyValuePair(Of String, String)(columns(i).Trim(" "c, "["c, "]"c), item.Groups(1).Value))
+                    If item.Success Then asDate(columns(i).Trim(" "c, "["c, "]"c), item.Groups(1).Value)
                 Next
             End If
-            For Each pair As KeyValuePair(Of String, String) In pairs
-                Dim index As Integer = CInt(pair.Value)
-                If dateColumns.Contains(pair.Key) AndAlso IsDateText(values(index)) Then
-                    Dim text As String = CStr(values(index))
-                    values(index) = If(text.Trim() = String.Empty, DBNull.Value, ParseDate(text))
-                End If
-            Next
         End Sub
 
         Private Function IsDateText(ByVal value As Object) As Boolean
@@ -122,9 +126,9 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Private Function TranslateDdl(ByVal code As String, ByVal connection As SqliteConnection) As String
-            code = Regex.Replace(code, "\b(autoincrement|counter)(\s+primary\s+key)?", "INTEGER PRIMARY KEY AUTOINCREMENT", Options)
-            code = Regex.Replace(code, "\b(int(eger)?\s+)?identity\s*\(\s*\d+\s*,\s*\d+\s*\)", "INTEGER PRIMARY KEY AUTOINCREMENT", Options)
-            code = Regex.Replace(code, "\b(n?(var)?char\s*\(\s*\d+\s*\)|longtext\b|n?text\b|memo\b)", "$1 COLLATE NOCASE", Options)
+            code = Regex.Replace(code, "\b(autoincrement|counter)(\s+primary\s+key)?|\binteger\s+identity\s*\(\s*\d+\s*,\s*\d+\s*\)", "INTEGER PRIMARY KEY AUTOINCREMENT", Options)
+            code = Regex.Replace(code, "\b((n?(var)?char|text)\s*\(\s*\d+\s*\)|longtext\b|n?text\b|memo\b)", "$1 COLLATE NOCASE", Options)
+            code = Regex.Replace(code, "\bnumber\b", "double", Options)
             code = Regex.Replace(code, "\bbit\b", "bit NOT NULL DEFAULT 0", Options)
             Dim alter As Match = Regex.Match(code, "^\s*alter\s+table\s+\[?(\w+)\]?\s+alter\s+column\s+\[?(\w+)\]?\s+(.*?)\s*;?\s*$", Options)
             If alter.Success Then Return AlterColumn(alter.Groups(1).Value, alter.Groups(2).Value, alter.Groups(3).Value, connection)
