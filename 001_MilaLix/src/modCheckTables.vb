@@ -1028,6 +1028,7 @@ Public Module modCheckTables
             DateField(strTableName, "LastPing")
             TextField(strTableName, "LoginID", 50)
             TextField(strTableName, "MachineName", 50)
+            NumericField(strTableName, "UsersLoggedIn")
         Catch ex As Exception
             LogError("modCheckTables: " & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
         End Try
@@ -1423,6 +1424,10 @@ Public Module modCheckTables
 
             BooleanField(strTableName, "ReportsRun")
             BooleanField(strTableName, "WebsiteModify")
+            ' Security reads JobPacks (not JobPacksView) for the Job Packs module, and ReportsModify
+            ' for the reports.
+            BooleanField(strTableName, "JobPacks")
+            BooleanField(strTableName, "ReportsModify")
 
         Catch ex As Exception
             LogError("modCheckTables: " & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
@@ -1747,6 +1752,8 @@ Public Module modCheckTables
             MemoField(strTableName, "ImageName")
             TextField(strTableName, "AppID", 50)
             TextField(strTableName, "Website", 100)
+            BooleanField(strTableName, "Tax1")
+            BooleanField(strTableName, "Tax2")
 
         Catch ex As Exception
             LogError("modCheckTables: " & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
@@ -2647,14 +2654,14 @@ Public Module modCheckTables
     End Sub
 
     ''' <summary>
-    ''' The columns of the appointment book: each employee or resource, found through ReferenceID and
-    ''' ProviderType (renveNix DBGetSetAppointmentProviders).
+    ''' The providers shown in the appointment notebook: an employee (ProviderType 5) or a resource,
+    ''' found by ReferenceID, ordered by NotebookSortOrder.
     ''' </summary>
     Public Sub AppointmentProviders()
         Try
             strTableName = "AppointmentProviders"
             CreateTable(strTableName)
-            TextField(strTableName, "ProviderName", 50)
+            TextField(strTableName, "ProviderName", 100)
             NumericField(strTableName, "ProviderType")
             NumericField(strTableName, "ReferenceID")
             NumericField(strTableName, "NotebookSortOrder")
