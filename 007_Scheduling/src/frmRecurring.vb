@@ -515,9 +515,6 @@ Public Class frmRecurring
         ' Get next month's scheduled date
         GetNextMonthsScheduledDateDateEveryMonth = NewDate
         Dim strYear As String = NewDate.Year.ToString
-        If NewDate.Month.ToString = "12" Then
-            strYear = CInt(NewDate.Year.ToString) + 1
-        End If
 
         ' The date is built as text and parsed with the current culture, so it reads as
         ' month/day/year only where that culture orders dates that way. A day the month lacks,
