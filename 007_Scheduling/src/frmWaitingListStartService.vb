@@ -99,7 +99,7 @@ Public Class frmWaitingListStartService
                 intEmployeeID = rowItem("EmployeeRequestedID")
                 intService1ID = rowItem("ServiceID")
                 objItems.GetInfoByID(intService1ID)
-                intServiceCategoryID = objItems.Category
+                intServiceCategoryID = objItems.CategoryID
             Next
         Catch ex As Exception
             Dim tmpError As New ErrorLogging

@@ -7,9 +7,9 @@
 ' - True and False become -1 and 0, as Access keeps Yes/No values;
 ' - @@IDENTITY becomes the last AutoNumber given;
 ' - "?" and "@name" markers become numbered parameters, bound in the order the code added them;
-' - DDL: AUTOINCREMENT (or COUNTER) keys become SQLite's; text columns compare without regard to case, as
-'   in Access; Yes/No (bit) columns start as 0 and are never null; ALTER COLUMN changes the column's type
-'   in the table's CREATE text, the only place where SQLite keeps it.
+' - DDL: AUTOINCREMENT, COUNTER or IDENTITY(1,1) keys become SQLite's; text columns compare without regard
+'   to case, as in Access; Yes/No (bit) columns start as 0 and are never null; ALTER COLUMN changes the
+'   column's type in the table's CREATE text, the only place where SQLite keeps it.
 ' Values go in the same forms: a Date as 'yyyy-MM-dd HH:mm:ss', a Boolean as -1 or 0.
 Imports System.Globalization
 Imports System.Text.RegularExpressions
@@ -122,7 +122,7 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Private Function TranslateDdl(ByVal code As String, ByVal connection As SqliteConnection) As String
-            code = Regex.Replace(code, "\b(autoincrement|counter)(\s+primary\s+key)?", "INTEGER PRIMARY KEY AUTOINCREMENT", Options)
+            code = Regex.Replace(code, "(\binteger\s+)?\b(autoincrement|counter|identity)(\s*\(\s*\d+\s*,\s*\d+\s*\))?(\s+not\s+null)?(\s+primary\s+key)?", "INTEGER PRIMARY KEY AUTOINCREMENT", Options)
             code = Regex.Replace(code, "\b(n?(var)?char\s*\(\s*\d+\s*\)|longtext\b|n?text\b|memo\b)", "$1 COLLATE NOCASE", Options)
             code = Regex.Replace(code, "\bbit\b", "bit NOT NULL DEFAULT 0", Options)
             Dim alter As Match = Regex.Match(code, "^\s*alter\s+table\s+\[?(\w+)\]?\s+alter\s+column\s+\[?(\w+)\]?\s+(.*?)\s*;?\s*$", Options)
