@@ -162,13 +162,15 @@ Public Class SchedulingTests
     Public Sub RecurringWeeklyByCountAddsOneAppointmentAWeek()
         AddRecurring(#3/1/2027#, Sub(recur) UI.SetText(recur, "txtNumOfOccurances", "3"))
         Assert.Equal({"2027-03-01", "2027-03-08", "2027-03-15", "2027-03-22"}, Dates())
-        Assert.Equal("Weekly", "" & Rows("select TypeOfRecur from RecurringAppointments")(0)("TypeOfRecur"))
+        Dim series As DataRow = Rows("select TypeOfRecur, CustomerID from RecurringAppointments")(0)
+        Assert.Equal({"Weekly", "1"}, {"" & series("TypeOfRecur"), "" & series("CustomerID")})
     End Sub
 
     <Fact>
     Public Sub RecurringMonthlyByEndDateKeepsTheYearOfDecember()
         AddRecurring(#11/10/2027#, Sub(recur)
                                        UI.Ctl(Of RadioButton)(recur, "radRecurMonthly").Checked = True
+                                       UI.Ctl(Of ComboBox)(recur, "cmbWhichDate").SelectedIndex = 9
                                        UI.Ctl(Of RadioButton)(recur, "radEndBy").Checked = True
                                        UI.Ctl(Of DateTimePicker)(recur, "dtEndBy").Value = #1/20/2028#
                                    End Sub)

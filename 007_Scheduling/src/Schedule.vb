@@ -15,6 +15,7 @@ Public Class Schedule
         Me.ReadOnly = True
         MultiSelect = False
         RowHeadersWidth = 80
+        AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
     End Sub
 
     ''' <summary>

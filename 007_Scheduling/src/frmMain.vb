@@ -21,6 +21,8 @@ Public Class frmMain
 
     Private Sub GetMain(ByVal appInitials As Integer)
         frmMainPage1.ShowDialog()
+        ' The appointment book is the module's window: closing it ends the program.
+        Me.Close()
 
     End Sub
 

@@ -337,7 +337,7 @@ Public Class frmRecurring
         frmMainPage1.intRecurringID = CInt(DBGetSetCommon.GetMainID("RecurringAppointments", "TypeOfRecur", PublicVars.PublicLoginID))
 
         ' Update it with the clientid and the type of recurrence
-        Appointments.UpdateRecurringRecord(frmMainPage1.intRecurringID, Date.Now, intClientID, strTypeOfRecur)
+        Appointments.UpdateRecurringRecord(frmMainPage1.intRecurringID, Date.Now, frmMainPage1.intCustomerIDAdd, strTypeOfRecur)
 
         '' We'll do recur tasks here
         AddApptsToSched()
