@@ -71,6 +71,7 @@ Public Class Enums
     All = 0
     Parts = 5
     Labor = 10
+    Service = 10
     Sublets = 15
     JobPacks = 20
     MiscItems = 25

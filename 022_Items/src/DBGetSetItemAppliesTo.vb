@@ -2,7 +2,7 @@
 ''' Holds one applies-to row: the part ID and the vehicle make and model that part fits.
 ''' </summary>
 Public Class DBGetSetItemAppliesTo
-    Dim ConnectionString As String
+    Dim ConnectionString As String = PublicVars.PublicConnectionString
     Dim AppInitials As String
 
     Public PartID As Integer

@@ -125,7 +125,7 @@ Public Class frmAdvancedFind
     End Sub
 
     Private Sub FillItemsMainListBox()
-        Dim frm As New frmMain(PublicVars.PublicConnectionString, PublicVars.PublicAppInitials, PublicVars.PublicLoginID, PublicVars.PublicItemType, PublicVars.PublicSoftwareType)
+        Dim frm As frmMain = Owner
         ' Reloads the main grid with the query stored in the shared frmMain.strDataGridSQL.
         frm.FillDataGrid(frmMain.strDataGridSQL)
     End Sub

@@ -86,7 +86,7 @@ Public Class frmItemPartsAppliesTo
             intPartsAppliesToID = CInt(results.GetMainID("PartsAppliesTo", "Make", PublicVars.PublicLoginID))
         End If
         Dim setdata As New DBGetSetItemAppliesTo
-        setdata.WriteData(CInt(results.GetMainID("PartsAppliesTo", "Make", PublicVars.PublicLoginID)), cmbMake.Text, cmbModel.Text, intPartsAppliesToID)
+        setdata.WriteData(intPartsAppliesToID, cmbMake.Text, cmbModel.Text, frmMain.intItemID)
         FillDataGrid(strDataGridSQL)
     End Sub
 

@@ -46,7 +46,7 @@ Public Class frmLaborPackagesContents
         ' frmLaborPackagesMod.intItemID directly.
         intMainItemID = frmLaborPackagesMod.intItemID    'used when inserting new record
         Me.Text = "Edit Items in Service Package"
-        strSQL = "select * from ServicePackageContents where ServicePackID =" & frmLaborPackagesMod.intItemID   'used when selecting records from db
+        strSQL = "select * from ServicePackagesContents where ServicePackageID =" & frmLaborPackagesMod.intItemID   'used when selecting records from db
         PopulateCombos()
         PopulateGrid()
         Call SetFormProperties()
@@ -68,7 +68,7 @@ Public Class frmLaborPackagesContents
         End Try
     End Sub
 
-    Private Sub btnClose_Click()
+    Private Sub btnClose_Click() Handles btnClose.Click
         Me.Close()
     End Sub
 
@@ -140,7 +140,7 @@ Public Class frmLaborPackagesContents
     End Sub
 
 
-    Private Sub cmbCategory_LostFocus()
+    Private Sub cmbCategory_LostFocus() Handles cmbCategory.LostFocus
 
         cmbService.Items.Clear()
 
@@ -256,7 +256,7 @@ Public Class frmLaborPackagesContents
 
     Private Sub PopulateCombos()
 
-        Dim clsItemList As New renveNix.DBGetSetItems(PublicVars.PublicConnectionString)
+        Dim clsItemList As New renveNix.DBGetSetServiceCategories(PublicVars.PublicConnectionString)
         Dim dbConnection As OleDb.OleDbConnection
         Dim dbCommand As OleDb.OleDbCommand
 
@@ -276,8 +276,7 @@ Public Class frmLaborPackagesContents
                     ' throwing.
                     clsItemList.GetInfoByID(Val("" & dbreader("CategoryID")))
 
-                    cmbCategory.Items.Add(clsItemList.ItemName)
-                    cmbService.Items.Add(New VDPair(Val("" & dbreader("CategoryID")), clsItemList.ItemName))
+                    cmbCategory.Items.Add(New VDPair(Val("" & dbreader("CategoryID")), "" & clsItemList.CategoryName))
                 Loop While dbreader.Read
             Else
 

@@ -63,6 +63,7 @@ Public Class frmLaborPackagesMod
             Dim DBGetItemID As New renveNix.DBGetSetCommon(PublicConnectionString)
             frmMain.intItemID = DBGetItemID.GetMainID("ItemsMain", "ItemName", PublicLoginID)
         End If
+        intItemID = frmMain.intItemID
         SetFormProperties()
         Me.Text = frmMain.GetItemType(PublicItemType)
         ' The supportlogin and admin logins skip the permission check, so Save stays enabled for

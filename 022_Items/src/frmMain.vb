@@ -13,6 +13,14 @@ Public Class frmMain
     Private Utils As New renveNix.Utils
 
     ''' <summary>
+    ''' The ImagesMain types of a part's pictures, kept under the item's ID.
+    ''' </summary>
+    Public Enum EnumImages
+        PartPictures = renveNix.Enums.ImageOwnerTypes.Item
+        PhotoPic = renveNix.Enums.ImageOwnerTypes.Item
+    End Enum
+
+    ''' <summary>
     ''' The arguments are stored in the shared PublicVars so that other forms and classes opened
     ''' from here can read them.
     ''' </summary>
@@ -323,7 +331,7 @@ Public Class frmMain
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdvancedFind.Click
         Dim frm As New frmAdvancedFind
-        frm.ShowDialog()
+        frm.ShowDialog(Me)
     End Sub
     Private Sub btnPurchaseOrders_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPurchaseOrders.Click
     End Sub
@@ -386,7 +394,7 @@ Public Class frmMain
             End If
         ElseIf PublicVars.PublicAppInitials = "ss" Or PublicVars.PublicAppInitials = "fo" Or PublicVars.PublicAppInitials = "ba" Then
             If PublicVars.PublicItemType = 5 Then
-                Dim f As New frmProductsMod
+                Dim f As New frmPartsMod
                 f.ShowDialog()
             ElseIf PublicVars.PublicItemType = 45 Then
                 Dim f As New frmLaborPackagesMod

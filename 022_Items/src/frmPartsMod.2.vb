@@ -3,6 +3,8 @@ Imports System.Data.OleDb
 
 Partial Public Class frmPartsMod
     Inherits System.Windows.Forms.Form
+    Private strImageName As String
+    Private Utils As New renveNix.Utils
 
     Private Sub SetupTaxation()
 
@@ -24,7 +26,7 @@ Partial Public Class frmPartsMod
         End If
 
     End Sub
-    Private Sub btnGetPicture_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnGetPicture_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGetPicture.Click
         Dim ImageForm As New ImageTracking.frmMain(PublicVars.PublicConnectionString, _
                                                         PublicVars.PublicAppInitials, PublicVars.PublicLoginID, _
                                                         frmMain.EnumImages.PartPictures, frmMain.intItemID)
@@ -37,7 +39,7 @@ Partial Public Class frmPartsMod
 
 
     End Sub
-    Private Sub btnSuppliers_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSuppliers_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSuppliers.Click
         Dim Supp As New Suppliers.frmMain(PublicVars.PublicConnectionString, _
                                        PublicVars.PublicAppInitials, PublicVars.PublicLoginID)
         ' The supplier screen is modal. The combo is not repopulated when it closes, so suppliers
@@ -56,19 +58,19 @@ Partial Public Class frmPartsMod
             cmbSubCategory.Enabled = False
         End If
     End Sub
-    Private Sub txtMarkup4Price_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMarkup4Price_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMarkup4Price.LostFocus
         txtMarkup4Price.Text = FormattingProcs.FormatNumber2(Val(txtMarkup4Price.Text))
     End Sub
     Private Sub txtMarkup4Price_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
-    Private Sub txtMarkup5Price_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMarkup5Price_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMarkup5Price.LostFocus
         txtMarkup5Price.Text = FormattingProcs.FormatNumber2(Val(txtMarkup5Price.Text))
     End Sub
     Private Sub txtMarkup5Price_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
-    Private Sub txtCost_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCost_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCost.LostFocus
         ' Only the margin labels are refreshed after a cost change. Markup prices that were
         ' already entered keep their amounts until their percentage boxes lose focus again.
         txtCost.Text = FormattingProcs.FormatNumber2(Val(txtCost.Text))
@@ -78,7 +80,7 @@ Partial Public Class frmPartsMod
     Private Sub txtCost_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
-    Private Sub txtPrice_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtPrice_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPrice.LostFocus
         txtPrice.Text = FormattingProcs.FormatNumber2(Val(txtPrice.Text))
 
     End Sub
@@ -259,23 +261,23 @@ Partial Public Class frmPartsMod
         lblMarkupProfit4.Text = ((Val(txtMarkup4Price.Text) - Val(txtCost.Text)) / Val(txtMarkup4Price.Text)) * 100 & "%"
         lblMarkupProfit5.Text = ((Val(txtMarkup5Price.Text) - Val(txtCost.Text)) / Val(txtMarkup5Price.Text)) * 100 & "%"
     End Sub
-    Private Sub txtMarkup1Percentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMarkup1Percentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMarkup1Percentage.LostFocus
         ' The markup percentage is applied to cost, so price = cost + cost * pct / 100, rounded to
         ' 2 places. For example, cost 10.00 at 25 gives 12.50. Its margin is 20% because the
         ' margin labels divide by price. A blank or non-numeric percentage reads as 0, so the
         ' price equals the cost.
         txtMarkup1Price.Text = FormattingProcs.FormatNumber2(Math.Round(((Val(txtCost.Text) * ((Val(txtMarkup1Percentage.Text) * 0.01))) + Val(txtCost.Text)), 2))
     End Sub
-    Private Sub txtMarkup2Percentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMarkup2Percentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMarkup2Percentage.LostFocus
         txtMarkup2Price.Text = FormattingProcs.FormatNumber2(Math.Round(((Val(txtCost.Text) * ((Val(txtMarkup2Percentage.Text) * 0.01))) + Val(txtCost.Text)), 2))
     End Sub
-    Private Sub txtMarkup3Percentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMarkup3Percentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMarkup3Percentage.LostFocus
         txtMarkup3Price.Text = FormattingProcs.FormatNumber2(Math.Round(((Val(txtCost.Text) * ((Val(txtMarkup3Percentage.Text) * 0.01))) + Val(txtCost.Text)), 2))
     End Sub
-    Private Sub txtMarkup4Percentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMarkup4Percentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMarkup4Percentage.LostFocus
         txtMarkup4Price.Text = FormattingProcs.FormatNumber2(Math.Round(((Val(txtCost.Text) * ((Val(txtMarkup4Percentage.Text) * 0.01))) + Val(txtCost.Text)), 2))
     End Sub
-    Private Sub txtMarkup5Percentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMarkup5Percentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMarkup5Percentage.LostFocus
         txtMarkup5Price.Text = FormattingProcs.FormatNumber2(Math.Round(((Val(txtCost.Text) * ((Val(txtMarkup5Percentage.Text) * 0.01))) + Val(txtCost.Text)), 2))
     End Sub
     Private Sub DisableEnableMarkupPercentages(ByVal Enable As Boolean)
@@ -304,7 +306,7 @@ Partial Public Class frmPartsMod
     Private Sub cmbCategory_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
-    Private Sub cmbSupplier_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbSupplier_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSupplier.SelectedIndexChanged
         Try
             ' intSupplierID is Shared, so every open instance of this form reads and writes the
             ' same value. If SelectedItem is Nothing or is not a VDPair, the exception is
@@ -350,12 +352,12 @@ Partial Public Class frmPartsMod
         End If
 
     End Sub
-    Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
         ' Rebuilding the supplier list can change SelectedIndex, which runs the supplier handler
         ' and may update the shared supplier ID.
         PopulateSupplierCombo()
     End Sub
-    Private Sub txtItemName_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtItemName_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtItemName.Leave
         Dim oFormatting As New renveNix.FormattingProcs
         ' Runs when focus leaves the box. The cleaned text replaces what was typed, so the user
         ' sees the stored form before saving.
@@ -365,7 +367,7 @@ Partial Public Class frmPartsMod
     Private Sub txtItemName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
-    Private Sub txtItemCode_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtItemCode_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtItemCode.Leave
         Dim oFormatting As New renveNix.FormattingProcs
         txtItemCode.Text = oFormatting.RemoveNonAlpha(txtItemCode.Text)
 
@@ -380,6 +382,153 @@ Partial Public Class frmPartsMod
     End Sub
     Private Sub txtItemCode2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtItemCode2.TextChanged
 
+    End Sub
+
+    ''' <summary>
+    ''' Edit loads frmMain.intItemID; Add creates the ItemsMain row first, so Save writes to an existing
+    ''' ID in both modes, and a row left unsaved is dropped on closing.
+    ''' </summary>
+    Private Sub frmPartsMod_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        CancelButton = btnClose
+        SetupTaxation()
+        EnableDisableCategoryCombos()
+        If frmMain.strButtonClicked = "Edit" Then
+            ReadData()
+        Else
+            intSupplierID = 0
+            frmMain.intItemID = DBGetSet.GetMainID("ItemsMain", "ItemName", PublicLoginID)
+        End If
+        PopulateSupplierCombo()
+        LoadPicture(frmMain.intItemID)
+        TotalQuantities()
+        If PublicSoftwareType = 10 Then ExpressDisables()
+        If PublicLoginID <> "supportlogin" And PublicLoginID <> "admin" Then ValidateSecurity()
+    End Sub
+    Private Sub frmPartsMod_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Dim MainForm As New frmMain(PublicConnectionString, PublicAppInitials, PublicLoginID, PublicItemType, PublicSoftwareType)
+        MainForm.DeleteBlankRecords()
+    End Sub
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Close()
+    End Sub
+    Private Sub btnSaveAndClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAndClose.Click
+        WriteData()
+        Close()
+    End Sub
+    Private Sub txtLoc1QtyOnHand_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc1QtyOnHand.TextChanged
+        TotalQuantities()
+    End Sub
+    Private Sub txtLoc1QtyBackOrdered_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc1QtyBackOrdered.TextChanged
+        TotalQuantities()
+    End Sub
+    Private Sub TotalQuantities()
+        txtTotalQtyOnHand.Text = Val(txtLoc1QtyOnHand.Text) + Val(txtLoc2QtyOnHand.Text) + Val(txtLoc3QtyOnHand.Text) + Val(txtLoc4QtyOnHand.Text) + Val(txtLoc5QtyOnHand.Text) + _
+            Val(txtLoc6QtyOnHand.Text) + Val(txtloc7QtyOnHand.Text) + Val(txtLoc8QtyOnHand.Text) + Val(txtLoc9QtyOnHand.Text) + Val(txtLoc10QtyOnHand.Text)
+        txtTotalQtyBackOrd.Text = Val(txtLoc1QtyBackOrdered.Text) + Val(txtLoc2QtyBackOrdered.Text) + Val(txtLoc3QtyBackOrdered.Text) + Val(txtLoc4QtyBackOrdered.Text) + Val(txtLoc5QtyBackOrdered.Text) + _
+            Val(txtLoc6QtyBackOrdered.Text) + Val(txtLoc7QtyBackOrdered.Text) + Val(txtLoc8QtyBackOrdered.Text) + Val(txtLoc9QtyBackOrdered.Text) + Val(txtLoc10QtyBackOrdered.Text)
+    End Sub
+    Private Sub PopulateSupplierCombo()
+        cmbSupplier.Items.Clear()
+        strSQL = "SELECT ID, CompanyName from SuppliersMain order by CompanyName"
+        Try
+            Dim GetData As New renveNix.GetData(PublicConnectionString)
+            For Each DR As DataRow In GetData.ReadData(strSQL).Tables(0).Rows
+                cmbSupplier.Items.Add(New VDPair(DR("ID"), "" & DR("CompanyName")))
+                If DR("ID") = intSupplierID Then cmbSupplier.SelectedIndex = cmbSupplier.Items.Count - 1
+            Next
+        Catch ex As Exception
+            Dim ErrorLogging As New renveNix.ErrorLogging
+            ErrorLogging.LogError(Reflection.Assembly.GetExecutingAssembly().GetName().Name, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+        End Try
+    End Sub
+    Private Sub LoadPicture(ByVal itemID As Integer)
+        Dim Images As New renveNix.DBGetSetImages(PublicConnectionString)
+        Try
+            PictureBox1.BackgroundImage = Image.FromFile(Images.GetMainImageLocation(itemID, frmMain.EnumImages.PartPictures))
+        Catch ex As Exception
+            PictureBox1.BackgroundImage = Nothing
+        End Try
+    End Sub
+    Private Sub ReadData()
+        strSQL = "SELECT * FROM ItemsMain where ID=" & frmMain.intItemID
+        Try
+            Dim GetData As New renveNix.GetData(PublicConnectionString)
+            For Each DR As DataRow In GetData.ReadData(strSQL).Tables(0).Rows
+                txtItemCode.Text = "" & DR("ItemCode")
+                txtItemCode2.Text = "" & DR("ItemCode2")
+                txtItemName.Text = "" & DR("ItemName")
+                cmbBrand.Text = "" & DR("Brand")
+                cmbCategory.Text = "" & DR("Category")
+                cmbSubCategory.Text = "" & DR("SubCategory")
+                intSupplierID = Val("" & DR("SupplierID"))
+                txtCost.Text = FormattingProcs.FormatNumber2(Val("" & DR("Cost")))
+                txtPrice.Text = FormattingProcs.FormatNumber2(Val("" & DR("Price")))
+                txtCoreCharge.Text = FormattingProcs.FormatNumber2(Val("" & DR("CoreCharge")))
+                txtStockLevel.Text = Val("" & DR("StockLevel"))
+                txtReorderQty.Text = Val("" & DR("ReorderQty"))
+                txtComments.Text = "" & DR("Comments")
+                strImageName = "" & DR("ImageName")
+                If DR("Tax1") = True Then chkTax1.Checked = True
+                If DR("Tax2") = True Then chkTax2.Checked = True
+                txtMarkup1Price.Text = FormattingProcs.FormatNumber2(Val("" & DR("Markup1Price")))
+                txtMarkup2Price.Text = FormattingProcs.FormatNumber2(Val("" & DR("Markup2Price")))
+                txtMarkup3Price.Text = FormattingProcs.FormatNumber2(Val("" & DR("Markup3Price")))
+                txtMarkup4Price.Text = FormattingProcs.FormatNumber2(Val("" & DR("Markup4Price")))
+                txtMarkup5Price.Text = FormattingProcs.FormatNumber2(Val("" & DR("Markup5Price")))
+                txtMarkup1Percentage.Text = Val("" & DR("Markup1Percentage"))
+                txtMarkup2Percentage.Text = Val("" & DR("Markup2Percentage"))
+                txtMarkup3Percentage.Text = Val("" & DR("Markup3Percentage"))
+                txtMarkup4Percentage.Text = Val("" & DR("Markup4Percentage"))
+                txtMarkup5Percentage.Text = Val("" & DR("Markup5Percentage"))
+                txtLoc1Shelf.Text = "" & DR("Loc1Shelf")
+                txtLoc2Shelf.Text = "" & DR("Loc2Shelf")
+                txtLoc3Shelf.Text = "" & DR("Loc3Shelf")
+                txtLoc4Shelf.Text = "" & DR("Loc4Shelf")
+                txtLoc5Shelf.Text = "" & DR("Loc5Shelf")
+                txtLoc6Shelf.Text = "" & DR("Loc6Shelf")
+                txtLoc7Shelf.Text = "" & DR("Loc7Shelf")
+                txtLoc8shelf.Text = "" & DR("Loc8Shelf")
+                txtLoc9Shelf.Text = "" & DR("Loc9Shelf")
+                txtLoc10Shelf.Text = "" & DR("Loc10Shelf")
+                txtLoc1QtyOnHand.Text = Val("" & DR("Loc1QtyOnHand"))
+                txtLoc2QtyOnHand.Text = Val("" & DR("Loc2QtyOnHand"))
+                txtLoc3QtyOnHand.Text = Val("" & DR("Loc3QtyOnHand"))
+                txtLoc4QtyOnHand.Text = Val("" & DR("Loc4QtyOnHand"))
+                txtLoc5QtyOnHand.Text = Val("" & DR("Loc5QtyOnHand"))
+                txtLoc6QtyOnHand.Text = Val("" & DR("Loc6QtyOnHand"))
+                txtloc7QtyOnHand.Text = Val("" & DR("Loc7QtyOnHand"))
+                txtLoc8QtyOnHand.Text = Val("" & DR("Loc8QtyOnHand"))
+                txtLoc9QtyOnHand.Text = Val("" & DR("Loc9QtyOnHand"))
+                txtLoc10QtyOnHand.Text = Val("" & DR("Loc10QtyOnHand"))
+                txtLoc1QtyBackOrdered.Text = Val("" & DR("Loc1QtyBackOrdered"))
+                txtLoc2QtyBackOrdered.Text = Val("" & DR("Loc2QtyBackOrdered"))
+                txtLoc3QtyBackOrdered.Text = Val("" & DR("Loc3QtyBackOrdered"))
+                txtLoc4QtyBackOrdered.Text = Val("" & DR("Loc4QtyBackOrdered"))
+                txtLoc5QtyBackOrdered.Text = Val("" & DR("Loc5QtyBackOrdered"))
+                txtLoc6QtyBackOrdered.Text = Val("" & DR("Loc6QtyBackOrdered"))
+                txtLoc7QtyBackOrdered.Text = Val("" & DR("Loc7QtyBackOrdered"))
+                txtLoc8QtyBackOrdered.Text = Val("" & DR("Loc8QtyBackOrdered"))
+                txtLoc9QtyBackOrdered.Text = Val("" & DR("Loc9QtyBackOrdered"))
+                txtLoc10QtyBackOrdered.Text = Val("" & DR("Loc10QtyBackOrdered"))
+            Next
+        Catch ex As Exception
+            Dim ErrorLogging As New renveNix.ErrorLogging
+            ErrorLogging.LogError(Reflection.Assembly.GetExecutingAssembly().GetName().Name, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+        End Try
+    End Sub
+    Private Sub WriteData()
+        Dim GetSet As New renveNix.DBGetSetItems(PublicConnectionString)
+        GetSet.WritePartsItem(frmMain.intItemID, txtItemCode.Text, txtItemCode2.Text, txtItemName.Text, cmbBrand.Text, cmbCategory.Text, cmbSubCategory.Text, _
+            intSupplierID, Val(txtPrice.Text), Val(txtStockLevel.Text), Val(txtCoreCharge.Text), chkTax1.Checked, chkTax2.Checked, Val(txtReorderQty.Text), _
+            txtComments.Text, Val(txtCost.Text), Val(txtMarkup1Price.Text), Val(txtMarkup2Price.Text), Val(txtMarkup3Price.Text), Val(txtMarkup4Price.Text), Val(txtMarkup5Price.Text), _
+            txtLoc1Shelf.Text, txtLoc2Shelf.Text, txtLoc3Shelf.Text, txtLoc4Shelf.Text, txtLoc5Shelf.Text, _
+            txtLoc6Shelf.Text, txtLoc7Shelf.Text, txtLoc8shelf.Text, txtLoc9Shelf.Text, txtLoc10Shelf.Text, _
+            Val(txtLoc1QtyOnHand.Text), Val(txtLoc2QtyOnHand.Text), Val(txtLoc3QtyOnHand.Text), Val(txtLoc4QtyOnHand.Text), Val(txtLoc5QtyOnHand.Text), _
+            Val(txtLoc6QtyOnHand.Text), Val(txtloc7QtyOnHand.Text), Val(txtLoc8QtyOnHand.Text), Val(txtLoc9QtyOnHand.Text), Val(txtLoc10QtyOnHand.Text), strImageName, _
+            Val(txtLoc1QtyBackOrdered.Text), Val(txtLoc2QtyBackOrdered.Text), Val(txtLoc3QtyBackOrdered.Text), Val(txtLoc4QtyBackOrdered.Text), Val(txtLoc5QtyBackOrdered.Text), _
+            Val(txtLoc6QtyBackOrdered.Text), Val(txtLoc7QtyBackOrdered.Text), Val(txtLoc8QtyBackOrdered.Text), Val(txtLoc9QtyBackOrdered.Text), Val(txtLoc10QtyBackOrdered.Text), _
+            Val(txtMarkup1Percentage.Text), Val(txtMarkup2Percentage.Text), Val(txtMarkup3Percentage.Text), Val(txtMarkup4Percentage.Text), Val(txtMarkup5Percentage.Text))
+        Utils.PauseTime(0)
     End Sub
 
 #Region "Designer Procedures"
