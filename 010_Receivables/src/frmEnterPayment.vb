@@ -263,14 +263,14 @@ Public Class frmEnterPayment
         Dim DBGetSetSettings As New renveNix.DBGetSetSettings(PublicVars.PublicConnectionString)
         Dim CurrentNumber As Integer
         CurrentNumber = DBGetSetSettings.CurrentPartialPaymentNumber
-        DBGetSetSettings.GetOrderNumberAndIncrement(Enums.WINames.CreditsReceived)
+        DBGetSetSettings.GetOrderNumberAndIncrement(Enums.OrderReportTypes.PartialPayment)
         'write data to ReceivablesMain
         DBGetSetCommon = New renveNix.DBGetSetCommon(PublicVars.PublicConnectionString)
         ' PaymentID is kept in a field because PrintReceipt passes it to the receipt report after
         ' the write.
         PaymentID = DBGetSetCommon.GetMainID("ReceivablesMain", "Description", PublicVars.PublicLoginID)
         DBGetSetReceivablesMain = New renveNix.DBGetSetReceivablesMain(PublicVars.PublicConnectionString)
-        DBGetSetReceivablesMain.WriteData(PaymentID, Date.Now, Enums.WINames.CreditsReceived, intRefIDClicked, 0, 0, Val(txtPaymentAmount.Text), DBGetSetSettings.CustomerPaymentDescription, False)
+        DBGetSetReceivablesMain.WriteData(PaymentID, Date.Now, Enums.ReceivablesTransactionTypes.PaymentOnAmountOutstanding, intRefIDClicked, 0, 0, Val(txtPaymentAmount.Text), DBGetSetSettings.CustomerPaymentDescription, False)
     End Sub
     ''' <summary>
     ''' Returns the TotalTotal of the matching order, or 0 when there is no match or the read fails.

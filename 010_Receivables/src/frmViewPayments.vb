@@ -301,6 +301,7 @@ Public Class frmViewPayments
 
         ' Opens the detail window modally only after a row has given a positive ID.
         If intReceivablesMainID > 0 Then
+            frmMain.intTmpReceivablesID = intReceivablesMainID
             Dim frm As New frmViewPaymentsDetail
             frm.ShowDialog()
 
