@@ -491,7 +491,7 @@ Public Class frmAddEditEquipment
     ''' Hidden fields are still saved by WriteData.
     ''' </summary>
     Private Sub SetVehicleEquipmentOptions(ByVal applicationEnum As Integer)
-        If applicationEnum = renveNix.ApplicationType.Vehicles Then
+        If applicationEnum = renveNix.Enums.ApplicationName.AutoShop Then
             Me.Text = "Vehicle"
             btnCreateGenericVehicleEquipment.Text = "Create Generic Vehicle"
             lblLicensePlateTagNumber.Text = "License Plate"
@@ -516,7 +516,7 @@ Public Class frmAddEditEquipment
             txtTirePressureFront.Visible = True
             txtTirePressureRear.Visible = True
             chkAirConditioning.Visible = True
-        ElseIf applicationEnum = renveNix.ApplicationType.Equipment Then
+        ElseIf applicationEnum = renveNix.Enums.ApplicationName.EquipmentRepair Then
             Me.Text = "Equipment"
             btnCreateGenericVehicleEquipment.Text = "Create Generic Equipment"
             lblLicensePlateTagNumber.Text = "Tag #"

@@ -253,9 +253,9 @@ Public Class frmCustomersEquipment
     Private Function GetMaintenanceListSQL() As String
         Dim MaintType As Integer = 0
         If radMileageMaintenance.CheckAlign = CType(-1, System.Drawing.ContentAlignment) Then
-            MaintType = CInt(renveNix.DBGetSetEquipment.MaintType.RunTime)
+            MaintType = CInt(renveNix.Enums.MaintenanceType.RunTime)
         Else
-            MaintType = CInt(renveNix.DBGetSetEquipment.MaintType.Months)
+            MaintType = CInt(renveNix.Enums.MaintenanceType.Months)
         End If
 
         ' Returns an empty string while no vehicle is loaded.
@@ -324,9 +324,9 @@ Public Class frmCustomersEquipment
         Dim clsItem As New renveNix.DBGetSetItems(PublicVars.PublicConnectionString)
         Dim MaintType As Integer = 0
         If radMileageMaintenance.Checked = True Then
-            MaintType = CInt(renveNix.DBGetSetEquipment.MaintType.RunTime)
+            MaintType = CInt(renveNix.Enums.MaintenanceType.RunTime)
         Else
-            MaintType = CInt(renveNix.DBGetSetEquipment.MaintType.Months)
+            MaintType = CInt(renveNix.Enums.MaintenanceType.Months)
         End If
         strSQL = "select * from EquipmentMaintenance where EquipmentID=" & EquipmentID & " and MaintType=" & MaintType
         Try
@@ -337,11 +337,11 @@ Public Class frmCustomersEquipment
             ' throw. The Catch logs it, and the rows after that one are not copied.
             For Each dRow As DataRow In ds.Tables(0).Rows
                 clsItem.GetInfoByID(CInt(Val("" & dRow.Item("ServiceID"))))
-                If MaintType = CInt(renveNix.DBGetSetEquipment.MaintType.RunTime) Then
+                If MaintType = CInt(renveNix.Enums.MaintenanceType.RunTime) Then
                     ' CInt rounds the interval to a whole number, to even on .5. 2500.5 becomes
                     ' 2500 and 2501.5 becomes 2502, though the table column keeps two decimals.
                     PopulateTableMaintenanceRunTime(clsItem.ItemName, CInt(dRow.Item("RunTimeInterval")), CDbl(dRow.Item("LastRunTimeIn")), CDbl(dRow.Item("NextRunTimeIn")))
-                ElseIf MaintType = CInt(renveNix.DBGetSetEquipment.MaintType.Months) Then
+                ElseIf MaintType = CInt(renveNix.Enums.MaintenanceType.Months) Then
                     PopulateTableMaintenanceMonths(clsItem.ItemName, CInt(Val("" & dRow.Item("MonthsInterval"))), CDate(dRow.Item("LastDate")), CDate(dRow.Item("NextDate")))
                 End If
             Next
