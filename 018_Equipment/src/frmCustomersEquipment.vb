@@ -139,7 +139,7 @@ Public Class frmCustomersEquipment
     Private Sub btnAddMaintRecord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddMaintRecord.Click
         Dim x As New Reminders.frmAddMaintenance(PublicVars.PublicConnectionString, CustomerID, EquipmentID, PublicVars.PublicAppInitials)
         x.ShowDialog()
-        GetMaintenance()
+        FillMaintenanceDataGrid()
     End Sub
     Private Sub btnDelMaintRecord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelMaintRecord.Click
         If Trim(cmbVehicle.Text) = "" Then
@@ -340,9 +340,9 @@ Public Class frmCustomersEquipment
                 If MaintType = CInt(renveNix.Enums.MaintenanceType.RunTime) Then
                     ' CInt rounds the interval to a whole number, to even on .5. 2500.5 becomes
                     ' 2500 and 2501.5 becomes 2502, though the table column keeps two decimals.
-                    PopulateTableMaintenanceRunTime(clsItem.ItemName, CInt(dRow.Item("RunTimeInterval")), CDbl(dRow.Item("LastRunTimeIn")), CDbl(dRow.Item("NextRunTimeIn")))
+                    PopulateTableMaintenanceRunTime(CInt(dRow.Item("ID")), clsItem.ItemName, CInt(dRow.Item("RunTimeInterval")), CDbl(dRow.Item("LastRunTimeIn")), CDbl(dRow.Item("NextRunTimeIn")))
                 ElseIf MaintType = CInt(renveNix.Enums.MaintenanceType.Months) Then
-                    PopulateTableMaintenanceMonths(clsItem.ItemName, CInt(Val("" & dRow.Item("MonthsInterval"))), CDate(dRow.Item("LastDate")), CDate(dRow.Item("NextDate")))
+                    PopulateTableMaintenanceMonths(CInt(dRow.Item("ID")), clsItem.ItemName, CInt(Val("" & dRow.Item("MonthsInterval"))), CDate(dRow.Item("LastDate")), CDate(dRow.Item("NextDate")))
                 End If
             Next
         Catch ex As Exception
@@ -352,14 +352,16 @@ Public Class frmCustomersEquipment
             errcls.LogError(tmpAssemblyName, tmpMethodName, ex.Message.ToString)
         End Try
     End Sub
-    Private Sub PopulateTableMaintenanceRunTime(ByVal ItemName As String, ByVal RunTimeInterval As Integer, ByVal LastRunTimeIn As Double, ByVal NextRunTimeIn As Double)
+    Private Sub PopulateTableMaintenanceRunTime(ByVal ID As Integer, ByVal ItemName As String, ByVal RunTimeInterval As Integer, ByVal LastRunTimeIn As Double, ByVal NextRunTimeIn As Double)
         Dim clsDates As New renveNix.TranslateDates
         Dim strSQL As String = "Insert into tmpCustomerEquipmentMaintenance" & PublicVars.PublicLoginID & " ("
+        strSQL = strSQL & "ID,"
         strSQL = strSQL & "ItemName,"
         strSQL = strSQL & "RunTimeInterval, "
         strSQL = strSQL & "LastRunTimeIn, "
         strSQL = strSQL & "NextRunTimeIn "
         strSQL = strSQL & ") Values ( "
+        strSQL = strSQL & ID & ","
         strSQL = strSQL & "'" & Replace(ItemName, "'", "''") & "',"
         strSQL = strSQL & "" & RunTimeInterval & ","
         strSQL = strSQL & "" & LastRunTimeIn & ","
@@ -368,14 +370,16 @@ Public Class frmCustomersEquipment
         Dim cls As New renveNix.RunSql(PublicVars.PublicConnectionString)
         cls.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().Name.ToString)
     End Sub
-    Private Sub PopulateTableMaintenanceMonths(ByVal ItemName As String, ByVal MonthsInterval As Integer, ByVal LastDate As Date, ByVal NextDate As Date)
+    Private Sub PopulateTableMaintenanceMonths(ByVal ID As Integer, ByVal ItemName As String, ByVal MonthsInterval As Integer, ByVal LastDate As Date, ByVal NextDate As Date)
         Dim clsDates As New renveNix.TranslateDates
         Dim strSQL As String = "Insert into tmpCustomerEquipmentMaintenance" & PublicVars.PublicLoginID & " ("
+        strSQL = strSQL & "ID,"
         strSQL = strSQL & "ItemName,"
         strSQL = strSQL & "MonthsInterval, "
         strSQL = strSQL & "LastDate, "
         strSQL = strSQL & "NextDate "
         strSQL = strSQL & ") Values ( "
+        strSQL = strSQL & ID & ","
         strSQL = strSQL & "'" & Replace(ItemName, "'", "''") & "',"
         strSQL = strSQL & "" & MonthsInterval & ","
         strSQL = strSQL & "'" & clsDates.MakeUSDate(CStr(LastDate)) & "',"
