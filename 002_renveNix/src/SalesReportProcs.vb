@@ -27,7 +27,7 @@ Public Class SalesReportProcs
                 ' order is assumed here. This case gives January 1 of the previous year.
                 reportStartDate = CDate("1/1/" & Now.Year.ToString).AddYears(-1)
             Case Enums.ReportNames.TotalSalesLastCalendarMonth
-                reportStartDate = CDate(Now.Month.ToString & "/1/" & Now.Year.ToString)
+                reportStartDate = CDate(Now.Month.ToString & "/1/" & Now.Year.ToString).AddMonths(-1)
             Case Enums.ReportNames.TotalSalesDailySales
                 reportStartDate = CDate(Now.ToShortDateString)
         End Select

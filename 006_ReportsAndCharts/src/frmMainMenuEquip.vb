@@ -57,7 +57,7 @@ Public Class frmMainMenuEquip
     End Sub
 
     Private Sub btnEquipmentVehicles_Click(sender As Object, e As EventArgs) Handles btnEquipmentVehicles.Click
-        Dim objfrmEquipmentVehicles As New frmEquipmentVehicles(Me.ConnectionString, Me.AppInitials)
+        Dim objfrmEquipmentVehicles As New Reports.VehicleHistory(Me.ConnectionString, Me.AppInitials)
         objfrmEquipmentVehicles.ShowDialog()
     End Sub
 
