@@ -66,7 +66,8 @@ Namespace Global.System.Data.OleDb
             command.CommandText = Regex.Replace(code, Marker & "(\d+)" & Marker,
                 Function(token As Match) As String
                     command.Parameters.AddWithValue("@p" & token.Groups(1).Value, ToDb(values(CInt(token.Groups(1).Value))))
-                    Return "@p" & token.Groups(1).Value
+                    ' The space keeps a word that follows a literal apart from it ('x'where), as Access reads it.
+                    Return "@p" & token.Groups(1).Value & " "
                 End Function)
             Return command
         End Function
