@@ -50,12 +50,12 @@ Public Class DBGetSetExpenses
             _DatePaid = value
         End Set
     End Property
-    Private _AmountPaid As Integer
-    Public Property AmountPaid() As Integer
+    Private _AmountPaid As Double
+    Public Property AmountPaid() As Double
         Get
             Return _AmountPaid
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As Double)
             _AmountPaid = value
         End Set
     End Property
@@ -111,8 +111,7 @@ Public Class DBGetSetExpenses
                 ' There is no "" guard here, so a null DatePaid throws. The catch logs it, while
                 ' the three text properties above already hold the new row's values.
                 DatePaid = thisRow("DatePaid")
-                ' Val reads only the leading number, and a null becomes 0. The Double result is
-                ' rounded into the Integer, so "12.5" gives 12 and "13.5" gives 14.
+                ' Val reads only the leading number, and a null becomes 0.
                 AmountPaid = Val("" & thisRow("AmountPaid"))
                 JobID = Val("" & thisRow("JobID"))
                 ReferenceID = Val("" & thisRow("ReferenceID"))

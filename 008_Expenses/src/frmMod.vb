@@ -102,7 +102,7 @@ Public Class frmMod
     Private Sub WriteData()
         Dim MyGetterSetter As New renveNix.DBGetSetExpenses(ConnectionString)
         'Saving the new or edited Expense
-        MyGetterSetter.WriteData(ExpenseID, txtExpenseName.Text, cmbCategory.Text, txtNotes.Text, dtDatePaid.Value, Val(txtAmountPaid.Text), 0, 0)
+        MyGetterSetter.WriteData(ExpenseID, txtExpenseName.Text, cmbCategory.Text, txtNotes.Text, dtDatePaid.Value, Val(txtAmountPaid.Text), 0, 0, 0)
 
         'Record a transaction for the saved Expense
         Dim MyTransactionGetterSetter As New renveNix.DBGetSetTransactions(ConnectionString)
