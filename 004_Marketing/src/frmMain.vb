@@ -11,6 +11,8 @@ Public Class frmMain
     Public strSelectionType As String
     Public strSQL As String
     Public Shared strMarketingSelectionSQL As String
+    ''' <summary>The culture whose resource file modLanguage loads.</summary>
+    Public Shared strCulture As String
 
     Public Sub New(ByVal connectionString As String, ByVal appInitials As String, ByVal loginID As String)
 
