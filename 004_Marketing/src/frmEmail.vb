@@ -88,7 +88,7 @@ Public Class frmEmail
         mail = New System.Net.Mail.MailMessage
         ' A new client and message are built for every recipient, so each customer gets a separate
         ' mail.
-        smtp = New System.Net.Mail.SmtpClient(SMTPHost)
+        smtp = New System.Net.Mail.SmtpClient(SMTPHost, objGetSet.EmailOutgoingPortNumber)
 
         Dim basicAuth As New System.Net.NetworkCredential(EmailAddress, EmailPassword)
         smtp.UseDefaultCredentials = False

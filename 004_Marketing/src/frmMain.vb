@@ -404,7 +404,6 @@ Public Class frmMain
         Else
             strSQL = "select ID, FullName, LastName from CustomersMain order by SortName"
         End If
-        cmbState.Items.Clear()
         Try
             Dim objGetData As New GetData(PublicVars.PublicConnectionString)
             Dim ds As New DataSet
@@ -710,7 +709,7 @@ Public Class frmMain
                     strWhere = " where PostalCode='" & Replace(cmbPostalCode.Text, "'", "''") & "'"
                 End If
             End If
-            strMarketingSelectionSQL &= strWhere
+            strMarketingSelectionSQL = "select * from CustomersMain" & strWhere
         End If
 
     End Sub
