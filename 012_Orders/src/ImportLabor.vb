@@ -218,8 +218,8 @@ Public Class ImportLabor
         strSQL = strSQL & "Qty "
         strSQL = strSQL & ") Values ( "
 
-        ' Item type is always 'Labor', whatever column 9 holds.
-        strSQL = strSQL & "'Labor',"
+        ' Item type is always labor, whatever column 9 holds.
+        strSQL = strSQL & renveNix.Enums.ItemTypes.Labor & ","
 
         strSQL = strSQL & "" & intOrderID & ","
 

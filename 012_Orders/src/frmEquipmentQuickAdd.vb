@@ -109,8 +109,9 @@ Public Class frmEquipmentQuickAdd
         ' booPassValidations is only meaningful right after Validations runs, so that call must
         ' come first.
         If booPassValidations = False Then Exit Sub
-        WriteData()
+        ' The make and model are registered before WriteData clears their boxes.
         CheckAddToEquipmentMakesModels()
+        WriteData()
         Me.Close()
 
     End Sub

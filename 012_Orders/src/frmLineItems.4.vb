@@ -671,8 +671,8 @@ Partial Public Class frmLineItems
     ''' <summary>
     ''' Column indexes are positional, so they must match the column order of the data FillDataGrid
     ''' loads for the same type. An index past the grid's column count throws
-    ''' ArgumentOutOfRangeException. Parts use columns up to 25, labor up to 12, and the others up
-    ''' to 10 or 11.
+    ''' ArgumentOutOfRangeException. Parts use columns up to 25, labor up to 12, job packs up to 10
+    ''' and the others up to 11.
     ''' </summary>
     Private Sub SetupGrid()
         With DataGridView1
@@ -804,7 +804,6 @@ Partial Public Class frmLineItems
                 .Columns(8).Visible = False
                 .Columns(9).Visible = False
                 .Columns(10).Visible = False
-                .Columns(11).Visible = False
             End If
             ' The grid is read-only with one full row selected at a time, so edits go through the
             ' fields above rather than the cells.

@@ -231,8 +231,6 @@ Partial Public Class frmLineItems
         booAutoMarkupNonInventoriedParts = objSettings.AutoMarkupNonInventoriedParts
         ' Stored as a fraction: 0.25 marks a cost of 10.00 up to 12.50.
         dblAutoMarkupNonInventoriedPartsMarkupPercentage = Val("" & objSettings.AutoMarkupNonInventoriedPartsMarkupPercentage)
-        GetPartsLaborTaxationInfo()
-        SetupCategories()
     End Sub
 
     ''' <summary>

@@ -65,7 +65,8 @@ Namespace Global.System.Data.OleDb
             command.CommandText = Regex.Replace(code, Marker & "(\d+)" & Marker,
                 Function(token As Match) As String
                     command.Parameters.AddWithValue("@p" & token.Groups(1).Value, ToDb(values(CInt(token.Groups(1).Value))))
-                    Return "@p" & token.Groups(1).Value
+                    ' The space ends the name where Access's text ends a literal: 'x'where stays two tokens.
+                    Return "@p" & token.Groups(1).Value & " "
                 End Function)
             Return command
         End Function
