@@ -176,6 +176,7 @@ Public Class frmAddEditEquipmentVehicle
         txtTirePressureRear.Text = myDBGetSet.TirePressureRear
         chkAirConditioning.Checked = myDBGetSet.AirConditioning
         strImageName = myDBGetSet.ImageName
+        txtEquipmentName.Text = myDBGetSet.EquipmentName
 
     End Sub
     Private Sub PopulateCombos()
