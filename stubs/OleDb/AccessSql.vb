@@ -66,7 +66,7 @@ Namespace Global.System.Data.OleDb
             command.CommandText = Regex.Replace(code, Marker & "(\d+)" & Marker,
                 Function(token As Match) As String
                     command.Parameters.AddWithValue("@p" & token.Groups(1).Value, ToDb(values(CInt(token.Groups(1).Value))))
-                    ' The space ends the name where Access's text ends a literal: 'x'where stays two tokens.
+                    ' The space keeps a word that follows a literal apart from it ('x'where), as Access reads it.
                     Return "@p" & token.Groups(1).Value & " "
                 End Function)
             Return command
