@@ -11,7 +11,8 @@ Public Class frmChooseInventoryLocations
 
     Private strSQL As String
     ''' <summary>
-    ''' The namespace-qualified Orders.frmLineItems used below names the type, not this field.
+    ''' The line items screen that opened this one (its owner), set on load. The namespace-qualified
+    ''' Orders.frmLineItems used below names the type, not this field.
     ''' </summary>
     Dim frmLineItems As frmLineItems
 
