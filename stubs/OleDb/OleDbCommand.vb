@@ -45,15 +45,11 @@ Namespace Global.System.Data.OleDb
             End Set
         End Property
 
-        Public Shadows ReadOnly Property Parameters As SqliteParameterCollection
-            Get
-                Return parameterHolder.Parameters
-            End Get
-        End Property
+        Public Shadows ReadOnly Property Parameters As New OleDbParameterCollection(parameterHolder.Parameters)
 
         Protected Overrides ReadOnly Property DbParameterCollection As DbParameterCollection
             Get
-                Return Parameters
+                Return parameterHolder.Parameters
             End Get
         End Property
 
@@ -103,10 +99,38 @@ Namespace Global.System.Data.OleDb
                 Throw New InvalidOperationException("The connection is not open.")
             End If
             Dim values As New List(Of Object)
-            For Each parameter As SqliteParameter In Parameters
+            For Each parameter As SqliteParameter In parameterHolder.Parameters
                 values.Add(parameter.Value)
             Next
             Return AccessSql.Translate(CommandText, values, Connection.Inner)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' The parameters the code adds. OLE DB binds them by position, so two may share a name ("?"); each is
+    ''' kept under a name of its own, in the order added.
+    ''' </summary>
+    Friend Class OleDbParameterCollection
+        Private ReadOnly inner As SqliteParameterCollection
+
+        Public Sub New(ByVal inner As SqliteParameterCollection)
+            Me.inner = inner
+        End Sub
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return inner.Count
+            End Get
+        End Property
+
+        Public Function AddWithValue(ByVal name As String, ByVal value As Object) As SqliteParameter
+            Return inner.AddWithValue("@p" & inner.Count, value)
+        End Function
+
+        Public Function Add(ByVal name As String, ByVal type As OleDbType) As SqliteParameter
+            Dim parameter As New SqliteParameter("@p" & inner.Count, CType(type, DbType))
+            inner.Add(parameter)
+            Return parameter
         End Function
     End Class
 
