@@ -9,7 +9,7 @@ Public Class DisplayHelp
     Public Sub New(ByVal fileName As String)
         Dim appPath As String
         appPath = System.IO.Path.GetDirectoryName _
-        (System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase)
+        (New Uri(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase).LocalPath)
 
         fileName = appPath & "\" & fileName
 
