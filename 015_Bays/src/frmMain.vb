@@ -20,6 +20,7 @@ Public Class frmMain
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CancelButton = btnClose
         GetArguments()
+        booValidateLogin = New renveNix.Security(PublicConnectionString).GetValidateLogin()
         GetIcon()
         booGridClicked = False
         btnEdit.Enabled = False
@@ -79,7 +80,7 @@ Public Class frmMain
         ' field.
         strButtonClicked = "Edit"
         Dim form As New frmMod
-        form.ShowDialog()
+        form.ShowDialog(Me)
     End Sub
 
     Private Sub DataGridView1_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles DataGridView1.DataBindingComplete
@@ -126,13 +127,13 @@ Public Class frmMain
     Private Sub ToolStripButtonAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         strButtonClicked = "Add"
         Dim form As New frmMod
-        form.ShowDialog()
+        form.ShowDialog(Me)
     End Sub
     Private Sub LoadMod()
         If BayID < 1 Then Exit Sub
         strButtonClicked = "Edit"
         Dim form As New frmMod
-        form.ShowDialog()
+        form.ShowDialog(Me)
     End Sub
 
     Private Sub ToolStripButtonEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -157,7 +158,7 @@ Public Class frmMain
         btnEdit.Enabled = False
         strButtonClicked = "Add"
         Dim form As New frmMod
-        form.ShowDialog()
+        form.ShowDialog(Me)
     End Sub
 
     Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
@@ -229,7 +230,7 @@ Public Class frmMain
     End Sub
     Private Sub ValidateSecurity()
         Dim sec As New renveNix.Security(PublicConnectionString)
-        sec.AllowModify("BaysMain", PublicLoginID)
+        booPublicSecurityAllowModify = sec.AllowModify("Bays", PublicLoginID)
         ' Add and Delete are enabled only if the flag is True once AllowModify returns.
         If booPublicSecurityAllowModify Then
             btnAdd.Enabled = True

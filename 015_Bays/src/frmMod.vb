@@ -12,7 +12,8 @@ Public Class frmMod
 
     Private Sub frmMod_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'fill the datagrid when form closes
-        Dim frmMain As New frmMain(PublicConnectionString, PublicAppInitials, PublicLoginID)
+        Dim frmMain As frmMain = Owner
+        frmMain.DeleteBlankRecords()
         frmMain.FillDataGrid(frmMain.DataGridSQL)
     End Sub
 
