@@ -125,7 +125,8 @@ Public Class InventoryProcs
     ''' <summary>
     ''' For "Orders", a type-5 item gets the order line's quantity added back at each of the ten
     ''' locations. Other types have Quantity rewritten from GetQty. Each location costs its own
-    ''' read, so one call runs ten selects plus the update.
+    ''' read, so one call runs ten selects plus the update. Other callers (SalesTickets) get the
+    ''' line's location-1 quantity back at location 1.
     ''' </summary>
     Public Sub AddPartBackToInventory(ByVal itemCode As String, ByVal lineItemID As Integer, ByVal calledFrom As String, ByVal itemType As Integer)
 
@@ -155,8 +156,10 @@ Public Class InventoryProcs
             End If
             sql = sql & "where ItemType=" & itemType & " and ItemCode='" & Replace(itemCode, "'", "''") & "'"
         Else
+            GetItemPartQtys(lineItemID)
             sql = "Update ItemsMain SET "
-            sql = sql & "Loc1QtyOnHand=" & GetLocationPartQty(itemCode, 1) & GetQty(itemCode, itemType) & " "
+            sql = sql & "Loc1QtyOnHand=" & GetLocationPartQty(itemCode, 1) + GetItem1PartQty & " "
+            sql = sql & "where ItemType=" & itemType & " and ItemCode='" & Replace(itemCode, "'", "''") & "'"
         End If
 
         Dim sqlRunner As New RunSql(ConnectionString)

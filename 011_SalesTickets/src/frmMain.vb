@@ -363,6 +363,7 @@ Public Class frmMain
         Else
             Dim frmch As New frmCheckOut
             frmch.ShowDialog()
+            FillDataGrid()
         End If
     End Sub
 
@@ -397,7 +398,7 @@ Public Class frmMain
     ''' <summary>
     ''' The first command-line argument is the connection string and the second is the login ID.
     ''' </summary>
-    Private Sub GetArguments()
+    Friend Shared Sub GetArguments()
         Dim args() As String
 
         args = System.Environment.GetCommandLineArgs()
@@ -412,6 +413,7 @@ Public Class frmMain
 
         Dim moduleargs As New renveNix.ModuleArguments(PublicVars.PublicConnectionString, PublicVars.PublicLoginID)
         moduleargs.GetModuleArguments()
+        PublicVars.PublicAppInitials = moduleargs.AppInitials
     End Sub
 
     Private Sub GetArgumentsTesting()
