@@ -107,6 +107,7 @@ Public Class DBGetSetSettings
     Public ColorDayOff As Boolean
     Public ColorTimeOff As Boolean
     Public ValidateLogin As String
+    Public SchedulingProvider As String
     Public TimeOffColor As Integer
     Public AutoMarkupNonInventoriedPartsMarkupPercentage As String
     Public PrintReceipts As String
@@ -524,6 +525,7 @@ Public Class DBGetSetSettings
                 Me.ColorTimeOff = CBool(r("ColorTimeOff"))
                 Me.AutoAddNonInventoriedItems = CInt(r("AutoAddNonInventoriedItems"))
                 Me.ValidateLogin = "" & r("ValidateLogin")
+                Me.SchedulingProvider = "" & r("SchedulingProvider")
 
                 Me.MarkupType = Val("" & r("MarkupType"))
                 Me.TimeOffColor = Val("" & r("TimeOffColor"))

@@ -50,25 +50,25 @@ Public Class frmFooters
 
     Private Sub SetupCaption()
         Select Case FooterType
-            Case Enums.SettingsFooterType.PayReceipt
+            Case Enums.FooterTypes.PayReceipt
                 Text = "Pay Receipt Footer"
                 lblFooter.Text = "Pay Receipt Footer"
-            Case Enums.SettingsFooterType.Return
+            Case Enums.FooterTypes.ReturnFooter
                 Text = "Return Footer"
                 lblFooter.Text = "Return Footer"
-            Case Enums.SettingsFooterType.Estimate
+            Case Enums.FooterTypes.Estimate
                 Text = "Estimate Footer"
                 lblFooter.Text = "Estimate Footer"
-            Case Enums.SettingsFooterType.Invoice
+            Case Enums.FooterTypes.Invoice
                 Text = "Invoice Footer"
                 lblFooter.Text = "Invoice Footer"
-            Case Enums.SettingsFooterType.CustomerStatement
+            Case Enums.FooterTypes.CustomerStatement
                 Text = "Customer Statement Footer"
                 lblFooter.Text = "Customer Statement Footer"
-            Case Enums.SettingsFooterType.RepairOrder
+            Case Enums.FooterTypes.RepairOrder
                 Text = "Repair Order Footer"
                 lblFooter.Text = "Repair Order Footer"
-            Case Enums.SettingsFooterType.RepairOrder2
+            Case Enums.FooterTypes.RepairOrder2
                 Text = "Repair Order 2 Footer"
                 lblFooter.Text = "Repair Order 2 Footer"
         End Select
@@ -85,21 +85,21 @@ Public Class frmFooters
             Dim reader As OleDbDataReader = command.ExecuteReader
             If reader.Read Then
                 Select Case FooterType
-                    Case Enums.SettingsFooterType.PayReceipt
+                    Case Enums.FooterTypes.PayReceipt
                         ' Concatenating with "" turns a DBNull column into an empty string instead
                         ' of failing the assignment.
                         txtFooter.Text = "" & reader("PaymentReceiptFooter")
-                    Case Enums.SettingsFooterType.Return
+                    Case Enums.FooterTypes.ReturnFooter
                         txtFooter.Text = "" & reader("ReturnFooter")
-                    Case Enums.SettingsFooterType.Estimate
+                    Case Enums.FooterTypes.Estimate
                         txtFooter.Text = "" & reader("EstimateFooter")
-                    Case Enums.SettingsFooterType.Invoice
+                    Case Enums.FooterTypes.Invoice
                         txtFooter.Text = "" & reader("InvoiceFooter")
-                    Case Enums.SettingsFooterType.CustomerStatement
+                    Case Enums.FooterTypes.CustomerStatement
                         txtFooter.Text = "" & reader("CustomerStatementFooter")
-                    Case Enums.SettingsFooterType.RepairOrder
+                    Case Enums.FooterTypes.RepairOrder
                         txtFooter.Text = "" & reader("RepairOrderFooter")
-                    Case Enums.SettingsFooterType.RepairOrder2
+                    Case Enums.FooterTypes.RepairOrder2
                         txtFooter.Text = "" & reader("RepairOrder2Footer")
                 End Select
             End If
@@ -124,19 +124,19 @@ Public Class frmFooters
         ' Shop becomes 'Joe''s Shop'.
         Dim noSingleQuoteReplace As String = Replace(txtFooter.Text, "'", "''")
         Select Case FooterType
-            Case Enums.SettingsFooterType.PayReceipt
+            Case Enums.FooterTypes.PayReceipt
                 strSQL = "Update SettingsMain SET PaymentReceiptFooter='" & noSingleQuoteReplace & "'"
-            Case Enums.SettingsFooterType.Return
+            Case Enums.FooterTypes.ReturnFooter
                 strSQL = "Update SettingsMain SET ReturnFooter='" & noSingleQuoteReplace & "'"
-            Case Enums.SettingsFooterType.Estimate
+            Case Enums.FooterTypes.Estimate
                 strSQL = "Update SettingsMain SET EstimateFooter='" & noSingleQuoteReplace & "'"
-            Case Enums.SettingsFooterType.Invoice
+            Case Enums.FooterTypes.Invoice
                 strSQL = "Update SettingsMain SET InvoiceFooter='" & noSingleQuoteReplace & "'"
-            Case Enums.SettingsFooterType.CustomerStatement
+            Case Enums.FooterTypes.CustomerStatement
                 strSQL = "Update SettingsMain SET CustomerStatementFooter='" & noSingleQuoteReplace & "'"
-            Case Enums.SettingsFooterType.RepairOrder
+            Case Enums.FooterTypes.RepairOrder
                 strSQL = "Update SettingsMain SET RepairOrderFooter='" & noSingleQuoteReplace & "'"
-            Case Enums.SettingsFooterType.RepairOrder2
+            Case Enums.FooterTypes.RepairOrder2
                 strSQL = "Update SettingsMain SET RepairOrder2Footer='" & noSingleQuoteReplace & "'"
         End Select
         Dim runSqlC As New RunSql(ConnectionString)

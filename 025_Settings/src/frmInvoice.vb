@@ -24,18 +24,18 @@ Public Class frmInvoice
         Dim dbGetSetR As New DBGetSetSettings(ConnectionString)
         ' If the stored value matches no case, the designer default, 1 Column, stays checked.
         Select Case dbGetSetR.InvoiceType
-            Case Enums.InvoiceType.Type1Column
+            Case Enums.EstimateInvoiceReportTypes.Column1
                 radInvoiceType1Column.Checked = True
-            Case Enums.InvoiceType.Type2Column
+            Case Enums.EstimateInvoiceReportTypes.Column2
                 ' 2 Column, Florida and Wide are hidden in the designer. Checking one here clears
                 ' the visible buttons, and saving writes that hidden type back unless the user
                 ' picks another.
                 radInvoiceType2Column.Checked = True
-            Case Enums.InvoiceType.FloridaType
+            Case Enums.EstimateInvoiceReportTypes.Florida1
                 radInvoiceTypeFlorida.Checked = True
-            Case Enums.InvoiceType.WideType
+            Case Enums.EstimateInvoiceReportTypes.Wide1
                 radInvoiceWide1.Checked = True
-            Case Enums.InvoiceType.CaliforniaType
+            Case Enums.EstimateInvoiceReportTypes.California
                 radCalifornia.Checked = True
         End Select
     End Sub
@@ -55,15 +55,15 @@ Public Class frmInvoice
         ' 0 is stored only when no button is checked.
         Dim selectedInvoiceType As Integer = 0
         If radInvoiceType1Column.Checked Then
-            selectedInvoiceType = Enums.InvoiceType.Type1Column
+            selectedInvoiceType = Enums.EstimateInvoiceReportTypes.Column1
         ElseIf radInvoiceType2Column.Checked Then
-            selectedInvoiceType = Enums.InvoiceType.Type2Column
+            selectedInvoiceType = Enums.EstimateInvoiceReportTypes.Column2
         ElseIf radInvoiceWide1.Checked Then
-            selectedInvoiceType = Enums.InvoiceType.WideType
+            selectedInvoiceType = Enums.EstimateInvoiceReportTypes.Wide1
         ElseIf radInvoiceTypeFlorida.Checked Then
-            selectedInvoiceType = Enums.InvoiceType.FloridaType
+            selectedInvoiceType = Enums.EstimateInvoiceReportTypes.Florida1
         ElseIf radCalifornia.Checked Then
-            selectedInvoiceType = Enums.InvoiceType.CaliforniaType
+            selectedInvoiceType = Enums.EstimateInvoiceReportTypes.California
         End If
         Dim strSql As String = "Update SettingsMain SET "
         ' The value is numeric, so it goes into the statement unquoted.

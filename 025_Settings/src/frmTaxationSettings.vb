@@ -105,7 +105,7 @@ Public Class frmTaxationSettings
         dblTax1Rate = objDBGetSetSettings.Tax1Rate
         dblTax2Rate = objDBGetSetSettings.Tax2Rate
 
-        If objDBGetSetSettings.TaxationType = objEnums.TaxationType.PartsLabor Then
+        If objDBGetSetSettings.TaxationType = objEnums.TaxationTypes.PartsLabor Then
             radPartsLabor.Checked = True
             ' The stored rate is a fraction and the box shows a percent. For example, 0.0825 is
             ' shown as 8.25.
