@@ -480,8 +480,8 @@ Public Class DBGetSetSettings
                 Me.Markup1Name = "" & r("Markup1Name")
                 Me.Markup2Name = "" & r("Markup2Name")
                 Me.Markup3Name = "" & r("Markup3Name")
-                Me.Markup4Name = "" & r("Markup5Name")
-                Me.Markup5Name = "" & r("Markup3Name")
+                Me.Markup4Name = "" & r("Markup4Name")
+                Me.Markup5Name = "" & r("Markup5Name")
                 Me.LaborRate1Name = "" & r("LaborRate1Name")
                 Me.LaborRate2Name = "" & r("LaborRate2Name")
                 Me.LaborRate3Name = "" & r("LaborRate3Name")
@@ -583,7 +583,7 @@ Public Class DBGetSetSettings
                 End If
                 Me.ImportLaborChoice = "" & r("ImportLaborChoice")
 
-                Me.ShopMaterialsCost = Val("" & r("ShopMaterialsCost"))
+                Me.ShopMaterialsCost = Val("" & r("ShopMaterialsCostPercentage"))
                 Me.ShopMaterialsPercentageAmount = Val("" & r("ShopMaterialsPercentageAmount"))
                 If Not IsDBNull(r("UseShopMaterials")) Then
                     Me.UseShopMaterials = CBool(r("UseShopMaterials"))

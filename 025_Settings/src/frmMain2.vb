@@ -279,9 +279,8 @@ Public Class frmMain2
         runsqlGS = New renveNix.RunSql(ConnectionString)
         runsqlGS.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
-        ' ValidateLogin and SchedulingProvider are written from these two variables, so every save
-        ' stores empty strings in those columns.
-        strTemp = String.Empty
+        ' ValidateLogin is written back as ReadData read it; SchedulingProvider is stored empty.
+        strTemp = strReadValidateLogin
         strTemp2 = String.Empty
         intDatePrintFormat = 0
         If radDatePrintDMY.Checked = True Then
@@ -444,7 +443,7 @@ Public Class frmMain2
 
 
     Private Sub btnTimeClockPayroll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTimeClockPayroll.Click
-        Dim classForm As New frmTimeClockPayroll
+        Dim classForm As New frmTimeClockPayroll(Me.ConnectionString)
         classForm.ShowDialog()
     End Sub
 

@@ -26,6 +26,8 @@ Public Class frmMaintenanceScheduling
         AppInitials = classAppInitials
         LoginID = classLoginID
         SoftwareType = classSoftwareType
+        ' Each added service asks whether to add it to all equipment.
+        booAutoAddDefaultMaintenance = True
 
     End Sub
 

@@ -287,6 +287,11 @@ Public Class frmScheduling
 
     End Sub
 
+    Private Sub btnAppointmentReminderMessage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAppointmentReminderMessage.Click
+        Dim classApptReminderMsg As New frmApptReminderMessage(Me.ConnectionString)
+        classApptReminderMsg.ShowDialog()
+    End Sub
+
     Private Sub grpSchedulingProvider_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grpSchedulingProvider.Enter
 
     End Sub

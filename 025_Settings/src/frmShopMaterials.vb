@@ -83,7 +83,7 @@ Public Class frmShopMaterials
 
         'FIRST TAB ****************
         txtShopMaterialsName.Text = objDBGetSetSettings.ShopMaterialsName
-        txtShopMaterialsCostPercentage.Text = objDBGetSetSettings.ShopMaterialsCost
+        txtShopMaterialsCostPercentage.Text = objDBGetSetSettings.ShopMaterialsCost * 100
         ' Stored as a fraction and shown as a percent, so 0.15 displays as 15.
         txtShopMaterialsPercentageAmount.Text = objDBGetSetSettings.ShopMaterialsPercentageAmount * 100
 

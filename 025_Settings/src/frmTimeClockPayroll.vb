@@ -13,6 +13,11 @@ Public Class frmTimeClockPayroll
         End Set
     End Property
 
+    Public Sub New(ByVal classConnectionString As String)
+        InitializeComponent()
+        ConnectionString = classConnectionString
+    End Sub
+
     Private Sub frmTimeClockPayroll_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFormProperties()
         ' Pressing Esc clicks btnClose, which closes without saving.
