@@ -11,6 +11,8 @@ Public Class frmMain
     Public strSelectionType As String
     Public strSQL As String
     Public Shared strMarketingSelectionSQL As String
+    ''' <summary>The culture whose resource file modLanguage loads.</summary>
+    Public Shared strCulture As String
 
     Public Sub New(ByVal connectionString As String, ByVal appInitials As String, ByVal loginID As String)
 
@@ -402,7 +404,6 @@ Public Class frmMain
         Else
             strSQL = "select ID, FullName, LastName from CustomersMain order by SortName"
         End If
-        cmbState.Items.Clear()
         Try
             Dim objGetData As New GetData(PublicVars.PublicConnectionString)
             Dim ds As New DataSet
@@ -708,7 +709,7 @@ Public Class frmMain
                     strWhere = " where PostalCode='" & Replace(cmbPostalCode.Text, "'", "''") & "'"
                 End If
             End If
-            strMarketingSelectionSQL &= strWhere
+            strMarketingSelectionSQL = "select * from CustomersMain" & strWhere
         End If
 
     End Sub
