@@ -107,6 +107,7 @@ Public Class DBGetSetSettings
     Public ColorDayOff As Boolean
     Public ColorTimeOff As Boolean
     Public ValidateLogin As String
+    Public SchedulingProvider As String
     Public TimeOffColor As Integer
     Public AutoMarkupNonInventoriedPartsMarkupPercentage As String
     Public PrintReceipts As String
@@ -479,8 +480,8 @@ Public Class DBGetSetSettings
                 Me.Markup1Name = "" & r("Markup1Name")
                 Me.Markup2Name = "" & r("Markup2Name")
                 Me.Markup3Name = "" & r("Markup3Name")
-                Me.Markup4Name = "" & r("Markup5Name")
-                Me.Markup5Name = "" & r("Markup3Name")
+                Me.Markup4Name = "" & r("Markup4Name")
+                Me.Markup5Name = "" & r("Markup5Name")
                 Me.LaborRate1Name = "" & r("LaborRate1Name")
                 Me.LaborRate2Name = "" & r("LaborRate2Name")
                 Me.LaborRate3Name = "" & r("LaborRate3Name")
@@ -524,6 +525,7 @@ Public Class DBGetSetSettings
                 Me.ColorTimeOff = CBool(r("ColorTimeOff"))
                 Me.AutoAddNonInventoriedItems = CInt(r("AutoAddNonInventoriedItems"))
                 Me.ValidateLogin = "" & r("ValidateLogin")
+                Me.SchedulingProvider = "" & r("SchedulingProvider")
 
                 Me.MarkupType = Val("" & r("MarkupType"))
                 Me.TimeOffColor = Val("" & r("TimeOffColor"))
@@ -581,7 +583,7 @@ Public Class DBGetSetSettings
                 End If
                 Me.ImportLaborChoice = "" & r("ImportLaborChoice")
 
-                Me.ShopMaterialsCost = Val("" & r("ShopMaterialsCost"))
+                Me.ShopMaterialsCost = Val("" & r("ShopMaterialsCostPercentage"))
                 Me.ShopMaterialsPercentageAmount = Val("" & r("ShopMaterialsPercentageAmount"))
                 If Not IsDBNull(r("UseShopMaterials")) Then
                     Me.UseShopMaterials = CBool(r("UseShopMaterials"))
