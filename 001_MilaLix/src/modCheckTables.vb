@@ -1059,6 +1059,8 @@ Public Module modCheckTables
             strTableName = "OrdersItems"
             CreateTable(strTableName)
             NumericField(strTableName, "OrderID")
+            ' The customer's move of a vehicle's history (Customers frmViewHistoryMove) sets it.
+            NumericField(strTableName, "CustomerID")
             TextField(strTableName, "ItemCode", 50)
             TextField(strTableName, "ItemName", 50)
             NumericField(strTableName, "ItemType")

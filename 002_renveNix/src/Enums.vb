@@ -70,8 +70,10 @@ Public Class Enums
   Public Enum ItemTypes
     All = 0
     Parts = 5
+    Products = 5
     Labor = 10
     Service = 10
+    Services = 10
     Sublets = 15
     JobPacks = 20
     MiscItems = 25
@@ -79,6 +81,7 @@ Public Class Enums
     ShopMats = 35
     Fees = 40
     LaborPackages = 45
+    ServicePackages = 45
     GiftCertificates = 50
   End Enum
   Public Enum JobTypes

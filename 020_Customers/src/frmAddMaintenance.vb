@@ -10,10 +10,10 @@ Public Class frmAddMaintenance
 
     ''' <summary>
     ''' Runs on every close, including Close, Escape and after saving, so the owner's maintenance
-    ''' grid is refreshed whether or not anything was written.
+    ''' grid (the customer's equipment screen) is refreshed whether or not anything was written.
     ''' </summary>
     Private Sub frmAddMaintenance_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        frmMod.FillMaintenanceDataGrid()
+        CType(Owner, Equipment.frmCustomersEquipment).FillMaintenanceDataGrid()
     End Sub
 
     Private Sub frmAddMaintenance_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -48,23 +48,18 @@ Public Class frmAddMaintenance
     Private Sub WriteData()
         Dim myMaintSched As New renveNix.MaintenanceScheduling(PublicConnectionString)
 
-        Dim strMaintenanceType As String
-        ' "RunTime" is the stored type for mileage schedules; any other choice is stored as
-        ' "Months".
-        If optMileageMaintenance.Checked Then
-            strMaintenanceType = "RunTime"
-        Else
-            strMaintenanceType = "Months"
-        End If
         ' Returns 0 when no row is found or the read fails, so next due mileage is then just the
         ' interval.
-        Dim dblCurrentMileage As Double = GetCurrentMileage(frmMod.intVehicleID)
+        Dim dblCurrentMileage As Double = GetCurrentMileage(intVehicleID)
 
-        ' Both intervals are always written, whichever option is chosen. Val gives 0 for a blank
-        ' box, so the unused side stores 0. Example: current 42000 and a 5000 interval give next
-        ' due 42000 + 5000 = 47000. A 6 month interval from today gives Today.AddMonths(6), and
-        ' with 0 months the due date is today.
-        myMaintSched.WriteMaintenanceRecord(intMaintSchedServiceID, CInt(Val(cmbMonthsInterval.Text)), Val(txtMileageInterval.Text), dblCurrentMileage, dblCurrentMileage + Val(txtMileageInterval.Text), System.DateTime.Today, System.DateTime.Today.AddMonths(CInt(Val(cmbMonthsInterval.Text))), frmMod.intVehicleID, strMaintenanceType)
+        ' Mileage schedules are stored as run-time records, any other choice by months. Example:
+        ' current 42000 and a 5000 interval give next due 42000 + 5000 = 47000. A 6 month interval
+        ' from today gives Today.AddMonths(6).
+        If optMileageMaintenance.Checked Then
+            myMaintSched.WriteRunTimeMaintenanceRecord(intMaintSchedServiceID, Val(txtMileageInterval.Text), dblCurrentMileage, dblCurrentMileage + Val(txtMileageInterval.Text), intVehicleID, renveNix.Enums.MaintenanceType.RunTime)
+        Else
+            myMaintSched.WriteMonthsMaintenanceRecord(intMaintSchedServiceID, CInt(Val(cmbMonthsInterval.Text)), System.DateTime.Today, System.DateTime.Today.AddMonths(CInt(Val(cmbMonthsInterval.Text))), intVehicleID, renveNix.Enums.MaintenanceType.Months)
+        End If
 
     End Sub
 
@@ -103,7 +98,7 @@ Public Class frmAddMaintenance
     Private Function GetNextMileage(ServiceID As Int32) As Double
         GetNextMileage = 0
 
-        strSQL = "select ID, RunTimeCurrent from EquipmentMain where ID=" & frmMod.intVehicleID
+        strSQL = "select ID, RunTimeCurrent from EquipmentMain where ID=" & intVehicleID
 
         Try
             Dim MyRecords As DataSet

@@ -209,7 +209,8 @@ Public Class frmFindByTagOrEIN
 #End Region
 #Region "Populate Listbox"
     Private Sub FillCustomersMainListBox()
-        Dim showFullName As New frmMain(modPublicVars.PublicConnectionString, modPublicVars.PublicAppInitials, modPublicVars.PublicLoginID, modPublicVars.PublicEquipmentType, modPublicVars.PublicSoftwareType)
+        ' The customer window that opened this one shows the found customer.
+        Dim showFullName As frmMain = Owner
         ' intFoundCustomerID is an Integer, so it is concatenated into the SQL without quoting.
         showFullName.FillDataGrid("select ID, FullName, CompanyName, ContactPhone from CustomersMain where ID=" & intFoundCustomerID)
     End Sub

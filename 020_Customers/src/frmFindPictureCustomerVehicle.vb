@@ -6,6 +6,16 @@ Public Class frmFindPictureCustomerVehicle
 
     Private strImageName As String
 
+    ''' <summary>
+    ''' The vehicle/equipment editor (Equipment.frmAddEditEquipment) that owns this window; the
+    ''' picture set here is its item's.
+    ''' </summary>
+    Private ReadOnly Property frmAddEditEquipment As Equipment.frmAddEditEquipment
+        Get
+            Return CType(Owner, Equipment.frmAddEditEquipment)
+        End Get
+    End Property
+
     Private Sub frmFindPictureCustomerVehicle_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFormProperties()
         Me.CancelButton = btnClose
@@ -72,7 +82,7 @@ Public Class frmFindPictureCustomerVehicle
         If Not Trim(strImageName) = "" Then
             WriteData()
             ' The database is updated first, and only then is the editing screen refreshed.
-            frmAddEditEquipment.LoadImage()
+            frmAddEditEquipment.LoadImage(frmAddEditEquipment.EquipmentID)
             Me.Close()
         End If
 
@@ -90,7 +100,7 @@ Public Class frmFindPictureCustomerVehicle
         ' Single quotes are doubled so the path stays inside the SQL literal, e.g. car's.jpg
         ' becomes car''s.jpg.
         strSQL = strSQL & "ImageName='" & Replace(strImageName, "'", "''") & "' "
-        strSQL = strSQL & "where ID=" & CStr(frmAddEditEquipment.intEquipmentID)
+        strSQL = strSQL & "where ID=" & CStr(frmAddEditEquipment.EquipmentID)
         With New renveNix.RunSql(PublicConnectionString)
             .RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
         End With

@@ -135,10 +135,10 @@ Public Class frmMain
             objAppID = New ApplicationIdentity
             If objAppID.IsASalonTypeApplication(PublicAppInitials) Then
                 Dim frmMod As New frmModSalon
-                frmMod.ShowDialog()
+                frmMod.ShowDialog(Me)
             Else
                 Dim frmMod As New frmMod
-                frmMod.ShowDialog()
+                frmMod.ShowDialog(Me)
             End If
         End If
 
@@ -239,10 +239,10 @@ Public Class frmMain
         objAppID = New ApplicationIdentity
         If objAppID.IsASalonTypeApplication(PublicAppInitials) Then
             Dim frmMod As New frmModSalon
-            frmMod.ShowDialog()
+            frmMod.ShowDialog(Me)
         Else
             Dim frmMod As New frmMod
-            frmMod.ShowDialog()
+            frmMod.ShowDialog(Me)
         End If
 
     End Sub
@@ -254,10 +254,10 @@ Public Class frmMain
         objAppID = New ApplicationIdentity
         If objAppID.IsASalonTypeApplication(PublicAppInitials) Then
             Dim frmMod As New frmModSalon
-            frmMod.ShowDialog()
+            frmMod.ShowDialog(Me)
         Else
             Dim frmMod As New frmMod
-            frmMod.ShowDialog()
+            frmMod.ShowDialog(Me)
         End If
     End Sub
 
@@ -323,7 +323,7 @@ Public Class frmMain
             ' removes nothing. An exception is logged here and not rethrown, so the caller still
             ' deletes the customer and equipment rows.
             For Each Row In dsVehicle.Tables(0).Rows
-                strSQL = "DELETE from VehicleMaintenance where VehicleID=" & Row.Item("ID")
+                strSQL = "DELETE from EquipmentMaintenance where EquipmentID=" & Row.Item("ID")
                 Dim objData As New RunSql(PublicConnectionString)
                 objData.RunQuery(strSQL, CStr(Reflection.MethodBase.GetCurrentMethod().Name))
             Next
@@ -413,7 +413,7 @@ Public Class frmMain
 
     Private Sub btnFindByLicOrVIN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindByLicOrVIN.Click
         Dim frm As New frmFindByTagOrEIN
-        frm.ShowDialog()
+        frm.ShowDialog(Me)
     End Sub
     Private Sub ExpressDisables()
         btnFindByLicOrVIN.Enabled = False
@@ -434,7 +434,7 @@ Public Class frmMain
         btnViewPayments.Enabled = False
         btnEnterPayments.Enabled = False
     End Sub
-    Private Sub GetArguments()
+    Friend Shared Sub GetArguments()
         Dim strNewArgs() As String = Environment.GetCommandLineArgs
 
         ' Length 1 means only the program path was passed. Argument 1 is the connection string
@@ -465,15 +465,16 @@ Public Class frmMain
     End Sub
     Private Sub GetFindLabel(ByVal applicationEnum As Integer)
 
-        ' Only IDs 5 and 10 relabel the button. Both set EquipType to 5. Any other ID keeps the
-        ' designer text and leaves EquipType unchanged.
+        ' Only IDs 5 and 10 relabel the button and set EquipType to the type their equipment is
+        ' saved under (5 vehicles, 10 equipment). Any other ID keeps the designer text and leaves
+        ' EquipType unchanged.
         If applicationEnum = 5 Then
             btnFindByLicOrVIN.Text = "Find by Lic/VIN"
             EquipType = 5
 
         ElseIf applicationEnum = 10 Then
             btnFindByLicOrVIN.Text = "Find by Tag/EIN"
-            EquipType = 5
+            EquipType = 10
         End If
 
     End Sub

@@ -24,9 +24,9 @@ Public Class frmMod
 
 #End Region
     Private Sub frmMod_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' This runs on every close, including after Save And Close. On that path the grid is
-        ' filled twice.
-        Dim frmNew As New frmMain(PublicConnectionString, PublicAppInitials, PublicLoginID, PublicEquipmentType, PublicSoftwareType)
+        ' This runs on every close, including after Save And Close, and refreshes the list of the
+        ' customer window that opened this one.
+        Dim frmNew As frmMain = Owner
         frmMain.booGridClicked = False
         frmNew.btnEdit.Enabled = False
         frmNew.DeleteBlankRecords()

@@ -1,6 +1,16 @@
 Public Class frmVehiclesPictures
     Dim strImageName As String
 
+    ''' <summary>
+    ''' The vehicle/equipment editor (Equipment.frmAddEditEquipment) that owns this window; the
+    ''' picture set here is its item's.
+    ''' </summary>
+    Private ReadOnly Property frmAddEditEquipment As Equipment.frmAddEditEquipment
+        Get
+            Return CType(Owner, Equipment.frmAddEditEquipment)
+        End Get
+    End Property
+
     Private Sub frmVehiclesPictures_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call SetFormProperties()  ' Set specific form requirements
         Me.CancelButton = btnClose ' Set Esc key for close button
@@ -50,7 +60,7 @@ Public Class frmVehiclesPictures
         If Trim(strImageName) = "" Then Exit Sub
         frmAddEditEquipment.strImageName = strImageName
         Call WriteData()
-        frmMod.LoadImage()
+        frmAddEditEquipment.LoadImage(frmAddEditEquipment.EquipmentID)
     End Sub
 
     Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
@@ -65,7 +75,7 @@ Public Class frmVehiclesPictures
         strSql = strSql & _
         "ImageName='" & Replace(strImageName, "'", "''") & "' "
         strSql = strSql & _
-        "where ID=" & frmMod.intVehicleID
+        "where ID=" & frmAddEditEquipment.EquipmentID
         Dim RunSql = New renveNix.RunSql(PublicConnectionString)
         RunSql.RunQuery(strSql, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
     End Sub

@@ -89,7 +89,7 @@ Public Class frmViewHistoryMove
         Dim runSQL As New renveNix.RunSql(PublicConnectionString)
         ' Orders are found by vehicle, so orders of that vehicle are moved whatever customer they
         ' belong to now.
-        Dim strSql As String = "select ID from OrdersMain where VehicleID = '" & intVehicleID & "'"
+        Dim strSql As String = "select ID from OrdersMain where EquipmentID = '" & intVehicleID & "'"
         Try
             Dim dst As DataSet
             Dim dataGet As New renveNix.GetData(PublicConnectionString)
