@@ -119,6 +119,7 @@ Public Class frmMod
         txtWorkPhone.Text = GetInfo.WorkPhone
         txtCellPhone.Text = GetInfo.CellPhone
         txtPager.Text = GetInfo.Pager
+        GetContactPhone(GetInfo.ContactPhone, GetInfo.HomePhone, GetInfo.WorkPhone, GetInfo.CellPhone)
         ' Selection is by matching display text, which raises SelectedIndexChanged and sets
         ' intPreferredEmployeeID. Duplicate FullNames resolve to the first match.
         cmbPreferredTechnician.Text = strPreferredTechnician
