@@ -136,10 +136,7 @@ Public Class SettingsTests
         Dim hub = ShopHub(cs)
         ClickOnTab(hub, "btnLogos", Sub(logos)
                                         UI.Click(logos, "btnFindLogo2", Sub(pick)
-                                                                            UI.Click(pick, "btnFindPicture", Sub(dialog)
-                                                                                                                 dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = "").Text = file
-                                                                                                                 dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-                                                                                                             End Sub)
+                                                                            UI.Click(pick, "btnFindPicture", Sub(dialog) UI.ChooseFile(dialog, file))
                                                                             UI.Click(pick, "btnSaveAndClose")
                                                                         End Sub)
                                         Assert.Equal(file, CStr(Row(cs)("Logo2")))

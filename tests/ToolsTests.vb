@@ -84,11 +84,7 @@ Public Class ToolsTests
                          Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), radio & ".csv")
                          IO.File.WriteAllText(file, "header" & vbCrLf & lines & vbCrLf)
                          UI.Ctl(Of RadioButton)(form, radio).Checked = True
-                         ' The open-file dialog: its editable combo box is the file name.
-                         UI.Click(form, "btnGetCSVFile", Sub(dialog)
-                                                             dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                                             dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-                                                         End Sub)
+                         UI.Click(form, "btnGetCSVFile", Sub(dialog) UI.ChooseFile(dialog, file))
                          UI.Click(form, "btnImport")
                      End Sub
         import("radCustomers", "Ann,Lee,1 Main St.,Springfield,IL,62701,555-0100,ann@lee.example")

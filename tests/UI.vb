@@ -40,6 +40,20 @@ Public Module UI
         Run(Sub() Ctl(Of Control)(owner, name).GetType().GetMethod("PerformClick").Invoke(Ctl(Of Control)(owner, name), Nothing), onDialogs)
     End Sub
 
+    ''' <summary>
+    ''' Picks the file in an open-file dialog: once the dialog has listed its folder (closing it earlier can
+    ''' deadlock with its listing thread), types the name into its editable combo box and clicks Open.
+    ''' </summary>
+    Public Sub ChooseFile(ByVal dialog As Form, ByVal file As String)
+        Dim settled As Date = Date.Now.AddSeconds(1)
+        Do While Date.Now < settled
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+        dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+    End Sub
+
     ''' <summary>The answer given to the message boxes that come next ("Yes", "No", "OK", "Cancel").</summary>
     Public Answer As String = String.Empty
 
