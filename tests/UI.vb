@@ -59,7 +59,17 @@ Public Module UI
 
     Private ReadOnly pending As New Queue(Of Action(Of Form))
     Private ReadOnly seen As New HashSet(Of Form)
+    Private ReadOnly appeared As New Dictionary(Of Form, Date)
+    Private depth As Integer
+    Private failure As Exception
 
+    ''' <summary>
+    ''' Runs the work, answering the modal forms it opens. A form is answered once it has stood 100 ms (its Load
+    ''' and first paint done), a print preview once it has stood 2 s (closed while it draws its pages, Mono's
+    ''' preview hangs); an action that throws closes its form, and the exception is thrown when the
+    ''' outermost Run ends, so a failing action fails the test instead of leaving its form open. Actions that
+    ''' no form took are dropped then, so they can't answer the next test's forms.
+    ''' </summary>
     Public Sub Run(ByVal work As Action, ByVal onDialogs() As Action(Of Form))
         For Each a In onDialogs
             pending.Enqueue(a)
@@ -70,17 +80,28 @@ Public Module UI
         Dim t As New Timer With {.Interval = 30}
         AddHandler t.Tick, AddressOf Tick
         t.Start()
+        depth += 1
         Try
             work()
         Finally
             t.Stop()
             t.Dispose()
+            depth -= 1
         End Try
+        If depth = 0 Then
+            pending.Clear()
+            appeared.Clear()
+            Dim thrown As Exception = failure
+            failure = Nothing
+            If thrown IsNot Nothing Then Throw New Exception("A dialog's action failed", thrown)
+        End If
     End Sub
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If seen.Contains(f) OrElse Not f.Visible OrElse Not f.Modal Then Continue For
+            If Not appeared.ContainsKey(f) Then appeared(f) = Date.Now
+            If Date.Now - appeared(f) < TimeSpan.FromMilliseconds(If(TypeOf f Is PrintPreviewDialog, 2000, 100)) Then Continue For
             seen.Add(f)
             If f.GetType().Name.Contains("MessageBox") Then
                 Dim textField = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
@@ -90,7 +111,12 @@ Public Module UI
                 If chosen Is Nothing Then chosen = buttons.OrderBy(Function(b) b.Left).FirstOrDefault()
                 If chosen Is Nothing Then f.Close() Else chosen.PerformClick()
             ElseIf pending.Count > 0 Then
-                pending.Dequeue()(f)
+                Try
+                    pending.Dequeue()(f)
+                Catch ex As Exception
+                    If failure Is Nothing Then failure = ex
+                    If Not f.IsDisposed Then f.Close()
+                End Try
             Else
                 f.Close()
             End If
