@@ -41,8 +41,7 @@ Public Class BackupProcs
             BackupDate = BackupDate.Replace(" ", "")
             BackupDate = BackupDate.Replace(":", "")
 
-            ' The source is always the "sa" database, whatever AppInitials holds.
-            Dim BackupPath As String = "C:\SYSAFENApps\db\sa\SYSAFENApps.accdb"
+            Dim BackupPath As String = "C:\SYSAFENApps\db\" & AppInitials & "\SYSAFENApps.accdb"
 
             ' A location naming the database file itself is turned into a dated backup file in the
             ' same folder.
@@ -52,9 +51,9 @@ Public Class BackupProcs
                 BackupLocation = BackupLocation & "\SYSAFENAppsBackup" & BackupDate & ".accdb"
             End If
 
-            ' File.Copy does not overwrite, so an existing target raises an error that the Catch
-            ' discards.
-            If System.IO.File.Exists(BackupPath) Then System.IO.File.Copy(BackupPath, BackupLocation)
+            ' File.Copy does not overwrite, so an existing target or a missing database raises an
+            ' error that the Catch discards.
+            System.IO.File.Copy(BackupPath, BackupLocation)
 
         Catch ex As Exception
 

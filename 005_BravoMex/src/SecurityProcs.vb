@@ -15,7 +15,7 @@ Public Class SecurityProcs
 
         ' Single quotes in the login ID are doubled so the value stays inside the SQL string
         ' literal.
-        strSQL = "Select * from SecuritySettingsMain where LoginID='" & Replace(PublicLoginID, "'", "''") & "'"
+        strSQL = "Select * from SecuritySettings where LoginID='" & Replace(PublicLoginID, "'", "''") & "'"
         Try
             Dim gd As New renveNix.GetData(PublicConnectionString)
             Dim ds As New DataSet

@@ -57,7 +57,7 @@ Public Class frmMain
 
 #Region " Main Form Form Closing, Exit "
     Private Sub ToolStripButtonExit_Click(ByVal sender As System.Object, _
-    ByVal e As System.EventArgs) Handles ToolStripButtonExit.Click
+    ByVal e As System.EventArgs) Handles ToolStripButtonExit.Click, ExitToolStripMenuItem.Click, Me.FormClosed
 
         EndProgram()
 
@@ -506,7 +506,7 @@ Public Class frmMain
     ByVal e As System.EventArgs) Handles ToolStripButtonInvoices.Click
 
         Dim s As New Security(PublicConnectionString)
-        If s.AllowAccessToModule("Invoice", PublicLoginID) = False Then
+        If s.AllowAccessToModule("Invoices", PublicLoginID) = False Then
             SecurityAccessDenied("Invoice")
             Exit Sub
         End If
@@ -597,6 +597,33 @@ Public Class frmMain
 
 #End Region
 
+#Region " Tools Menu "
+    Private Sub ImportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportToolStripMenuItem.Click
+        Dim frm As New Tools.frmImport(PublicConnectionString, PublicAppInitials, PublicLoginID)
+        frm.ShowDialog()
+    End Sub
+
+    Private Sub SecuritySettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecuritySettingsToolStripMenuItem.Click
+        Dim frm As New Tools.frmSecuritySettings(PublicConnectionString, PublicAppInitials)
+        frm.ShowDialog()
+    End Sub
+
+    Private Sub ModuleAccessToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModuleAccessToolStripMenuItem.Click
+        Dim frm As New Tools.frmSecurityModuleAccess(PublicConnectionString, PublicAppInitials)
+        frm.ShowDialog()
+    End Sub
+
+    Private Sub VehicleMakesAndModelsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VehicleMakesAndModelsToolStripMenuItem.Click
+        Dim frm As New Tools.frmEquipmentMakesModels(PublicConnectionString, PublicAppInitials)
+        frm.ShowDialog()
+    End Sub
+
+    Private Sub PerformMaintenanceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PerformMaintenanceToolStripMenuItem.Click
+        Dim frm As New Tools.frmPerformMaintenance(PublicConnectionString, PublicAppInitials)
+        frm.ShowDialog()
+    End Sub
+#End Region
+
 #Region " About Click "
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
@@ -632,7 +659,7 @@ Public Class frmMain
     Private Sub ToolStripButtonMarketing_Click(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles ToolStripButtonMarketing.Click
 
-        Dim frm As New Marketing.frmEmail
+        Dim frm As New Marketing.frmMain(PublicConnectionString, "se", PublicLoginID)
         frm.ShowDialog()
 
     End Sub

@@ -37,6 +37,7 @@ Public Class frmSplash
         Else
             GetDB()
         End If
+        MilaLix.modCheckTables.CheckAllTables(PublicConnectionString)
 
         ' Must run before the first-run block, because InitialKeyAndSettingsCreation receives the
         ' two dates this sets.

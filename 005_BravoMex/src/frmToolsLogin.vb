@@ -63,7 +63,7 @@ Public Class frmToolsLogin
 
         If Trim(LCase(txtLoginID.Text)) = "admin" Then
             strAdminPassword = X.GetStringSetting("SettingsMain", "AdminPassword")
-            If n1.Dcrypt(strAdminPassword) = Trim(LCase(txtPassword.Text)) Then
+            If LCase(n1.Dcrypt(strAdminPassword)) = Trim(LCase(txtPassword.Text)) Then
                 booPassValidation = True
                 strFirstName = "Admin"
                 Exit Sub
@@ -96,13 +96,13 @@ Public Class frmToolsLogin
             End If
 
             For Each dr As DataRow In dsTemp.Tables(0).Rows
-                If dr("TechPassword") <> txtPassword.Text Then
+                If LCase(dr("TechPassword")) <> txtPassword.Text Then
                     MsgBox("Invalid Password.")
                     booPassValidation = False
 
                     Exit Sub
                 End If
-                If dr("TechPassword") = txtPassword.Text Then
+                If LCase(dr("TechPassword")) = txtPassword.Text Then
                     booPassValidation = True
                     strFirstName = dr("FirstName")
                 Else
