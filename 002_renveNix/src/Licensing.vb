@@ -82,7 +82,7 @@ Public Class Licensing
         strSql &= "LoginID, "
         strSql &= "MachineName "
         strSql &= ") Values ("
-        strSql &= "'" & TranslateDates.MakeUSDate(Date.Now) & "',"
+        strSql &= "'" & TranslateDates.MakeUSDateLongDate(Date.Now) & "',"
         strSql &= "'" & Replace(LoginID, "'", "''") & "',"
         strSql &= "'" & Replace(Environment.MachineName.ToString, "'", "''") & "'"
         strSql &= ")"

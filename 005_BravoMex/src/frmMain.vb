@@ -29,13 +29,13 @@ Public Class frmMain
         Dim rp As New RegistrationProcs
 
         CheckIfTrial()
-        Dim l As New Licensing(PublicConnectionString, PublicLoginID)
-        l.LogIn()
 
         SetupTimers()
         Me.SelectDatabaseToolStripMenuItem.Visible = True
 
         ValidateLogin()
+        Dim l As New Licensing(PublicConnectionString, PublicLoginID)
+        l.LogIn()
 
         SetupCaption()
         l.CheckLoginPingTime()

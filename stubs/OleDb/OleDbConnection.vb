@@ -70,6 +70,11 @@ Namespace Global.System.Data.OleDb
             Dim settings As String = "Data Source=" & dbFile & ";Journal Mode=WAL"
             Inner = New SqliteConnection(settings)
             Inner.Open()
+            ' An Access file holds each write once it is made, and the code copies the file itself (AutoBackup):
+            ' each commit goes on from the WAL into the database file.
+            Using autoCheckpoint As New SqliteCommand("PRAGMA wal_autocheckpoint=1", Inner)
+                autoCheckpoint.ExecuteNonQuery()
+            End Using
             SyncLock KeptOpen
                 If Not KeptOpen.ContainsKey(dbFile) Then
                     KeptOpen(dbFile) = New SqliteConnection(settings)
