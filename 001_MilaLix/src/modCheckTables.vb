@@ -1059,6 +1059,8 @@ Public Module modCheckTables
             strTableName = "OrdersItems"
             CreateTable(strTableName)
             NumericField(strTableName, "OrderID")
+            ' The customer's move of a vehicle's history (Customers frmViewHistoryMove) sets it.
+            NumericField(strTableName, "CustomerID")
             TextField(strTableName, "ItemCode", 50)
             TextField(strTableName, "ItemName", 50)
             NumericField(strTableName, "ItemType")
@@ -1428,6 +1430,42 @@ Public Module modCheckTables
             ' for the reports.
             BooleanField(strTableName, "JobPacks")
             BooleanField(strTableName, "ReportsModify")
+
+            ' The salon edition's module access form keeps these rights as well.
+            BooleanField(strTableName, "ClientIDView")
+
+            BooleanField(strTableName, "PackagesView")
+            BooleanField(strTableName, "PackagesModify")
+
+            BooleanField(strTableName, "TanApptsView")
+            BooleanField(strTableName, "TanApptsModify")
+
+            BooleanField(strTableName, "TanSvcesView")
+            BooleanField(strTableName, "TanSvcesModify")
+
+            BooleanField(strTableName, "TanPkgsView")
+            BooleanField(strTableName, "TanPkgsModify")
+
+            BooleanField(strTableName, "TanBedsView")
+            BooleanField(strTableName, "TanBedsModify")
+
+            BooleanField(strTableName, "ResourcesView")
+            BooleanField(strTableName, "ResourcesModify")
+
+            BooleanField(strTableName, "ResourcesApptsView")
+            BooleanField(strTableName, "ResourcesApptsModify")
+
+            BooleanField(strTableName, "GiftCertsView")
+            BooleanField(strTableName, "GiftCertsModify")
+
+            BooleanField(strTableName, "MarketingView")
+            BooleanField(strTableName, "MarketingModify")
+
+            BooleanField(strTableName, "OnlineView")
+            BooleanField(strTableName, "OnlineModify")
+
+            BooleanField(strTableName, "FinancialReportsView")
+            BooleanField(strTableName, "OtherReportsView")
 
         Catch ex As Exception
             LogError("modCheckTables: " & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
