@@ -41,7 +41,8 @@ Public Class BackupProcs
             BackupDate = BackupDate.Replace(" ", "")
             BackupDate = BackupDate.Replace(":", "")
 
-            Dim BackupPath As String = "C:\SYSAFENApps\db\" & AppInitials & "\SYSAFENApps.accdb"
+            ' The database in use is the connection string's Data Source.
+            Dim BackupPath As String = CStr(New System.Data.Common.DbConnectionStringBuilder With {.ConnectionString = ConnectionString}("Data Source"))
 
             ' A location naming the database file itself is turned into a dated backup file in the
             ' same folder.
@@ -51,9 +52,11 @@ Public Class BackupProcs
                 BackupLocation = BackupLocation & "\SYSAFENAppsBackup" & BackupDate & ".accdb"
             End If
 
-            ' File.Copy does not overwrite, so an existing target or a missing database raises an
-            ' error that the Catch discards.
-            System.IO.File.Copy(BackupPath, BackupLocation)
+            ' File.Copy does not overwrite, so an existing target raises an error that the Catch
+            ' discards. "\" divides folders on Windows only; elsewhere the separator is "/".
+            BackupPath = BackupPath.Replace("\", IO.Path.DirectorySeparatorChar)
+            BackupLocation = BackupLocation.Replace("\", IO.Path.DirectorySeparatorChar)
+            If System.IO.File.Exists(BackupPath) Then System.IO.File.Copy(BackupPath, BackupLocation)
 
         Catch ex As Exception
 
