@@ -24,7 +24,11 @@ Public Class ralleRoTests
                                                    End Sub
             program.BeginOutputReadLine()
             done.WaitOne(60000)
-            If Not program.HasExited Then program.Kill()
+            Try
+                If Not program.HasExited Then program.Kill()
+            Catch ended As ComponentModel.Win32Exception
+                ' It ended between the check and the kill.
+            End Try
         End Using
         Return seen.ToString()
     End Function
