@@ -187,8 +187,8 @@ Public Class SalesTicketsTests
 
         frm = New SalesTickets.frmMain(cs, "se", "admin")
         UI.Open(frm)
-        UI.Ctl(Of RadioButton)(frm, "radClosedInvoices").Checked = True
         UI.Messages.Clear()
+        UI.Run(Sub() UI.Ctl(Of RadioButton)(frm, "radClosedInvoices").Checked = True, {})
         UI.Click(frm, "btnPrint")
         Assert.Equal({"Please select a Sales Ticket."}, UI.Messages)
         ClickRow(UI.Ctl(Of DataGridView)(frm, "DataGridView1"), 0, "FullName")

@@ -61,7 +61,6 @@ Public Module UI
     Private ReadOnly seen As New HashSet(Of Form)
     Private ReadOnly appeared As New Dictionary(Of Form, Date)
     Private depth As Integer
-    <ThreadStatic> Private keeper As Timer
     Private failure As Exception
 
     ''' <summary>
@@ -72,13 +71,6 @@ Public Module UI
     ''' no form took are dropped then, so they can't answer the next test's forms.
     ''' </summary>
     Public Sub Run(ByVal work As Action, ByVal onDialogs() As Action(Of Form))
-        If keeper Is Nothing Then
-            ' A message box that a test's own step opens outside Run (a form's Load, a property set) is answered
-            ' too, so that the test goes on to its assertions instead of waiting on it.
-            keeper = New Timer With {.Interval = 200}
-            AddHandler keeper.Tick, AddressOf Tick
-            keeper.Start()
-        End If
         For Each a In onDialogs
             pending.Enqueue(a)
         Next
