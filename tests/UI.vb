@@ -40,16 +40,8 @@ Public Module UI
         Run(Sub() Ctl(Of Control)(owner, name).GetType().GetMethod("PerformClick").Invoke(Ctl(Of Control)(owner, name), Nothing), onDialogs)
     End Sub
 
-    ''' <summary>
-    ''' Picks the file in an open-file dialog: once the dialog has listed its folder (closing it earlier can
-    ''' deadlock with its listing thread), types the name into its editable combo box and clicks Open.
-    ''' </summary>
+    ''' <summary>Picks the file in an open-file dialog: types the name into its editable combo box and clicks Open.</summary>
     Public Sub ChooseFile(ByVal dialog As Form, ByVal file As String)
-        Dim settled As Date = Date.Now.AddSeconds(1)
-        Do While Date.Now < settled
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
         dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
         dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
     End Sub
@@ -64,9 +56,7 @@ Public Module UI
     Private failure As Exception
 
     ''' <summary>
-    ''' Runs the work, answering the modal forms it opens. A form is answered once it has stood 100 ms (its Load
-    ''' and first paint done), a print preview once it has stood 2 s (closed while it draws its pages, Mono's
-    ''' preview hangs); an action that throws closes its form, and the exception is thrown when the
+    ''' Runs the work, answering the modal forms it opens, each once it has stood its Settle time; an action that throws closes its form, and the exception is thrown when the
     ''' outermost Run ends, so a failing action fails the test instead of leaving its form open. Actions that
     ''' no form took are dropped then, so they can't answer the next test's forms.
     ''' </summary>
@@ -97,11 +87,22 @@ Public Module UI
         End If
     End Sub
 
+    ''' <summary>
+    ''' How long a form stands before it is answered: 100 ms, for its Load and first paint; a file dialog 1 s, to
+    ''' list its folder (closed earlier, Mono's dialog deadlocks with its listing thread); a print preview 2 s, to
+    ''' draw its pages (closed while it draws, Mono's preview hangs).
+    ''' </summary>
+    Private Function Settle(ByVal f As Form) As TimeSpan
+        If TypeOf f Is PrintPreviewDialog Then Return TimeSpan.FromSeconds(2)
+        If f.GetType().DeclaringType Is GetType(CommonDialog) Then Return TimeSpan.FromSeconds(1)
+        Return TimeSpan.FromMilliseconds(100)
+    End Function
+
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If seen.Contains(f) OrElse Not f.Visible OrElse Not f.Modal Then Continue For
             If Not appeared.ContainsKey(f) Then appeared(f) = Date.Now
-            If Date.Now - appeared(f) < TimeSpan.FromMilliseconds(If(TypeOf f Is PrintPreviewDialog, 2000, 100)) Then Continue For
+            If Date.Now - appeared(f) < Settle(f) Then Continue For
             seen.Add(f)
             If f.GetType().Name.Contains("MessageBox") Then
                 Dim textField = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
