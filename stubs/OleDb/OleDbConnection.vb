@@ -84,16 +84,6 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Public Overrides Sub Close()
-            ' What was written goes on into the database file itself, as Access keeps it, so that a copy of the
-            ' file (the launchers' AutoBackup) holds it; a busy database leaves that to a later close.
-            If Inner IsNot Nothing AndAlso Inner.State = ConnectionState.Open Then
-                Try
-                    Using checkpoint As New SqliteCommand("PRAGMA wal_checkpoint(PASSIVE)", Inner)
-                        checkpoint.ExecuteNonQuery()
-                    End Using
-                Catch ex As SqliteException
-                End Try
-            End If
             If Inner IsNot Nothing Then Inner.Close()
         End Sub
 
