@@ -418,6 +418,18 @@ Public Class OrdersTests
         PayInvoice("102")
         Assert.Equal("Paid|Ann Lee|132", Rows("select PaidText, CustomerName, TTLTotal from InvoicesMain where OrderID=1"))
         Assert.Equal(0, CInt(Value("select count(*) from ReceivablesMain")))
+        ' The paid invoice is listed under Closed Invoices and prints from there.
+        Dim list As frmMain = Main(10)
+        Dim grid As DataGridView = UI.Ctl(Of DataGridView)(list, "DataGridView1")
+        UI.Ctl(Of RadioButton)(list, "radClosedInvoices").Checked = True
+        ClickRow(grid, 0)
+        Dim report As String = ""
+        UI.Click(list, "btnPrint", Sub(shown)
+                                       report = shown.Name
+                                       shown.Close()
+                                   End Sub)
+        Assert.Equal("7|EstimateInvoice", grid(1, 0).Value & "|" & report)
+        Assert.Equal("Paid|Ann Lee", Rows("select PaidText, CustomerName from rptInvoiceAllMain"))
         Assert.Empty(UI.Messages)
     End Sub
 

@@ -8,9 +8,9 @@
 ' - @@IDENTITY becomes the last AutoNumber given;
 ' - "?" and "@name" markers become numbered parameters, bound in the order the code added them;
 ' - DDL: AUTOINCREMENT, COUNTER and IDENTITY(1,1) keys become SQLite's; NUMBER is a double; text
-'   columns compare without regard to case, as in Access; Yes/No (bit) columns start as 0 and are never
-'   null; ALTER COLUMN changes the column's type in the table's CREATE text, the only place where SQLite
-'   keeps it.
+'   columns compare without regard to case, as in Access; Yes/No (bit) columns start as 0, are never
+'   null and hold -1 for any nonzero value written (triggers made with the column); ALTER COLUMN
+'   changes the column's type in the table's CREATE text, the only place where SQLite keeps it.
 ' Values go in the same forms: a Date as 'yyyy-MM-dd HH:mm:ss', a Boolean as -1 or 0.
 Imports System.Globalization
 Imports System.Text.RegularExpressions
@@ -131,6 +131,10 @@ Namespace Global.System.Data.OleDb
             code = Regex.Replace(code, "\b((n?(var)?char|text)\s*\(\s*\d+\s*\)|longtext\b|n?text\b|memo\b)", "$1 COLLATE NOCASE", Options)
             code = Regex.Replace(code, "\bnumber\b", "double", Options)
             code = Regex.Replace(code, "\bbit\b", "bit NOT NULL DEFAULT 0", Options)
+            ' Access keeps -1 in a Yes/No column for any nonzero value written, whatever the statement.
+            Dim yesNo As Match = Regex.Match(code, "^\s*alter\s+table\s+\[?(\w+)\]?\s+add\s+(?:column\s+)?\[?(\w+)\]?\s+bit\b", Options)
+            Dim rule As String = " ON [$1] WHEN NEW.[$2] NOT IN (0, -1) BEGIN UPDATE [$1] SET [$2]=-1 WHERE rowid=NEW.rowid; END"
+            If yesNo.Success Then code &= yesNo.Result("; CREATE TRIGGER [$1.$2 insert] AFTER INSERT" & rule & "; CREATE TRIGGER [$1.$2 update] AFTER UPDATE OF [$2]" & rule)
             Dim alter As Match = Regex.Match(code, "^\s*alter\s+table\s+\[?(\w+)\]?\s+alter\s+column\s+\[?(\w+)\]?\s+(.*?)\s*;?\s*$", Options)
             If alter.Success Then Return AlterColumn(alter.Groups(1).Value, alter.Groups(2).Value, alter.Groups(3).Value, connection)
             Return code
