@@ -72,11 +72,11 @@ Public Class ItemsTests
 
         ClickRow(list, 1)
         UI.Click(list, "btnEdit", Sub(dlg)
-                                      Assert.Equal("Tire rotation", UI.Ctl(Of TextBox)(dlg, "txtItemName").Text)
+                                      Assert.Equal({"Tire rotation", "1.5"}, {UI.Ctl(Of TextBox)(dlg, "txtItemName").Text, UI.Ctl(Of ComboBox)(dlg, "cmbEstimatedLaborHours").Text})
                                       UI.SetText(dlg, "txtPrice", "45")
                                       UI.Click(dlg, "btnSaveAndClose")
                                   End Sub)
-        Assert.Equal("45", CStr(Rows(cs, "select Price from ItemsMain where ItemCode='TIRE'").Single()(0)))
+        Assert.Equal({"45", "90"}, Rows(cs, "select Price, EstimatedLaborHours from ItemsMain where ItemCode='TIRE'").Single().ItemArray.Select(Function(v) CStr(v)))
 
         ClickRow(list, 1)
         UI.Click(list, "btnDelete")
@@ -107,18 +107,20 @@ Public Class ItemsTests
                                      UI.SetText(part, "txtLoc2QtyOnHand", "3")
                                      LeaveField(part, "txtLoc2QtyOnHand")
                                      UI.SetText(part, "txtLoc1QtyBackOrdered", "2")
-                                     Assert.Equal({"7", "2"}, {UI.Ctl(Of TextBox)(part, "txtTotalQtyOnHand").Text, UI.Ctl(Of TextBox)(part, "txtTotalQtyBackOrd").Text})
+                                     UI.SetText(part, "txtLoc3QtyOnHand", "5")
+                                     LeaveField(part, "txtLoc3QtyOnHand")
+                                     Assert.Equal({"12", "2"}, {UI.Ctl(Of TextBox)(part, "txtTotalQtyOnHand").Text, UI.Ctl(Of TextBox)(part, "txtTotalQtyBackOrd").Text})
                                      UI.Ctl(Of ComboBox)(part, "cmbSupplier").SelectedIndex = 0
                                      UI.Click(part, "btnSaveAndClose")
                                  End Sub)
         Dim row = Rows(cs, "select * from ItemsMain").Single()
-        Assert.Equal({"5", "AF-1", "Air filter", CStr(supplierID), "10", "12.5", "25", "4", "3", "2"},
-                     {"ItemType", "ItemCode", "ItemName", "SupplierID", "Cost", "Markup1Price", "Markup1Percentage", "Loc1QtyOnHand", "Loc2QtyOnHand", "Loc1QtyBackOrdered"}.Select(Function(c) CStr(row(c))))
+        Assert.Equal({"5", "AF-1", "Air filter", CStr(supplierID), "10", "12.5", "25", "4", "3", "5", "2"},
+                     {"ItemType", "ItemCode", "ItemName", "SupplierID", "Cost", "Markup1Price", "Markup1Percentage", "Loc1QtyOnHand", "Loc2QtyOnHand", "Loc3QtyOnHand", "Loc1QtyBackOrdered"}.Select(Function(c) CStr(row(c))))
         Assert.Equal({"Air filter"}, Listed(list))
 
         ClickRow(list, 0)
         UI.Click(list, "btnEdit", Sub(part)
-                                      Assert.Equal({"Acme Parts", "12.50", "7"}, {UI.Ctl(Of ComboBox)(part, "cmbSupplier").Text, UI.Ctl(Of TextBox)(part, "txtMarkup1Price").Text, UI.Ctl(Of TextBox)(part, "txtTotalQtyOnHand").Text})
+                                      Assert.Equal({"Acme Parts", "12.50", "12"}, {UI.Ctl(Of ComboBox)(part, "cmbSupplier").Text, UI.Ctl(Of TextBox)(part, "txtMarkup1Price").Text, UI.Ctl(Of TextBox)(part, "txtTotalQtyOnHand").Text})
                                       UI.Click(part, "btnClose")
                                   End Sub)
         Assert.Empty(UI.Messages)

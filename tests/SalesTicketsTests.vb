@@ -123,6 +123,29 @@ Public Class SalesTicketsTests
     End Sub
 
     <Fact>
+    Public Sub AServiceSavedWithTax2OnlyIsTaxedAtTheTax2Rate()
+        Dim cs As String = NewShop()
+        Call New renveNix.RunSql(cs).RunQuery("update SettingsMain set Tax1Rate=0.08, Tax2Rate=0.05", "test")
+        Dim services As New Items.frmMain(cs, "ss", "admin", 10, 5)
+        UI.Open(services)
+        UI.Click(services, "btnAdd", Sub(dlg)
+                                         Assert.Equal({False, True}, {UI.Ctl(Of CheckBox)(dlg, "chkTax1").Checked, UI.Ctl(Of CheckBox)(dlg, "chkTax2").Checked})
+                                         UI.SetText(dlg, "txtItemCode", "STY")
+                                         UI.SetText(dlg, "txtItemName", "Styling")
+                                         UI.SetText(dlg, "txtPrice", "40")
+                                         UI.Click(dlg, "btnSaveAndClose")
+                                     End Sub)
+        services.Close()
+        Assert.Equal({"False True"}, Lines(cs, "select Tax1, Tax2 from ItemsMain where ItemCode='STY'"))
+
+        Dim frm As New SalesTickets.frmMain(cs, "se", "admin")
+        UI.Open(frm)
+        StartTicket(frm, "Ann Lee", Sub(editor) Sell(editor, "Styling", 1))
+        Assert.Equal({"0 2"}, Lines(cs, "select TotalTax1, TotalTax2 from OrdersMain"))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub EditRemovesAnItemAndReturnsItsStock()
         Dim cs As String = NewShop()
         Dim frm As New SalesTickets.frmMain(cs, "se", "admin")

@@ -139,7 +139,7 @@ Public Class frmMod
                 cmbSubCategory.Text = "" & DR("SubCategory")
                 txtCost.Text = "" & FormattingProcs.FormatNumber2(Val("" & DR("Cost")))
                 txtItemName.Text = "" & DR("ItemName")
-                If PublicVars.PublicItemType = 10 Then cmbEstimatedLaborHours.Text = "" & DR("EstimatedLaborHours")
+                If PublicVars.PublicItemType = 10 Then cmbEstimatedLaborHours.Text = Val("" & DR("EstimatedLaborHours")) / 60 'stored in minutes
                 ' These only ever tick a box. GetTaxLabels runs first and sets the starting state,
                 ' including default ticks.
                 If DR("Tax1") = True Then chkTax1.Checked = True
@@ -210,18 +210,14 @@ Public Class frmMod
 
     Private Sub WriteData()
         Dim GetSet As New renveNix.DBGetSetItems(PublicVars.PublicConnectionString)
-        Dim intTaxeS As Integer = 0, intCommission As Integer = 0, dblEstLaborhours As Double = 0
-        ' intTaxeS ends as 0 with neither box checked, 1 with Tax 1 only, and 2 whenever Tax 2 is
-        ' checked, including when both are.
-        If chkTax1.Checked = True Then intTaxeS = 1
-        If chkTax2.Checked = True Then intTaxeS = 2
+        Dim dblEstLaborhours As Double = 0
         If PublicVars.PublicItemType = 10 Then
             ' Val reads only the leading number, so "1.75" hours is stored as 105 minutes and
             ' blank text as 0. Other item types always save 0.
             dblEstLaborhours = Val(cmbEstimatedLaborHours.Text) * 60 'store in minutes
         End If
         GetSet.WriteLaborItem(PublicVars.PublicItemType, "" & frmMain.intItemID, txtItemCode.Text, cmbCategory.Text, cmbSubCategory.Text, _
-            txtItemName.Text, dblEstLaborhours, intCategoryID, intTaxeS, intCommission, _
+            txtItemName.Text, dblEstLaborhours, intCategoryID, chkTax1.Checked, chkTax2.Checked, _
             Val(txtPrice.Text), Val(txtCost.Text), txtNotes.Text)
 
         Utils.PauseTime(0)

@@ -98,10 +98,8 @@ Partial Public Class frmPartsMod
 
     End Sub
     Private Sub txtLoc3QtyOnHand_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoc3QtyOnHand.LostFocus
-        ' The text is normalised here the same way as at the other locations, but the totals are
-        ' not recomputed.
         txtLoc3QtyOnHand.Text = Val(txtLoc3QtyOnHand.Text)
-
+        TotalQuantities()
     End Sub
     Private Sub txtLoc3QtyOnHand_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc3QtyOnHand.TextChanged
 
