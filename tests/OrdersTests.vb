@@ -212,14 +212,14 @@ Public Class OrdersTests
                                                            UI.Click(items, "btnGetQty", Sub(locations)
                                                                                             UI.SetText(locations, "txtPartLoc1QtyAmt", "1")
                                                                                             UI.SetText(locations, "txtPartLoc2QtyAmt", "1")
-                                                                                            locations.Close()
+                                                                                            UI.Click(locations, "btnClose")
                                                                                         End Sub)
                                                            UI.Click(items, "btnAddItem")
                                                            added = Rows("select ItemCode, TotalPrice, Tax1, Loc1PartQty, Loc2PartQty from OrdersItems") & " " & Rows("select Loc1QtyOnHand, Loc2QtyOnHand from ItemsMain")
                                                            ClickRow(UI.Ctl(Of DataGridView)(items, "DataGridView1"), 0)
                                                            UI.Click(items, "btnGetQty", Sub(locations)
                                                                                             UI.SetText(locations, "txtPartLoc1QtyAmt", "3")
-                                                                                            locations.Close()
+                                                                                            UI.Click(locations, "btnClose")
                                                                                         End Sub)
                                                            UI.Click(items, "btnUpdateItem")
                                                            updated = Rows("select TotalPrice, Tax1, Loc1PartQty, Loc2PartQty from OrdersItems") & " " & Rows("select Loc1QtyOnHand, Loc2QtyOnHand from ItemsMain")
@@ -236,6 +236,18 @@ Public Class OrdersTests
         Assert.Equal(0, CInt(Value("select count(*) from OrdersItems")))
         Assert.Equal("5|3", Rows("select Loc1QtyOnHand, Loc2QtyOnHand from ItemsMain"))
         Assert.Equal(0, CDbl(Value("select TotalTotal from OrdersMain")))
+    End Sub
+
+    <Fact>
+    Public Sub ClickingALinesContentLoadsItForUpdate()
+        Sql("insert into OrdersItems (ItemType, OrderID, ItemCode, ItemName, SinglePrice, TotalPrice, Loc1PartQty, Loc2PartQty) values (5, 1, 'P1', 'Oil Filter', 10, 30, 2, 1)")
+        Dim shown As String = ""
+        EditOrder(10, Sub(order) LineItems(order, "radParts", Sub(items)
+                                                                   Dim grid As DataGridView = UI.Ctl(Of DataGridView)(items, "DataGridView1")
+                                                                   GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(4, 0)})
+                                                                   shown = UI.Ctl(Of TextBox)(items, "txtItemCode").Text & "|" & UI.Ctl(Of TextBox)(items, "txtQty").Text & "|" & UI.Ctl(Of Button)(items, "btnUpdateItem").Enabled
+                                                               End Sub))
+        Assert.Equal("P1|3|True", shown)
     End Sub
 
     <Fact>

@@ -27,6 +27,8 @@ Public Class frmChooseInventoryLocations
         ' Escape clicks btnClose, so it goes through the same clearing and closing path as the
         ' button.
         Me.CancelButton = btnClose
+        ' CancelButton gives btnClose DialogResult Cancel, with which Mono runs FormClosing before the Click.
+        btnClose.DialogResult = DialogResult.None
         GetLabels()
         PopulateLocationAmounts()
         'if editing a line item

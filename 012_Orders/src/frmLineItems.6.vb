@@ -192,6 +192,10 @@ Partial Public Class frmLineItems
 
     End Sub
 
+    ' The code is looked up once it is left (txtItemCode_LostFocus), not at each keystroke.
+    Private Sub txtItemCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtItemCode.TextChanged
+    End Sub
+
     ''' <summary>
     ''' Fills the line from the part whose code matches, either ItemCode or ItemCode2.
     ''' </summary>

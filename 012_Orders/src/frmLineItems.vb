@@ -386,7 +386,7 @@ Partial Public Class frmLineItems
     ''' <summary>
     ''' Loads the clicked line into the fields for Update or Delete.
     ''' </summary>
-    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
+    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick, DataGridView1.CellContentClick
         If e.RowIndex < 0 Then Exit Sub
         Dim row As DataGridViewRow = DataGridView1.Rows(e.RowIndex)
         intCurrentRowIndex = e.RowIndex
@@ -590,6 +590,10 @@ Partial Public Class frmLineItems
 
     Private Sub txtPrice_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtPrice.LostFocus
         txtPrice.Text = FormattingProcs.FormatNumber2(Val(txtPrice.Text))
+    End Sub
+
+    ' The price is formatted once it is left (txtPrice_LostFocus), not at each keystroke.
+    Private Sub txtPrice_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtPrice.TextChanged
     End Sub
 
     Private Sub txtQty_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtQty.LostFocus
