@@ -80,6 +80,18 @@ Public Class BravoMexTests
                                                        End Sub)
     End Sub
 
+    ''' <summary>Tools, Module Access: ticks the boxes named for the first login and saves.</summary>
+    Private Sub Grant(ByVal main As frmMain, ByVal ParamArray boxes() As String)
+        Choose(main.ModuleAccessToolStripMenuItem, Sub(f)
+                                                       UI.Ctl(Of ComboBox)(f, "cmbLoginID").SelectedIndex = 0
+                                                       For Each box In boxes
+                                                           UI.Ctl(Of CheckBox)(f, box).Checked = True
+                                                       Next
+                                                       UI.Click(f, "btnSave")
+                                                       f.Close()
+                                                   End Sub)
+    End Sub
+
     ''' <summary>Each password is typed as the login form keeps it once the box is left: lowercased.</summary>
     Private Shared Function LogIn(ByVal loginID As String, ByVal ParamArray passwords() As String) As Action(Of Form)
         Return Sub(f)
@@ -130,12 +142,7 @@ Public Class BravoMexTests
         For Each pair In {({"LoginID", "bob"}), ({"FirstName", "Bob"}), ({"FullName", "Bob Day"}), ({"TechPassword", "Pass1"})}
             employees.WriteTextSetting("EmployeesMain", pair(0), pair(1))
         Next
-        Choose(main.ModuleAccessToolStripMenuItem, Sub(f)
-                                                       UI.Ctl(Of ComboBox)(f, "cmbLoginID").SelectedIndex = 0
-                                                       UI.Ctl(Of CheckBox)(f, "chkInvoicesView").Checked = True
-                                                       UI.Click(f, "btnSave")
-                                                       f.Close()
-                                                   End Sub)
+        Grant(main, "chkInvoicesView")
         TurnOnLogins(main)
         ForgetForms()
         main = Start(LogIn("bob", "Pass1"))
@@ -148,6 +155,28 @@ Public Class BravoMexTests
         Choose(main.ToolStripButtonEstimates)
         Assert.Equal({"Orders.frmMain"}, opened)
         Assert.Equal({"EstimatesAccess is Denied. Please contact your Administrator to obtain access permissions."}, UI.Messages)
+        ForgetForms()
+        Grant(Start(LogIn("admin", "Secret1")), "chkReportsRun")
+        ForgetForms()
+        main = Start(LogIn("bob", "Pass1"))
+        Assert.True(main.ToolStripButtonReports.Enabled)
+        opened.Clear()
+        Choose(main.ToolStripButtonReports, Sub(f) f.Close())
+        Assert.Equal({"ReportsAndCharts.frmMainMenuEquip"}, opened)
+    End Sub
+
+    <Fact>
+    Public Sub DatabaseCleanupRemovesOnlyTheSignedInLoginsPlaceholders()
+        Dim main As frmMain = Start()
+        For Each owner In {PublicLoginID, "bob", ""}
+            Call New renveNix.DBGetSetCommon(Database).GetMainID("EquipmentMain", "EquipmentName", owner)
+        Next
+        Choose(main.PerformMaintenanceToolStripMenuItem, Sub(f)
+                                                             UI.Click(f, "btnPerformMaintenance")
+                                                             f.Close()
+                                                         End Sub)
+        Dim names As DataRowCollection = New renveNix.GetData(Database).ReadData("select EquipmentName from EquipmentMain order by EquipmentName").Tables(0).Rows
+        Assert.Equal({"*", "*bob"}, names.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
     End Sub
 
     <Fact>

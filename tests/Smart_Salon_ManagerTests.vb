@@ -98,16 +98,32 @@ Public Class Smart_Salon_ManagerTests
         Assert.Equal("This copy of Smart Salon Manager is locked. Please activate it to continue.", splash.lblMessage.Text)
     End Sub
 
-    <Fact>
-    Public Sub SecuritySettingsTurnLoginOnAndTheNextStartChecksIt()
-        Dim main As frmMain = Start()
-        Employee("ann", "cut1")
+    ''' <summary>Tools, Security Settings: logins are checked from the next start, admin's password is salon7.</summary>
+    Private Shared Sub TurnOnLogins(ByVal main As frmMain)
         MenuClick(main.SecuritySettingsToolStripMenuItem, Sub(security)
                                                               UI.Ctl(Of CheckBox)(security, "chkUseSecurity").Checked = True
                                                               UI.SetText(security, "txtAdminPassword", "salon7")
                                                               UI.SetText(security, "txtAdminPassword2", "salon7")
                                                               UI.Click(security, "btnSaveAndClose")
                                                           End Sub)
+    End Sub
+
+    ''' <summary>Tools, Module Access: ticks the box for the login and saves.</summary>
+    Private Shared Sub Grant(ByVal main As frmMain, ByVal loginID As String, ByVal box As String)
+        MenuClick(main.ModuleAccessToolStripMenuItem, Sub(access)
+                                                          Dim logins = UI.Ctl(Of ComboBox)(access, "cmbLoginID")
+                                                          logins.SelectedIndex = logins.FindStringExact(loginID)
+                                                          UI.Ctl(Of CheckBox)(access, box).Checked = True
+                                                          UI.Click(access, "btnSave")
+                                                          access.Close()
+                                                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SecuritySettingsTurnLoginOnAndTheNextStartChecksIt()
+        Dim main As frmMain = Start()
+        Employee("ann", "cut1")
+        TurnOnLogins(main)
         ForgetForms()
         main = Start(Sub(login)
                          For Each attempt In New String()() {({"admin", "wrong"}), ({"ann", "nope"}), ({"admin", "salon7"})}
@@ -125,13 +141,7 @@ Public Class Smart_Salon_ManagerTests
     Public Sub ModuleAccessSavesRightsThatTheToolbarHonours()
         Dim main As frmMain = Start()
         Employee("ann", "cut1")
-        MenuClick(main.ModuleAccessToolStripMenuItem, Sub(access)
-                                                          Dim logins = UI.Ctl(Of ComboBox)(access, "cmbLoginID")
-                                                          logins.SelectedIndex = logins.FindStringExact("ann")
-                                                          UI.Ctl(Of CheckBox)(access, "chkClientsView").Checked = True
-                                                          UI.Click(access, "btnSave")
-                                                          access.Close()
-                                                      End Sub)
+        Grant(main, "ann", "chkClientsView")
         Dim rights = Rows("select LoginID, CustomersView, SchedulingView from SecuritySettings").Single()
         Assert.Equal("ann", rights("LoginID"))
         Assert.True(CBool(rights("CustomersView")))
@@ -144,6 +154,27 @@ Public Class Smart_Salon_ManagerTests
         Assert.StartsWith("Access to Scheduling is Denied.", UI.Messages(0))
         Dim args = Rows("select LoginID, ApplicationName, Option1Numeric from ModuleArguments").Single()
         Assert.Equal({"ann", "15", "5"}, {CStr(args(0)), CStr(args(1)), CStr(args(2))})
+    End Sub
+
+    <Fact>
+    Public Sub ALoginGrantedReportsGetsTheReportsMenu()
+        Dim main As frmMain = Start()
+        Employee("ann", "cut1")
+        Employee("bo", "trim2")
+        Grant(main, "ann", "chkOtherReportsView")
+        TurnOnLogins(main)
+        Dim reports As New List(Of Boolean)
+        For Each login In {({"bo", "trim2"}), ({"ann", "cut1"})}
+            ForgetForms()
+            main = Start(Sub(f)
+                             UI.SetText(f, "txtLoginID", login(0))
+                             UI.SetText(f, "txtPassword", login(1))
+                             UI.Click(f, "btnLogin")
+                         End Sub)
+            reports.Add(main.ReportsToolStripMenuItem.Enabled)
+        Next
+        Assert.Equal("ann", PublicVars.strPublicLoginID)
+        Assert.Equal({False, True}, reports)
     End Sub
 
     <Fact>
@@ -221,6 +252,10 @@ Public Class Smart_Salon_ManagerTests
         Dim copy As String = Directory.GetFiles(backups).Single()
         Dim copied As String = "Data Source=" & copy
         Assert.Single(New renveNix.GetData(copied).ReadData("select ID from SettingsMain").Tables(0).Rows)
+        ' With no backup folder set, the copy goes to the default database folder.
+        Call New DBGetSet().WriteTextSetting("SettingsMain", "AutoBackupLocation", "")
+        modUtils2.AutoBackup()
+        Assert.Single(Directory.GetFiles("C:/SYSAFENApps/db", "SYSAFENAppsBackup*"))
     End Sub
 
 End Class

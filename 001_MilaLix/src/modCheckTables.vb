@@ -1426,10 +1426,8 @@ Public Module modCheckTables
 
             BooleanField(strTableName, "ReportsRun")
             BooleanField(strTableName, "WebsiteModify")
-            ' Security reads JobPacks (not JobPacksView) for the Job Packs module, and ReportsModify
-            ' for the reports.
+            ' Security reads JobPacks (not JobPacksView) for the Job Packs module.
             BooleanField(strTableName, "JobPacks")
-            BooleanField(strTableName, "ReportsModify")
 
             ' The salon edition's module access form keeps these rights as well.
             BooleanField(strTableName, "ClientIDView")

@@ -218,7 +218,9 @@ Public Class Security
                     ElseIf moduleName = "Scheduling" Then
                         If Convert.ToBoolean(oneRow("SchedulingModify")) = True Then allowAccess = True
                     ElseIf moduleName = "Reports" Then
-                        If Convert.ToBoolean(oneRow("ReportsModify")) = True Then allowAccess = True
+                        If Convert.ToBoolean(oneRow("ReportsRun")) = True Then allowAccess = True
+                    ElseIf moduleName = "RunReports" Then
+                        If Convert.ToBoolean(oneRow("FinancialReportsView")) = True Or Convert.ToBoolean(oneRow("OtherReportsView")) = True Then allowAccess = True
                     End If
 
 

@@ -619,7 +619,7 @@ Public Class frmMain
     End Sub
 
     Private Sub PerformMaintenanceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PerformMaintenanceToolStripMenuItem.Click
-        Dim frm As New Tools.frmPerformMaintenance(PublicConnectionString, PublicAppInitials)
+        Dim frm As New Tools.frmPerformMaintenance(PublicConnectionString, PublicAppInitials, PublicLoginID)
         frm.ShowDialog()
     End Sub
 #End Region

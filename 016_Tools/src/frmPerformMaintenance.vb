@@ -3,10 +3,11 @@ Public Class frmPerformMaintenance
 #Region "Declarations"
     Private Property ConnectionString As String
     Private Property AppInitials As String
+    Private Property LoginID As String
 #End Region
 
 #Region "Construtors"
-    Public Sub New(ByVal classConnectionString As String, ByVal classAppInitials As String)
+    Public Sub New(ByVal classConnectionString As String, ByVal classAppInitials As String, ByVal classLoginID As String)
 
         ' This call is required by the designer.
         InitializeComponent()
@@ -14,6 +15,7 @@ Public Class frmPerformMaintenance
         ' Add any initialization after the InitializeComponent() call.
         AppInitials = classAppInitials
         ConnectionString = classConnectionString
+        LoginID = classLoginID
     End Sub
 #End Region
 
@@ -56,7 +58,7 @@ Public Class frmPerformMaintenance
     End Sub
 
     Private Sub btnPerformMaintenance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPerformMaintenance.Click
-        Dim cleanup As New renveNix.DBCleanup(ConnectionString, PublicVars.PublicLoginID)
+        Dim cleanup As New renveNix.DBCleanup(ConnectionString, LoginID)
         cleanup.Cleanup()
         MsgBox("Maintenance is complete.")
     End Sub

@@ -212,7 +212,7 @@ Module modUtils2
 
             ' An empty setting falls back to the default database folder.
             If strLocation.Trim = "" Then
-                strLocation = "c:\SYSAFENApps\db\"
+                strLocation = "C:\SYSAFENApps\db\"
             End If
 
             ' The current time's string form depends on the machine culture. Slashes become dashes
