@@ -93,8 +93,30 @@ Public Class ToolsTests
         import("radLabor", "L-1,Brake Job,1.5,120,60")
         form.Close()
         Assert.Equal("ann@lee.example", Value(cs, "select Email from CustomersMain where FullName='Ann Lee'"))
-        Assert.Equal(12.0, CDbl(Value(cs, "select Loc1QtyOnHand from ItemsMain where ItemType='Parts' and ItemName='Oil Filter'")))
-        Assert.Equal(120.0, CDbl(Value(cs, "select Price from ItemsMain where ItemType='Labor' and ItemName='Brake Job'")))
+        ' An order's line items take an item by its type and name (frmLineItems GetItemDescriptionAndPrice).
+        Assert.Equal(12.0, CDbl(Value(cs, "select Loc1QtyOnHand from ItemsMain where ItemType=5 and ItemName='Oil Filter'")))
+        Assert.Equal(120.0, CDbl(Value(cs, "select Price from ItemsMain where ItemType=10 and ItemName='Brake Job'")))
+        ' 005's Parts and Labor lists, and its Customers list with the customer's editor.
+        Dim listed As String = ""
+        For Each kind In {5, 10}
+            Dim list As New Items.frmMain(cs, "se", "admin", kind, 5)
+            UI.Open(list)
+            listed &= CStr(UI.Ctl(Of DataGridView)(list, "DataGridView1").Rows(0).Cells(1).Value) & "|"
+            list.Close()
+        Next
+        Assert.Equal("Oil Filter|Brake Job|", listed)
+        Dim customers As New Customers.frmMain(cs, "se", "admin", 10, 5)
+        UI.Open(customers)
+        Dim grid As DataGridView = UI.Ctl(Of DataGridView)(customers, "DataGridView1")
+        listed = CStr(grid.Rows(0).Cells("ContactPhone").Value)
+        grid.CurrentCell = grid.Rows(0).Cells(1)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, 0)})
+        UI.Click(customers, "btnEdit", Sub(dlg)
+                                           listed &= "|" & UI.Ctl(Of TextBox)(dlg, "txtHomePhone").Text
+                                           dlg.Close()
+                                       End Sub)
+        customers.Close()
+        Assert.Equal("555-0100|555-0100", listed)
     End Sub
 
     <Fact>

@@ -83,7 +83,7 @@ Public Class frmImport
         Dim sql As String = "Update ItemsMain SET "
 
         'Procedure
-        sql &= "ItemType='Parts', "
+        sql &= "ItemType=5, "
         sql &= "" & FieldName & "='" & Replace(Data, "'", "''") & "', "
         sql &= "Brand='', "
         sql &= "AppliesToMake='', "
@@ -146,7 +146,7 @@ Public Class frmImport
         Dim sql As String = "Update ItemsMain SET "
 
         'Procedure
-        sql &= "ItemType='Parts', "
+        sql &= "ItemType=5, "
         sql &= "" & FieldName & "=" & Data & ", "
         sql &= "Brand='', "
         sql &= "AppliesToMake='', "
@@ -211,7 +211,7 @@ Public Class frmImport
         Dim RunSql As RunSql
 
         'Procedure
-        sql &= "ItemType='Parts', "
+        sql &= "ItemType=5, "
         sql &= "ItemCode='" & Replace(ItemCode, "'", "''") & "', "
         sql &= "ItemName='" & Replace(ItemName, "'", "''") & "', "
         sql &= "Brand='', "
@@ -283,7 +283,7 @@ Public Class frmImport
         Dim DBGetSetCommon As New DBGetSetCommon(ConnectionString)
 
         'Procedure
-        sql &= "ItemType='Labor', "
+        sql &= "ItemType=10, "
         sql &= "ItemCode='" & Replace(ItemCode, "'", "''") & "', "
         sql &= "Category='', "
         sql &= "SubCategory='', "
@@ -442,7 +442,7 @@ Public Class frmImport
                 Call ImportCustomers2("PostalCode", strPostalCode, ID)
             ElseIf ItemNumber = 7 Then
                 strPhone = FormattingProcs.RemoveNonAlpha(ItemData)
-                Call ImportCustomers2("Phone", strPhone, ID)
+                Call ImportCustomers2("HomePhone", strPhone, ID)
             ElseIf ItemNumber = 8 Then
                 strEmail = ItemData
                 Call ImportCustomers2("Email", strEmail, ID)
@@ -573,7 +573,7 @@ Public Class frmImport
         sql &= "Terms='', "
         sql &= "EnableOnline=0, "
         sql &= "TaxExempt=0, "
-        sql &= "ContactPhone ='', "
+        sql &= "ContactPhone =HomePhone, "
         sql &= "LID='' "
         sql &= "where ID=" & ID
         Dim RunSql As New RunSql(ConnectionString)
