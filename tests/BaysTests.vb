@@ -20,8 +20,7 @@ Public Class BaysTests
     ''' <summary>A click on a row of the grid, as the user picks a bay.</summary>
     Private Shared Sub PickRow(ByVal list As Form, ByVal row As Integer)
         Dim grid = UI.Ctl(Of DataGridView)(list, "DataGridView1")
-        grid.CurrentCell = grid(1, row)
-        grid.GetType().GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, row)})
+        UI.ClickCell(grid, 1, row)
     End Sub
 
     <Fact>

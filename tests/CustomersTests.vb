@@ -38,8 +38,7 @@ Public Class CustomersTests
     ''' <summary>Clicks the row of the grid, as a user picks a customer.</summary>
     Private Shared Sub Pick(ByVal frm As Form, ByVal row As Integer)
         Dim grid = UI.Ctl(Of DataGridView)(frm, "DataGridView1")
-        grid.CurrentCell = grid.Rows(row).Cells(1)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, row)})
+        UI.ClickCell(grid, 1, row)
     End Sub
 
     ''' <summary>Opens customer row's editor (frmMod) and does what is given there.</summary>

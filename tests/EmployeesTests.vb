@@ -17,8 +17,7 @@ Public Class EmployeesTests
     ''' <summary>A click on the grid's first row, as the user picks an employee.</summary>
     Private Shared Sub PickFirstRow(ByVal list As Form)
         Dim grid = UI.Ctl(Of DataGridView)(list, "DataGridView1")
-        grid.CurrentCell = grid(1, 0)
-        grid.GetType().GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, 0)})
+        UI.ClickCell(grid, 1, 0)
     End Sub
 
     ''' <summary>An employee saved as frmMod saves one.</summary>

@@ -173,8 +173,7 @@ Public Class EquipmentTests
         Assert.Equal({"Inspection", "Tyres"}, Schedule(frm))
 
         Dim grid = UI.Ctl(Of DataGridView)(frm, "dgMaintenanceScheduling")
-        grid.CurrentCell = grid.Rows(1).Cells(1)
-        grid.GetType().GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, 1)})
+        UI.ClickCell(grid, 1, 1)
         UI.Click(frm, "btnDelMaintRecord")
         Assert.Equal({"Inspection"}, Schedule(frm))
         Assert.Equal({"Oil change", "Inspection"}, Rows(cs, "select ItemName from EquipmentMaintenance inner join ItemsMain on ItemsMain.ID = ServiceID order by EquipmentMaintenance.ID").Select(Function(r) CStr(r(0))))

@@ -18,8 +18,7 @@ Public Class ImageTrackingTests
     End Function
 
     Private Shared Sub ClickRow(ByVal grid As DataGridView, ByVal row As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(1)
-        grid.GetType().GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, row)})
+        UI.ClickCell(grid, 1, row)
     End Sub
 
     Private Shared Function Rows(ByVal cs As String, ByVal sql As String) As DataRowCollection

@@ -22,8 +22,7 @@ Public Class ItemsTests
 
     Private Shared Sub ClickRow(ByVal owner As Form, ByVal row As Integer)
         Dim grid = UI.Ctl(Of DataGridView)(owner, "DataGridView1")
-        grid.CurrentCell = grid.Rows(row).Cells(1)
-        grid.GetType().GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, row)})
+        UI.ClickCell(grid, 1, row)
     End Sub
 
     Private Shared Sub LeaveField(ByVal owner As Form, ByVal name As String)

@@ -28,8 +28,7 @@ Public Class JobPacksTests
 
     Private Shared Sub ClickRow(ByVal list As Form, ByVal row As Integer)
         Dim grid = UI.Ctl(Of DataGridView)(list, "DataGridView1")
-        grid.CurrentCell = grid.Rows(row).Cells(1)
-        grid.GetType().GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, row)})
+        UI.ClickCell(grid, 1, row)
     End Sub
 
     Private Shared Sub LeaveField(ByVal owner As Form, ByVal name As String)

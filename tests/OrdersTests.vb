@@ -51,8 +51,7 @@ Public Class OrdersTests
     ''' <summary>Clicks a grid's row, as the user does.</summary>
     Private Shared Sub ClickRow(ByVal grid As DataGridView, ByVal row As Integer)
         Dim column As Integer = grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index
-        grid.CurrentCell = grid(column, row)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
+        UI.ClickCell(grid, column, row)
     End Sub
 
     ''' <summary>

@@ -29,8 +29,7 @@ Public Class ReceivablesTests
         customers.SelectedIndex = customers.FindStringExact("Ann Lee")
         UI.Click(pay, "btnGetInfo")
         Dim grid As DataGridView = UI.Ctl(Of DataGridView)(pay, "DataGridView1")
-        grid.CurrentCell = grid(2, 0)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(2, 0)})
+        UI.ClickCell(grid, 2, 0)
         Return grid
     End Function
 

@@ -17,8 +17,7 @@ Public Class RemindersTests
     ''' <summary>Clicks the grid's first row, as the user picks a reminder.</summary>
     Private Shared Sub ClickFirstRow(ByVal owner As Form)
         Dim grid = UI.Ctl(Of DataGridView)(owner, "DataGridView1")
-        grid.CurrentCell = grid.Rows(0).Cells(1)
-        grid.GetType().GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, 0)})
+        UI.ClickCell(grid, 1, 0)
     End Sub
 
     ''' <summary>Fills frmModGeneral and saves it.</summary>

@@ -32,9 +32,7 @@ Public Class SalesTicketsTests
     End Function
 
     Private Shared Sub ClickRow(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As String)
-        grid.CurrentCell = grid.Rows(row).Cells(column)
-        grid.GetType().GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-            Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns(column).Index, row)})
+        UI.ClickCell(grid, grid.Columns(column).Index, row)
     End Sub
 
     ''' <summary>

@@ -34,8 +34,7 @@ Public Class SchedulingTests
     End Sub
 
     Private Sub CellClick(ByVal grid As DataGridView, ByVal row As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, row)})
+        UI.ClickCell(grid, grid.Rows(row).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible).ColumnIndex, row)
     End Sub
 
     Private Function Count(ByVal grid As DataGridView) As Integer

@@ -40,6 +40,12 @@ Public Module UI
         Run(Sub() Ctl(Of Control)(owner, name).GetType().GetMethod("PerformClick").Invoke(Ctl(Of Control)(owner, name), Nothing), onDialogs)
     End Sub
 
+    ''' <summary>Clicks the grid's cell, as the user does: it becomes the current cell and the grid raises CellClick.</summary>
+    Public Sub ClickCell(ByVal grid As DataGridView, ByVal column As Integer, ByVal row As Integer)
+        grid.CurrentCell = grid(column, row)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
+    End Sub
+
     ''' <summary>Picks the file in an open-file dialog: types the name into its editable combo box and clicks Open.</summary>
     Public Sub ChooseFile(ByVal dialog As Form, ByVal file As String)
         dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
