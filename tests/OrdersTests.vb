@@ -268,6 +268,21 @@ Public Class OrdersTests
     End Sub
 
     <Fact>
+    Public Sub TakesALaborItemsStoredMinutesAsItsHours()
+        ' 90: Est Labor Hours 1.5 as 022 stores it, in minutes.
+        Sql("insert into ItemsMain (ItemType, ItemCode, ItemName, EstimatedLaborHours, Price, Cost, Tax1, Tax2) values (10, 'L1', 'Brake Job', 90, 0, 0, 0, 0)")
+        Dim shown As String = ""
+        EditOrder(10, Sub(order) LineItems(order, "radLabor", Sub(items)
+                                                                  UI.Ctl(Of ComboBox)(items, "cmbDescription").SelectedIndex = 0
+                                                                  UI.Ctl(Of ComboBox)(items, "cmbPartMarkup").SelectedIndex = 0
+                                                                  shown = UI.Ctl(Of ComboBox)(items, "cmbLaborHrs").Text & "|" & UI.Ctl(Of TextBox)(items, "txtPrice").Text
+                                                                  UI.Click(items, "btnAddItem")
+                                                              End Sub))
+        Assert.Equal("1.5|120.00", shown)
+        Assert.Equal("1.5|120", Rows("select LaborHours, TotalPrice from OrdersItems"))
+    End Sub
+
+    <Fact>
     Public Sub AddsSubletsJobPacksMiscItemsAndFuelIntoTheOrdersTotals()
         Sql("insert into JobPacksMain (JobPackCode, JobPackName, Price, Tax1TaxableAmount, Tax2TaxableAmount, CostOfLabor, CostOfParts) values ('J1', 'Tune Up', 99, 0, 0, 30, 10)")
         Dim total As String = ""

@@ -41,10 +41,10 @@ Partial Public Class frmLineItems
                     If dr("Tax2") = True Then chkTax2.Checked = True
                     txtItemCode.Text = "" & dr("ItemCode")
                     txtPrice.Text = FormattingProcs.FormatNumber2(Math.Round(dr("Price"), 2))
-                    ' A null EstimatedLaborHours cannot be converted to text; the exception goes
+                    ' A null EstimatedLaborHours cannot be divided into hours; the exception goes
                     ' to the Catch below and leaves the fields already set from this row as they
                     ' are.
-                    cmbLaborHrs.Text = dr("EstimatedLaborHours")
+                    cmbLaborHrs.Text = dr("EstimatedLaborHours") / 60 'stored in minutes
                     ' Cost is not selected in this branch, so the line's cost is always 0 here.
                     dblCost = 0
                 Next
@@ -83,7 +83,7 @@ Partial Public Class frmLineItems
                 If dr("Tax1") = True Then chkTax1.Checked = True
                 If dr("Tax2") = True Then chkTax2.Checked = True
                 txtItemCode.Text = "" & dr("ItemCode")
-                cmbLaborHrs.Text = dr("EstimatedLaborHours")
+                cmbLaborHrs.Text = dr("EstimatedLaborHours") / 60 'stored in minutes
                 txtPrice.Text = FormattingProcs.FormatNumber2(Math.Round(dr("Price"), 2))
                 dblCost = dr("Cost")
             Next
@@ -331,7 +331,7 @@ Partial Public Class frmLineItems
                     cmbSubCategory.Text = "" & dr("SubCategory")
                     cmbDescription.Text = "" & dr("ItemName")
                     txtPrice.Text = FormattingProcs.FormatNumber2(Math.Round(dr("Price"), 2))
-                    cmbLaborHrs.Text = dr("EstimatedLaborHours")
+                    cmbLaborHrs.Text = dr("EstimatedLaborHours") / 60 'stored in minutes
                     dblCost = 0
                 Next
 
