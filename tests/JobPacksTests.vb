@@ -18,7 +18,7 @@ Public Class JobPacksTests
 
     Private Shared Function AddItem(ByVal cs As String, ByVal type As Integer, ByVal name As String, ByVal category As String, ByVal categoryID As Integer, ByVal hours As Double, ByVal tax1 As Boolean, ByVal price As Double, ByVal cost As Double) As Integer
         Dim id As Integer = New renveNix.DBGetSetCommon(cs).GetMainID("ItemsMain", "ItemName", "seed")
-        Call New renveNix.DBGetSetItems(cs).WriteLaborItem(type, CStr(id), name, category, "Sub", name, hours, categoryID, tax1, Not tax1, price, cost, "")
+        Call New renveNix.DBGetSetItems(cs).WriteLaborItem(type, CStr(id), name, category, "Sub", name, hours * 60, categoryID, tax1, Not tax1, price, cost, "")
         Return id
     End Function
 
@@ -114,6 +114,25 @@ Public Class JobPacksTests
         Dim pack = Rows(cs, "select * from JobPacksMain").Single()
         Assert.Equal({"Front Brakes", "2", "160", "80", "80", "30", "32"}, {"LaborHours", "Price", "Tax1TaxableAmount", "Tax2TaxableAmount", "CostOfLabor", "CostOfParts"}.Select(Function(c) CStr(pack(c))).Prepend(CStr(pack("JobPackName"))))
         Assert.Equal({"Front Brakes"}, Listed(list))
+        list.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LaborHoursAreTheItemsMinutesInHours()
+        Dim cs = TestDb.NewDatabase()
+        AddJobPack(cs, "Brake Job")
+        AddItem(cs, 10, "Brake Job", "", 0, 1.5, False, 80, 30)
+        Dim list As New JobPacks.frmMain(cs, "se", "admin")
+        UI.Open(list)
+        ClickRow(list, 0)
+        UI.Click(list, "btnEdit", Sub(editor)
+                                      UI.Click(editor, "btnContents", Sub(contents)
+                                                                          AddContent(contents, "radLabor", "Brake Job")
+                                                                          UI.Click(contents, "btnClose")
+                                                                      End Sub)
+                                      UI.Click(editor, "btnSave")
+                                  End Sub)
+        Assert.Equal(1.5, CDbl(Rows(cs, "select LaborHours from JobPacksMain").Single()(0)))
         list.Close()
     End Sub
 

@@ -2069,6 +2069,7 @@ Public Module modCheckTables
             TextField(strTableName, "SubCategory", 50)
             MemoField(strTableName, "Notes")
             NumericField(strTableName, "LaborHours")
+            ChangeNumericScale(strTableName, "LaborHours")
             CurrencyField(strTableName, "Price")
             CurrencyField(strTableName, "Tax1TaxableAmount")
             CurrencyField(strTableName, "Tax2TaxableAmount")

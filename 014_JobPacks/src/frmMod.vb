@@ -53,7 +53,7 @@ Public Class frmMod
             If dr("Tax1") = True Then dblTax1 += dblPriceQty
             If dr("Tax2") = True Then dblTax2 += dblPriceQty
             If Val("" & dr("ItemType")) = 10 Then
-                dblLaborHours += Val("" & dr("EstimatedLaborHours")) * dblQty
+                dblLaborHours += Val("" & dr("EstimatedLaborHours")) / 60 * dblQty 'stored in minutes
                 dblCostOfLabor += Val("" & dr("Cost")) * dblQty
             Else
                 dblCostOfParts += Val("" & dr("Cost")) * dblQty
