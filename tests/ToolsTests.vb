@@ -119,6 +119,31 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub ImportedLaborHoursAreStoredAsMinutesAndEditBackAsHours()
+        Dim cs As String = TestDb.NewDatabase()
+        Dim form As New Tools.frmImport(cs, "se", "admin")
+        UI.Open(form)
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
+        IO.File.WriteAllText(file, "header" & vbCrLf & "L-1,Brake Job,1.5,120,60" & vbCrLf)
+        UI.Ctl(Of RadioButton)(form, "radLabor").Checked = True
+        UI.Click(form, "btnGetCSVFile", Sub(dialog) UI.ChooseFile(dialog, file))
+        UI.Click(form, "btnImport")
+        form.Close()
+        ' 022's labor editor stores and reads the column in minutes.
+        Assert.Equal(90.0, CDbl(Value(cs, "select EstimatedLaborHours from ItemsMain where ItemName='Brake Job'")))
+        Dim list As New Items.frmMain(cs, "se", "admin", 10, 5)
+        UI.Open(list)
+        UI.ClickCell(UI.Ctl(Of DataGridView)(list, "DataGridView1"), 1, 0)
+        Dim hours As String = ""
+        UI.Click(list, "btnEdit", Sub(dlg)
+                                      hours = UI.Ctl(Of ComboBox)(dlg, "cmbEstimatedLaborHours").Text
+                                      dlg.Close()
+                                  End Sub)
+        list.Close()
+        Assert.Equal("1.5", hours)
+    End Sub
+
+    <Fact>
     Public Sub MakesAndModelsAreAddedAndDeleted()
         Dim cs As String = TestDb.NewDatabase()
         Dim form As New Tools.frmEquipmentMakesModels(cs, "se")

@@ -288,7 +288,7 @@ Public Class frmImport
         sql &= "Category='', "
         sql &= "SubCategory='', "
         sql &= "ItemName='" & Replace(ItemName, "'", "''") & "', "
-        sql &= "EstimatedLaborHours=" & Val(EstimatedLaborHours) & ", "
+        sql &= "EstimatedLaborHours=" & Val(EstimatedLaborHours) * 60 & ", "
         sql &= "CategoryID=0, "
         sql &= "Tax1=0,"
         sql &= "Tax2=0,"
