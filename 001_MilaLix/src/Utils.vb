@@ -107,10 +107,10 @@ Module Utils
         ' Returns True only when SettingsMain opens and holds at least one row. An empty table
         ' gives False, and so does any exception, such as a bad connection string or a missing
         ' table.
+        Dim objcnn As OleDb.OleDbConnection = Nothing
         Try
 
             Dim objcmd As OleDb.OleDbCommand
-            Dim objcnn As OleDb.OleDbConnection
             Dim objdr As OleDb.OleDbDataReader
             Dim strSQL As String
 
@@ -129,6 +129,8 @@ Module Utils
             objcnn.Close()
         Catch ex As Exception
             IsValidDBConnection = False
+        Finally
+            If objcnn IsNot Nothing Then objcnn.Close()
         End Try
     End Function
     '----------------------------------------------------------------------------------------------------
