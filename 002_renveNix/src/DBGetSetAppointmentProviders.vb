@@ -31,7 +31,7 @@ Public Class DBGetSetAppointmentProviders
                 ' gives 0.
                 ProviderName = "" & Row("ProviderName")
                 ProviderType = Val("" & Row("ProviderType"))
-                ReferenceID = Val(Row("ReferenceID"))
+                ReferenceID = Val("" & Row("ReferenceID"))
             Next
         Catch ex As Exception
             Dim ErrorLogging As New ErrorLogging
