@@ -567,15 +567,16 @@ Public Class DBGetSetAppointmentResources
         Catch ex As Exception
 
             ' Any failure ends here, including a missing column or a bad conversion partway
-            ' through a row. Only the message is logged and nothing is raised. Properties assigned
-            ' before the failure keep their new values, so a caller cannot tell a failed lookup
-            ' from one that matched no row.
+            ' through a row. The message is logged and the exception is raised again. Properties
+            ' assigned before the failure keep their new values, so a caller that catches it
+            ' should not rely on them.
             Dim m_Logger As New ErrorLogging
             Dim ProjectName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
             ' GetCurrentMethod names this Sub, so the log entry reads "GetInfoByID" together with
             ' the assembly name.
             Dim Method As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
             m_Logger.LogError(ProjectName, Method, ex.Message.ToString)
+            Throw
         End Try
 
     End Sub
@@ -658,12 +659,13 @@ Public Class DBGetSetAppointmentResources
 
         Catch ex As Exception
 
-            ' Errors are logged under "GetInfoByStartDate" and not raised, and fields read before
+            ' Errors are logged under "GetInfoByStartDate" and raised again, and fields read before
             ' the failure stay assigned.
             Dim m_Logger As New ErrorLogging
             Dim ProjectName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
             Dim Method As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
             m_Logger.LogError(ProjectName, Method, ex.Message.ToString)
+            Throw
         End Try
 
     End Sub
@@ -740,12 +742,13 @@ Public Class DBGetSetAppointmentResources
 
         Catch ex As Exception
 
-            ' Errors are logged under "GetInfoByRefID" and not raised, and fields read before the
+            ' Errors are logged under "GetInfoByRefID" and raised again, and fields read before the
             ' failure stay assigned.
             Dim m_Logger As New ErrorLogging
             Dim ProjectName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
             Dim Method As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
             m_Logger.LogError(ProjectName, Method, ex.Message.ToString)
+            Throw
         End Try
 
     End Sub
