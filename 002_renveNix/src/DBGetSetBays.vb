@@ -42,8 +42,9 @@ Public Class DBGetSetBays
     Public Sub WriteData(ByVal iD_1 As Integer, ByVal bayName_1 As String, ByVal notes_1 As String, ByVal notebookSortOrder_1 As Boolean)
         Dim strSql As String = "Update BaysMain SET "
         ' Single quotes are doubled so a name like Bay 'A' stays inside the SQL literal.
-        strSql += "BayName='" & Replace(BayName, "'", "''") & "', "
-        strSql += "Notes='" & Replace(Notes, "'", "''") & "', "
+        strSql += "BayName='" & Replace(bayName_1, "'", "''") & "', "
+        strSql += "Notes='" & Replace(notes_1, "'", "''") & "', "
+        ' A Boolean cannot hold a sort order, so the loaded NotebookSortOrder is written back.
         strSql += "NotebookSortOrder='" & NotebookSortOrder & "' "
         strSql += " where ID=" & iD_1
         Dim RunSql As New RunSql(ConnectionString)
