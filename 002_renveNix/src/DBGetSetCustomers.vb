@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Holds one customer's row from CustomersMain. GetInfo fills the properties. The Write methods
 ''' take their values as arguments rather than from the properties, except that WriteDataSalon reads
-''' LID and LastLogin from this instance.
+''' LID from this instance.
 ''' </summary>
 Public Class DBGetSetCustomers
     Dim ConnectionString As String
@@ -574,7 +574,7 @@ Public Class DBGetSetCustomers
                 SkinType = "" & dr("SkinType")
                 ReferredBy = "" & dr("ReferredBy")
                 If Not IsDBNull(dr("LastVisit")) Then LastVisit = dr("LastVisit")
-                CustomerApptMessage = "" & dr("ApptMessage")
+                ApptMessage = "" & dr("ApptMessage")
             Next
         Catch ex As Exception
             ' Errors are logged with assembly name, method name and message only. The caller gets
@@ -922,7 +922,7 @@ Public Class DBGetSetCustomers
         execSql += "LID='" & SqlText(LID) & "', "
         execSql += "EnableCustomerApptMsg=" & enableCustomerApptMsg_1 & ","
         execSql += "CustomerApptMessage='" & SqlText(customerApptMessage_1) & "', "
-        execSql += "LastLogin='" & Val(LastLogin) & "', "
+        execSql += "LastLogin='" & lastLogin_1 & "', "
         execSql += "AgeGroup='" & SqlText(ageGroup_1) & "', "
         execSql += "SkinType='" & SqlText(skinType_1) & "' "
         execSql += "where ID=" & dbID
