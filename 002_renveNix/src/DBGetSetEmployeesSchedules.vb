@@ -166,32 +166,32 @@ Public Class DBGetSetEmployeesSchedules
             For Each datar As DataRow In data.Tables(0).Rows
                 Select Case dayName
                     Case "Sunday"
-                        If SundayWork = True Then
-                            working = False
+                        If CBool(datar.Item("SundayWork")) = True Then
+                            working = True
                         End If
                     Case "Monday"
-                        If MondayWork = True Then
-                            working = False
+                        If CBool(datar.Item("MondayWork")) = True Then
+                            working = True
                         End If
                     Case "Tuesday"
-                        If TuesdayWork = True Then
-                            working = False
+                        If CBool(datar.Item("TuesdayWork")) = True Then
+                            working = True
                         End If
                     Case "Wednesday"
-                        If WednesdayWork = True Then
-                            working = False
+                        If CBool(datar.Item("WednesdayWork")) = True Then
+                            working = True
                         End If
                     Case "Thursday"
-                        If ThursdayWork = True Then
-                            working = False
+                        If CBool(datar.Item("ThursdayWork")) = True Then
+                            working = True
                         End If
                     Case "Friday"
-                        If FridayWork = True Then
-                            working = False
+                        If CBool(datar.Item("FridayWork")) = True Then
+                            working = True
                         End If
                     Case "Saturday"
-                        If SaturdayWork = True Then
-                            working = False
+                        If CBool(datar.Item("SaturdayWork")) = True Then
+                            working = True
                         End If
                 End Select
             Next
