@@ -108,7 +108,7 @@ Public Class DBGetSetEquipment
                 TirePressureFront = "" & dr("TirePressureFront")
                 TirePressureRear = "" & dr("TirePressureRear")
                 AirConditioning = dr("AirConditioning")
-                CustomDate = "" & dr("CustomDate")
+                CustomDate = If(IsDBNull(dr("CustomDate")), Nothing, CDate(dr("CustomDate")))
                 CustomField1 = "" & dr("CustomField1")
                 CustomField2 = "" & dr("CustomField2")
                 CustomField3 = "" & dr("CustomField3")
@@ -144,7 +144,7 @@ Public Class DBGetSetEquipment
                 PrimaryOperatorID = Val("" & dr("PrimaryOperatorID"))
                 Location = "" & dr("Location")
                 Category = "" & dr("Category")
-                CustomDate = dr("CustomDate")
+                CustomDate = If(IsDBNull(dr("CustomDate")), Nothing, CDate(dr("CustomDate")))
                 CustomField1 = "" & dr("CustomField1")
                 CustomField2 = "" & dr("CustomField2")
                 CustomField3 = "" & dr("CustomField3")
@@ -175,8 +175,8 @@ Public Class DBGetSetEquipment
         sql = sql & "ManufactureDate='" & SqlText(manufactureDate) & "',"
         sql = sql & "Engine='" & SqlText(engine) & "',"
         sql = sql & "TagNumber='" & SqlText(tagNumber) & "',"
-        sql = sql & "RunTimePrevious=" & RunTimePrevious & ","
-        sql = sql & "RunTimeCurrent=" & RunTimeCurrent & ","
+        sql = sql & "RunTimePrevious=" & RunTimePrevious.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sql = sql & "RunTimeCurrent=" & RunTimeCurrent.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
         sql = sql & "EIN='" & SqlText(ein) & "',"
         sql = sql & "ImageName='" & SqlText(imageName) & "',"
         sql = sql & "Transmission='" & SqlText(transmission) & "',"
@@ -227,7 +227,7 @@ Public Class DBGetSetEquipment
 
         Dim sql As String
         sql = "Update EquipmentMain SET "
-        sql = sql & "RunTimeCurrent=" & currentRunTime_1 & " "
+        sql = sql & "RunTimeCurrent=" & currentRunTime_1.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
         sql = sql & "where ID=" & equipmentID_1
 
         Dim runsql As New RunSql(ConnectionString)
