@@ -146,7 +146,7 @@ Public Class DBGetSetExpenses
         sqlstr = sqlstr & "Category='" & Replace(category_1, "'", "''") & "', "
         sqlstr = sqlstr & "Notes='" & Replace(notes_1, "'", "''") & "', "
         sqlstr = sqlstr & "DatePaid='" & dateXlate.MakeUSDate(datePaid_1) & "', "
-        sqlstr = sqlstr & "AmountPaid=" & amountPaid_1 & ", "
+        sqlstr = sqlstr & "AmountPaid=" & amountPaid_1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         sqlstr = sqlstr & "JobID=" & jobID_1 & ", "
         sqlstr = sqlstr & "ReferenceID=" & referenceID_1 & ", "
         sqlstr = sqlstr & "ReferenceType=" & referenceType_1 & " "
