@@ -307,24 +307,23 @@ Public Class DBGetSetItems
         sqlstring &= "Category='" & SqlText(Category) & "', "
         sqlstring &= "SubCategory='" & SqlText(SubCategory) & "', "
         sqlstring &= "SupplierID=" & SupplierID & ", "
-        ' Doubles are turned into text with the current culture, so this statement only parses
-        ' where the decimal separator is a period. A price of 12.5 under a comma culture becomes
-        ' 12,5 and splits the SET list.
-        sqlstring &= "Price=" & Price & ", "
-        sqlstring &= "StockLevel=" & StockLevel & ", "
-        sqlstring &= "CoreCharge=" & CoreCharge & ", "
+        ' Doubles are turned into text with the invariant culture, so the decimal separator is
+        ' always a period and a price of 12.5 stays 12.5 whatever the machine's culture.
+        sqlstring &= "Price=" & Price.ToString(Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring &= "StockLevel=" & StockLevel.ToString(Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring &= "CoreCharge=" & CoreCharge.ToString(Globalization.CultureInfo.InvariantCulture) & ", "
         ' Booleans are joined in as the words True and False, so the database must accept those
         ' words for these columns.
         sqlstring &= "Tax1=" & Tax1 & ", "
         sqlstring &= "Tax2=" & Tax2 & ", "
         sqlstring &= "ReorderQty=" & ReorderQty & ", "
         sqlstring &= "Comments='" & SqlText(Comments) & "', "
-        sqlstring &= "Cost=" & Cost & ", "
-        sqlstring &= "Markup1Price=" & Markup1Price & ", "
-        sqlstring &= "Markup2Price=" & Markup2Price & ", "
-        sqlstring &= "Markup3Price=" & Markup3Price & ", "
-        sqlstring &= "Markup4Price=" & Markup4Price & ", "
-        sqlstring &= "Markup5Price=" & Markup5Price & ", "
+        sqlstring &= "Cost=" & Cost.ToString(Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring &= "Markup1Price=" & Markup1Price.ToString(Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring &= "Markup2Price=" & Markup2Price.ToString(Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring &= "Markup3Price=" & Markup3Price.ToString(Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring &= "Markup4Price=" & Markup4Price.ToString(Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring &= "Markup5Price=" & Markup5Price.ToString(Globalization.CultureInfo.InvariantCulture) & ", "
         sqlstring &= "Loc1Shelf='" & SqlText(Loc1Shelf) & "', "
         sqlstring &= "Loc2Shelf='" & SqlText(Loc2Shelf) & "', "
         sqlstring &= "Loc3Shelf='" & SqlText(Loc3Shelf) & "', "
@@ -517,8 +516,8 @@ Public Class DBGetSetItems
 
     ''' <summary>
     ''' The Tax1 argument only picks which column to read: True reads Tax1, False reads Tax2. The
-    ''' result is True only when that column's text parses as exactly 1 with Val. A missing row, a
-    ''' read error, or a value that reads back as the word "True" all give False.
+    ''' result is True only when that column's text parses as exactly 1 with Val or reads back as
+    ''' the word "True". A missing row or a read error gives False.
     ''' </summary>
     Public Function IsItemTaxed(ByVal ItemID As Integer, ByVal Tax1 As Boolean) As Boolean
         Dim sqlstring As String = String.Empty
@@ -535,11 +534,11 @@ Public Class DBGetSetItems
             rs = gd.ReadData(sqlstring)
             For Each row As DataRow In rs.Tables(0).Rows
                 If Tax1 Then
-                    If Val("" & row("Tax1")) = 1 Then
+                    If Val("" & row("Tax1")) = 1 OrElse String.Equals("" & row("Tax1"), "True", StringComparison.OrdinalIgnoreCase) Then
                         validateTax = True
                     End If
                 Else
-                    If Val("" & row("Tax2")) = 1 Then
+                    If Val("" & row("Tax2")) = 1 OrElse String.Equals("" & row("Tax2"), "True", StringComparison.OrdinalIgnoreCase) Then
                         validateTax = True
                     End If
                 End If
