@@ -50,11 +50,11 @@ Public Class DBGetSetJobs
         sql = sql & "JobType=" & jobType_1 & ", "
         sql = sql & "RefID=" & refID_1 & ", "
         sql = sql & "EquipmentID=" & equipmentID_1 & ", "
-        sql = sql & "StartDate='" & startDate_1 & "', "
-        sql = sql & "CompletionDate='" & completionDate_1 & "', "
+        sql = sql & "StartDate='" & startDate_1.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "', "
+        sql = sql & "CompletionDate='" & completionDate_1.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "', "
         sql = sql & "Complete=" & complete_1 & ", "
-        sql = sql & "ProjectedCost=" & projectedCost_1 & ", "
-        sql = sql & "ProjectedLaborTime=" & projectedLaborTime_1 & " "
+        sql = sql & "ProjectedCost=" & projectedCost_1.ToString(Globalization.CultureInfo.InvariantCulture) & ", "
+        sql = sql & "ProjectedLaborTime=" & projectedLaborTime_1.ToString(Globalization.CultureInfo.InvariantCulture) & " "
         sql = sql & " where ID=" & iD_1
         Dim typeName As String = DirectCast((Reflection.MethodBase.GetCurrentMethod().DeclaringType), Type).Name.ToString()
         Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString()
