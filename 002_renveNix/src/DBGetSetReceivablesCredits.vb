@@ -45,6 +45,7 @@ Public Class DBGetSetReceivablesCredits
             Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString
 
             thisError.LogError(assemblyName, methodName, ex.Message.ToString)
+            Throw
         End Try
     End Sub
 
