@@ -123,6 +123,8 @@ Public Class DBGetSetReceivablesMain
                 RefID = Val("" & dr("RefID"))
                 JobID = Val("" & dr("JobID"))
                 DebitAmount = Val("" & dr("DebitAmount"))
+                CreditAmount = Val("" & dr("CreditAmount"))
+                Description = "" & dr("Description")
                 If Not IsDBNull(dr("QuickBooksSynchronized")) Then QuickBooksSynchronized = dr("QuickBooksSynchronized")
             Next
         Catch ex As Exception
