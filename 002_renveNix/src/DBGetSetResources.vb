@@ -85,8 +85,8 @@ Public Class DBGetSetResources
                 Notes = "" & dr("Notes")
                 NotebookSortOrder = Val("" & dr("NotebookSortOrder"))
                 ResourceType = Val("" & dr("ResourceType"))
-                ' A null IncludeInApptNotebook throws and is logged. The fields above keep the
-                ' values already taken from this row.
+                ' A null IncludeInApptNotebook throws, is logged and is passed on to the caller. The
+                ' fields above keep the values already taken from this row.
                 IncludeInApptNotebook = dr("IncludeInApptNotebook")
 
             Next
@@ -96,6 +96,7 @@ Public Class DBGetSetResources
             Dim strRoutineName As String = (System.Reflection.MethodInfo.GetCurrentMethod()).Name.ToString
 
             ErrorReport.LogError(strApplicationName, strRoutineName, ex.Message.ToString)
+            Throw
         End Try
     End Sub
 
