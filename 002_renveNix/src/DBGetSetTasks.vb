@@ -125,8 +125,8 @@ Public Class DBGetSetTasks
     End Sub
 
     ''' <summary>
-    ''' Numbers, Booleans and Dates are concatenated using their current-culture string forms, so
-    ''' the database has to accept those formats.
+    ''' Integers, Booleans and Dates are concatenated using their current-culture string forms, and
+    ''' Doubles using the invariant culture, so the database has to accept those formats.
     ''' </summary>
     Public Sub WriteData(ByVal iD_1 As Integer, ByVal job_1 As String, ByVal taskType_1 As Integer, ByVal refID_1 As Integer, ByVal startDate_1 As Date, ByVal completeDate_1 As Date, ByVal complete_1 As Boolean, ByVal projectedCost_1 As Double, ByVal projectedLaborTime_1 As Double)
         Dim SQL As String = "Update TasksMain SET "
@@ -137,10 +137,10 @@ Public Class DBGetSetTasks
         SQL &= "CompletionDate='" & completeDate_1 & "', "
         ' A Boolean concatenates as the bare word True or False.
         SQL &= "Complete=" & complete_1 & ", "
-        ' A Double uses the culture's decimal separator, so 12.5 becomes 12,5 where the comma is
+        ' A Double is written with the invariant culture, so 12.5 stays 12.5 where the comma is
         ' the separator.
-        SQL &= "ProjectedCost=" & projectedCost_1 & ", "
-        SQL &= "ProjectedLaborTime=" & projectedLaborTime_1 & " "
+        SQL &= "ProjectedCost=" & projectedCost_1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        SQL &= "ProjectedLaborTime=" & projectedLaborTime_1.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
         SQL &= " where ID=" & iD_1
 
         Dim myRunSQL = New RunSql(ConnectionString)
