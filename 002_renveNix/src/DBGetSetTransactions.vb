@@ -55,7 +55,7 @@ Public Class DBGetSetTransactions
     Dim translateDates As TranslateDates = New TranslateDates
 
     strSql = "Update TransactionsMain SET "
-    strSql = strSql & "DateTimeStamp='" & dateTimeStamp_1 & "', "
+    strSql = strSql & "DateTimeStamp='" & dateTimeStamp_1.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', "
     strSql = strSql & "ReferenceID=" & referenceID_1 & ", "
     strSql = strSql & "TransactionType=" & transactionType_1 & ", "
     strSql = strSql & "Amount=" & amount_1 & ", "
