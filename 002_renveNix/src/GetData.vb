@@ -47,7 +47,7 @@ Public Class GetData
                 Sql_Data_Adapter.SelectCommand = Sql_Command
                 Sql_Data_Adapter.Fill(ds)
             Catch ex As Exception
-                Handle_Exception(ex)
+                Throw
             Finally
                 If Sql_Connection.State = ConnectionState.Open Then Sql_Connection.Close()
             End Try
@@ -61,7 +61,8 @@ Public Class GetData
         Try
             Sql_Connection.Open()
         Catch ex As Exception
-            Handle_Exception(ex)
+            Sql_Connection.Dispose()
+            Throw
         End Try
 
         Return Sql_Connection
