@@ -70,12 +70,12 @@ Public Class ItemsProcs
     End Function
 
     ''' <summary>
-    ''' Adds up Price over the package's content rows. It returns 0 when there are no rows or the
-    ''' read fails.
+    ''' Adds up the ItemsMain Price of each service in the package's content rows. It returns 0
+    ''' when there are no rows or the read fails.
     ''' </summary>
     Public Function GetActualPrice(ByVal itemID_1 As Integer) As Double
         Dim actualPrice As Double = 0
-        Dim sql As String = "select ID, ServiceID from ServicePackagesContents where ServicePackID = " & itemID_1
+        Dim sql As String = "select ItemsMain.Price from ServicePackagesContents inner join ItemsMain on ItemsMain.ID = ServicePackagesContents.ServiceID where ServicePackagesContents.ServicePackageID = " & itemID_1
         Try
             Dim gData As New GetData(ConnectionString)
             Dim ds As New DataSet
