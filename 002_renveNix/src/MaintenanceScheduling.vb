@@ -97,10 +97,10 @@ Public Class MaintenanceScheduling
         SQLText += "MaintType"
         SQLText += ") Values ( "
         SQLText += "" & serviceID & ","
-        ' The Double is written as text with the current culture's decimal separator.
-        SQLText += "" & runTimeInterval & ","
-        SQLText += "" & LastRunTimeIn & ","
-        SQLText += "" & NextRunTimeIn & ","
+        ' The Double is written as text with the invariant culture's decimal separator.
+        SQLText += "" & runTimeInterval.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        SQLText += "" & LastRunTimeIn.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        SQLText += "" & NextRunTimeIn.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
         SQLText += "" & equipmentID & ","
         SQLText += "" & maintType & ""
         SQLText += ")"
@@ -219,8 +219,8 @@ Public Class MaintenanceScheduling
         ' branch.
         If maintType = 10 Then
             'run time
-            sqlStr += "LastRunTimeIn=" & lastRunTimeIn & ","
-            sqlStr += "NextRunTimeIn=" & nextRunTimeIn & ","
+            sqlStr += "LastRunTimeIn=" & lastRunTimeIn.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            sqlStr += "NextRunTimeIn=" & nextRunTimeIn.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
             sqlStr += "OrderID=" & Convert.ToString(orderID) & ""
         Else
             'by date
@@ -313,27 +313,25 @@ Public Class MaintenanceScheduling
                     End If
                 Else
                     'by date
-                    Dim objDate As New TranslateDates
-                    ' ToShortDateString drops the time of day before the compare.
-                    Dim checkDate As String = objDate.MakeUSDate(Date.Now.ToShortDateString)
+                    ' Date.Today drops the time of day before the compare.
+                    Dim checkDate As Date = Date.Today
                     'check by date
-                    If CDate(checkDate) >= CDate(objRow("NextDate")) Then
+                    If IsDBNull(objRow("NextDate")) OrElse checkDate >= CDate(objRow("NextDate")) Then
                         'the maint is required add to the list
                         result += maintenanceName & vbNewLine
-                        Exit Try
                     End If
                 End If
-                If getMaintenanceForReminders = True Then
-                    'then write this maintenance that is required to a Reminder
-                    Dim objRemProcs As New RemindersProcs(ConnectionString)
-                    ' Takes the last customer found for this equipment, or 0 when none is.
-                    Dim customerID As Integer = GetCustomerIDByEquipmentID(equipmentID)
-                    ' Passing False builds the full due list for the reminder without writing
-                    ' reminders again from inside this call.
-                    Dim maintenanceRequired As String = GetMaintenanceRequired(equipmentID, currentMileage, False)
-                    objRemProcs.WriteMaintenanceReminder(customerID, equipmentID, maintenanceRequired)
-                End If
             Next
+            If getMaintenanceForReminders = True AndAlso result <> String.Empty Then
+                'then write this maintenance that is required to a Reminder
+                Dim objRemProcs As New RemindersProcs(ConnectionString)
+                ' Takes the last customer found for this equipment, or 0 when none is.
+                Dim customerID As Integer = GetCustomerIDByEquipmentID(equipmentID)
+                ' Passing False builds the full due list for the reminder without writing
+                ' reminders again from inside this call.
+                Dim maintenanceRequired As String = GetMaintenanceRequired(equipmentID, currentMileage, False)
+                objRemProcs.WriteMaintenanceReminder(customerID, equipmentID, maintenanceRequired)
+            End If
         Catch ex As Exception
             Dim objError As New ErrorLogging
             Dim sClassName = GetExecutingAssembly().GetName.Name
