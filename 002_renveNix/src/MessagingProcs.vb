@@ -30,14 +30,18 @@ Public Class MessagingProcs
     ''' </summary>
     Public Function SMSDayClose() As String
         Dim strMessage As String = ""
+        Dim oleDBConn As OleDb.OleDbConnection = Nothing
+        Dim Reader As OleDb.OleDbDataReader = Nothing
         Try
             'get the daily sales data
-            Dim str_Query As String = "SELECT * from DayClose where OpeningCashDateTime='" & Date.Today & "'"
+            Dim str_Query As String = "SELECT * from DayClose where OpeningCashDateTime >= ? and OpeningCashDateTime < ?"
 
-            Dim oleDBConn As New OleDb.OleDbConnection(ConnectionString)
+            oleDBConn = New OleDb.OleDbConnection(ConnectionString)
             oleDBConn.Open()
             Dim oleDBCommand As New OleDb.OleDbCommand(str_Query, oleDBConn)
-            Dim Reader As OleDb.OleDbDataReader = oleDBCommand.ExecuteReader()
+            oleDBCommand.Parameters.Add("@DayStart", OleDb.OleDbType.Date).Value = Date.Today
+            oleDBCommand.Parameters.Add("@DayEnd", OleDb.OleDbType.Date).Value = Date.Today.AddDays(1)
+            Reader = oleDBCommand.ExecuteReader()
             If Reader.Read() Then
                 Dim ClosingCashDateTime As Date
                 Dim FormattingProcs As New FormattingProcs
@@ -73,6 +77,8 @@ Public Class MessagingProcs
             NameOfThisDll = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
             ErrorLogging.LogError(NameOfThisDll, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
         Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            If oleDBConn IsNot Nothing Then oleDBConn.Close()
         End Try
         Return strMessage
     End Function
@@ -105,6 +111,8 @@ Public Class MessagingProcs
     ''' </summary>
     Private Sub SendSMSMessage2(ByVal CellPhoneNumber As String, ByVal Message As String, ByVal subject As String)
         Dim Utils As New Tools.Utils
+        Dim SmtpTextMessage As Net.Mail.MailMessage = Nothing
+        Dim smtpClient As SmtpClient = Nothing
         Try
 
             If Utils.CheckEmailSettings(ConnectionString) Then
@@ -115,8 +123,8 @@ Public Class MessagingProcs
                 Dim EmailAddress As String = DBGetSetSettings.EmailAddress
                 Dim EmailPassword As String = DBGetSetSettings.EmailPassword
                 Dim OutgoingMailServer As String = DBGetSetSettings.SMTPHost
-                Dim SmtpTextMessage As New Net.Mail.MailMessage()
-                Dim smtpClient As New SmtpClient(OutgoingMailServer, DBGetSetSettings.EmailOutgoingPortNumber)
+                SmtpTextMessage = New Net.Mail.MailMessage()
+                smtpClient = New SmtpClient(OutgoingMailServer, DBGetSetSettings.EmailOutgoingPortNumber)
                 Dim basicAuthenticationInfo As New System.Net.NetworkCredential(EmailAddress, EmailPassword)
 
                 ' This must come before Credentials is set, because setting UseDefaultCredentials
@@ -153,6 +161,8 @@ Public Class MessagingProcs
             End If
             ErrorLogging.LogError(NameOfThisDll, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ErrorText)
         Finally
+            If SmtpTextMessage IsNot Nothing Then SmtpTextMessage.Dispose()
+            If smtpClient IsNot Nothing Then smtpClient.Dispose()
         End Try
     End Sub
     Public Function GetSMSSuffix(ByVal CellPhoneCarrier As String)
