@@ -11,7 +11,7 @@ Public Class ModuleArguments
     Inherits Enums
 
     ''' <summary>
-    ''' Only set in the Else branch of WriteArguments and GetArgumentsID, from GetMainID. Otherwise
+    ''' Set in WriteArguments, and in the Else branch of GetArgumentsID from GetMainID. Otherwise
     ''' it stays 0.
     ''' </summary>
     Dim ModuleArgumentsID As Integer
@@ -303,12 +303,13 @@ Public Class ModuleArguments
 
     ''' <summary>
     ''' Both branches end in WriteData. The Else branch first looks up the row ID, and when a row
-    ''' already exists the current ModuleArgumentsID is used as it stands.
+    ''' already exists its ID is read from the table first.
     ''' </summary>
     Public Sub WriteArguments()
         'If records exist, write the data
         'Main record has already been created
         If RecordExistsForThisUser(LoginID) Then
+            ModuleArgumentsID = ArgumentsRowID()
             WriteData(LoginID)
             'Else create a main record and write data
         Else
@@ -373,10 +374,23 @@ Public Class ModuleArguments
         sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
     End Sub
 
+    Private Function ArgumentsRowID() As Integer
+        Dim rowID As Integer = 0
+        Try
+            Dim dataReader As New GetData(ConnectionString)
+            Dim ds As DataSet = dataReader.ReadData("select ID from ModuleArguments where LoginID='" & SqlText(LoginID) & "'")
+            If ds.Tables(0).Rows.Count > 0 Then rowID = Val("" & ds.Tables(0).Rows(0)("ID"))
+        Catch ex As Exception
+            Dim cl As New ErrorLogging
+            cl.LogError(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+        End Try
+        Return rowID
+    End Function
+
     Public Sub WriteReportName(ByVal reportNameValue As String)
         Dim sql As String = "Update ModuleArguments SET "
         sql &= "ReportName='" & SqlText(reportNameValue) & "' "
-        sql &= " where ID=" & ModuleArgumentsID
+        sql &= " where ID=" & ArgumentsRowID()
         Dim sqlRunner As New RunSql(ConnectionString)
         sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
     End Sub
