@@ -24,6 +24,7 @@ Public Class OrderProcs
             className = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
             methodName = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
             el.LogError(className, methodName, ex.Message.ToString)
+            Throw
         End Try
         Return isItemDuplicate
     End Function
@@ -174,20 +175,20 @@ Public Class OrderProcs
         sqlstring = sqlstring & "CreationDateTime='" & tran.MakeUSDateLongDate(Date.Now.ToString) & "', "
         sqlstring = sqlstring & "CustomerID=" & CustomerID & ", "
         sqlstring = sqlstring & "EquipmentID=" & EquipmentID & ", "
-        sqlstring = sqlstring & "EquipmentRunTimePrevious=" & EquipmentRunTimePrevious & ", "
-        sqlstring = sqlstring & "EquipmentRunTimeCurrent=" & EquipmentRunTimeCurrent & ", "
-        sqlstring = sqlstring & "TotalCost=" & TotalCost & ", "
-        sqlstring = sqlstring & "TotalParts=" & TotalParts & ", "
-        sqlstring = sqlstring & "TotalLabor=" & TotalLabor & ", "
-        sqlstring = sqlstring & "TotalSublets=" & TotalSublets & ","
-        sqlstring = sqlstring & "TotalMiscItems=" & TotalMiscItems & ","
-        sqlstring = sqlstring & "TotalFuelOil=" & TotalFuelOil & ","
-        sqlstring = sqlstring & "TotalJobPacks=" & TotalJobPacks & ","
-        sqlstring = sqlstring & "TotalShopMats=" & TotalShopMats & ","
-        sqlstring = sqlstring & "TotalFees=" & TotalFees & ","
-        sqlstring = sqlstring & "TotalTax1=" & TotalTax1 & ", "
-        sqlstring = sqlstring & "TotalTax2=" & TotalTax2 & ", "
-        sqlstring = sqlstring & "TotalTotal=" & TotalTotal & ", "
+        sqlstring = sqlstring & "EquipmentRunTimePrevious=" & EquipmentRunTimePrevious.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring = sqlstring & "EquipmentRunTimeCurrent=" & EquipmentRunTimeCurrent.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring = sqlstring & "TotalCost=" & TotalCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring = sqlstring & "TotalParts=" & TotalParts.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring = sqlstring & "TotalLabor=" & TotalLabor.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring = sqlstring & "TotalSublets=" & TotalSublets.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "TotalMiscItems=" & TotalMiscItems.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "TotalFuelOil=" & TotalFuelOil.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "TotalJobPacks=" & TotalJobPacks.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "TotalShopMats=" & TotalShopMats.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "TotalFees=" & TotalFees.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "TotalTax1=" & TotalTax1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring = sqlstring & "TotalTax2=" & TotalTax2.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring = sqlstring & "TotalTotal=" & TotalTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         sqlstring = sqlstring & "RepairStatus='" & Replace(RepairStatus, "'", "''") & "', "
         sqlstring = sqlstring & "RepairStatusComments='" & Replace(RepairStatusComments, "'", "''") & "', "
         sqlstring = sqlstring & "Employee1ID=" & Employee1ID & ", "
@@ -239,6 +240,7 @@ Public Class OrderProcs
             Dim className As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
             Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
             el.LogError(className, methodName, ex.Message.ToString)
+            Throw
         End Try
         If itemID = 0 Then
             Dim dbsgc As MelnoToDataLibrary.DBGetSetCommon = New MelnoToDataLibrary.DBGetSetCommon(ConnectionString)
