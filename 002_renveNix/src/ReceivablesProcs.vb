@@ -25,7 +25,7 @@ Public Class ReceivablesProcs
 
         sql = sql & ") Values ( "
 
-        sql = sql & "'" & DateTimeEntered & "',"
+        sql = sql & "'" & dt.MakeUSDateLongDate(DateTimeEntered.ToString) & "',"
         sql = sql & "" & CustomerID & ","
         sql = sql & "" & OrderID & ","
         sql = sql & "" & TotalInvoiceAmount & ","
@@ -43,8 +43,8 @@ Public Class ReceivablesProcs
     ''' <summary>
     ''' Reads the current totals, then writes them back adjusted by the payment. If several rows
     ''' share the OrderID, the last one read is used, and the update changes all of them. If no row
-    ''' is found or the read fails, both totals start at 0, so the update stores AmountOwed =
-    ''' -PaymentAmount.
+    ''' is found, both totals start at 0, so the update stores AmountOwed =
+    ''' -PaymentAmount. If the read fails, nothing is updated.
     ''' </summary>
     Public Sub UpdateReceivablesMain(ByVal OrderID As Integer, ByVal PaymentAmount As Double)
         Dim dblAmountOwed As Double = 0.0
@@ -63,6 +63,7 @@ Public Class ReceivablesProcs
             Dim at As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
             Dim mb As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
             el.LogError(at, mb, ex.Message.ToString)
+            Exit Sub
         End Try
 
         sql = "Update ReceivablesMain SET "
