@@ -64,7 +64,7 @@ Public Class RemindersProcs
 
         Dim strReminders As String = String.Empty
         Dim dal As New DBGetSetCommon(ConnectionString)
-        If dal.GetRecordCount("select * from RemindersMain where LoginID='" & Replace(loginID_1, "'", "''") & "' and Dismissed=0 and DateTimeToRemind<'" & Date.Now & "'") > 0 Then
+        If dal.GetRecordCount("select * from RemindersMain where LoginID='" & Replace(loginID_1, "'", "''") & "' and Dismissed=0 and DateTimeToRemind<'" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'") > 0 Then
             Dim frm As Object = Activator.CreateInstance(Type.GetType("Reminders.frmPopup, Reminders", True), ConnectionString, appInitials_1, loginID_1)
             frm.ShowDialog()
         End If
