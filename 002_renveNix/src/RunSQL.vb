@@ -38,12 +38,15 @@ Public Class RunSql
 
             ' The connection string must be in OleDb form, including its provider.
             connection = New OleDb.OleDbConnection(ConnectionString)
-            connection.Open()
+            Try
+                connection.Open()
 
-            mycommand = New OleDb.OleDbCommand(SQL, connection)
-            mycommand.ExecuteNonQuery()
+                mycommand = New OleDb.OleDbCommand(SQL, connection)
+                mycommand.ExecuteNonQuery()
 
-            connection.Close()
+            Finally
+                connection.Close()
+            End Try
 
         Catch ex As Exception
             Dim errorLog As New ErrorLogging
@@ -66,12 +69,15 @@ Public Class RunSql
             Dim mycommand As New OleDb.OleDbCommand
 
             connection = New OleDb.OleDbConnection(ConnectionString)
-            connection.Open()
+            Try
+                connection.Open()
 
-            mycommand = New OleDb.OleDbCommand(SQL, connection)
-            mycommand.ExecuteNonQuery()
+                mycommand = New OleDb.OleDbCommand(SQL, connection)
+                mycommand.ExecuteNonQuery()
 
-            connection.Close()
+            Finally
+                connection.Close()
+            End Try
 
         Catch ex As Exception
             'do nothing
@@ -90,11 +96,14 @@ Public Class RunSql
             Dim mycommand As New SqlCommand
 
             connection = New SqlClient.SqlConnection(ConnectionString)
-            connection.Open()
+            Try
+                connection.Open()
 
-            mycommand = New SqlCommand(SQL, connection)
-            mycommand.ExecuteNonQuery()
-            connection.Close()
+                mycommand = New SqlCommand(SQL, connection)
+                mycommand.ExecuteNonQuery()
+            Finally
+                connection.Close()
+            End Try
 
         Catch ex As Exception
             Dim errorLog As New ErrorLogging
