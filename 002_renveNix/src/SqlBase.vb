@@ -11,8 +11,8 @@ Public MustInherit Class SqlBase
     End Sub
 
     ''' <summary>
-    ''' Uses OleDb. Handle_Exception has an empty body, so a failed query returns an empty DataSet
-    ''' and callers cannot tell it from no rows.
+    ''' Uses OleDb. A failed query passes its exception on to the caller, so it cannot be
+    ''' mistaken for no rows.
     ''' </summary>
     Public Function GetDataSet(ByVal SQL As String, ByVal ConnectionString As String) As DataSet
 
@@ -31,6 +31,7 @@ Public MustInherit Class SqlBase
                 da.Fill(ds)
             Catch ex As Exception
                 Handle_Exception(ex)
+                Throw
             Finally
                 If cn.State = ConnectionState.Open Then cn.Close()
             End Try
@@ -42,7 +43,7 @@ Public MustInherit Class SqlBase
 
     ''' <summary>
     ''' Uses SqlClient, unlike GetDataSet, so the connection string must suit SQL Server. A failure
-    ''' returns an empty DataTable.
+    ''' passes its exception on to the caller.
     ''' </summary>
     Public Function GetDataTable(ByVal str_Query As String, ByVal ConnectionString As String) As DataTable
 
@@ -58,6 +59,7 @@ Public MustInherit Class SqlBase
 
             Catch ex As Exception
                 Handle_Exception(ex)
+                Throw
             Finally
                 If cn.State = ConnectionState.Open Then cn.Close()
             End Try
