@@ -141,8 +141,8 @@ Public Class TaxProcs
         strSqlQuery &= "Tax2Name='" & Replace(Tax2Name, "'", "''") & "', "
         ' Rates arrive as percentages and are stored as fractions, so 13 is saved as 0.13. GetTax1
         ' and GetTax2 multiply by the stored fraction directly.
-        strSqlQuery &= "Tax1Rate=" & Tax1Rate * 0.01 & ", "
-        strSqlQuery &= "Tax2Rate=" & Tax2Rate * 0.01 & " "
+        strSqlQuery &= "Tax1Rate=" & (Tax1Rate * 0.01).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        strSqlQuery &= "Tax2Rate=" & (Tax2Rate * 0.01).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
 
         Dim RunSqlProc As RunSql
         RunSqlProc = New RunSql(ConnectionString)
