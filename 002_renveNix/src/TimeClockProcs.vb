@@ -45,9 +45,6 @@ Public Class TimeClockProcs
                         ByVal adminModified_1 As Boolean, _
                         ByVal notes_1 As String)
 
-        'Get the current time as the ClockOut time
-        Dim timeNow As Date = Date.Now
-
         'From the ID above get the Time In
         Dim classTimeTransactions As New DBGetSetTimeTransactions(ConnectionString)
         ' GetInfoByID runs first so that TimeIn belongs to the record id_1.
@@ -55,9 +52,9 @@ Public Class TimeClockProcs
         Dim timeIn As Date = classTimeTransactions.TimeIn
 
         ' DateDiff counts minute boundaries crossed, so 9:59:50 to 10:00:10 counts as 1 minute.
-        ' The span runs from the stored TimeIn to Date.Now, not to timeOut_1. Hours and Minutes
-        ' therefore reflect the moment of the call even when timeOut_1 differs.
-        Dim timeDiff As Integer = DateDiff(DateInterval.Minute, timeIn, timeNow)
+        ' The span runs from the stored TimeIn to timeOut_1, so Hours and Minutes
+        ' match the stored TimeOut.
+        Dim timeDiff As Integer = DateDiff(DateInterval.Minute, timeIn, timeOut_1)
 
         Dim diffHours As Integer = GetHours(timeDiff)
         Dim diffMinutes As Integer = GetMinutes(timeDiff)
@@ -79,9 +76,8 @@ Public Class TimeClockProcs
     End Sub
 
     ''' <summary>
-    ''' Returns the whole hours in a span of minutes up to 1559. For example, 125 gives 2, and
-    ''' anything under 60, negatives included, gives 0. Above 1559 the input itself is returned
-    ''' unchanged.
+    ''' Returns the whole hours in a span of minutes. For example, 125 gives 2, and
+    ''' anything under 60, negatives included, gives 0.
     ''' </summary>
     Public Function GetHours(ByVal intMinutes As Integer)
         Dim result
@@ -134,10 +130,10 @@ Public Class TimeClockProcs
             result = 22
         ElseIf intMinutes > 1379 And intMinutes <= 1439 Then '24 hours
             result = 23
-        ElseIf intMinutes > 1439 And intMinutes <= 1559 Then '25 hours
+        ElseIf intMinutes > 1439 And intMinutes <= 1499 Then '25 hours
             result = 24
         Else
-            result = intMinutes
+            result = intMinutes \ 60
         End If
 
         Return result
@@ -150,55 +146,55 @@ Public Class TimeClockProcs
         If intMinutes < 59 Then 'Exactly 1 hour
             result = intMinutes
         ElseIf intMinutes > 59 And intMinutes <= 119 Then '2 hours
-            result = 120 - intMinutes
+            result = intMinutes - 60
         ElseIf intMinutes > 119 And intMinutes <= 179 Then '3 hours
-            result = 180 - intMinutes
+            result = intMinutes - 120
         ElseIf intMinutes > 179 And intMinutes <= 239 Then '4 hours
-            result = 240 - intMinutes
+            result = intMinutes - 180
         ElseIf intMinutes > 239 And intMinutes <= 299 Then '5 hours
-            result = 300 - intMinutes
+            result = intMinutes - 240
         ElseIf intMinutes > 299 And intMinutes <= 359 Then '6 hours
-            result = 360 - intMinutes
+            result = intMinutes - 300
         ElseIf intMinutes > 359 And intMinutes <= 419 Then '7 hours
-            result = 420 - intMinutes
+            result = intMinutes - 360
         ElseIf intMinutes > 419 And intMinutes <= 479 Then '8 hours
-            result = 480 - intMinutes
+            result = intMinutes - 420
         ElseIf intMinutes > 479 And intMinutes <= 539 Then '9 hours
-            result = 540 - intMinutes
+            result = intMinutes - 480
         ElseIf intMinutes > 539 And intMinutes <= 599 Then '10 hours
-            result = 600 - intMinutes
+            result = intMinutes - 540
         ElseIf intMinutes > 599 And intMinutes <= 659 Then '11 hours
-            result = 660 - intMinutes
+            result = intMinutes - 600
         ElseIf intMinutes > 659 And intMinutes <= 719 Then '12 hours
-            result = 720 - intMinutes
+            result = intMinutes - 660
         ElseIf intMinutes > 719 And intMinutes <= 779 Then '13 hours
-            result = 780 - intMinutes
+            result = intMinutes - 720
         ElseIf intMinutes > 779 And intMinutes <= 839 Then '14 hours
-            result = 840 - intMinutes
+            result = intMinutes - 780
         ElseIf intMinutes > 839 And intMinutes <= 899 Then '15 hours
-            result = 900 - intMinutes
+            result = intMinutes - 840
         ElseIf intMinutes > 899 And intMinutes <= 959 Then '16 hours
-            result = 960 - intMinutes
+            result = intMinutes - 900
         ElseIf intMinutes > 959 And intMinutes <= 1019 Then '17 hours
-            result = 1020 - intMinutes
+            result = intMinutes - 960
         ElseIf intMinutes > 1019 And intMinutes <= 1079 Then '18 hours
-            result = 1080 - intMinutes
+            result = intMinutes - 1020
         ElseIf intMinutes > 1079 And intMinutes <= 1139 Then '19 hours
-            result = 1140 - intMinutes
+            result = intMinutes - 1080
         ElseIf intMinutes > 1139 And intMinutes <= 1199 Then '20 hours
-            result = 1200 - intMinutes
+            result = intMinutes - 1140
         ElseIf intMinutes > 1199 And intMinutes <= 1259 Then '21 hours
-            result = 1260 - intMinutes
+            result = intMinutes - 1200
         ElseIf intMinutes > 1259 And intMinutes <= 1319 Then '22 hours
-            result = 1320 - intMinutes
+            result = intMinutes - 1260
         ElseIf intMinutes > 1319 And intMinutes <= 1379 Then '23 hours
-            result = 1380 - intMinutes
+            result = intMinutes - 1320
         ElseIf intMinutes > 1379 And intMinutes <= 1439 Then '24 hours
-            result = 1440 - intMinutes
+            result = intMinutes - 1380
         ElseIf intMinutes > 1439 And intMinutes <= 1499 Then '25 hours
-            result = 1500 - intMinutes
+            result = intMinutes - 1440
         Else
-            result = intMinutes
+            result = intMinutes Mod 60
         End If
 
         If result > 59 Then
@@ -406,7 +402,7 @@ Public Class TimeClockProcs
 
         'Get Employee name
         EmployeesProc = New DBGetSetEmployees(ConnectionString)
-        EmployeesProc.GetEmployeeName(EmployeeID)
+        Employee = EmployeesProc.GetEmployeeName(EmployeeID)
 
         'Get all the transactions
         query = String.Empty
