@@ -46,8 +46,8 @@ Public Class Utils
 
     Public Function PassToFromDatesValidation(ByVal toDate As Date, ByVal fromDate As Date) As Boolean
         Dim returnValue As Boolean = True
-        ' Returns False only when toDate is later than fromDate; equal dates pass.
-        If toDate > fromDate Then
+        ' Returns False only when toDate is earlier than fromDate; equal dates pass.
+        If toDate < fromDate Then
             returnValue = False
         End If
         Return returnValue
