@@ -345,8 +345,8 @@ Public Class WriteEstimatesInvoices
         ' OrderNumber is not quoted, so it has to be numeric text.
         strSQL += "OrderNumber=" & OrderNumber & ", "
         strSQL += "OrderType='" & SqlText(OrderType) & "', "
-        strSQL += "Tax1Name=' " & SqlText(Tax1Name) & "', "
-        strSQL += "Tax2Name=' " & SqlText(Tax2Name) & "', "
+        strSQL += "Tax1Name='" & SqlText(Tax1Name) & "', "
+        strSQL += "Tax2Name='" & SqlText(Tax2Name) & "', "
         strSQL += "BusinessName='" & SqlText(BusinessName) & "', "
         strSQL += "BusinessStreet='" & SqlText(BusinessStreet) & "', "
         strSQL += "BusinessCityStatePostalCode='" & SqlText(BusinessCityStatePostalCode) & "', "
@@ -452,7 +452,7 @@ Public Class WriteEstimatesInvoices
         Dim td As New TranslateDates
         Dim r As RunSql
         strSQL = "Update ReceivablesPayments SET "
-        strSQL += "PaymentDate='" & td.MakeUSDateLongDate(Date.Today.ToString) & "', "
+        strSQL += "PaymentDate='" & td.MakeUSDateLongDate(PaymentDate.ToString) & "', "
         strSQL += "OrderID=" & OrderID & ", "
         strSQL += "CustomerID=" & CustomerID & ", "
         strSQL += "TotalInvoiceAmount=" & TotalInvoiceAmount & ", "
