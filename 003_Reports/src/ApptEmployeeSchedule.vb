@@ -71,13 +71,14 @@ Public Class ApptEmployeeSchedule
         ' Build the sql statement
         Dim strSQL As String = _
             "select * from AppointmentsMain " & _
-            "where StartDate BETWEEN #" & TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# AND #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# " & _
+            "where StartDate BETWEEN #" & TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# AND #" & TranslateDates.MakeUSDate(dtEndDate.Value.ToShortDateString) & "# " & _
             "And EmployeeName = ? " & _
             "order by StartDate, StartTime"
-        ' The end date gets one day added so appointments on the end date itself fall inside
-        ' BETWEEN; one starting exactly at midnight of the following day is also included.
+        ' StartDate holds only the date, so BETWEEN includes appointments on the end date itself
+        ' and none from the following day.
         Dim sqlCommand As OleDb.OleDbCommand
-        Dim sqlConnection As OleDb.OleDbConnection
+        Dim sqlConnection As OleDb.OleDbConnection = Nothing
+        Dim sqlReader As OleDb.OleDbDataReader = Nothing
 
         Try
 
@@ -87,7 +88,7 @@ Public Class ApptEmployeeSchedule
             ' OLE DB binds ? by position, so the parameter name is not used. The filter matches
             ' the displayed name, not the selected ID.
             sqlCommand.Parameters.AddWithValue("@EmployeeName", ComboBox1.Text)
-            Dim sqlReader As OleDb.OleDbDataReader = sqlCommand.ExecuteReader
+            sqlReader = sqlCommand.ExecuteReader
 
             While sqlReader.Read
 
@@ -113,6 +114,9 @@ Public Class ApptEmployeeSchedule
             Dim strMethodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString()
             objErrorLogging.LogError(strAppName, strMethodName, ex.Message.ToString)
 
+        Finally
+            If sqlReader IsNot Nothing Then sqlReader.Close()
+            If sqlConnection IsNot Nothing Then sqlConnection.Close()
         End Try
 
     End Sub
@@ -127,7 +131,7 @@ Public Class ApptEmployeeSchedule
 
         ' Length is in minutes, so 90 gives "1.5 hrs". The text must fit the Length nvarchar(10)
         ' column.
-        Dim LengthText As String = CStr(Length / 60) & " hrs"
+        Dim LengthText As String = CStr(Math.Round(Length / 60, 2)) & " hrs"
 
         'Build Sql statement
         Dim strSQL As String = "Insert into rptApptSingleEmployeeSchedule("
