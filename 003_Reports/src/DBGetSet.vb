@@ -602,7 +602,7 @@ Public Class DBGetSet
         Dim rsData As DataSet
         Dim rowData As DataRow
         GetCustomerIDByVehicleID = 0
-        strSQL = "Select CustomerID from CustomerVehicles where VehicleID=" & VehicleID
+        strSQL = "Select CustomerID from CustomersVehicles where ID=" & VehicleID
         Try
             Dim objData As New GetData
             rsData = New DataSet
