@@ -71,6 +71,10 @@ Public Class DeletedAppointments
         BusinessName = DBGSSettings.BusinessName
 
 
+        Dim dbConnection As OleDbConnection = Nothing
+        Dim dbCommand As OleDbCommand
+        Dim reader As OleDbDataReader = Nothing
+
         Try
             Dim strSQL As String
             ' Access date literals between # marks are read month first, so both ends are
@@ -79,10 +83,6 @@ Public Class DeletedAppointments
             strSQL = "select * from AppointmentsMain where StartDate BETWEEN #" & _
             Me.TranslateDates.MakeUSDate(Me.dtStartDate.Value.ToShortDateString) & "# AND #" & _
             Me.TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# And Deleted = True"
-
-            Dim dbConnection As OleDbConnection
-            Dim dbCommand As OleDbCommand
-            Dim reader As OleDbDataReader
 
             dbConnection = New OleDbConnection(ConnectionString)
             dbConnection.Open()
@@ -93,7 +93,7 @@ Public Class DeletedAppointments
             While reader.Read()
 
                 ' The business name is read once from settings and written on every row.
-                Me.WriteReportInfo(reader.Item("StartDate"), reader.Item("CustomerName"), reader.Item("EmployeeName"), reader.Item("Service1Name"), BusinessName, Logo1)
+                Me.WriteReportInfo(reader.Item("StartDate"), reader.Item("CustomerName").ToString, reader.Item("EmployeeName").ToString, reader.Item("Service1Name").ToString, BusinessName, Logo1)
             End While
             reader.Close()
             dbConnection.Close()
@@ -106,6 +106,10 @@ Public Class DeletedAppointments
             Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
 
             objErr.LogError(strModName, strMethodName, ex.Message.ToString)
+            MessageBox.Show("The deleted appointments could not be loaded; the report may be incomplete." & vbCrLf & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            If dbConnection IsNot Nothing Then dbConnection.Close()
         End Try
     End Sub
 
