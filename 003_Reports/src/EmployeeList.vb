@@ -61,10 +61,10 @@ Public Class EmployeeList
 
     ' Any failure is logged and the load goes on, so the report shows only the rows inserted
     ' before it.
+    Dim Con As OleDb.OleDbConnection = Nothing
+    Dim rs As OleDb.OleDbDataReader = Nothing
     Try
       Dim ObjCommand As OleDb.OleDbCommand
-      Dim Con As OleDb.OleDbConnection
-      Dim rs As OleDb.OleDbDataReader
 
       'Create Connection
       Con = New OleDb.OleDbConnection(ConnectionString)
@@ -92,6 +92,9 @@ Public Class EmployeeList
 
     Catch ex As Exception
       LogError(Me.Name.ToString & ": : " & ex.Message & " ")
+    Finally
+      If rs IsNot Nothing Then rs.Close()
+      If Con IsNot Nothing Then Con.Dispose()
     End Try
 
   End Sub
