@@ -46,7 +46,7 @@ Public Class EndOfDay
         Dim DBGetSetEmployees As New renveNix.DBGetSetEmployees(ConnectionString)
         Dim TranslateDates As New renveNix.TranslateDates
         Dim strSqlSelect As String = String.Empty
-        Dim Tips As Double = 0
+        Dim Tips As Double = GetTips(Date.Now, 0)
         Dim BusinessName As String = DBGetSetSettings.BusinessName
         Dim ReportName As String = "End Of Day - All"
         ' The range runs from midnight today to midnight tomorrow, both ends inclusive, because
@@ -57,9 +57,7 @@ Public Class EndOfDay
             dsGetData = New renveNix.GetData(ConnectionString)
             Dim ds As New DataSet
             ds = dsGetData.ReadData(strSqlSelect)
-            For Each r As DataRow In ds.Tables(0).Rows
-                WriteReportInfo(Date.Now, GetRptData("CashAmount"), GetRptData("CheckAmount"), GetRptData("CreditCardAmount"), Tips, BusinessName, ReportName, "")
-            Next r
+            WriteReportInfo(Date.Now, GetRptData("CashAmount"), GetRptData("CheckAmount"), GetRptData("CreditCardAmount"), Tips, BusinessName, ReportName, "")
         Catch ex As Exception
             ' Errors are logged and not rethrown, so Generate goes on to show whatever rows were
             ' written.
@@ -86,6 +84,7 @@ Public Class EndOfDay
             ds = dsGetData.ReadData(strSqlSelect)
             For Each r As DataRow In ds.Tables(0).Rows
                 WriteTempReportInfo(Date.Now, GetDataEmp1("CashAmount"), GetDataEmp1("CheckAmount"), GetDataEmp1("CreditCardAmount"), Tips, EmployeeID)
+                Exit For
             Next r
         Catch ex As Exception
             modLogFile.LogError(Me.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
@@ -98,6 +97,7 @@ Public Class EndOfDay
             ds = dsGetData.ReadData(strSqlSelect)
             For Each r As DataRow In ds.Tables(0).Rows
                 WriteTempReportInfo(Date.Now, GetDataEmp2("CashAmount"), GetDataEmp2("CheckAmount"), GetDataEmp2("CreditCardAmount"), Tips, EmployeeID)
+                Exit For
             Next r
         Catch ex As Exception
             modLogFile.LogError(Me.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
@@ -111,6 +111,7 @@ Public Class EndOfDay
             ds = dsGetData.ReadData(strSqlSelect)
             For Each r As DataRow In ds.Tables(0).Rows
                 WriteReportInfo(Date.Now, GetDataSingleEmployee("Cash"), GetDataSingleEmployee("Checks"), GetDataSingleEmployee("CreditCard"), Tips, BusinessName, ReportName, "")
+                Exit For
             Next r
         Catch ex As Exception
             modLogFile.LogError(Me.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
