@@ -306,8 +306,8 @@ Friend Class EstimatesInvoicesProcs
             ds = GetData.ReadData(strSql)
             For Each dr As DataRow In ds.Tables(0).Rows
                 ' When DatePrinted is empty this also writes the closed date back to InvoicesMain,
-                ' whichever table the row was read from. If no closed date can be read, CDate
-                ' raises an error, and the rest of this row is skipped.
+                ' whichever table the row was read from. If no closed date can be read, the
+                ' printed date stays empty.
                 strDatePrinted = GetDatePrinted("" & dr("DatePrinted"), PublicVars.intPublicOrderID)
 
                 ' The assignments run in order, so an error on any field, such as a null
@@ -431,11 +431,10 @@ Friend Class EstimatesInvoicesProcs
             For Each dr As DataRow In ds.Tables(0).Rows
                 'Total up the parts qty
 
-                intPartQty = dr("Loc1PartQty") + dr("Loc2PartQty") + dr("Loc3PartQty") + dr("Loc4PartQty") + dr("Loc5PartQty") + dr("Loc6PartQty") + dr("Loc7PartQty") + dr("Loc8PartQty") + dr("Loc9PartQty") + dr("Loc10PartQty")
-                ' ItemCode is passed without the "" & prefix, so a null code fails the conversion
-                ' to String and ends the parts loop. The other item types prepend "" to tolerate
-                ' nulls.
-                WriteReportInfoParts(dr("ItemCode"), dr("ItemName") & " " & dr("ExtendedDescription"), Val("" & dr("SinglePrice")), Val("" & dr("TotalPrice")), intPartQty)
+                intPartQty = Val("" & dr("Loc1PartQty")) + Val("" & dr("Loc2PartQty")) + Val("" & dr("Loc3PartQty")) + Val("" & dr("Loc4PartQty")) + Val("" & dr("Loc5PartQty")) + Val("" & dr("Loc6PartQty")) + Val("" & dr("Loc7PartQty")) + Val("" & dr("Loc8PartQty")) + Val("" & dr("Loc9PartQty")) + Val("" & dr("Loc10PartQty"))
+                ' ItemCode is prefixed with "" like the other item types, so a null code is
+                ' written as empty text.
+                WriteReportInfoParts("" & dr("ItemCode"), dr("ItemName") & " " & dr("ExtendedDescription"), Val("" & dr("SinglePrice")), Val("" & dr("TotalPrice")), intPartQty)
                 intTotalParts = intTotalParts + 1
 
             Next
@@ -454,7 +453,7 @@ Friend Class EstimatesInvoicesProcs
             For Each dr As DataRow In ds.Tables(0).Rows
 
                 ' Labor hours stay a Double, so 1.5 hours is written as 1.5.
-                WriteReportInfoLabor(dr("ItemCode"), dr("ItemName") & " " & dr("ExtendedDescription"), Val("" & dr("SinglePrice")), Val("" & dr("TotalPrice")), Val("" & dr("LaborHours")))
+                WriteReportInfoLabor("" & dr("ItemCode"), dr("ItemName") & " " & dr("ExtendedDescription"), Val("" & dr("SinglePrice")), Val("" & dr("TotalPrice")), Val("" & dr("LaborHours")))
                 intTotalLabor = intTotalLabor + 1
 
             Next
@@ -608,7 +607,9 @@ Friend Class EstimatesInvoicesProcs
         If strDateNotPrinted = "" Then
             'Get invoice closed date
 
-            Dim dtClosed As Date = CDate(GetDateInvoiceClosed(OrderID))
+            Dim strClosed As String = GetDateInvoiceClosed(OrderID)
+            If strClosed <> "" Then
+            Dim dtClosed As Date = CDate(strClosed)
             strDateNotPrinted = CStr(dtClosed)
             Dim strSql As String
             strSql = "Update InvoicesMain " & _
@@ -618,6 +619,7 @@ Friend Class EstimatesInvoicesProcs
 
             Dim RunSql As RunSql = New renveNix.RunSql(ConnectionString)
             RunSql.RunQuery(strSql, "EstimatesInvoicesProcs: " & Reflection.MethodBase.GetCurrentMethod.Name)
+            End If
 
         End If
 
@@ -637,7 +639,7 @@ Friend Class EstimatesInvoicesProcs
             ds = GetData.ReadData(strSql)
             If ds.Tables(0).Rows.Count > 0 Then
                 For Each dr As DataRow In ds.Tables(0).Rows
-                    strDate = CDate(dr("ClosedDateTime")).ToShortDateString
+                    If Not IsDBNull(dr("ClosedDateTime")) Then strDate = CDate(dr("ClosedDateTime")).ToShortDateString
                 Next
             Else
                 strDate = Now.ToShortDateString
@@ -885,12 +887,14 @@ Friend Class EstimatesInvoicesProcs
         strSql = "Insert into rptInvoiceAllOther("
         strSql = strSql & "ItemCode, "
         strSql = strSql & "ItemName, "
+        strSql = strSql & "ItemType, "
         strSql = strSql & "SinglePrice, "
         strSql = strSql & "ExtendedPrice, "
         strSql = strSql & "Qty "
         strSql = strSql & ") Values ( "
         strSql = strSql & "'" & SqlText(ItemCode) & "',"
         strSql = strSql & "'" & SqlText(strValue) & "',"
+        strSql = strSql & "" & ItemType & ","
         strSql = strSql & "" & SinglePrice & ","
         strSql = strSql & "" & ExtendedPrice & ","
         strSql = strSql & "" & Qty & ""
@@ -936,9 +940,19 @@ Friend Class EstimatesInvoicesProcs
         Dim outlinePen As New Pen(Color.Black, 2)
 
         ' Let's fill the whole image with white
-        g.FillRectangle(clrBrush, 0, 0, 230, 180)
+        Try
+            g.FillRectangle(clrBrush, 0, 0, 230, 180)
 
-        bmpOut.Save("c:\SYSAFENApps\tmpLogo1.bmp")
+            bmpOut.Save("c:\SYSAFENApps\tmpLogo1.bmp")
+        Finally
+            outlinePen.Dispose()
+            clrBrush.Dispose()
+            drawBrush2.Dispose()
+            drawBrush.Dispose()
+            fillBrush.Dispose()
+            g.Dispose()
+            bmpOut.Dispose()
+        End Try
         booCreatedBlankImage1 = True
     End Sub
     ''' <summary>
@@ -963,9 +977,19 @@ Friend Class EstimatesInvoicesProcs
         Dim outlinePen As New Pen(Color.Black, 2)
 
         ' Let's fill the whole image with white
-        g.FillRectangle(clrBrush, 0, 0, 230, 180)
+        Try
+            g.FillRectangle(clrBrush, 0, 0, 230, 180)
 
-        bmpOut.Save("c:\SYSAFENApps\tmpLogo2.bmp")
+            bmpOut.Save("c:\SYSAFENApps\tmpLogo2.bmp")
+        Finally
+            outlinePen.Dispose()
+            clrBrush.Dispose()
+            drawBrush2.Dispose()
+            drawBrush.Dispose()
+            fillBrush.Dispose()
+            g.Dispose()
+            bmpOut.Dispose()
+        End Try
         booCreatedBlankImage2 = True
     End Sub
 
