@@ -99,9 +99,9 @@ Public Class ItemsList
         ' Apostrophes are doubled so a name like O'Neil stays inside the SQL string literal.
         strSQL = strSQL & "'" & Replace(ItemCode, "'", "''") & "',"
         strSQL = strSQL & "'" & Replace(ItemName, "'", "''") & "',"
-        strSQL = strSQL & "" & Cost & ","
+        strSQL = strSQL & "" & Cost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
         strSQL = strSQL & "" & AmountInStock & ","
-        strSQL = strSQL & "" & Price & ""
+        strSQL = strSQL & "" & Price.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
 
         strSQL = strSQL & ")"
 
