@@ -102,19 +102,21 @@ Public Class LastVisit
                             "# Order By LastVisit"
 
             '-- Load report temp table from live database
-            Dim liveCon As New OleDbConnection(ConnectionString)
+            Using liveCon As New OleDbConnection(ConnectionString)
             liveCon.Open()
             Dim liveCmd As New OleDbCommand(sSQL, liveCon)
-            Dim liveReader As OleDbDataReader = liveCmd.ExecuteReader()
+            Using liveReader As OleDbDataReader = liveCmd.ExecuteReader()
             While liveReader.Read
                 '-- Load report temp table
-                WriteReportInfo(liveReader("FullName"), _
-                                 liveReader("ContactPhone"), _
+                WriteReportInfo(liveReader("FullName").ToString(), _
+                                 liveReader("ContactPhone").ToString(), _
                                 liveReader("LastVisit"), _
                                 "", g.BusinessName)
             End While
             liveReader.Close()
+            End Using
             liveCon.Close()
+            End Using
 
         Catch ex As Exception
             ' Errors are logged, not rethrown, so the report still refreshes with any rows already
