@@ -35,6 +35,9 @@ Public Class NoShows
     End Sub
 
     Private Sub btnRunReport_Click(sender As System.Object, e As System.EventArgs) Handles btnRunReport.Click
+        Dim DBExecute As New DBGetSetCommon(ConnectionString)
+        DBExecute.PublicDropTable("rptNoShows")
+        CreateTables()
         UpdateData()
         Call modUtils.PauseTime(1)
         ' The adapter reads from the same database the rows were inserted into.
@@ -48,13 +51,13 @@ Public Class NoShows
         Dim BusName = DBGet.BusinessName
         Dim DBGetCust As New DBGetSetCustomers(ConnectionString)
         Dim Cmd As OleDb.OleDbCommand
-        Dim Conn As OleDb.OleDbConnection
-        Dim RS As OleDb.OleDbDataReader
+        Dim Conn As OleDb.OleDbConnection = Nothing
+        Dim RS As OleDb.OleDbDataReader = Nothing
         ' Appointments not marked as in service and not deleted count as no-shows.
         Dim Sql As String = "select CustomerID, StartDate, StartTime, Service1Name " _
             & "from AppointmentsMain where CustomerInService=False and Deleted=False and StartDate between #" _
             & DTTranslate.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# and #" _
-            & DTTranslate.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# order by StartDate"
+            & DTTranslate.MakeUSDate(dtEndDate.Value.ToShortDateString) & "# order by StartDate"
         ' Errors are logged and not rethrown, so the report still refreshes with whatever rows
         ' were written.
         Try
@@ -65,7 +68,7 @@ Public Class NoShows
             Do While RS.Read
                 ' Concatenating with "" turns a Null CustomerID into "", which Val reads as 0.
                 DBGetCust.GetInfo(Val("" & RS.Item("CustomerID")))
-                WriteReportInfo(RS.Item("StartDate"), RS.Item("StartTime"), DBGetCust.FullName, RS.Item("Service1Name"), BusName, "")
+                WriteReportInfo(RS.Item("StartDate"), RS.Item("StartTime"), DBGetCust.FullName, "" & RS.Item("Service1Name"), BusName, "")
             Loop
             RS.Close()
             Conn.Close()
@@ -74,6 +77,9 @@ Public Class NoShows
             Call ELog.LogError(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, _
                 Reflection.MethodBase.GetCurrentMethod.Name.ToString, _
                 ex.Message.ToString)
+        Finally
+            If RS IsNot Nothing Then RS.Close()
+            If Conn IsNot Nothing Then Conn.Close()
         End Try
     End Sub
     Private Sub WriteReportInfo(ByVal NoShowDate As Date, ByVal NoShowTime As Date, ByVal FullName As String, ByVal Services As String, ByVal BusinessName As String, ByVal Logo1 As String)
