@@ -125,8 +125,9 @@ Public Class OpenAppointments
                         "Service1Name " & _
                     "from AppointmentsMain where EmployeeName=? and CustomerInService=False and Deleted=False and CustomerArrived=False and StartDate > #" & TranslateDates.MakeUSDate(Date.Now.AddDays(-1).ToShortDateString) & "# order by StartDate"
 
-        Dim myConnection As System.Data.OleDb.OleDbConnection
+        Dim myConnection As System.Data.OleDb.OleDbConnection = Nothing
         Dim myCommand As System.Data.OleDb.OleDbCommand
+        Dim myReader As System.Data.OleDb.OleDbDataReader = Nothing
 
         Try
             myConnection = New System.Data.OleDb.OleDbConnection(ConnectionString)
@@ -135,7 +136,7 @@ Public Class OpenAppointments
             ' OleDb binds parameters by position, so this name is ignored and the value fills the
             ' single "?". The match is against the combo's display text, not intCombobox1ID.
             myCommand.Parameters.AddWithValue("@EmployeeName", ComboBox1.Text)
-            Dim myReader As System.Data.OleDb.OleDbDataReader = myCommand.ExecuteReader()
+            myReader = myCommand.ExecuteReader()
 
             While myReader.Read()
                 ' Format "t" produces a short time string. Option Strict Off converts it back to a
@@ -154,6 +155,9 @@ Public Class OpenAppointments
             Dim FormName As String = Assembly.GetExecutingAssembly().GetName().Name
             Dim MethodName As String = MethodInfo.GetCurrentMethod.Name.ToString
             objErr.LogError(FormName, MethodName, ex.Message.ToString)
+        Finally
+            If myReader IsNot Nothing AndAlso Not myReader.IsClosed Then myReader.Close()
+            If myConnection IsNot Nothing Then myConnection.Close()
         End Try
 
     End Sub
@@ -170,7 +174,7 @@ Public Class OpenAppointments
         strsql += "BusinessName,"
         strsql += "Logo1"
         strsql += ") Values ( "
-        strsql += "'" & TranslateDates.MakeUSDate(NoShowDate.ToShortDateString) & "',"
+        strsql += "#" & TranslateDates.MakeUSDate(NoShowDate.ToShortDateString) & "#,"
         strsql += "'" & CStr(NoShowTime) & "',"
         ' Embedded single quotes are doubled so names like O'Brien do not end the SQL literal.
         strsql += "'" & Replace(FullName, "'", "''") & "',"
