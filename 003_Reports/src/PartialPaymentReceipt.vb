@@ -193,7 +193,8 @@ Public Class PartialPaymentReceipt
       For Each dr As DataRow In dsData.Tables(0).Rows
 
         ' If no order row matches, these fields keep their earlier values. A blank OrderNumber
-        ' cannot convert to Integer, so it throws and the error is logged.
+        ' cannot convert to Integer, so it throws; the error is logged and raised again, and the
+        ' caller writes no receipt row.
         intInvoiceNumber = "" & dr("OrderNumber")
         dtDateOfSale = "" & dr("CreationDateTime")
         dblTotalInvoiceAmount = Val("" & dr("TotalTotal"))
@@ -201,6 +202,7 @@ Public Class PartialPaymentReceipt
 
     Catch ex As Exception
       modLogFile.LogError(Me.Name.ToString & ": " & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
+      Throw
     End Try
   End Sub
 
@@ -250,13 +252,13 @@ Public Class PartialPaymentReceipt
     strSQL = strSQL & "'" & Replace(CustomerStreet, "'", "''") & "',"
     strSQL = strSQL & "'" & Replace(CustomerCityStatePostal, "'", "''") & "',"
     strSQL = strSQL & "" & invoiceNumber & ","
-    ' Dates and numbers are turned into text in the current culture's format when joined into the
-    ' SQL.
+    ' Dates are turned into text in the current culture's format, and amounts in the invariant
+    ' format, when joined into the SQL.
     strSQL = strSQL & "'" & Saledate & "',"
     strSQL = strSQL & "'" & PaymentDate & "',"
-    strSQL = strSQL & "" & TTLInvoiceAmount & ","
-    strSQL = strSQL & "" & TTLPaymentAmount & ","
-    strSQL = strSQL & "" & TTLAmountRemaining & ","
+    strSQL = strSQL & "" & TTLInvoiceAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+    strSQL = strSQL & "" & TTLPaymentAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+    strSQL = strSQL & "" & TTLAmountRemaining.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
     strSQL = strSQL & "" & ReportNumber & ","
     strSQL = strSQL & "'" & Replace(Logo1, "'", "''") & "',"
     strSQL = strSQL & "'" & Replace(Logo2, "'", "''") & "'"
