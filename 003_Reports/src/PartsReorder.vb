@@ -71,7 +71,7 @@ Public Class PartsReorder
                 ' Strictly less than, so an item exactly at its stock level is not listed.
                 If Quantity < Val(dtRow("StockLevel")) Then
                     Dim classDBGetSetSuppliers = New DBGetSetSuppliers(ConnectionString)
-                    WriteReportInfo(dtRow("ItemCode"), dtRow("ItemName"), dtRow("Brand"), Quantity, classDBGetSetSuppliers.GetSupplierName(dtRow("SupplierID")), dtRow("ReorderQty"), CompanyName)
+                    WriteReportInfo(dtRow("ItemCode"), "" & dtRow("ItemName"), "" & dtRow("Brand"), Quantity, classDBGetSetSuppliers.GetSupplierName(dtRow("SupplierID")), CType(Val("" & dtRow("ReorderQty")), Integer), CompanyName)
 
                 End If
             Next
