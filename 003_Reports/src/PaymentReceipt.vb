@@ -139,6 +139,13 @@ Public Class PaymentReceipt
         ' The c:\SYSAFENApps folder must already exist. Otherwise Save throws, and with no
         ' handler here the error escapes the Load event.
         myBitmap.Save("c:\SYSAFENApps\tmpLogo1.bmp")
+        myGraphics.Dispose()
+        myBitmap.Dispose()
+        solidRed.Dispose()
+        solidBlue.Dispose()
+        solidGreen.Dispose()
+        solidWhite.Dispose()
+        blackPen.Dispose()
 
         booCreatedBlankImage1 = True
     End Sub
@@ -155,6 +162,13 @@ Public Class PaymentReceipt
 
         myGraphics.FillRectangle(solidWhite, 0, 0, 230, 180)
         myBitmap.Save("c:\SYSAFENApps\tmpLogo2.bmp")
+        myGraphics.Dispose()
+        myBitmap.Dispose()
+        solidRed.Dispose()
+        solidBlue.Dispose()
+        solidGreen.Dispose()
+        solidWhite.Dispose()
+        blackPen.Dispose()
 
         booCreatedBlankImage2 = True
     End Sub
@@ -172,6 +186,8 @@ Public Class PaymentReceipt
 
         Dim strTaxSplitLabel1 As String = String.Empty
         Dim strTaxSplitLabel2 As String = String.Empty
+        Dim strLogo1 As String = If(booCreatedBlankImage1, "c:\SYSAFENApps\tmpLogo1.bmp", PublicVars.strPublicLogo1)
+        Dim strLogo2 As String = If(booCreatedBlankImage2, "c:\SYSAFENApps\tmpLogo2.bmp", PublicVars.strPublicLogo2)
 
         Dim sdfGetSettings As New renveNix.DBGetSetSettings(ConnectionString)
 
@@ -285,7 +301,7 @@ Public Class PaymentReceipt
 
             For Each drOrderItems As DataRow In dsOrderItems.Tables(0).Rows
                 'Add row to report table
-                WriteReportInfo("Parts", OrderID, datDatePrinted, intOrderNumber, strBusinessName, strCompanyAddr1, strCompanyAddr2, strBusinessPhone, strBusinessEmail, strBusinessWebsite, strCustomerNameBill, strCustomerStreet, strCustomerCityStatePostal, strCustomerEmail, "", "", "", "", strTaxName1, strTaxName2, 0, dblTotalParts, 0, 0, 0, dblTax1Total, dblTax2Total, dblTotal, "", strPaid, strFooter, "" & drOrderItems.Item("ItemCode"), "" & drOrderItems.Item("ItemName"), Val("" & drOrderItems.Item("TotalPrice")), Val("" & drOrderItems.Item("SinglePrice")), Val("" & drOrderItems.Item("Qty")), strTaxSplitLabel1, strTaxSplitLabel2)
+                WriteReportInfo("Parts", OrderID, datDatePrinted, intOrderNumber, strBusinessName, strCompanyAddr1, strCompanyAddr2, strBusinessPhone, strBusinessEmail, strBusinessWebsite, strCustomerNameBill, strCustomerStreet, strCustomerCityStatePostal, strCustomerEmail, "", "", "", "", strTaxName1, strTaxName2, dblTotalLabor, dblTotalParts, 0, 0, 0, dblTax1Total, dblTax2Total, dblTotal, "", strPaid, strFooter, "" & drOrderItems.Item("ItemCode"), "" & drOrderItems.Item("ItemName"), Val("" & drOrderItems.Item("TotalPrice")), Val("" & drOrderItems.Item("SinglePrice")), Val("" & drOrderItems.Item("Qty")), strLogo1, strLogo2)
             Next
         Catch ex As Exception
             Dim errlog As New renveNix.ErrorLogging
@@ -307,7 +323,7 @@ Public Class PaymentReceipt
 
             For Each drOrderItemsSvc As DataRow In dsOrderItemsSvc.Tables(0).Rows
                 'Add row to report table
-                WriteReportInfo("Labor", OrderID, datDatePrinted, intOrderNumber, strBusinessName, strCompanyAddr1, strCompanyAddr2, strBusinessPhone, strBusinessEmail, strBusinessWebsite, strCustomerNameBill, strCustomerStreet, strCustomerCityStatePostal, strCustomerEmail, "", "", "", "", strTaxName1, strTaxName2, 0, dblTotalParts, 0, 0, 0, dblTax1Total, dblTax2Total, dblTotal, "", strPaid, strFooter, "" & drOrderItemsSvc.Item("ItemCode"), "" & drOrderItemsSvc.Item("ItemName"), Val("" & drOrderItemsSvc.Item("TotalPrice")), Val("" & drOrderItemsSvc.Item("SinglePrice")), Val("" & drOrderItemsSvc.Item("Qty")), strTaxSplitLabel1, strTaxSplitLabel2)
+                WriteReportInfo("Labor", OrderID, datDatePrinted, intOrderNumber, strBusinessName, strCompanyAddr1, strCompanyAddr2, strBusinessPhone, strBusinessEmail, strBusinessWebsite, strCustomerNameBill, strCustomerStreet, strCustomerCityStatePostal, strCustomerEmail, "", "", "", "", strTaxName1, strTaxName2, dblTotalLabor, dblTotalParts, 0, 0, 0, dblTax1Total, dblTax2Total, dblTotal, "", strPaid, strFooter, "" & drOrderItemsSvc.Item("ItemCode"), "" & drOrderItemsSvc.Item("ItemName"), Val("" & drOrderItemsSvc.Item("TotalPrice")), Val("" & drOrderItemsSvc.Item("SinglePrice")), Val("" & drOrderItemsSvc.Item("Qty")), strLogo1, strLogo2)
             Next
         Catch ex As Exception
             Dim errlog As New renveNix.ErrorLogging
@@ -377,14 +393,14 @@ Public Class PaymentReceipt
         strInsertSQL = strInsertSQL & "'" & TTLParts & "',"
         strInsertSQL = strInsertSQL & "'" & TTLTax1 & "',"
         strInsertSQL = strInsertSQL & "'" & TTLTax2 & "',"
-        strInsertSQL = strInsertSQL & "'" & TTLTotal & "',"
+        strInsertSQL = strInsertSQL & "'" & TTLTTL & "',"
         strInsertSQL = strInsertSQL & "'" & SqlText(PaidText) & "',"
         strInsertSQL = strInsertSQL & "'" & SqlText(Footer) & "',"
         strInsertSQL = strInsertSQL & "'" & SqlText(ItemCode) & "',"
         strInsertSQL = strInsertSQL & "'" & SqlText(ItemName) & "',"
-        strInsertSQL = strInsertSQL & "" & TTLTotal & ","
-        strInsertSQL = strInsertSQL & "" & SinglePrice & ","
-        strInsertSQL = strInsertSQL & "" & Qty & ","
+        strInsertSQL = strInsertSQL & "" & TTLTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        strInsertSQL = strInsertSQL & "" & SinglePrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        strInsertSQL = strInsertSQL & "" & Qty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
         strInsertSQL = strInsertSQL & "'" & SqlText(strNotes) & "',"
         strInsertSQL = strInsertSQL & "'" & SqlText(PublicVars.strPublicOrderType) & "',"
         strInsertSQL = strInsertSQL & "'" & SqlText(Logo1) & "',"
