@@ -318,8 +318,8 @@ Public Class ReportProcs
         SQL = SQL & "'" & Replace(ItemCode, "'", "''") & "',"
         SQL = SQL & "'" & Replace(ItemName, "'", "''") & "',"
         SQL = SQL & "" & InStock & ","
-        SQL = SQL & "" & Cost & ","
-        SQL = SQL & "" & Price & ""
+        SQL = SQL & "" & Cost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        SQL = SQL & "" & Price.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
         SQL = SQL & ")"
         Dim RS As New RunSql(ConnectionString)
         RS.RunQuery(SQL, "ReportProcs:" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
@@ -358,7 +358,7 @@ Public Class ReportProcs
     End Sub
     Private Sub PopulateTableSales(ByVal DateOfSale As Date)
         Dim SQL As String = "Insert into rptReport" & PublicVars.strPublicLoginID & " ("
-        SQL = SQL & "DateOfSale "
+        SQL = SQL & "SalesDate "
         SQL = SQL & ") Values ("
         ' The date goes in as a quoted string in the current culture's date format, so the
         ' database has to accept that format.
@@ -369,7 +369,7 @@ Public Class ReportProcs
     End Sub
     Private Sub PopulateTableCost(ByVal DateOfSale As Date)
         Dim SQL As String = "Insert into rptReport" & PublicVars.strPublicLoginID & " ("
-        SQL = SQL & "DateOfSale "
+        SQL = SQL & "SalesDate "
         SQL = SQL & ") Values ("
         SQL = SQL & "'" & DateOfSale & "'"
         SQL = SQL & ")"
@@ -613,6 +613,7 @@ Public Class ReportProcs
         ' data for a bitmap built in memory, whatever the file extension.
         bmpTemp.Save("c:\SYSAFENApps\tmpLogo1.bmp")
         CreatedBlankImage1 = True
+        g1.Dispose() : b1.Dispose() : b2.Dispose() : b3.Dispose() : w1.Dispose() : p1.Dispose() : bmpTemp.Dispose()
     End Sub
     Public Sub CreateBlankImage2()
         Dim bmpTemp As New Bitmap(230, 180)
@@ -625,5 +626,6 @@ Public Class ReportProcs
         g1.FillRectangle(w1, 0, 0, 230, 180)
         bmpTemp.Save("c:\SYSAFENApps\tmpLogo2.bmp")
         CreatedBlankImage2 = True
+        g1.Dispose() : b1.Dispose() : b2.Dispose() : b3.Dispose() : w1.Dispose() : p1.Dispose() : bmpTemp.Dispose()
     End Sub
 End Class
