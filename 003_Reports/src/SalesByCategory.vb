@@ -80,31 +80,31 @@ Public Class SalesByCategory
                & TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) _
                & "# AND #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "#"
         Try
-            Dim cnTemp As New OleDb.OleDbConnection(ConnectionString)
+            Using cnTemp As New OleDb.OleDbConnection(ConnectionString)
             cnTemp.Open()
             Dim objCommand As New OleDb.OleDbCommand(strSQL, cnTemp)
-            Dim objReader As OleDb.OleDbDataReader = objCommand.ExecuteReader()
+            Using objReader As OleDb.OleDbDataReader = objCommand.ExecuteReader()
 
             Do While objReader.Read()
                 Try
                     Dim strTempSQL As String
                     strTempSQL = "select * from SalesItems where SalesID=?"
-                    Dim cnTemp2 As New OleDb.OleDbConnection(ConnectionString)
+                    Using cnTemp2 As New OleDb.OleDbConnection(ConnectionString)
                     cnTemp2.Open()
                     Dim objCommand2 As New OleDb.OleDbCommand(strTempSQL, cnTemp2)
                     ' OleDb binds parameters by position against the ? placeholders, so the name
                     ' given here is not used for matching.
                     objCommand2.Parameters.AddWithValue("@SalesID", objReader("ID"))
-                    Dim objReader2 As OleDb.OleDbDataReader = objCommand2.ExecuteReader()
+                    Using objReader2 As OleDb.OleDbDataReader = objCommand2.ExecuteReader()
                     Do While objReader2.Read()
                         Try
                             Dim strPeople As String
                             strPeople = "select * from ItemsMain where Category=?"
-                            Dim cnPeople As New OleDb.OleDbConnection(ConnectionString)
+                            Using cnPeople As New OleDb.OleDbConnection(ConnectionString)
                             cnPeople.Open()
                             Dim objCommand3 As New OleDb.OleDbCommand(strPeople, cnPeople)
                             objCommand3.Parameters.AddWithValue("@Category", cmbCategory.Text)
-                            Dim objReader3 As OleDb.OleDbDataReader = objCommand3.ExecuteReader()
+                            Using objReader3 As OleDb.OleDbDataReader = objCommand3.ExecuteReader()
                             ' If the selected category has no items, nothing is written for this
                             ' sales item.
                             If objReader3.Read() Then
@@ -116,7 +116,9 @@ Public Class SalesByCategory
                                                 CD.BusinessName, "")
                             End If
                             objReader3.Close()
+                            End Using
                             cnPeople.Close()
+                            End Using
                         Catch ex As Exception
                             Dim strModule As String
                             Dim objError As New renveNix.ErrorLogging
@@ -125,7 +127,9 @@ Public Class SalesByCategory
                         End Try
                     Loop
                     objReader2.Close()
+                    End Using
                     cnTemp2.Close()
+                    End Using
                 Catch ex As Exception
                     Dim strModule As String
                     Dim objError As New renveNix.ErrorLogging
@@ -134,7 +138,9 @@ Public Class SalesByCategory
                 End Try
             Loop
             objReader.Close()
+            End Using
             cnTemp.Close()
+            End Using
         Catch ex As Exception
             Dim strModule As String
             Dim objError As New renveNix.ErrorLogging
@@ -157,7 +163,7 @@ Public Class SalesByCategory
         ' Doubling single quotes keeps apostrophes in names from ending the SQL string literal.
         strSQL += "'" & Replace(ItemName, "'", "''") & "',"
         strSQL += "'" & Replace(ItemCode, "'", "''") & "',"
-        strSQL += "" & AmtPaid & ","
+        strSQL += "" & AmtPaid.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
         strSQL += "'" & Replace(BusinessName, "'", "''") & "',"
         strSQL += "'" & Replace(Logo1, "'", "''") & "'"
         strSQL += ")"
