@@ -145,7 +145,7 @@ Public Class SalesTicketsContaining
 
 
         Try
-            Dim Connection As New OleDbConnection(ConnectionString)
+            Using Connection As New OleDbConnection(ConnectionString)
             Connection.Open()
 
             Dim Command As New OleDbCommand(strSql, Connection)
@@ -166,6 +166,7 @@ Public Class SalesTicketsContaining
             myReader.Close()
 
             Connection.Close()
+            End Using
         Catch ex As Exception
             Dim ErrorLogging As New ErrorLogging
             Dim strProcName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
@@ -178,7 +179,7 @@ Public Class SalesTicketsContaining
         Dim businessname As String = DBGetSetSettings.BusinessName
 
         Try
-            Dim Connection As New OleDbConnection(ConnectionString)
+            Using Connection As New OleDbConnection(ConnectionString)
             Connection.Open()
 
             ' Once a sale qualifies, all of its lines of the current item type are written, not
@@ -197,6 +198,7 @@ Public Class SalesTicketsContaining
             myReader.Close()
 
             Connection.Close()
+            End Using
         Catch ex As Exception
             Dim ErrorLogging As New ErrorLogging
             Dim strProcName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
@@ -225,7 +227,7 @@ Public Class SalesTicketsContaining
         strSQL += "'" & Replace(Customer, "'", "''") & "',"
         strSQL += "'" & Replace(ItemName, "'", "''") & "',"
         strSQL += "" & Qty & ","
-        strSQL += "" & Price & ","
+        strSQL += "" & Price.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
         strSQL += "'" & Replace(Businessname, "'", "''") & "',"
         strSQL += "'" & logo1 & "'"
         strSQL += ")"
