@@ -162,10 +162,10 @@ Public Class TotalSales
         ' The upper bound is the day after the chosen end date, so sales timed at any hour of the
         ' end date fall inside the range. The # delimiters are the OLE DB date-literal form.
         strSQL = "select * from SalesMain where DateOfSale BETWEEN #" & conv.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# AND #" & conv.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "#"
+        Dim dbConnection As OleDb.OleDbConnection = Nothing
+        Dim reader As OleDb.OleDbDataReader = Nothing
         Try
-            Dim dbConnection As OleDb.OleDbConnection
             Dim dbCommand As OleDb.OleDbCommand
-            Dim reader As OleDb.OleDbDataReader
             dbConnection = New OleDb.OleDbConnection(ConnectionString)
             dbConnection.Open()
             dbCommand = New OleDb.OleDbCommand(strSQL, dbConnection)
@@ -183,10 +183,10 @@ Public Class TotalSales
                 DateOfSale = "" & reader("DateOfSale")
                 PaymentType = "" & reader("PaymentType")
                 ' Val turns a null or non-numeric field into 0 rather than failing.
-                SubTotal = Val("" & reader("TotalAmount"))
-                TotalWithTax = Val("" & reader("TotalAmountWithTax"))
-                GrossProfit = Val("" & reader("GrossProfit"))
-                NetProfit = Val("" & reader("NetProfit"))
+                SubTotal = Val(Convert.ToString(reader("TotalAmount"), System.Globalization.CultureInfo.InvariantCulture))
+                TotalWithTax = Val(Convert.ToString(reader("TotalAmountWithTax"), System.Globalization.CultureInfo.InvariantCulture))
+                GrossProfit = Val(Convert.ToString(reader("GrossProfit"), System.Globalization.CultureInfo.InvariantCulture))
+                NetProfit = Val(Convert.ToString(reader("NetProfit"), System.Globalization.CultureInfo.InvariantCulture))
                 'Call routine here
                 WriteReportInfo(DateOfSale, PaymentType, SubTotal, TotalWithTax, GrossProfit, NetProfit, settings.BusinessName, "")
             End While
@@ -199,6 +199,9 @@ Public Class TotalSales
             Dim ModuleName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
             Dim RoutineName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString
             errlogging.LogError(ModuleName, RoutineName, ex.Message.ToString)
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            If dbConnection IsNot Nothing Then dbConnection.Close()
         End Try
     End Sub
 
@@ -221,10 +224,10 @@ Public Class TotalSales
         strSQL = strSQL & "'" & conv.MakeUSDate(DateOfSale.ToShortDateString) & "',"
         ' Doubling quotes keeps an apostrophe inside the SQL literal.
         strSQL = strSQL & "'" & Replace(PaymentType, "'", "''") & "',"
-        strSQL = strSQL & "" & SubTotal & ","
-        strSQL = strSQL & "" & TotalWithTax & ","
-        strSQL = strSQL & "" & GrossProfit & ","
-        strSQL = strSQL & "" & NetProfit & ","
+        strSQL = strSQL & "" & SubTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        strSQL = strSQL & "" & TotalWithTax.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        strSQL = strSQL & "" & GrossProfit.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        strSQL = strSQL & "" & NetProfit.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
         strSQL = strSQL & "'" & Replace(BusinessName, "'", "''") & "',"
         strSQL = strSQL & "'" & Replace(Logo1, "'", "''") & "'"
         strSQL = strSQL & ")"
