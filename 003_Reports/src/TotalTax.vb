@@ -34,11 +34,11 @@ Public Class TotalTax
         Dim TotalTax1 As Double
         Dim TotalTax2 As Double
         'Track the sales for each day
-        Sql = "select * from SalesMain where DateOfSale BETWEEN #" & DT.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# AND #" & DT.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "#"
+        Sql = "select * from SalesMain where DateOfSale >= #" & DT.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# AND DateOfSale < #" & DT.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "#"
         ' Any failure stops the loop and is only logged, so rows already inserted stay and the
-        ' report shows a partial range. The query above moves the end date forward one day because
-        ' BETWEEN includes its bounds: an end date of 5 Mar reads up to 6 Mar 00:00, covering all
-        ' of 5 Mar.
+        ' report shows a partial range. The query above moves the end date forward one day and
+        ' excludes that bound: an end date of 5 Mar reads up to but not including 6 Mar 00:00,
+        ' covering all of 5 Mar.
         Try
             gData = New renveNix.GetData(ConnectionString)
             ds = New DataSet
@@ -77,8 +77,8 @@ Public Class TotalTax
         Sql &= "Logo1"
         Sql &= ") Values ( "
         Sql &= "'" & trans.MakeUSDate(CStr(DateOfSale)) & "',"
-        Sql &= "" & TotalTax1 & ","
-        Sql &= "" & TotalTax2 & ","
+        Sql &= "" & TotalTax1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        Sql &= "" & TotalTax2.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
         ' Doubling single quotes keeps the name inside the SQL string literal.
         Sql &= "'" & Replace(BusinessName, "'", "''") & "',"
         Sql &= "'" & Replace(Logo1, "'", "''") & "'"
