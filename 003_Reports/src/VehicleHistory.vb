@@ -82,10 +82,10 @@ Public Class VehicleHistory
         MsgBox("here")
         '**********************************************************************
         sql = "select * from OrdersMain" _
-        & " where ClosedDateTime between #" & TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# and #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# and EquipmentID=" & EquipmentID
+        & " where ClosedDateTime >= #" & TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# and ClosedDateTime < #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# and EquipmentID=" & EquipmentID
         ' The query above ends its range one day past the end date, so orders closed at any time
         ' on the end date are included. For example, 3/1 to 3/31 becomes #3/1# to #4/1#. Because
-        ' "between" is inclusive, an order closed exactly at midnight on 4/1 is also counted.
+        ' the upper bound is exclusive, an order closed exactly at midnight on 4/1 is not counted.
         dbGet = New renveNix.DBGetSetCustomers(ConnectionString)
         Try
             Dim getData As New renveNix.GetData(ConnectionString)
@@ -102,9 +102,8 @@ Public Class VehicleHistory
         lastID = 0
         '**********************************************************************
         sql = "select * from OrdersMain" _
-            & " where ClosedDateTime between #" & TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# and #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# and EquipmentID=" & EquipmentID
-        ' This pass reruns the same query. The customerName passed for every order is the one left
-        ' from the last row of the first pass.
+            & " where ClosedDateTime >= #" & TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# and ClosedDateTime < #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# and EquipmentID=" & EquipmentID
+        ' This pass reruns the same query. The customer name is looked up for each order.
         dbEmployees = New renveNix.DBGetSetEmployees(ConnectionString)
         Try
             Dim getData As New renveNix.GetData(ConnectionString)
@@ -112,11 +111,12 @@ Public Class VehicleHistory
             ds = getData.ReadData(sql)
             For Each dr As DataRow In ds.Tables(0).Rows
                 dbEquipment.GetInfoByID(Val("" & dr("EquipmentID")))
+                dbGet.GetInfo(Val("" & dr("CustomerID")))
                 dbEmployees.GetInfoByID(Val("" & dr("Employee1ID")))
                 GetOrderIDs2(dr("ID"), dr("CreationDateTime"), _
                 dbEmployees.FullName, _
                 Val("" & dr("OrderNumber")), _
-                customerName, _
+                dbGet.FullName, _
                 dbEquipment.EquipmentName, _
                 Val("" & dr("TotalTotal")), _
                 Val("" & dr("TotalTax1")), _
@@ -147,7 +147,11 @@ Public Class VehicleHistory
             ds = getData.ReadData(sql)
             For Each dr As DataRow In ds.Tables(0).Rows
                 WriteRptData(creationDateTime_1, InvNumber, employeeName_1, customerName_1, _
-                          equipmentName_1, totalTotal_1, dr("ItemName"), GetTotalQty(dr("ID")), _
+                          equipmentName_1, totalTotal_1, dr("ItemName"), _
+                          Val("" & dr("Loc1PartQty")) + Val("" & dr("Loc2PartQty")) + Val("" & dr("Loc3PartQty")) + _
+                          Val("" & dr("Loc4PartQty")) + Val("" & dr("Loc5PartQty")) + Val("" & dr("Loc6PartQty")) + _
+                          Val("" & dr("Loc7PartQty")) + Val("" & dr("Loc8PartQty")) + Val("" & dr("Loc9PartQty")) + _
+                          Val("" & dr("Loc10PartQty")), _
                           Val("" & dr("TotalPrice")), totalTax_1, totalTax2_1, 0.0, 0.0)
             Next
         Catch ex As Exception
@@ -193,14 +197,14 @@ Public Class VehicleHistory
         sql = sql & "'" & Replace(EmployeeName, "'", "''") & "',"
         sql = sql & "'" & Replace(CustomerName, "'", "''") & "',"
         sql = sql & "'" & Replace(YearMakeModel, "'", "''") & "',"
-        sql = sql & "" & TotalSale & ","
+        sql = sql & "" & TotalSale.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
         sql = sql & "'" & Replace(Itemname, "'", "''") & "',"
         sql = sql & "" & Qty & ","
-        sql = sql & "" & SalesPrice & ","
-        sql = sql & "" & Tax1 & ","
-        sql = sql & "" & Tax2 & ","
-        sql = sql & "" & GrossProfit & ","
-        sql = sql & "" & NetProfit & ""
+        sql = sql & "" & SalesPrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sql = sql & "" & Tax1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sql = sql & "" & Tax2.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sql = sql & "" & GrossProfit.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sql = sql & "" & NetProfit.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
         sql = sql & ")"
         Dim runsql As New renveNix.RunSql(ConnectionString)
         runsql.RunQuery(sql, Me.Text.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
@@ -238,8 +242,7 @@ Public Class VehicleHistory
     End Sub
     ''' <summary>
     ''' The lookup matches on the combo's displayed text. If several rows match, the last ID wins.
-    ''' If none match or the read fails, EquipmentID keeps its previous value, which is 0 on the
-    ''' first run.
+    ''' If none match or the read fails, EquipmentID is 0.
     ''' </summary>
     Private Sub GetEquipmentID()
         Dim sql As String = String.Empty
@@ -248,6 +251,7 @@ Public Class VehicleHistory
         Else
             sql = "select ID from EquipmentMain where EIN='" & Replace(cmbEINOrTagNumber.Text, "'", "''") & "'"
         End If
+        EquipmentID = 0
         Try
             Dim getData As New renveNix.GetData(ConnectionString)
             Dim ds As New DataSet
