@@ -45,6 +45,8 @@ Public Class ViewHoursEmployee
     Private Sub PopulateTable()
         strSQL = "select * from TimeTransactions where TransactionDate >= '" + dtFrom.Text + "' and TransactionDate <= '" + dtTo.Text + "'"
         Dim strNorthwindConnection As String = ""
+        Dim thisConnection As OleDb.OleDbConnection = Nothing
+        Dim myDataReader As OleDb.OleDbDataReader = Nothing
         Try
 
             ' The totals are read before the rows so that intTTLTimeMinutes and intTTLTimeHours
@@ -53,7 +55,7 @@ Public Class ViewHoursEmployee
 
             Dim intRecordsAffected As Integer
             Dim strSqlText As String = "select * from TimeTransactions where TransactionDate >= ? and TransactionDate <= ?"
-            Dim thisConnection As New OleDb.OleDbConnection(ConnectionString)
+            thisConnection = New OleDb.OleDbConnection(ConnectionString)
             thisConnection.Open()
             Dim thisCommand As New OleDb.OleDbCommand(strSqlText, thisConnection)
             ' OleDb matches parameters to "?" by position, so @DateFrom must be added before
@@ -61,7 +63,6 @@ Public Class ViewHoursEmployee
             thisCommand.Parameters.Add("@DateFrom", OleDb.OleDbType.Date).Value = dtFrom.Value.Date
             thisCommand.Parameters.Add("@DateTo", OleDb.OleDbType.Date).Value = dtTo.Value.Date
 
-            Dim myDataReader As OleDb.OleDbDataReader
             myDataReader = thisCommand.ExecuteReader()
 
             Dim dateCurrent As Date
@@ -103,6 +104,9 @@ Public Class ViewHoursEmployee
             ' Errors are shown rather than rethrown, so btnRunReport_Click always goes on to reset
             ' the cursor.
             MsgBox(strPublicProcedureName + ": " + myException.Message + " ")
+        Finally
+            If myDataReader IsNot Nothing Then myDataReader.Close()
+            If thisConnection IsNot Nothing Then thisConnection.Close()
         End Try
         PauseTime(4)
     End Sub
@@ -133,8 +137,8 @@ Public Class ViewHoursEmployee
                                 ByVal GrandTTLTimeDisplay As String,
                                 ByVal TTLRegularPay As String,
                                 ByVal TTLOvertimePay As String)
+        Dim thisConnection As New OleDb.OleDbConnection
         Try
-            Dim thisConnection As New OleDb.OleDbConnection
             Dim thisCommand As New OleDb.OleDbCommand
             thisConnection = New OleDb.OleDbConnection(ConnectionString)
             thisConnection.Open()
@@ -176,6 +180,8 @@ Public Class ViewHoursEmployee
             ' Each failing row shows its own message box, and the caller's loop goes on to the
             ' next row.
             MsgBox(strPublicProcedureName + ": " + myException.Message + " ")
+        Finally
+            thisConnection.Close()
         End Try
     End Sub
     Public Sub CreateTable()
@@ -212,13 +218,14 @@ Public Class ViewHoursEmployee
         'Get the Grand Total:
 
         Try
-            Dim strSqlText As String = "select SUM(Minutes) as SumMinutes, sum(Hours) as SumHours from TimeTransactions where TransactionDate >= ? and TransactionDate <= ?"
+            Dim strSqlText As String = "select SUM(Minutes) as SumMinutes, sum(Hours) as SumHours from TimeTransactions where TransactionDate >= ? and TransactionDate <= ? and EmployeeID = ?"
             Dim thisConnection As New OleDb.OleDbConnection(ConnectionString)
             thisConnection.Open()
             Dim thisCommand As New OleDb.OleDbCommand(strSqlText, thisConnection)
             ' Same order rule as in PopulateTable: the first parameter fills the first "?".
             thisCommand.Parameters.Add("@DateFrom", OleDb.OleDbType.Date).Value = dtFrom.Value.Date
             thisCommand.Parameters.Add("@DateTo", OleDb.OleDbType.Date).Value = dtTo.Value.Date
+            thisCommand.Parameters.AddWithValue("@EmployeeID", intPublicTimeClockEmployeeIDClicked)
 
             Dim myDataReader As OleDb.OleDbDataReader
             myDataReader = thisCommand.ExecuteReader()
