@@ -45,10 +45,10 @@ Public Class Visits
             ' all-customers query drops 'Time Off' entries.
             strSQL = "select ID, CustomerName, StartDate, StartTime, Service1Name from AppointmentsMain where CustomerID = " & intCustomerID & " and CustomerArrived=True and Deleted=False order by StartDate"
         End If
+        Dim cnn As System.Data.OleDb.OleDbConnection = Nothing
+        Dim cmd As System.Data.OleDb.OleDbCommand
+        Dim dtr As System.Data.OleDb.OleDbDataReader = Nothing
         Try
-            Dim cnn As System.Data.OleDb.OleDbConnection
-            Dim cmd As System.Data.OleDb.OleDbCommand
-            Dim dtr As System.Data.OleDb.OleDbDataReader
             cnn = New System.Data.OleDb.OleDbConnection(ConnectionString)
             cnn.Open()
             cmd = New System.Data.OleDb.OleDbCommand(strSQL, cnn)
@@ -68,6 +68,9 @@ Public Class Visits
             Dim AppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
             Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
             objclsErrorLogging.LogError(AppName, MethodName, ex.Message.ToString)
+        Finally
+            If dtr IsNot Nothing Then dtr.Close()
+            If cnn IsNot Nothing Then cnn.Close()
         End Try
     End Sub
     Private Sub WriteReportInfo(ByVal FullName As String, ByVal DateVisited As Date, ByVal TimeVisited As String, _
