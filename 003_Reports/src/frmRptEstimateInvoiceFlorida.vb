@@ -139,6 +139,13 @@ Public Class frmRptEstimateInvoiceFlorida
         Dim brWhite As New SolidBrush(Color.White)
         g.FillRectangle(brWhite, 0, 0, 230, 180)
         bmpLogo.Save("c:\SYSAFENApps\tmpLogo1.bmp")
+        g.Dispose()
+        bmpLogo.Dispose()
+        pnRed.Dispose()
+        br1.Dispose()
+        br2.Dispose()
+        br3.Dispose()
+        brWhite.Dispose()
         booCreatedBlankImage1 = True
     End Sub
     ''' <summary>
@@ -187,6 +194,7 @@ Public Class frmRptEstimateInvoiceFlorida
         strCustomerEmail = ""
         strCustomerPhone = ""
         strEquipmentName = ""
+        strEmployeeName = ""
         strEIN = ""
         strTagNumber = ""
         strRunTimeCurrent = ""
@@ -482,6 +490,8 @@ GetData:    Dim objConnection As New OleDbConnection(strPublicConnectionString)
                     Val("" & objDataReader.Item("TotalPrice")), _
                     Val("" & objDataReader.Item("LaborHours")))
             End While
+            objDataReader.Close()
+            objConnection.Close()
         Catch ex As Exception
             Dim objErrorlog As New renveNix.ErrorLogging
             Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
@@ -550,7 +560,7 @@ GetData:    Dim objConnection As New OleDbConnection(strPublicConnectionString)
             Dim objDataReader As OleDbDataReader = objCommand.ExecuteReader()
             While objDataReader.Read()
                 Dim intQty As Integer
-                intQty = Val(objDataReader.Item("Qty"))
+                intQty = Val("" & objDataReader.Item("Qty"))
                 WriteReportInfoParts( _
                     "" & objDataReader.Item("ItemCode"), _
                     "" & objDataReader.Item("ItemName"), _
@@ -622,22 +632,26 @@ GetData:    Dim objConnection As New OleDbConnection(strPublicConnectionString)
         End If
     End Sub
     ''' <summary>
-    ''' On the first print an empty DatePrinted is replaced by the order's closed date, and that
-    ''' date is written back to InvoicesMain so later prints show the same date. If
-    ''' GetDateInvoiceClosed returns an empty string, the assignment to DateTime throws into the
-    ''' caller's Catch.
+    ''' On the first print an empty DatePrinted is replaced by the order's closed date, and for
+    ''' invoices that date is written back to InvoicesMain so later prints show the same date. If
+    ''' GetDateInvoiceClosed returns an empty string, the printed date stays empty.
     ''' </summary>
     Private Function GetDatePrinted(ByVal DatePrinted As String, ByVal OrderID As Integer) As String
         Dim strReturnValue As String
         strReturnValue = DatePrinted
         If DatePrinted = "" Then
             Dim dtValue As DateTime
-            dtValue = GetDateInvoiceClosed(OrderID)
-            strReturnValue = dtValue
-            Dim strSQL As String
-            ' The date is built into the SQL as text, in the current culture's short-date form.
-            strSQL = "Update InvoicesMain SET DatePrinted='" & GetDateInvoiceClosed(OrderID) & "' where OrderID=" & OrderID
-            RunSQL(strSQL, Me.Name.ToString + ": " + System.Reflection.MethodBase.GetCurrentMethod.Name)
+            Dim strClosed As String = GetDateInvoiceClosed(OrderID)
+            If strClosed <> "" Then
+                dtValue = strClosed
+                strReturnValue = dtValue
+                If strPublicOrderType = "Invoice" Then
+                    Dim strSQL As String
+                    ' The date is built into the SQL as text, in the current culture's short-date form.
+                    strSQL = "Update InvoicesMain SET DatePrinted='" & strClosed & "' where OrderID=" & OrderID
+                    RunSQL(strSQL, Me.Name.ToString + ": " + System.Reflection.MethodBase.GetCurrentMethod.Name)
+                End If
+            End If
         End If
         Return strReturnValue
     End Function
