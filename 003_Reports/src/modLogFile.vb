@@ -25,11 +25,13 @@ Module modLogFile
             'THE FILE EXISTS.
             'BUSINESS AS USUAL.
             Try
-                Dim myFileStream As New FileStream(FilePath, FileMode.Append, FileAccess.Write)
-                Dim myStreamWriter As New StreamWriter(myFileStream)
-                myStreamWriter.WriteLine(DateTime.Now & " - " & ErrorMessage)
-                myStreamWriter.Close()
-                myFileStream.Close()
+                Using myFileStream As New FileStream(FilePath, FileMode.Append, FileAccess.Write)
+                    Using myStreamWriter As New StreamWriter(myFileStream)
+                        myStreamWriter.WriteLine(DateTime.Now & " - " & ErrorMessage)
+                        myStreamWriter.Close()
+                        myFileStream.Close()
+                    End Using
+                End Using
             Catch exDI As System.IO.DirectoryNotFoundException
             Catch exFI As System.IO.FileNotFoundException
             Catch ex As Exception
