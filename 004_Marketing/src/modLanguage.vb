@@ -53,7 +53,7 @@ Module modLanguage
     ''' <remarks></remarks>
     Public Function SetResource(ByVal Culture As String) As Object
         'Recreate the ResourceManager
-        rm = ResourceManager.CreateFileBasedResourceManager("resource." & frmMain.strCulture, strResourcesPath & "\", Nothing)
+        rm = ResourceManager.CreateFileBasedResourceManager("resource." & Culture, strResourcesPath & "\", Nothing)
 
         ' rm reads resource.<culture>.resources from the startup folder.
         Return rm
