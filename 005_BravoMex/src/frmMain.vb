@@ -537,7 +537,6 @@ Public Class frmMain
 
         If (IsDBNull(dp.WorkdayEndTime)) Or (dp.WorkdayEndTime = "") Then
             ht.WriteGenericEndTime()
-            Exit Sub
         End If
 
         Dim s As New Security(PublicConnectionString)
