@@ -118,6 +118,7 @@ Public Class frmToolsLogin
             Dim source As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
             Dim methodType As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
             el.LogError(source, methodType, excp.Message.ToString)
+            MsgBox("There was an error processing your login. Please try again.")
         End Try
 
 
