@@ -5,10 +5,11 @@ Public Class frmToolsSelectAccessDatabase
     Dim strInstructions As String
 
     ''' <summary>
-    ''' This runs on every close, including Continue and the title bar button. It saves whatever the
-    ''' text box holds, even an empty path.
+    ''' This runs on every close, including Continue and the title bar button. It saves the path the
+    ''' text box holds, unless the box is empty.
     ''' </summary>
     Private Sub frmToolsSelectAccessDatabase_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If txtDatabasePath.Text.Trim() = "" Then Exit Sub
         ' Example: C:\SYSAFENApps\db\SYSAFENApps.accdb becomes
         ' "Provider=Microsoft.ACE.OLEDB.12.0;Data
         ' Source=C:\SYSAFENApps\db\SYSAFENApps.accdb;Persist Security Info=False;".
@@ -56,9 +57,11 @@ Public Class frmToolsSelectAccessDatabase
             .Multiselect = False
             .CheckFileExists = True
             .InitialDirectory = "C:\SYSAFENApps\db"
-            ' The dialog result is not checked. After a cancel, FileName is empty and replaces any
-            ' earlier path in the box.
-            .ShowDialog()
+            ' After a cancel, any earlier path in the box is kept.
+            If .ShowDialog() <> DialogResult.OK Then
+                .Dispose()
+                Exit Sub
+            End If
             strDBFileName = Path.GetFileName(.FileName)
             strDBName = strDBFileName
             strDBFullFilePath = .FileName
