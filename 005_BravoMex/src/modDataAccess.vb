@@ -10,10 +10,12 @@ Module modDataAccess
             Dim oleDBCmd As New OleDb.OleDbCommand
 
             oleDBCon = New OleDb.OleDbConnection(PublicConnectionString)
-            oleDBCon.Open()
-            oleDBCmd = New OleDb.OleDbCommand(SQL, oleDBCon)
-            oleDBCmd.ExecuteNonQuery()
-            oleDBCon.Close()
+            Using oleDBCon
+                oleDBCon.Open()
+                oleDBCmd = New OleDb.OleDbCommand(SQL, oleDBCon)
+                oleDBCmd.ExecuteNonQuery()
+                oleDBCon.Close()
+            End Using
         Catch ex As Exception
             Dim strProcName As String
             Dim objError As New renveNix.ErrorLogging
@@ -32,10 +34,12 @@ Module modDataAccess
             Dim oleDBCmd As New OleDb.OleDbCommand
 
             oleDBCon = New OleDb.OleDbConnection(PublicConnectionString)
-            oleDBCon.Open()
-            oleDBCmd = New OleDb.OleDbCommand(SQL, oleDBCon)
-            oleDBCmd.ExecuteNonQuery()
-            oleDBCon.Close()
+            Using oleDBCon
+                oleDBCon.Open()
+                oleDBCmd = New OleDb.OleDbCommand(SQL, oleDBCon)
+                oleDBCmd.ExecuteNonQuery()
+                oleDBCon.Close()
+            End Using
         Catch ex As Exception
         End Try
     End Sub
@@ -49,10 +53,12 @@ Module modDataAccess
             Dim oleDBCmd As New SqlClient.SqlCommand
 
             oleDBCon = New SqlClient.SqlConnection(ConnectionString)
-            oleDBCon.Open()
-            oleDBCmd = New SqlClient.SqlCommand(SQL, oleDBCon)
-            oleDBCmd.ExecuteNonQuery()
-            oleDBCon.Close()
+            Using oleDBCon
+                oleDBCon.Open()
+                oleDBCmd = New SqlClient.SqlCommand(SQL, oleDBCon)
+                oleDBCmd.ExecuteNonQuery()
+                oleDBCon.Close()
+            End Using
         Catch ex As Exception
             Dim strProcName As String
             Dim objError As New renveNix.ErrorLogging
