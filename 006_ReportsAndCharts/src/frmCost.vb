@@ -68,6 +68,7 @@ Public Class frmCost
         ' 10, 25, 15 and 30.
         Dim objCost As New Reports.Cost(ConnectionString, AppInitials, 0)
         objCost.ShowDialog()
+        objCost.Dispose()
 
     End Sub
 
@@ -75,6 +76,7 @@ Public Class frmCost
 
         Dim objCost As New Reports.Cost(ConnectionString, AppInitials, 5)
         objCost.ShowDialog()
+        objCost.Dispose()
 
     End Sub
 
@@ -82,6 +84,7 @@ Public Class frmCost
 
         Dim objCost As New Reports.Cost(ConnectionString, AppInitials, 10)
         objCost.ShowDialog()
+        objCost.Dispose()
 
     End Sub
 
@@ -89,6 +92,7 @@ Public Class frmCost
 
         Dim objCost As New Reports.Cost(ConnectionString, AppInitials, 25)
         objCost.ShowDialog()
+        objCost.Dispose()
 
     End Sub
 
@@ -96,6 +100,7 @@ Public Class frmCost
 
         Dim objCost As New Reports.Cost(ConnectionString, AppInitials, 15)
         objCost.ShowDialog()
+        objCost.Dispose()
 
     End Sub
 
@@ -103,6 +108,7 @@ Public Class frmCost
 
         Dim objCost As New Reports.Cost(ConnectionString, AppInitials, 30)
         objCost.ShowDialog()
+        objCost.Dispose()
 
     End Sub
 
