@@ -107,6 +107,7 @@ Public Class frmCustomers
         ' ShowDialog blocks this menu until the report closes, so only one report is open at a
         ' time.
         reportForm.ShowDialog()
+        reportForm.Dispose()
         Exit Sub
     End Sub
 
@@ -122,6 +123,7 @@ Public Class frmCustomers
         ' ---------
         reportForm = New Reports.NoShows(Me.ConnectionString, Me.AppInitials)
         reportForm.ShowDialog()
+        reportForm.Dispose()
         Exit Sub
     End Sub
 
@@ -137,6 +139,7 @@ Public Class frmCustomers
         ' ---------
         reportForm = New Reports.LastVisit(Me.ConnectionString, Me.AppInitials)
         reportForm.ShowDialog()
+        reportForm.Dispose()
         Exit Sub
     End Sub
 
@@ -152,6 +155,7 @@ Public Class frmCustomers
         ' ---------
         reportForm = New Reports.Visits(Me.ConnectionString, Me.AppInitials)
         reportForm.ShowDialog()
+        reportForm.Dispose()
         Exit Sub
     End Sub
 End Class
