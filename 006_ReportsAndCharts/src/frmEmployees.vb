@@ -93,6 +93,7 @@ Public Class frmEmployees
         reportForm = New Reports.EmployeeList(Me.ConnectionString, Me.AppInitials)
         ' Modal: this menu stays blocked until the report is closed.
         reportForm.ShowDialog()
+        reportForm.Dispose()
         Exit Sub
     End Sub
 
@@ -108,6 +109,7 @@ Public Class frmEmployees
         ' ---------
         reportForm = New Reports.OpenAppointments(Me.ConnectionString, Me.AppInitials)
         reportForm.ShowDialog()
+        reportForm.Dispose()
         Exit Sub
     End Sub
 
