@@ -46,6 +46,7 @@ Public Class frmFinancial
         ' The same date is passed as both start and end, so the range covers a single day.
         rptSales = New Sales(Me.ConnectionString, Me.AppInitials, 41, startDate, startDate)
         rptSales.ShowDialog()
+        rptSales.Dispose()
     End Sub
 
     Private Sub btnYearly_Click(sender As Object, e As EventArgs) Handles btnYearly.Click
@@ -54,6 +55,7 @@ Public Class frmFinancial
         Dim startDate As DateTime = salesProcs.GetSalesReportStartDate(180)
         rptSales = New Sales(Me.ConnectionString, Me.AppInitials, 41, startDate, startDate.AddYears(1))
         rptSales.ShowDialog()
+        rptSales.Dispose()
     End Sub
 
     Private Sub btnWeekly_Click(sender As Object, e As EventArgs) Handles btnWeekly.Click
@@ -63,6 +65,7 @@ Public Class frmFinancial
         ' The end date is seven days after the start, the same weekday one week later.
         rptSales = New Sales(Me.ConnectionString, Me.AppInitials, 41, startDate, startDate.AddDays(7))
         rptSales.ShowDialog()
+        rptSales.Dispose()
     End Sub
 
     Private Sub btnLastCalMonth_Click(sender As Object, e As EventArgs) Handles btnLastCalMonth.Click
@@ -73,6 +76,7 @@ Public Class frmFinancial
         ' 30-day month.
         rptSales = New Sales(Me.ConnectionString, Me.AppInitials, 41, startDate, startDate.AddMonths(1))
         rptSales.ShowDialog()
+        rptSales.Dispose()
     End Sub
 
     Private Sub btnLastCalYear_Click(sender As Object, e As EventArgs) Handles btnLastCalYear.Click
@@ -83,15 +87,16 @@ Public Class frmFinancial
         ' That code alone decides which year is covered.
         rptSales = New Sales(Me.ConnectionString, Me.AppInitials, 41, startDate, startDate.AddYears(1))
         rptSales.ShowDialog()
+        rptSales.Dispose()
     End Sub
 
     Private Sub btnMonthly_Click(sender As Object, e As EventArgs) Handles btnMonthly.Click
         Dim rptSales As Sales
         Dim salesProcs As New SalesReportProcs()
-        MsgBox("stop", MsgBoxStyle.OkOnly)
         Dim startDate As DateTime = salesProcs.GetSalesReportStartDate(170)
         rptSales = New Sales(Me.ConnectionString, Me.AppInitials, 41, startDate, startDate.AddMonths(1))
         rptSales.ShowDialog()
+        rptSales.Dispose()
     End Sub
 
     Private Sub btnQuarterly_Click(sender As Object, e As EventArgs) Handles btnQuarterly.Click
@@ -101,32 +106,38 @@ Public Class frmFinancial
         ' A quarter is taken as three months from the start date.
         rptSales = New Sales(Me.ConnectionString, Me.AppInitials, 41, startDate, startDate.AddMonths(3))
         rptSales.ShowDialog()
+        rptSales.Dispose()
     End Sub
 
     Private Sub btnSalesTax2_Click(sender As Object, e As EventArgs) Handles btnSalesTax2.Click
         ' The three tax buttons differ only in the code passed to TotalTax.
         Dim rptSalesTax As TotalTax = New TotalTax(Me.ConnectionString, Me.AppInitials, 205)
         rptSalesTax.ShowDialog()
+        rptSalesTax.Dispose()
     End Sub
 
     Private Sub btnSalesTax1_Click(sender As Object, e As EventArgs) Handles btnSalesTax1.Click
         Dim rptSalesTax As TotalTax = New TotalTax(Me.ConnectionString, Me.AppInitials, 200)
         rptSalesTax.ShowDialog()
+        rptSalesTax.Dispose()
     End Sub
 
     Private Sub btnSalesTaxAll_Click(sender As Object, e As EventArgs) Handles btnSalesTaxAll.Click
         Dim rptSalesTax As TotalTax = New TotalTax(Me.ConnectionString, Me.AppInitials, 195)
         rptSalesTax.ShowDialog()
+        rptSalesTax.Dispose()
     End Sub
 
     Private Sub btnCommissions_Click(sender As Object, e As EventArgs) Handles btnCommissions.Click
         Dim rptComm As Commissions = New Commissions(Me.ConnectionString, Me.AppInitials)
         rptComm.ShowDialog()
+        rptComm.Dispose()
     End Sub
 
     Private Sub btnSalesByCategory_Click(sender As Object, e As EventArgs) Handles btnSalesByCategory.Click
         Dim rptCat As SalesByCategory = New SalesByCategory(Me.ConnectionString, Me.AppInitials)
         rptCat.ShowDialog()
+        rptCat.Dispose()
     End Sub
 
     Private Sub btnServiceSales_Click(sender As Object, e As EventArgs) Handles btnServiceSales.Click
@@ -134,26 +145,31 @@ Public Class frmFinancial
         ' end.
         Dim rptServiceSales As New Sales(Me.ConnectionString, Me.AppInitials, 43)
         rptServiceSales.ShowDialog()
+        rptServiceSales.Dispose()
     End Sub
 
     Private Sub btnSalesTixContainingSpecificService_Click(sender As Object, e As EventArgs) Handles btnSalesTixContainingSpecificService.Click
         Dim rptSales As SalesTicketsContaining = New SalesTicketsContaining(Me.ConnectionString, Me.AppInitials, 145)
         rptSales.ShowDialog()
+        rptSales.Dispose()
     End Sub
 
     Private Sub btnSalesTixContainingSpecificInventory_Click(sender As Object, e As EventArgs) Handles btnSalesTixContainingSpecificInventory.Click
         Dim rptSales As SalesTicketsContaining = New SalesTicketsContaining(Me.ConnectionString, Me.AppInitials, 140)
         rptSales.ShowDialog()
+        rptSales.Dispose()
     End Sub
 
     Private Sub btnInventory_Click(sender As Object, e As EventArgs) Handles btnInventory.Click
         Dim rptSales As New Sales(Me.ConnectionString, Me.AppInitials, 42)
         rptSales.ShowDialog()
+        rptSales.Dispose()
     End Sub
 
     Private Sub btnEndOfDay_Click(sender As Object, e As EventArgs) Handles btnEndOfDay.Click
         Dim rptEOD As EndOfDay = New EndOfDay(Me.ConnectionString, Me.AppInitials)
         rptEOD.ShowDialog()
+        rptEOD.Dispose()
     End Sub
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
