@@ -41,11 +41,13 @@ Public Class frmInventory
         Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ItemTypes.Parts)
         ' Modal: this menu waits until the report window closes.
         frmIL.ShowDialog()
+        frmIL.Dispose()
     End Sub
 
     Private Sub btnReorder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReorder.Click
         Dim frmPR As New Reports.PartsReorder(Me.ConnectionString, Me.AppInitials)
         frmPR.ShowDialog()
+        frmPR.Dispose()
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
