@@ -50,6 +50,7 @@ Public Class frmLabor
         ' Opens modally, and this window waits until the list is closed.
         reports = New ItemsList(Me.ConnectionString, Me.AppInitials, 10)
         reports.ShowDialog()
+        reports.Dispose()
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
