@@ -37,8 +37,9 @@ Public Class frmMainMenuEquip
     End Sub
 
     Private Sub btnScheduling_Click(sender As Object, e As EventArgs) Handles btnScheduling.Click
-        Dim objfrmScheduling As New frmScheduling(Me.ConnectionString, Me.AppInitials)
-        objfrmScheduling.ShowDialog()
+        Using objfrmScheduling As New frmScheduling(Me.ConnectionString, Me.AppInitials)
+            objfrmScheduling.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnCustomers_Click(sender As Object, e As EventArgs) Handles btnCustomers.Click
@@ -70,8 +71,9 @@ Public Class frmMainMenuEquip
     End Sub
 
     Private Sub btnReceivables_Click(sender As Object, e As EventArgs) Handles btnReceivables.Click
-        Dim objfrmReceivables As New frmReceivables(Me.ConnectionString, Me.AppInitials)
-        objfrmReceivables.ShowDialog()
+        Using objfrmReceivables As New frmReceivables(Me.ConnectionString, Me.AppInitials)
+            objfrmReceivables.ShowDialog()
+        End Using
     End Sub
 
     ''' <summary>
