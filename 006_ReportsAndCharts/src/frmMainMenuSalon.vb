@@ -42,29 +42,34 @@ Public Class frmMainMenuSalon
 #End Region
 
     Private Sub btnScheduling_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnScheduling.Click
-        Dim frmChildObj As New frmScheduling(ConnectionString, AppInitials)
-        ' Modal, so the menu stays blocked until the report screen is closed.
-        frmChildObj.ShowDialog()
+        Using frmChildObj As New frmScheduling(ConnectionString, AppInitials)
+            ' Modal, so the menu stays blocked until the report screen is closed.
+            frmChildObj.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnCustomers_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCustomers.Click
-        Dim frmChildObj As New frmCustomers(ConnectionString, AppInitials)
-        frmChildObj.ShowDialog()
+        Using frmChildObj As New frmCustomers(ConnectionString, AppInitials)
+            frmChildObj.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnFinancial_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFinancial.Click
-        Dim frmChildObj As New frmFinancial(ConnectionString, AppInitials)
-        frmChildObj.ShowDialog()
+        Using frmChildObj As New frmFinancial(ConnectionString, AppInitials)
+            frmChildObj.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnLabor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLabor.Click
-        Dim frmChildObj As New frmLabor(ConnectionString, AppInitials)
-        frmChildObj.ShowDialog()
+        Using frmChildObj As New frmLabor(ConnectionString, AppInitials)
+            frmChildObj.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnInventory_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInventory.Click
-        Dim frmChildObj As New frmInventory(ConnectionString, AppInitials)
-        frmChildObj.ShowDialog()
+        Using frmChildObj As New frmInventory(ConnectionString, AppInitials)
+            frmChildObj.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
