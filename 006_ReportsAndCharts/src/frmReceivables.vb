@@ -41,13 +41,15 @@ Public Class frmReceivables
 
     Private Sub btnAllTransactions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAllTransactions.Click
         ' True goes with All Transactions. The specific-transactions handler passes False.
-        Dim frmChildObj As New Reports.CustomerStatement(ConnectionString, AppInitials, True)
-        frmChildObj.ShowDialog()
+        Using frmChildObj As New Reports.CustomerStatement(ConnectionString, AppInitials, True)
+            frmChildObj.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnSpecificTransactions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSpecificTransactions.Click
-        Dim frmChildObj As New Reports.CustomerStatement(ConnectionString, AppInitials, False)
-        frmChildObj.ShowDialog()
+        Using frmChildObj As New Reports.CustomerStatement(ConnectionString, AppInitials, False)
+            frmChildObj.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnOutstandingBalances_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOutstandingBalances.Click
