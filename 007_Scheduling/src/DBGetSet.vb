@@ -37,6 +37,9 @@ Public Class DBGetSet
             'Log the error
             Dim el As New ErrorLogging
             el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+        Finally
+            If sdr IsNot Nothing Then sdr.Close()
+            If sCon IsNot Nothing Then sCon.Close()
         End Try
 
     End Function
@@ -68,6 +71,9 @@ Public Class DBGetSet
             'Log the error
             Dim el As New ErrorLogging
             el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+        Finally
+            If sdr IsNot Nothing Then sdr.Close()
+            If sCon IsNot Nothing Then sCon.Close()
         End Try
     End Function
 
@@ -136,6 +142,9 @@ Public Class DBGetSet
             'Log the error
             Dim el As New ErrorLogging
             el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+        Finally
+            If sdr IsNot Nothing Then sdr.Close()
+            If sCon IsNot Nothing Then sCon.Close()
         End Try
 
     End Function
