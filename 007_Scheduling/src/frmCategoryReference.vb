@@ -44,9 +44,9 @@ Public Class frmCategoryReference
             Dim ds As New DataSet
             ds = gd.ReadData(strSQL)
             For Each dr As DataRow In ds.Tables(0).Rows
-                ' A null ItemName makes CStr throw; the error is logged and the list keeps only
-                ' the rows added before it.
-                ListBox1.Items.Add(New VDPair(dr("ID"), CStr(dr("ItemName"))))
+                ' Concatenating with "" turns a null ItemName into an empty string, so CStr does
+                ' not throw.
+                ListBox1.Items.Add(New VDPair(dr("ID"), CStr("" & dr("ItemName"))))
             Next
         Catch ex As Exception
             Dim el As New ErrorLogging
