@@ -144,16 +144,16 @@ Public Class frmEdit
                 frmMainPage1.intCustomerIDAdd = CInt(dbRead("CustomerID"))
                 cmbCustomerName.Text = CStr(dbRead("CustomerName"))
                 cmbService1.Text = CStr(dbRead("Service1Name"))
-                If dbRead("Service2Name") <> "" Then
+                If "" & dbRead("Service2Name") <> "" Then
                     cmbService2.Text = CStr(dbRead("Service2Name"))
                 End If
-                If dbRead("Service3Name") <> "" Then
+                If "" & dbRead("Service3Name") <> "" Then
                     cmbService3.Text = CStr(dbRead("Service3Name"))
                 End If
-                If dbRead("Service4Name") <> "" Then
+                If "" & dbRead("Service4Name") <> "" Then
                     cmbService4.Text = CStr(dbRead("Service4Name"))
                 End If
-                If dbRead("Service5Name") <> "" Then
+                If "" & dbRead("Service5Name") <> "" Then
                     cmbService5.Text = CStr(dbRead("Service5Name"))
                 End If
                 cmbDuration.Text = Val("" & dbRead("Length"))
@@ -232,9 +232,9 @@ Public Class frmEdit
     ''' fails, for example because the table already exists, the error is only logged.
     ''' </summary>
     Private Sub CreateTable()
+        Dim dbConn As OleDbConnection = Nothing
         Try
             Dim dbCmd1 As OleDbCommand
-            Dim dbConn As OleDbConnection
             dbConn = New OleDb.OleDbConnection(PublicVars.PublicConnectionString)
             dbConn.Open()
             Dim strSql As String
@@ -249,6 +249,8 @@ Public Class frmEdit
             Dim elog As New renveNix.ErrorLogging
             strAppPath = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
             elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString(), ex.Message.ToString)
+        Finally
+            If dbConn IsNot Nothing Then dbConn.Close()
         End Try
     End Sub
 
@@ -360,8 +362,9 @@ Public Class frmEdit
             Dim dbGetMain As New renveNix.DBGetSetCommon(PublicVars.PublicConnectionString)
             Dim objMain As Object
             objMain = dbGetMain.GetMainID("AppointmentsMain", "Notes", PublicVars.PublicLoginID)
-            ' The add path takes its duration from intDurationAdd, which the duration and service
-            ' handlers keep updated. The edit path below reads the combo text directly.
+            ' The add path takes its duration from intDurationAdd, set here from the combo text,
+            ' since typed text passes no handler. The edit path below reads the combo text directly.
+            frmMainPage1.intDurationAdd = Val(cmbDuration.Text)
             apptProcs.UpdateApptRecord(False, objMain, frmMainPage1.strRefID, frmMainPage1.dtStartDate.ToString("s"), frmMainPage1.dtStartTime, frmMainPage1.intCustomerIDAdd, cmbCustomerName.Text, frmMainPage1.intEmployeeID, frmMainPage1.strRoom, cat.Color, frmMainPage1.intDurationAdd, False, renveNix.Enums.AppointmentTypes.Normal, False, False, frmMainPage1.intServiceCategory1ID, frmMainPage1.intService1IDAdd, frmMainPage1.strService1NameAdd, frmMainPage1.intService2IDAdd, frmMainPage1.strService2NameAdd, frmMainPage1.intService3IDAdd, frmMainPage1.strService3NameAdd, frmMainPage1.intService4IDAdd, frmMainPage1.strService4NameAdd, frmMainPage1.intService5IDAdd, frmMainPage1.strService5NameAdd, False, False, False, intEquipmentID, txtNotes.Text, strContactJoin, False)
 
         Else
