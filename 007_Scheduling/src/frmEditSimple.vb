@@ -246,7 +246,7 @@ Public Class frmEditSimple
 
     End Sub
 
-    Private Sub cmbDuration_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDuration.SelectedIndexChanged
+    Private Sub cmbDuration_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDuration.SelectedIndexChanged, cmbDuration.TextChanged
 
         ' Minutes over 60, so 90 shows as "Length:1.5 hrs" and 45 as "Length:0.75 hrs".
         Me.lblTotalDuration.Text = "Length:" & Val(Me.cmbDuration.Text) / 60 & " hrs"
@@ -296,6 +296,12 @@ Public Class frmEditSimple
             blnRetVal = False
             MsgBox("Invalid Customer.", MsgBoxStyle.Information)
             Return blnRetVal
+        End If
+
+        ' When the text differs from the picked item, the ID is taken from the list entry with that name.
+        Dim intFoundIndex As Integer = Me.cmbCustomerName.FindStringExact(Me.cmbCustomerName.Text)
+        If intFoundIndex >= 0 AndAlso Me.cmbCustomerName.GetItemText(Me.cmbCustomerName.SelectedItem) <> Me.cmbCustomerName.Text Then
+            frmMainPage1.intCustomerIDAdd = CType(Me.cmbCustomerName.Items(intFoundIndex), VDPair).Value
         End If
 
         ' Val reads leading digits only. "30 min" gives 30; "abc" gives 0 and is rejected.
