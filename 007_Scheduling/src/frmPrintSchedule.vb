@@ -23,8 +23,9 @@ Public Class frmPrintSchedule
     Private Sub btnPrintAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintAll.Click
         ' Creates a new main page from the shared settings only to preview its Schedule1; that
         ' page is never shown.
-        Dim ScheduleDailyA As New frmMainPage1(PublicVars.PublicConnectionString, PublicVars.PublicAppInitials, PublicVars.PublicLoginID, PublicVars.PublicSoftwareType)
-        ScheduleDailyA.Schedule1.GoPreview()
+        Using ScheduleDailyA As New frmMainPage1(PublicVars.PublicConnectionString, PublicVars.PublicAppInitials, PublicVars.PublicLoginID, PublicVars.PublicSoftwareType)
+            ScheduleDailyA.Schedule1.GoPreview()
+        End Using
     End Sub
 
     Private Sub btnPrintSingleEmployee_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintSingleEmployee.Click
