@@ -20,9 +20,9 @@ Public Class frmScheduleExistingEstimateInvoice
     Private Sub frmScheduleExistingEstimateInvoice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Pressing Esc closes the form the same way as the Close button.
         Me.CancelButton = btnClose
-        PopulateCombos()
-
         OrderType = 5 '5=estimates; 10=invoices
+
+        PopulateCombos()
 
         SetFormProperties()
     End Sub
@@ -31,7 +31,7 @@ Public Class frmScheduleExistingEstimateInvoice
         Dim intW As Integer
         Dim strSelect As String
 
-        strSelect = "select * from OrdersMain where OrderType=" & 5
+        strSelect = "select * from OrdersMain where OrderType=" & OrderType
 
         cmbUnscheduledRepairOrders.Items.Clear()
 
@@ -48,9 +48,8 @@ Public Class frmScheduleExistingEstimateInvoice
                     cmbUnscheduledRepairOrders.Items.Add(New VDPair(r("ID"), CStr("#" & r("OrderNumber") & "/" & r("CustomerName") & "/" & r("YearMakeModel"))))
                 End If
 
-                ' Val of an empty string is 0, so a null Scheduled never matches here and no row
-                ' is added twice.
-                If Val("" & r("Scheduled")) = 1 Then
+                ' A null Scheduled is handled above and skipped here, so no row is added twice.
+                If Not IsDBNull(r("Scheduled")) AndAlso Not CBool(r("Scheduled")) Then
                     cmbUnscheduledRepairOrders.Items.Add(New VDPair(r("ID"), CStr("#" & r("OrderNumber") & "/" & r("CustomerName") & "/" & r("YearMakeModel"))))
                 End If
             Next
@@ -304,7 +303,10 @@ Public Class frmScheduleExistingEstimateInvoice
     End Sub
 
     Private Sub radEstimates_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radEstimates.CheckedChanged
+        GetOrderType()
         SetLabel()
+        intRepairOrderID = 0
+        PopulateCombos()
     End Sub
 
     ''' <summary>
