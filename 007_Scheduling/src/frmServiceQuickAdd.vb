@@ -53,8 +53,9 @@ Public Class frmServiceQuickAdd
             WriteData()
             Dim utils As New Utils()
             utils.PauseTime(2)
-            Dim editForm As New frmEdit()
-            editForm.PopulateServices()
+            For Each openForm As Form In Application.OpenForms
+                If TypeOf openForm Is frmEdit Then DirectCast(openForm, frmEdit).PopulateServices()
+            Next
             Me.Close()
         End If
     End Sub
