@@ -6,7 +6,7 @@ Public Class frmWaitingListMain
 
     Private TranslateDates As New renveNix.TranslateDates
     ''' <summary>
-    ''' ID column of the selected tmpInService row, set by clicks on dgvInService. 0 means no row
+    ''' ApptID column of the selected tmpInService row, set by clicks on dgvInService. 0 means no row
     ''' could be read.
     ''' </summary>
     Private intInServiceID As Integer
@@ -182,12 +182,17 @@ Public Class frmWaitingListMain
             Dim dbG As New renveNix.DBGetSetEmployees(PublicVars.PublicConnectionString)
 
             ' A null in any field other than EmployeeName fails the conversion to the parameter
-            ' type. The catch then ends the loop, so later rows are left out of the grid.
+            ' type. That row is logged and left out of the grid; later rows are still written.
             For Each rowTemp As DataRow In ds.Tables(0).Rows
-                ' Concatenating with "" turns a null EmployeeName into an empty string before the
-                ' ID lookup by name.
-                WriteInService(rowTemp("StartDate"), rowTemp("StartTime"), rowTemp("ID"), rowTemp("CustomerID"), rowTemp("CustomerName"), _
-                               dbG.GetEmployeeID("" & rowTemp("EmployeeName")), rowTemp("EmployeeName"), rowTemp("Service1ID"), rowTemp("Service1Name"), rowTemp("WaitingListID"))
+                Try
+                    ' Concatenating with "" turns a null EmployeeName into an empty string before the
+                    ' ID lookup by name.
+                    WriteInService(rowTemp("StartDate"), rowTemp("StartTime"), rowTemp("ID"), rowTemp("CustomerID"), rowTemp("CustomerName"), _
+                                   dbG.GetEmployeeID("" & rowTemp("EmployeeName")), rowTemp("EmployeeName"), rowTemp("Service1ID"), rowTemp("Service1Name"), rowTemp("WaitingListID"))
+                Catch exRow As Exception
+                    Dim eleRow As New renveNix.ErrorLogging
+                    eleRow.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString, exRow.Message.ToString)
+                End Try
             Next
 
         Catch ex As Exception
@@ -266,9 +271,10 @@ Public Class frmWaitingListMain
     ''' </summary>
     Private Sub CreateTables()
         'create the tables
+        Dim cn As Data.OleDb.OleDbConnection = Nothing
 
         Try
-            Dim cn As New Data.OleDb.OleDbConnection(PublicVars.PublicConnectionString)
+            cn = New Data.OleDb.OleDbConnection(PublicVars.PublicConnectionString)
             cn.Open()
 
             Dim strCreate As String
@@ -290,6 +296,8 @@ Public Class frmWaitingListMain
 
         Catch ex As Exception
 
+        Finally
+            If cn IsNot Nothing Then cn.Close()
         End Try
     End Sub
 
@@ -329,13 +337,14 @@ Public Class frmWaitingListMain
             strSQL = "DELETE FROM WaitingListMain where ID=" & intWaitingListMainID
             Dim ey As New renveNix.RunSql(PublicVars.PublicConnectionString)
             ey.RunQuery(strSQL, Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod().Name.ToString)
+            intWaitingListMainID = 0
         Else    ' User chose No.
         End If
         Dim u As New renveNix.Utils
         u.PauseTime(0)
 
         ' Runs whether the user chose Yes or No. Only the waiting grid is refreshed, and
-        ' intWaitingListMainID keeps the deleted row's ID.
+        ' intWaitingListMainID is cleared after a delete.
         FillDataGridWaitingForService()
 
     End Sub
@@ -350,10 +359,9 @@ Public Class frmWaitingListMain
     Private Sub btnRemoveFromServiceList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveFromServiceList.Click
 
         Dim intWaitingListID As Integer
-        ' intInServiceID refers to the table as it was built at the time of the click. Any refresh
-        ' in between rebuilds the table and renumbers ID, so the same value can match a different
-        ' client.
-        Dim strQuery As String = "SELECT * from tmpInService" & PublicVars.PublicLoginID & " where ID=" & intInServiceID
+        ' intInServiceID holds the appointment ID, which stays the same when a refresh rebuilds
+        ' the table and renumbers ID.
+        Dim strQuery As String = "SELECT * from tmpInService" & PublicVars.PublicLoginID & " where ApptID=" & intInServiceID
         Try
             ' Populate a dataset
             Dim dbGet2 As New renveNix.GetData(PublicVars.PublicConnectionString)
@@ -410,8 +418,8 @@ Public Class frmWaitingListMain
     Private Sub dgvInService_CellClick1(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvInService.CellClick
         Try
             Dim intCurrentRow As Integer = dgvInService.CurrentRow.Index.ToString
-            ' Column 0 is the identity ID of tmpInService, not the appointment ID.
-            intInServiceID = dgvInService.Item(0, intCurrentRow).Value
+            ' Column 1 is the appointment ID; column 0 is the identity ID of tmpInService.
+            intInServiceID = dgvInService.Item(1, intCurrentRow).Value
 
         Catch ex As Exception
             intInServiceID = 0
