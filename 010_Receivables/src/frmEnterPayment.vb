@@ -29,9 +29,11 @@ Public Class frmEnterPayment
         ClearFields()
         PopulateCombos()
         Dim DBGetSetCommon As New renveNix.DBGetSetCommon(PublicVars.PublicConnectionString)
-        DBGetSetCommon.PublicDropTable("tmpOutstandingInvoices" & PublicVars.PublicLoginID)
+        If intCustomerID = 0 Then
+            DBGetSetCommon.PublicDropTable("tmpOutstandingInvoices" & PublicVars.PublicLoginID)
 
-        CreateTable()
+            CreateTable()
+        End If
         FillDataGrid()
         SetupGrid()
     End Sub
@@ -78,9 +80,9 @@ Public Class frmEnterPayment
         SetupGrid()
     End Sub
     Private Sub PopulateCombos()
-        PopulateFind()
         Dim DBGetSetCommon As New renveNix.DBGetSetCommon(PublicVars.PublicConnectionString)
         DBGetSetCommon.PublicDropTable("tmpOutstandingInvoices" & PublicVars.PublicLoginID)
+        PopulateFind()
     End Sub
     Private Sub PopulateFind()
         cmbFind.Items.Clear()
@@ -384,7 +386,7 @@ Public Class frmEnterPayment
             ' so intCustomerID keeps its earlier value.
             intCustomerID = CType(cmbFind.SelectedItem, VDPair).Value
             If intCustomerID > 0 Then
-                booGridClicked = True
+                booGridClicked = False
             End If
         Catch ex As Exception
 
@@ -410,6 +412,8 @@ Public Class frmEnterPayment
             dblAmtRemaining = DataGridView1.Item(3, intCurrentRowIndex).Value  'payment amount remaining
         Catch ex As Exception
             intCurrentRowDBID = 0
+            booGridClicked = False
+            intRefIDClicked = 0
         End Try
     End Sub
     Private Sub ReadLine(ByVal ID As Integer)
