@@ -90,11 +90,13 @@ Public Class frmMain
     Private Sub btnViewPayments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewPayments.Click
         Dim frmViewPayments As New frmViewPayments()
         frmViewPayments.ShowDialog()
+        frmViewPayments.Dispose()
     End Sub
 
     Private Sub btnEnterPayment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnterPayment.Click
         Dim frmEnterPayment As New frmEnterPayment()
         frmEnterPayment.ShowDialog()
+        frmEnterPayment.Dispose()
     End Sub
 
 
