@@ -125,9 +125,9 @@ Public Class frmViewPayments
             ds = getData.ReadData(strSQL)
             For Each rowData As DataRow In ds.Tables(0).Rows
                 ' Each VDPair holds the customer ID as its value and FullName as its display text.
-                ' cmbFind_SelectedIndexChanged reads the ID back from it. A null FullName makes
-                ' CStr throw, which ends the loop, so later customers are not listed.
-                cmbFind.Items.Add(New VDPair(rowData("ID"), CStr(rowData("FullName"))))
+                ' cmbFind_SelectedIndexChanged reads the ID back from it. A null FullName is
+                ' listed as an empty string.
+                cmbFind.Items.Add(New VDPair(rowData("ID"), "" & rowData("FullName")))
             Next
         Catch ex As Exception
             Dim strAppName As String
@@ -273,7 +273,8 @@ Public Class frmViewPayments
     Private Sub cmbFind_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFind.SelectedIndexChanged
         Try
             ' SelectedItem is Nothing when the typed text matches no list item. The cast then
-            ' throws and intCustomerID keeps its previous value.
+            ' throws and intCustomerID stays 0.
+            intCustomerID = 0
             intCustomerID = CType(cmbFind.SelectedItem, VDPair).Value
 
             If intCustomerID > 0 Then
