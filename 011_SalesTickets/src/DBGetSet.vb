@@ -102,9 +102,9 @@ Public Class DBGetSet
             For Each r In ds.Tables(0).Rows
                 'calc cost
                 cost = Val("" & r("Qty")) * Val("" & r("Cost"))
-                ' CStr throws on a null ItemType, ItemCode or ItemName. That sends control to the
-                ' Catch, so the remaining items are not written. Labor hours are always 0 here.
-                WriteSalesItems2(salesID, CStr(r("ItemType")), CStr(r("ItemCode")), CStr(r("ItemName")), Val("" & r("Qty")), Val("" & r("Cost")), Val("" & r("SinglePrice")), cost, Val("" & r("TotalPrice")), Val("" & r("Tax1")), Val("" & r("Tax2")), 0)
+                ' A null ItemType, ItemCode or ItemName is written as an empty string. A failed insert sends
+                ' control to the Catch, so the remaining items are not written. Labor hours are always 0 here.
+                WriteSalesItems2(salesID, "" & r("ItemType"), "" & r("ItemCode"), "" & r("ItemName"), Val("" & r("Qty")), Val("" & r("Cost")), Val("" & r("SinglePrice")), cost, Val("" & r("TotalPrice")), Val("" & r("Tax1")), Val("" & r("Tax2")), 0)
             Next r
         Catch ex As Exception
             Dim l As New renveNix.ErrorLogging
@@ -114,6 +114,7 @@ Public Class DBGetSet
             app = Assembly.GetExecutingAssembly().GetName.Name
             method = MethodBase.GetCurrentMethod().Name.ToString()
             l.LogError(app, method, ex.Message.ToString)
+            Throw
         End Try
     End Sub
 
@@ -142,13 +143,13 @@ Public Class DBGetSet
         sql += "'" & SqlText(itemCode) & "',"
         sql += "'" & SqlText(itemName) & "',"
         sql += "" & qty & ","
-        sql += "" & singleCost & ","
-        sql += "" & singlePrice & ","
-        sql += "" & totalCost & ","
-        sql += "" & totalPrice & ","
-        sql += "" & tax1 & ","
-        sql += "" & tax2 & ","
-        sql += "" & laborHours & ")"
+        sql += "" & singleCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sql += "" & singlePrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sql += "" & totalCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sql += "" & totalPrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sql += "" & tax1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sql += "" & tax2.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sql += "" & laborHours.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
         Dim a As New renveNix.RunSql(ConnectionString)
         ' The second argument tags the query with "DBGetSet:" plus the method name.
@@ -179,7 +180,7 @@ Public Class DBGetSet
             ' If several rows match, the last one wins. No match leaves OrderNumber unchanged.
             For Each r In ds.Tables(0).Rows
                 OrderNumber = Val("" & r("OrderNumber"))
-                orderID = Val("" & r("OrderID"))
+                Me.OrderID = Val("" & r("OrderID"))
             Next r
         Catch ex As Exception
             Dim l As New renveNix.ErrorLogging
