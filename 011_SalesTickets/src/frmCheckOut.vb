@@ -129,9 +129,15 @@ Public Class frmCheckOut
         ValidateAmountTendered()
         If booPassAmtTenderedValidation = False Then Exit Sub
 
-        ' Failures inside are caught and logged, so the ticket is still closed and the receipt
-        ' still shown if a write throws.
+        ' Failures inside are caught and logged, and clear booPassValidations so the ticket is
+        ' not closed and no receipt is shown if a write throws.
         WriteSalesInvoiceTransaction()
+        If booPassValidations = False Then
+            MsgBox("The payment could not be recorded.", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+
+        ProcessTips()
 
         CloseOrder()
 
@@ -186,10 +192,10 @@ Public Class frmCheckOut
     ''' Runs on every close, both from the Close button and after a processed payment.
     ''' </summary>
     Private Sub frmCheckOut_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Dim frmMod As New frmMod
-        frmMod.ClosedOrderEnableDisable(False)
-        Dim frmMain As New frmMain(PublicVars.PublicConnectionString, PublicVars.PublicAppInitials, PublicVars.PublicLoginID)
-        frmMain.FillDataGrid()
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is frmMod Then CType(f, frmMod).ClosedOrderEnableDisable(False)
+            If TypeOf f Is frmMain Then CType(f, frmMain).FillDataGrid()
+        Next
     End Sub
     ''' <summary>
     ''' Subtotal is derived as total minus both taxes. A 108.00 total with taxes of 5.00 and 3.00
@@ -308,8 +314,9 @@ Public Class frmCheckOut
 
             Next
         Catch ex As Exception
-            ' Errors are logged with the assembly and method name and not rethrown, so the caller
-            ' cannot tell a failed write from a successful one.
+            ' Errors are logged with the assembly and method name and not rethrown; the caller
+            ' sees the failure through booPassValidations.
+            booPassValidations = False
             Dim objErr As New renveNix.ErrorLogging
             Dim AssyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
             Dim mthName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
@@ -516,7 +523,7 @@ Public Class frmCheckOut
         Dim tdate As New renveNix.TranslateDates
         strSQL = "Insert into TipsMain ("
         strSQL = strSQL & "DatePurchased,"
-        strSQL = strSQL & "OrderMainID,"
+        strSQL = strSQL & "TicketsMainID,"
         strSQL = strSQL & "EmployeeID,"
         strSQL = strSQL & "CustomerID,"
         strSQL = strSQL & "Amount"
