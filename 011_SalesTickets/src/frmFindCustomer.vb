@@ -200,15 +200,16 @@ Public Class frmFindCustomer
 
         strSearchName = cmbFind.Text
 
-        ' Splits on single spaces and keeps only the first two parts. "Mary Ann Smith" gives first
-        ' name Mary and last name Ann. "Mary  Smith" with two spaces gives an empty last name.
-        arrCustomerName = strSearchName.Split(" ".ToCharArray())
-
-        strFirstname = arrCustomerName(0)
+        ' Splits on spaces and ignores empty parts. The last word is the last name and the words
+        ' before it form the first name, so "Mary Ann Smith" gives first name Mary Ann and last
+        ' name Smith.
+        arrCustomerName = strSearchName.Split(" ".ToCharArray(), StringSplitOptions.RemoveEmptyEntries)
 
         If arrCustomerName.Length > 1 Then
-            strLastName = arrCustomerName(1)
+            strFirstname = String.Join(" ", arrCustomerName, 0, arrCustomerName.Length - 1)
+            strLastName = arrCustomerName(arrCustomerName.Length - 1)
         Else
+            strFirstname = Trim(strSearchName)
             strLastName = ""
         End If
 
@@ -267,13 +268,15 @@ Public Class frmFindCustomer
 
         If radFindByCustomerName.Checked Then
 
-            ' Only name mode takes the ID from the selected VDPair. In company mode the ID is left
-            ' as it was, and the info box is cleared.
+            ' Both modes take the ID from the selected VDPair. In company mode the info box is
+            ' cleared.
             frmMain.intCustomerID = CType(cmbFind.SelectedItem, VDPair).Value
 
             Call PopulateCustomerInfoAndGetCustomerID()
 
         ElseIf radFindByCompany.Checked Then
+
+            frmMain.intCustomerID = CType(cmbFind.SelectedItem, VDPair).Value
 
             Call PopulateCustomerInfoAndGetCustomerID()
 
@@ -374,8 +377,9 @@ Public Class frmFindCustomer
 
         PassValidations = True
 
-        ' Validation matches the typed FullName text, not frmMain.intCustomerID. If the query
-        ' fails, the result stays True and the selection goes ahead.
+        ' Validation matches the typed FullName text. If frmMain.intCustomerID is not one of the
+        ' matching rows, the first matching row's ID is used. If the query fails, the result
+        ' stays True and the selection goes ahead.
         strSQL = "select ID, FullName from CustomersMain where FullName = '" & Replace(cmbFind.Text, "'", "''") & "'"
 
         Try
@@ -395,6 +399,12 @@ Public Class frmFindCustomer
                 Exit Function
 
             End If
+
+            Dim booIDMatches As Boolean = False
+            For Each DR As DataRow In ds.Tables(0).Rows
+                If DR.Item("ID") = frmMain.intCustomerID Then booIDMatches = True
+            Next
+            If Not booIDMatches Then frmMain.intCustomerID = ds.Tables(0).Rows(0).Item("ID")
 
 
         Catch ex As Exception
