@@ -1,6 +1,6 @@
 ''' <summary>
-''' Tickets are passed to other forms only through the Public Shared fields below, which are never
-''' reset here, so each keeps the value from its last use.
+''' Tickets are passed to other forms only through the Public Shared fields below. Only intOrderID is
+''' reset here, after a delete; otherwise each keeps the value from its last use.
 ''' </summary>
 Public Class frmMain
 
@@ -215,6 +215,8 @@ Public Class frmMain
             ' The transaction is deleted by the same ID as the OrdersMain row, typed as a sales
             ' ticket.
             transaction.DeleteTransaction(intCurrentRowDBID, renveNix.Enums.TransactionTypes.SalesTicket)
+            intCurrentRowDBID = Nothing
+            intOrderID = Nothing
             FillDataGrid()
         End If
     End Sub
