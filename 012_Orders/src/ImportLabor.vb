@@ -91,7 +91,7 @@ Public Class ImportLabor
 
         Try
 
-            Dim sr As StreamReader = File.OpenText(ImportFileLocation)
+            Using sr As StreamReader = File.OpenText(ImportFileLocation)
             Dim s As String = sr.ReadLine
 
             ' ReadLine returns Nothing at end of file; blank lines are skipped.
@@ -102,6 +102,7 @@ Public Class ImportLabor
                 s = sr.ReadLine()
 
             End While
+            End Using
         Catch ex As Exception
             ' Any exception in a line, such as a non-numeric field, ends the import here; lines
             ' already inserted stay in the order.
@@ -112,6 +113,11 @@ Public Class ImportLabor
     Private Sub SplitData(ByVal StringToSplit As String)
 
         intItemNumber = 0
+
+        strItemDescription = "" : strItemType = "" : strPartNumber = ""
+        dblHighTime = 0 : dblAvgTime = 0 : dblLowTime = 0
+        dblHighAmount = 0 : dblAverageAmount = 0 : dblLowAmount = 0
+        dblQtyHrs = 0 : dblTotal = 0
 
         Dim strItem As String
         Dim strItems() As String
@@ -128,8 +134,8 @@ Public Class ImportLabor
 
         Next
 
-        ' The field variables are class-level, so a short line keeps the values of the previous
-        ' line for its missing fields; fields past index 10 are ignored.
+        ' The field variables are cleared before each line, so a short line leaves its missing
+        ' fields empty or zero; fields past index 10 are ignored.
         Call ImportItem(intOrderID, strItemDescription, dblHighTime, dblAvgTime, dblLowTime, dblHighAmount, dblAverageAmount, dblLowAmount, dblQtyHrs, dblTotal, strItemType, strPartNumber)
 
     End Sub
@@ -229,17 +235,17 @@ Public Class ImportLabor
 
         strSQL = strSQL & "'" & Replace(Replace(ItemDescription, Chr(34), ""), "'", "''") & "',"
 
-        ' Doubles are appended in the current culture's format; hours go to both LaborHours and
+        ' Doubles are appended in the invariant culture's format; hours go to both LaborHours and
         ' Qty.
-        strSQL = strSQL & "" & QtyHrs & ","
-        strSQL = strSQL & "" & dblAmount & ","
+        strSQL = strSQL & "" & QtyHrs.ToString(Globalization.CultureInfo.InvariantCulture) & ","
+        strSQL = strSQL & "" & dblAmount.ToString(Globalization.CultureInfo.InvariantCulture) & ","
         ' SinglePrice and TotalPrice both get the chosen amount.
-        strSQL = strSQL & "" & dblAmount & ","
-        strSQL = strSQL & "" & dblTax1Amt & ","
-        strSQL = strSQL & "" & dblTax2Amt & ","
+        strSQL = strSQL & "" & dblAmount.ToString(Globalization.CultureInfo.InvariantCulture) & ","
+        strSQL = strSQL & "" & dblTax1Amt.ToString(Globalization.CultureInfo.InvariantCulture) & ","
+        strSQL = strSQL & "" & dblTax2Amt.ToString(Globalization.CultureInfo.InvariantCulture) & ","
         ' Cost is always written as 0.
         strSQL = strSQL & "" & 0 & ","
-        strSQL = strSQL & "" & QtyHrs & ""
+        strSQL = strSQL & "" & QtyHrs.ToString(Globalization.CultureInfo.InvariantCulture) & ""
 
         strSQL = strSQL & ")"
 
