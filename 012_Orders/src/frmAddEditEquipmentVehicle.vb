@@ -27,6 +27,7 @@ Public Class frmAddEditEquipmentVehicle
         PictureBox1.SizeMode = PictureBoxSizeMode.StretchImage
         Me.CancelButton = btnClose
         intCustomerID = frmMain.CustomerID
+        intEquipmentID = 0
         FillListBox()
         txtRunTimeCurrent.Text = 0
         PopulateCombos()
@@ -207,8 +208,7 @@ Public Class frmAddEditEquipmentVehicle
     Private Sub CheckIfPartOfOrder()
 
         booPartOfOrder = False
-        strSQL = "select EquipmentID, Status, CustomerName from OrdersMain " & _
-                 "where Status <> 'Closed Order' and EquipmentID = " & intEquipmentID
+        strSQL = "select EquipmentID from OrdersMain where Closed=False and EquipmentID = " & intEquipmentID
 
         Try
             Dim myGetData As New renveNix.GetData(PublicVars.PublicConnectionString)
@@ -220,8 +220,8 @@ Public Class frmAddEditEquipmentVehicle
 
             For Each dr In ds.Tables(0).Rows
                 booPartOfOrder = True
-                MsgBox("Cannot Delete.  This item is part of an open " & dr("Status") & "." & vbNewLine & vbNewLine & _
-                       "Either remove from order for Customer: " & dr("CustomerName") & ", or close out the order.")
+                MsgBox("Cannot Delete.  This item is part of an open order." & vbNewLine & vbNewLine & _
+                       "Either remove it from the order, or close out the order.")
             Next
 
         Catch ex As Exception
@@ -270,6 +270,7 @@ Public Class frmAddEditEquipmentVehicle
         Try
             PictureBox1.Image = Image.FromFile(strImageName)
         Catch ex As Exception
+            PictureBox1.Image = Nothing
 
         End Try
 
@@ -324,20 +325,25 @@ Public Class frmAddEditEquipmentVehicle
         End If
 
         ' Add writes the record before registering the make and model. Update does it the other
-        ' way round. Both pass 5 as a literal.
+        ' way round. Both pass the type from GetEquipmentType.
         Me.WriteData()
         Dim myEquipmentProcs As New renveNix.EquipmentProcs
-        myEquipmentProcs.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, 5, PublicVars.PublicConnectionString)
+        myEquipmentProcs.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, GetEquipmentType(), PublicVars.PublicConnectionString)
 
     End Sub
     Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
         strButtonClicked = "Update"
 
+        If intEquipmentID = 0 Then
+            MsgBox("Please select an item to update.")
+            Exit Sub
+        End If
+
         If PassValidations() Then
 
             Dim myEnums As New renveNix.Enums
             Dim myEquipmentProcs As New renveNix.EquipmentProcs
-            myEquipmentProcs.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, 5, PublicVars.PublicConnectionString)
+            myEquipmentProcs.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, GetEquipmentType(), PublicVars.PublicConnectionString)
 
             Me.WriteData()
         End If
@@ -348,8 +354,11 @@ Public Class frmAddEditEquipmentVehicle
 
         ans = MessageBox.Show(myMsg, "", MessageBoxButtons.YesNo)
 
-        If ans.Equals(DialogResult.Yes) Then
-            Me.DeleteVehicle()
+        If ans.Equals(DialogResult.Yes) AndAlso ListBox1.SelectedItem IsNot Nothing Then
+            Me.CheckIfPartOfOrder()
+            If Not booPartOfOrder Then
+                Me.DeleteVehicle()
+            End If
         End If
 
         Me.FillListBox()
