@@ -83,6 +83,7 @@ Public Class frmAddEditSymptoms
         If booPassValidation = True Then
             GetMainID()
             WriteData()
+            FillListBox()
             txtSymptomName.Text = ""
             txtSymptomDetail.Text = ""
         End If
@@ -91,8 +92,9 @@ Public Class frmAddEditSymptoms
 
 #Region "Close"
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
-        Dim obj As New frmMod
-        obj.PopulateSymptoms()
+        For Each frm As Form In Application.OpenForms
+            If TypeOf frm Is frmMod Then DirectCast(frm, frmMod).PopulateSymptoms()
+        Next
         Me.Close()
     End Sub
 #End Region
@@ -150,6 +152,7 @@ Public Class frmAddEditSymptoms
             ' WriteData updates whichever row was last selected or added, because it uses
             ' intSymptomID.
             WriteData()
+            FillListBox()
         End If
     End Sub
 #End Region
@@ -234,6 +237,7 @@ Public Class frmAddEditSymptoms
 
 #Region "ListBox Click"
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
+        If ListBox1.SelectedItem Is Nothing Then Exit Sub
         intSymptomID = DirectCast(ListBox1.SelectedItem, VDPair).Value
         ' Only a positive ID enables Delete, and once set the flag stays True for the rest of the
         ' form's life.
