@@ -67,6 +67,7 @@ Public Class frmAuthorizations
         txtApprovedBy.Text = ""
         cmbApprovalMethod.Text = ""
         intEmployeeID = 0
+        intOrdersItemsID = 0
         dtDateApproved.Value = oTranslateDates.MakeUSDateLongDate(Date.Now)
         txtNotes.Text = ""
         cmbEmployee.Text = ""
@@ -157,7 +158,7 @@ Public Class frmAuthorizations
         strSQL = strSQL & "ApprovedBy='" & txtApprovedBy.Text.Replace("'", "''") & "', "
         strSQL = strSQL & "ApprovalMethod='" & cmbApprovalMethod.Text.Replace("'", "''") & "', "
         strSQL = strSQL & "EmployeeID=" & intEmployeeID & ", "
-        strSQL = strSQL & "DateApproved='" & dtDateApproved.Value & "', "
+        strSQL = strSQL & "DateApproved='" & dtDateApproved.Value.ToString(Globalization.CultureInfo.InvariantCulture) & "', "
         strSQL = strSQL & "Notes='" & txtNotes.Text.Replace("'", "''") & "' "
         strSQL = strSQL & "where ID=" & intAuthorizationID
         Dim oRunSql As New renveNix.RunSql(PublicVars.PublicConnectionString)
@@ -272,9 +273,10 @@ Public Class frmAuthorizations
                 cmbApprovalMethod.Text = "" & row.Item("ApprovalMethod")
                 oDBGetSet.GetInfoByID(Val("" & row.Item("EmployeeID")))
                 cmbEmployee.Text = oDBGetSet.FullName
-                ' A null DateApproved throws here. The error is logged, and the fields below keep
-                ' whatever values they held before.
-                dtDateApproved.Value = row.Item("DateApproved")
+                ' A null DateApproved is skipped, and the picker keeps whatever value it held before.
+                If Not IsDBNull(row.Item("DateApproved")) Then
+                    dtDateApproved.Value = row.Item("DateApproved")
+                End If
                 txtNotes.Text = "" & row.Item("Notes")
                 ' Setting cmbEmployee.Text above can fire its SelectedIndexChanged handler and
                 ' change intEmployeeID. Assigning from the row afterwards makes the stored value
@@ -327,7 +329,7 @@ Public Class frmAuthorizations
     Private Sub cmbAuthorizedServiceDescription_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbAuthorizedServiceDescription.SelectedIndexChanged
         Try
             ' This ID feeds the duplicate check and is written as OrdersItemsID. It changes only
-            ' when an item is picked or when ReadData loads a record.
+            ' when an item is picked, when ReadData loads a record, or when ClearFields resets it.
             intOrdersItemsID = CType(cmbAuthorizedServiceDescription.SelectedItem, VDPair).Value
         Catch ex As Exception
 
