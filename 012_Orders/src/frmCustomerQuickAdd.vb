@@ -1,4 +1,5 @@
 Imports renveNix
+Imports System.Linq
 
 Public Class frmCustomerQuickAdd
     Private FormattingProcs As New FormattingProcs
@@ -44,9 +45,9 @@ Public Class frmCustomerQuickAdd
         If booPassValidations = True Then
             Call WriteData()
 
-            Dim frmFindCustomer As New frmFindCustomer
-
-            frmFindCustomer.cmbFind.Text = txtFirstName.Text & " " & txtLastName.Text
+            For Each frmOpenFind As frmFindCustomer In Application.OpenForms.OfType(Of frmFindCustomer)()
+                frmOpenFind.cmbFind.Text = txtFirstName.Text & " " & txtLastName.Text
+            Next
             Me.Close()
         End If
     End Sub
