@@ -93,8 +93,11 @@ Public Class frmDeposit
         ' This runs even if the query failed, in which case it shows 0.
         Me.lblTotal.Text = "Total: " & FormattingProcs.FormatNumber2(dblTotal)
 
-        Dim frmm As New frmMod
-        frmm.lblDepositAmount.Text = "Deposit: " & FormattingProcs.FormatNumber2(dblTotal)
+        For Each frmm As Form In Application.OpenForms
+            If TypeOf frmm Is frmMod Then
+                CType(frmm, frmMod).lblDepositAmount.Text = "Deposit: " & FormattingProcs.FormatNumber2(dblTotal)
+            End If
+        Next
 
     End Sub
 
@@ -149,6 +152,8 @@ Public Class frmDeposit
           MessageBoxButtons.YesNo)
 
         If buttonsPushed.Equals(DialogResult.Yes) Then
+            intCurrentRowDBID = 0
+            If DataGridView1.CurrentRow IsNot Nothing Then intCurrentRowDBID = CInt(DataGridView1.CurrentRow.Cells(0).Value)
             strSQL = "DELETE FROM OrdersDeposits where ID=" & intCurrentRowDBID
 
             Dim rs As New renveNix.RunSql(PublicConnectionString)
@@ -184,8 +189,11 @@ Public Class frmDeposit
 
             Dim mydt As New DataSet
             DBConn.Open()
-            myDataAdapter.Fill(mydt)
-            DBConn.Close()
+            Try
+                myDataAdapter.Fill(mydt)
+            Finally
+                DBConn.Close()
+            End Try
 
             DataGridView1.DataSource = mydt.Tables(0)
 
