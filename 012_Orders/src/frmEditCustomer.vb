@@ -13,8 +13,9 @@ Public Class frmEditCustomer
                                          Handles Me.FormClosing
         ' Runs on every close path (Close, Esc, Save And Close), so PopulateCustomerInfo is called
         ' even when nothing was saved.
-        Dim frmMod As New frmMod
-        frmMod.PopulateCustomerInfo()
+        For Each frmOpen As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms
+            If TypeOf frmOpen Is frmMod Then DirectCast(frmOpen, frmMod).PopulateCustomerInfo()
+        Next
     End Sub
 
     Private Sub frmEditCustomer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -198,8 +199,8 @@ Public Class frmEditCustomer
         End If
 
         ' Read at save time so edits to a phone box after choosing its button are included. If no
-        ' button is checked, strContactPhone keeps its earlier value, which is Nothing if no
-        ' button was ever checked.
+        ' button is checked, strContactPhone keeps the stored contact phone that GetContactPhone
+        ' matched to no button.
         If Me.radContactHomePhone.Checked = True Then
             strContactPhone = Me.txtHomePhone.Text
         ElseIf Me.radContactWorkPhone.Checked = True Then
@@ -259,7 +260,7 @@ Public Class frmEditCustomer
         ElseIf ContactPhone = CellPhone Then
             Me.radContactCellPhone.Checked = True
         Else
-            ContactPhone = HomePhone
+            strContactPhone = "" & ContactPhone
         End If
     End Sub
 
