@@ -4,6 +4,7 @@ Imports renveNix
 
 Imports System.Data.SqlClient
 Imports System.Reflection
+Imports System.Globalization
 
 Public Class frmEquipmentInDueDone
     Dim strSQL As String
@@ -15,6 +16,7 @@ Public Class frmEquipmentInDueDone
     ''' </summary>
     Private Sub frmVehicleInDueDone_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFormProperties()
+        SetupLabels()
         ' Esc acts like Close, so the dialog closes without saving.
         Me.CancelButton = btnClose
         ClearFields()
@@ -106,12 +108,12 @@ Public Class frmEquipmentInDueDone
         strSQL = "Update OrdersMain SET "
         ' Each picker's full Value, date and time together, is turned into text. A Date column
         ' also gets the picker's time, and a Time column its date.
-        strSQL = strSQL & "EquipmentInDate='" & dtInDate.Value & "', "
-        strSQL = strSQL & "EquipmentInTime='" & dtInTime.Value & "', "
-        strSQL = strSQL & "EquipmentDueDate='" & dtDueDate.Value & "', "
-        strSQL = strSQL & "EquipmentDueTime='" & dtDueTime.Value & "', "
-        strSQL = strSQL & "EquipmentDoneDate='" & dtDoneDate.Value & "', "
-        strSQL = strSQL & "EquipmentDoneTime='" & dtDoneTime.Value & "' "
+        strSQL = strSQL & "EquipmentInDate='" & dtInDate.Value.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "', "
+        strSQL = strSQL & "EquipmentInTime='" & dtInTime.Value.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "', "
+        strSQL = strSQL & "EquipmentDueDate='" & dtDueDate.Value.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "', "
+        strSQL = strSQL & "EquipmentDueTime='" & dtDueTime.Value.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "', "
+        strSQL = strSQL & "EquipmentDoneDate='" & dtDoneDate.Value.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "', "
+        strSQL = strSQL & "EquipmentDoneTime='" & dtDoneTime.Value.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "' "
         strSQL = strSQL & "where ID=" & frmMain.intOrderID
 
         Dim objRunQuery As New RunSql(PublicConnectionString)
