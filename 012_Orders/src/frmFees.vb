@@ -95,10 +95,11 @@ Public Class frmFees
 
     Sub FillDataGrid()
 
+        Dim dbCon As OleDb.OleDbConnection = Nothing
+
         Try
 
             Dim dbCmd As OleDb.OleDbCommand
-            Dim dbCon As OleDb.OleDbConnection
             Dim dbDA As OleDb.OleDbDataAdapter
             Dim dbDS As DataSet
             Dim Utils As New renveNix.Utils
@@ -139,6 +140,10 @@ Public Class frmFees
             Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
             Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString
             ErrorLogging.LogError(strAppName, strProcName, ex.Message.ToString)
+        Finally
+            If dbCon IsNot Nothing Then
+                dbCon.Dispose()
+            End If
         End Try
 
     End Sub
