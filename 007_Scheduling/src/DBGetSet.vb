@@ -275,7 +275,7 @@ Public Class DBGetSet
 
     ''' <summary>
     ''' Tax1 True checks the Tax1 column, False checks Tax2. Only a value that Val reads as exactly
-    ''' 1 counts as taxed; null, 0 or any other number leaves the result False.
+    ''' 1, or the word True, counts as taxed; null, 0 or any other number leaves the result False.
     ''' </summary>
     Public Function IsItemTaxed(ByVal ItemID As Integer, ByVal Tax1 As Boolean) As Boolean
         Dim sqlString As String = String.Empty
@@ -295,11 +295,11 @@ Public Class DBGetSet
             ' No matching row means no pass through the loop, so the result stays False.
             For Each myDr In ds.Tables(0).Rows
                 If Tax1 = True Then
-                    If Val("" & myDr("Tax1")) = 1 Then
+                    If Val("" & myDr("Tax1")) = 1 OrElse String.Equals("" & myDr("Tax1"), "True", StringComparison.OrdinalIgnoreCase) Then
                         IsItemTaxed = True
                     End If
                 Else
-                    If Val("" & myDr("Tax2")) = 1 Then
+                    If Val("" & myDr("Tax2")) = 1 OrElse String.Equals("" & myDr("Tax2"), "True", StringComparison.OrdinalIgnoreCase) Then
                         IsItemTaxed = True
                     End If
                 End If
