@@ -685,9 +685,9 @@ Public Class DBGetSet
             ds = Getdata.ReadData(strSQL)
             For Each dr In ds.Tables(0).Rows
                 If Tax1 Then
-                    If Val("" & dr("Tax1")) = 1 Then RetVal = True
+                    If Val("" & dr("Tax1")) = 1 OrElse String.Equals("" & dr("Tax1"), "True", StringComparison.OrdinalIgnoreCase) Then RetVal = True
                 Else
-                    If Val("" & dr("Tax2")) = 1 Then RetVal = True
+                    If Val("" & dr("Tax2")) = 1 OrElse String.Equals("" & dr("Tax2"), "True", StringComparison.OrdinalIgnoreCase) Then RetVal = True
                 End If
             Next
         Catch ex As Exception
