@@ -792,9 +792,9 @@ Public Class DBGetSet
             rsData = objData.ReadData(strSQL)
             For Each rowData In rsData.Tables(0).Rows
                 If Tax1 = True Then
-                    If Val("" & rowData("Tax1")) = 1 Then IsItemTaxed = True
+                    If Val("" & rowData("Tax1")) = 1 OrElse String.Equals("" & rowData("Tax1"), "True", StringComparison.OrdinalIgnoreCase) Then IsItemTaxed = True
                 Else
-                    If Val("" & rowData("Tax2")) = 1 Then IsItemTaxed = True
+                    If Val("" & rowData("Tax2")) = 1 OrElse String.Equals("" & rowData("Tax2"), "True", StringComparison.OrdinalIgnoreCase) Then IsItemTaxed = True
                 End If
             Next
         Catch ex As Exception
