@@ -132,6 +132,16 @@ Public Class CustomersTests
     End Sub
 
     <Fact>
+    Public Sub SalonEditorKeepsBothAppointmentMessages()
+        Dim cs = TestDb.NewDatabase("ss")
+        Sql(cs, "insert into CustomersMain (FirstName, LastName, FullName, SortName, ApptMessage, CustomerApptMessage) values ('Ann', 'Lee', 'Ann Lee', 'Lee Ann', 'Bring the card', 'See you soon')")
+        Dim frm = OpenMain(cs, "ss")
+        Edit(frm, 0, Sub(dlg) UI.Click(dlg, "btnSaveAndClose"))
+        Assert.Equal({"Bring the card|See you soon"}, Rows(cs, "select ApptMessage, CustomerApptMessage from CustomersMain"))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub DeleteRemovesThePickedCustomerWithItsEquipmentAndMaintenance()
         Dim cs = TwoCustomers()
         Sql(cs, "insert into EquipmentMain (CustomerID, EquipmentName) values (1, 'Tractor')", "insert into EquipmentMain (CustomerID, EquipmentName) values (2, 'Mower')",
