@@ -125,16 +125,16 @@ Public Class DBGetSetTasks
     End Sub
 
     ''' <summary>
-    ''' Integers, Booleans and Dates are concatenated using their current-culture string forms, and
-    ''' Doubles using the invariant culture, so the database has to accept those formats.
+    ''' Integers and Booleans are concatenated using their current-culture string forms, and
+    ''' Doubles and Dates using the invariant culture, so the database has to accept those formats.
     ''' </summary>
     Public Sub WriteData(ByVal iD_1 As Integer, ByVal job_1 As String, ByVal taskType_1 As Integer, ByVal refID_1 As Integer, ByVal startDate_1 As Date, ByVal completeDate_1 As Date, ByVal complete_1 As Boolean, ByVal projectedCost_1 As Double, ByVal projectedLaborTime_1 As Double)
         Dim SQL As String = "Update TasksMain SET "
         SQL &= "TaskName='" & Replace(job_1, "'", "''") & "', "
         SQL &= "TaskType=" & taskType_1 & ", "
         SQL &= "RefID=" & refID_1 & ", "
-        SQL &= "StartDate='" & startDate_1 & "', "
-        SQL &= "CompletionDate='" & completeDate_1 & "', "
+        SQL &= "StartDate='" & startDate_1.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', "
+        SQL &= "CompletionDate='" & completeDate_1.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', "
         ' A Boolean concatenates as the bare word True or False.
         SQL &= "Complete=" & complete_1 & ", "
         ' A Double is written with the invariant culture, so 12.5 stays 12.5 where the comma is
