@@ -134,9 +134,8 @@ Public Class DBGetSetEstimatesInvoices
         SQL &= "OrderID=" & OrderID & ", "
         SQL &= "OrderNumber=" & "'" & Replace(OrderNumber, "'", "''") & "', "
         SQL &= "OrderType=" & OrderType & ", "
-        ' Both tax names are stored with a leading space, so "Sales" becomes " Sales".
-        SQL &= "Tax1Name=" & "' " & Replace(Tax1Name, "'", "''") & "', "
-        SQL &= "Tax2Name=" & "' " & Replace(Tax2Name, "'", "''") & "', "
+        SQL &= "Tax1Name=" & "'" & Replace(Tax1Name, "'", "''") & "', "
+        SQL &= "Tax2Name=" & "'" & Replace(Tax2Name, "'", "''") & "', "
         SQL &= "BusinessName=" & "'" & Replace(BusinessName, "'", "''") & "', "
         SQL &= "BusinessStreet=" & "'" & Replace(BusinessStreet, "'", "''") & "', "
         SQL &= "BusinessCityStatePostalCode=" & "'" & Replace(BusinessCityStatePostalCode, "'", "''") & "', "
