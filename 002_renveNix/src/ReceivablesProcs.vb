@@ -109,8 +109,7 @@ Public Class ReceivablesProcs
 
     ''' <summary>
     ''' Changes the existing payment row with this ID rather than adding one. If no row has that ID,
-    ''' nothing is changed. PaymentDate is always stamped with today's date, PaymentMethod is
-    ''' cleared, and the row is marked unsynchronized again.
+    ''' nothing is changed. PaymentMethod is cleared, and the row is marked unsynchronized again.
     ''' </summary>
     Public Sub WriteReceivablesPayment(ByVal ID As Integer, ByVal PaymentDate As Date, ByVal OrderID As Integer, ByVal CustomerID As Integer,
                                        ByVal TotalInvoiceAmount As Double, ByVal AmountPaid As Double, ByVal AmountOwed As Double, ByVal PartialPaymentNumber As Integer, ByVal ReceivablesMainID As Integer)
@@ -118,7 +117,7 @@ Public Class ReceivablesProcs
         Dim dt As New TranslateDates
 
         Dim sql As String = "Update ReceivablesPayments SET "
-        sql = sql & "PaymentDate='" & dt.MakeUSDateLongDate(Date.Today.ToString) & "', "
+        sql = sql & "PaymentDate='" & dt.MakeUSDateLongDate(PaymentDate.ToString) & "', "
         sql = sql & "OrderID=" & OrderID & ", "
         sql = sql & "CustomerID=" & CustomerID & ", "
         sql = sql & "TotalInvoiceAmount=" & TotalInvoiceAmount & ", "
