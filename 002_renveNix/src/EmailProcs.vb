@@ -45,9 +45,11 @@ Public Class EmailProcs
   ''' </summary>
   Public Sub SendEmail(ByVal toEmailAddress As String, ByVal fromEmailAddress As String, ByVal fromEmailPassword As String,
                        ByVal subject As String, ByVal body As String, ByVal smtpHost As String)
+    Dim oMsg As MailMessage = Nothing
+    Dim oSmtp As SmtpClient = Nothing
     Try
-      Dim oMsg As MailMessage = New MailMessage
-      Dim oSmtp As SmtpClient = New SmtpClient(smtpHost, New DBGetSetSettings(ConnectionString).EmailOutgoingPortNumber)
+      oMsg = New MailMessage
+      oSmtp = New SmtpClient(smtpHost, New DBGetSetSettings(ConnectionString).EmailOutgoingPortNumber)
       Dim credentials As NetworkCredential = New NetworkCredential(fromEmailAddress, fromEmailPassword)
 
       ' Order matters: setting UseDefaultCredentials resets Credentials, so it must come before
@@ -76,6 +78,9 @@ Public Class EmailProcs
       Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
       Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
       errorLog.LogError(appName, methodName, ex.Message.ToString)
+    Finally
+      If oMsg IsNot Nothing Then oMsg.Dispose()
+      If oSmtp IsNot Nothing Then oSmtp.Dispose()
     End Try
 
   End Sub
