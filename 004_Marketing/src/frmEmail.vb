@@ -106,6 +106,8 @@ Public Class frmEmail
         smtp.Host = SMTPHost
 
         smtp.Send(mail)
+        mail.Dispose()
+        smtp.Dispose()
 
         ' The count rises only after Send returns, so it reports messages handed to the server.
         intProgress = intProgress + 1
