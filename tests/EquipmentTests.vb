@@ -197,6 +197,24 @@ Public Class EquipmentTests
     End Sub
 
     <Fact>
+    Public Sub DueServicesAfterADueByMonthsOneAreShownToo()
+        Dim cs = TestDb.NewDatabase()
+        Dim frm = ItemWithDefaultSchedule(cs)
+        ' As 025's maintenance settings add a service to every item: a by-months record with no dates yet.
+        Dim tyresID As Integer = CInt(Rows(cs, "select ID from ItemsMain where ItemName='Tyres'")(0)(0))
+        Call New renveNix.MaintenanceScheduling(cs).AddDefaultMaintenanceRecordsToEachEquipment(tyresID, "Tyres", 6, 0, 5)
+        UI.Ctl(Of ComboBox)(frm, "cmbVehicle").SelectedIndex = -1
+        UI.Ctl(Of ComboBox)(frm, "cmbVehicle").SelectedIndex = 0
+        Dim shown As String = Nothing
+        UI.Click(frm, "btnMaintenanceRequired", Sub(dlg)
+                                                    shown = UI.Ctl(Of TextBox)(dlg, "txtMaintenanceRequired").Text
+                                                    UI.Click(dlg, "btnClose")
+                                                End Sub)
+        Assert.EndsWith(vbCrLf & "Oil change" & vbNewLine & "Inspection" & vbNewLine & "Tyres" & vbNewLine, shown)
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub IncompleteItemAndASecondItemInTheFreeEditionAreRefused()
         Dim cs = TestDb.NewDatabase()
         Dim frm = Open(cs, 15)
