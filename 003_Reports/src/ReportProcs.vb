@@ -402,8 +402,8 @@ Public Class ReportProcs
         SQL = SQL & "'" & Replace(ItemCode, "'", "''") & "',"
         SQL = SQL & "'" & Replace(ItemName, "'", "''") & "',"
         SQL = SQL & "" & InStock & ","
-        SQL = SQL & "" & Cost & ","
-        SQL = SQL & "" & Price & ""
+        SQL = SQL & "" & Cost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        SQL = SQL & "" & Price.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
         SQL = SQL & ")"
         Dim RS As New RunSql(ConnectionString)
         RS.RunQuery(SQL, "ReportProcs:" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
