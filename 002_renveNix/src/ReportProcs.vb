@@ -378,8 +378,8 @@ Public Class ReportProcs
         SQL += "'" & Replace(ItemCode, "'", "''") & "',"
         SQL += "'" & Replace(ItemName, "'", "''") & "',"
         SQL += "" & InStock & ","
-        SQL += "" & Cost & ","
-        SQL += "" & Price & ""
+        SQL += "" & Cost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        SQL += "" & Price.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
         SQL += ")"
         Dim run As New RunSql(ConnectionString)
         run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
@@ -424,7 +424,7 @@ Public Class ReportProcs
     End Sub
     Private Sub PopulateTableSales(ByVal DateOfSale As Date)
         Dim SQL As String = "Insert into rptReport" & LoginID & " ("
-        SQL += "DateOfSale "
+        SQL += "SalesDate "
         SQL += ") Values ("
         ' The date is written as a quoted string in the current culture's date format, so the
         ' database must read that format the same way.
@@ -435,7 +435,7 @@ Public Class ReportProcs
     End Sub
     Private Sub PopulateTableCost(ByVal DateOfSale As Date)
         Dim SQL As String = "Insert into rptReport" & LoginID & " ("
-        SQL += "DateOfSale "
+        SQL += "SalesDate "
         SQL += ") Values ("
         SQL += "'" & DateOfSale & "'"
         SQL += ")"
@@ -470,8 +470,8 @@ Public Class ReportProcs
         SQL += "'" & Replace(ItemCode, "'", "''") & "',"
         SQL += "'" & Replace(ItemName, "'", "''") & "',"
         SQL += "" & InStock & ","
-        SQL += "" & Cost & ","
-        SQL += "" & Price & ""
+        SQL += "" & Cost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        SQL += "" & Price.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
         SQL += ")"
         Dim run As New RunSql(ConnectionString)
         run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
@@ -735,6 +735,7 @@ Public Class ReportProcs
         bmpNew.Save("c:\SYSAFENApps\tmpLogo1.bmp")
         ' Set only after Save returns, so a failed save leaves the flag as it was.
         CreatedBlankImage1 = True
+        grResult.Dispose() : brushOver.Dispose() : brushMCDefault.Dispose() : brushMCTempHotkey.Dispose() : brushWhite.Dispose() : bpBlack.Dispose() : bmpNew.Dispose()
     End Sub
     Public Sub CreateBlankImage2()
         Dim bmpNew As New Bitmap(230, 180)
@@ -748,5 +749,6 @@ Public Class ReportProcs
         ' Same fixed-path save as CreateBlankImage1, to a second file name.
         bmpNew.Save("c:\SYSAFENApps\tmpLogo2.bmp")
         CreatedBlankImage2 = True
+        grResult.Dispose() : brushOver.Dispose() : brushMCDefault.Dispose() : brushMCTempHotkey.Dispose() : brushWhite.Dispose() : bpBlack.Dispose() : bmpNew.Dispose()
     End Sub
 End Class
