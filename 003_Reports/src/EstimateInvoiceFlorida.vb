@@ -165,6 +165,7 @@ Public Class EstimateInvoiceFlorida
         'Fill blank
         ImageGraphic1.FillRectangle(t, 0, 0, 230, 180)
         TempImage1.Save("c:\SYSAFENApps\tmpLogo1.bmp")
+        ImageGraphic1.Dispose() : TempImage1.Dispose() : x.Dispose() : y.Dispose() : z.Dispose() : t.Dispose() : p.Dispose()
         booCreatedBlankImage1 = True
 
     End Sub
@@ -184,6 +185,7 @@ Public Class EstimateInvoiceFlorida
         'Fill blank
         ImageGraphic2.FillRectangle(t, 0, 0, 230, 180)
         TempImage2.Save("c:\SYSAFENApps\tmpLogo2.bmp")
+        ImageGraphic2.Dispose() : TempImage2.Dispose() : x.Dispose() : y.Dispose() : z.Dispose() : t.Dispose() : p.Dispose()
         booCreatedBlankImage2 = True
 
 
@@ -217,6 +219,7 @@ Public Class EstimateInvoiceFlorida
         strCustomerEmail = ""
         strCustomerPhone = ""
         strEquipmentName = ""
+        strEmployeeName = ""
         strEIN = ""
         strTagNumber = ""
         strRunTimeCurrent = ""
@@ -471,6 +474,8 @@ Public Class EstimateInvoiceFlorida
             Do While dr.Read
                 WriteReportInfoLabor(dr("ItemCode"), dr("ItemName"), Val("" & dr("SinglePrice")), Val("" & dr("TotalPrice")), Val("" & dr("LaborHours")))
             Loop
+            dr.Close()
+            cn.Close()
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
@@ -544,7 +549,7 @@ Public Class EstimateInvoiceFlorida
             dr = cmd.ExecuteReader
 
             Do While dr.Read
-                dblQty = Val(dr.Item("Qty"))
+                dblQty = Val("" & dr.Item("Qty"))
                 WriteReportInfoParts("" & dr("ItemCode"), "" & dr("ItemName"), Val("" & dr("SinglePrice")), Val("" & dr("TotalPrice")), dblQty)
             Loop
             dr.Close()
@@ -612,7 +617,7 @@ Public Class EstimateInvoiceFlorida
     End Sub
     Private Function GetDatePrinted(ByVal DatePrinted As String, ByVal OrderID As Integer) As String
         GetDatePrinted = DatePrinted
-        If GetDatePrinted = "" Then
+        If GetDatePrinted = "" AndAlso GetDateInvoiceClosed(OrderID) <> "" Then
             GetDatePrinted = CDate(GetDateInvoiceClosed(OrderID))
             Dim strUpdateSQL As String = "Update InvoicesMain SET DatePrinted='" & GetDateInvoiceClosed(OrderID) & "' where OrderID=" & OrderID
             Dim clsSave As New renveNix.RunSql(ConnectionString)
