@@ -62,8 +62,8 @@ Public Class Commissions
             ProductAmount = dcEmployee1.ProductCommission
 
             ' Dates are wrapped in # as Jet date literals. With start 3/1 and end 3/5, the query
-            ' covers 3/1 to 3/6 midnight, so all of 3/5 is included.
-            strSQL = "select * from SalesMain where DateOfSale BETWEEN #" & TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# AND #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# And EmployeeID1 = " & intCombobox1ID
+            ' covers 3/1 up to but not including 3/6 midnight, so all of 3/5 is included.
+            strSQL = "select * from SalesMain where DateOfSale >= #" & TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# AND DateOfSale < #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# And EmployeeID1 = " & intCombobox1ID
             con = New OleDb.OleDbConnection(ConnectionString)
             con.Open()
             com = New OleDb.OleDbCommand(strSQL, con)
@@ -88,7 +88,7 @@ Public Class Commissions
         End Try
 
         'Then go through and get all sales by EmployeeID2 in between the date ranges. We want an additional day because the format changes the time to 00:00:00am which doesn't include sales on the day selected.
-        strSQL = "select * from SalesMain where DateOfSale BETWEEN #" & TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# AND #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# And EmployeeID2 = " & intCombobox1ID
+        strSQL = "select * from SalesMain where DateOfSale >= #" & TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# AND DateOfSale < #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# And EmployeeID2 = " & intCombobox1ID
         ' This pass has its own Try so it still runs when the first one fails partway.
         Try
             con = New OleDb.OleDbConnection(ConnectionString)

@@ -73,12 +73,12 @@ Public Class SalesByCategory
         strBusiness = CD.BusinessName
 
         Dim strSQL As String
-        ' End date plus one day is sent as a midnight bound, so sales at any time on the chosen
-        ' end date are included. For example, an end date of 5 March queries up to 6 March 00:00,
-        ' which also includes anything stamped exactly at that midnight.
-        strSQL = "select * from SalesMain where DateOfSale BETWEEN #" _
+        ' End date plus one day is sent as an excluded midnight bound, so sales at any time on the
+        ' chosen end date are included. For example, an end date of 5 March queries up to but not
+        ' including 6 March 00:00.
+        strSQL = "select * from SalesMain where DateOfSale >= #" _
                & TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) _
-               & "# AND #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "#"
+               & "# AND DateOfSale < #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "#"
         Try
             Using cnTemp As New OleDb.OleDbConnection(ConnectionString)
             cnTemp.Open()

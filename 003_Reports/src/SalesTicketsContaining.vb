@@ -136,10 +136,10 @@ Public Class SalesTicketsContaining
         Return retval
     End Function
     Private Sub UpdateData()
-        ' The end date is moved forward one day because BETWEEN is inclusive and DateOfSale may
-        ' carry a time. For example, 3/1 to 3/5 queries #3/1# to #3/6#, so a sale at 5 PM on 3/5
+        ' The end date is moved forward one day, as an excluded bound, because DateOfSale may
+        ' carry a time. For example, 3/1 to 3/5 queries #3/1# up to #3/6#, so a sale at 5 PM on 3/5
         ' is still included. Access date literals are read in US order, hence MakeUSDate.
-        Dim strSql As String = "select * from SalesMain where DateOfSale BETWEEN #" & TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# and #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# order by DateOfSale"
+        Dim strSql As String = "select * from SalesMain where DateOfSale >= #" & TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# and DateOfSale < #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# order by DateOfSale"
 
         Dim DBGetSetCustomers As New DBGetSetCustomers(ConnectionString)
 

@@ -161,7 +161,7 @@ Public Class TotalSales
         Dim conv As New renveNix.TranslateDates
         ' The upper bound is the day after the chosen end date, so sales timed at any hour of the
         ' end date fall inside the range. The # delimiters are the OLE DB date-literal form.
-        strSQL = "select * from SalesMain where DateOfSale BETWEEN #" & conv.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# AND #" & conv.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "#"
+        strSQL = "select * from SalesMain where DateOfSale >= #" & conv.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# AND DateOfSale < #" & conv.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "#"
         Dim dbConnection As OleDb.OleDbConnection = Nothing
         Dim reader As OleDb.OleDbDataReader = Nothing
         Try
