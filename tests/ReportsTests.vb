@@ -221,6 +221,15 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub TotalTaxLeavesOutSalesOfTheDayAfterTheEndDate()
+        Sales()
+        Sql("insert into SalesMain (DateOfSale, CustomerID, TotalTax1, TotalTax2) values (" & Day(1) & ", 2, 9, 9)")
+        Dim report As New Reports.TotalTax(cs, "ss", 195)
+        Dim rows As DataTable = Run(report, "rptTotalTax", "btnGenerate", Sub() Dates(report, 0, 0))
+        Assert.Equal("0.5:0.25", String.Join(",", rows.Rows.Cast(Of DataRow)().Select(Function(r) r("TotalTax1") & ":" & r("TotalTax2"))))
+    End Sub
+
+    <Fact>
     Public Sub EndOfDayTotalsTodaysPayments()
         Sales()
         Dim report As New Reports.EndOfDay(cs, "ss")
@@ -286,6 +295,29 @@ Public Class ReportsTests
         Dim rows As DataTable = Run(New Reports.PaymentReceipt(cs, "ss", 1), "rptPaymentReceipt")
         Assert.Equal("Shampoo,Haircut", Column(rows, "ItemName"))
         Assert.Equal("Ann Lee:1001", rows.Rows(0)("CustomerName") & ":" & rows.Rows(0)("OrderNumber"))
+    End Sub
+
+    <Fact>
+    Public Sub PaymentReceiptShowsTheOrdersTotalsOnEachLine()
+        Order()
+        Dim rows As DataTable = Run(New Reports.PaymentReceipt(cs, "ss", 1), "rptPaymentReceipt")
+        Assert.Equal("25:35.25,25:35.25", String.Join(",", rows.Rows.Cast(Of DataRow)().Select(Function(r) r("TTLServices") & ":" & r("TTLTTL"))))
+    End Sub
+
+    <Fact>
+    Public Sub VehicleHistoryShowsEachOrdersCustomerAndItemQuantities()
+        Order()
+        Sql("insert into EquipmentMain (EquipmentName, TagNumber) values ('Van', 'TAG1')",
+            "update OrdersMain set EquipmentID=1, Employee1ID=1",
+            "insert into OrdersMain (CustomerID, OrderNumber, CreationDateTime, Closed, ClosedDateTime, EquipmentID, Employee1ID, TotalTotal) values (2, 1002, " & Day(0) & ", True, " & Day(0) & ", 1, 1, 28.5)",
+            "insert into OrdersItems (OrderID, ItemType, ItemCode, ItemName, Qty, SinglePrice, TotalPrice, Loc1PartQty, Loc2PartQty) values (2, 5, 'P1', 'Shampoo', 3, 9.5, 28.5, 2, 1)")
+        Dim report As New Reports.VehicleHistory(cs, "ss")
+        Dim rows As DataTable = Run(report, "rptVehicleHistory", "btnRunReport",
+                                    Sub()
+                                        UI.SetText(report, "cmbEINOrTagNumber", "TAG1")
+                                        Dates(report, -1, 0)
+                                    End Sub)
+        Assert.Equal("Ann Lee:Shampoo:1,Ann Lee:Haircut:0,Bo Ng:Shampoo:3", String.Join(",", rows.Rows.Cast(Of DataRow)().Select(Function(r) r("CustomerName") & ":" & r("ItemName") & ":" & r("Qty"))))
     End Sub
 
     <Fact>
