@@ -425,6 +425,11 @@ Public Class frmEdit
                 MsgBox("Invalid Duration.", MsgBoxStyle.Information)
             End If
         End If
+        ' When the text differs from the picked item, the ID is taken from the list entry with that name.
+        Dim intFoundIndex As Integer = cmbCustomerName.FindStringExact(cmbCustomerName.Text)
+        If isValid AndAlso intFoundIndex >= 0 AndAlso cmbCustomerName.GetItemText(cmbCustomerName.SelectedItem) <> cmbCustomerName.Text Then
+            frmMainPage1.intCustomerIDAdd = DirectCast(cmbCustomerName.Items(intFoundIndex), VDPair).Value
+        End If
         Return isValid
     End Function
 
