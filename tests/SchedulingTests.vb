@@ -56,6 +56,12 @@ Public Class SchedulingTests
         Pick(edit, "cmbService1", 1)
     End Sub
 
+    ''' <summary>Types the text into the combo's edit box, as a user does, without picking from its list.</summary>
+    Private Sub TypeText(ByVal owner As Form, ByVal name As String, ByVal text As String)
+        Dim combo As ComboBox = UI.Ctl(Of ComboBox)(owner, name)
+        DirectCast(GetType(ComboBox).GetField("textbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(combo), TextBox).Text = text
+    End Sub
+
     <Fact>
     Public Sub BookShowsTheDaysAppointmentsInTheirEmployeesSlots()
         Dim id As Integer = New renveNix.DBGetSetCommon(cs).GetMainID("AppointmentsMain", "Notes", "admin")
@@ -84,6 +90,21 @@ Public Class SchedulingTests
         Assert.Equal({"1", "Bo Lee", "Cut", "30", "Bring photo", "5"}, {"" & appt("CustomerID"), "" & appt("EmployeeName"), "" & appt("Service1Name"), "" & appt("Length"), "" & appt("Notes"), "" & appt("AppointmentType")})
         Assert.Contains("No dye", UI.Messages)
         Assert.Equal(CInt(appt("ID")), CInt(UI.Ctl(Of DataGridView)(page, "Schedule1")(0, 5).Tag))
+        page.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AddingTakesTheTypedCustomerAndLength()
+        Call New renveNix.RunSql(cs).RunQuery("insert into CustomersMain (FirstName, LastName, FullName) values ('Cy', 'Dean', 'Cy Dean')", "test")
+        Dim page As Form = OpenBook(#3/1/2027#)
+        DoubleClickSlot(page, 4, Sub(edit)
+                                     FillAppointment(edit)
+                                     TypeText(edit, "cmbCustomerName", "Cy Dean")
+                                     TypeText(edit, "cmbDuration", "50")
+                                     UI.Click(edit, "btnSaveAndClose")
+                                 End Sub)
+        Dim appt As DataRow = Rows("select * from AppointmentsMain where CustomerName='Cy Dean'")(0)
+        Assert.Equal({"2", "50"}, {"" & appt("CustomerID"), "" & appt("Length")})
         page.Close()
     End Sub
 
@@ -121,6 +142,26 @@ Public Class SchedulingTests
         End Try
         Dim appt As DataRow = Rows("select * from AppointmentsMain where CustomerName='Ann Ray'")(0)
         Assert.Equal({"15", "Walk-in", "True"}, {"" & appt("Length"), "" & appt("Notes"), "" & CBool(appt("SimpleAppointment"))})
+        page.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SimpleAppointmentsAddTheTypedCustomerAndLength()
+        Call New renveNix.RunSql(cs).RunQuery("insert into CustomersMain (FirstName, LastName, FullName) values ('Cy', 'Dean', 'Cy Dean')", "test")
+        Dim page As Form = OpenBook(#3/1/2027#)
+        UI.Ctl(Of CheckBox)(page, "chkSimpleAppointments").Checked = True
+        Try
+            DoubleClickSlot(page, 0, Sub(edit)
+                                         Pick(edit, "cmbCustomerName", 0)
+                                         TypeText(edit, "cmbCustomerName", "Cy Dean")
+                                         TypeText(edit, "cmbDuration", "50")
+                                         UI.Click(edit, "btnSaveAndClose")
+                                     End Sub)
+        Finally
+            UI.Ctl(Of CheckBox)(page, "chkSimpleAppointments").Checked = False
+        End Try
+        Dim appt As DataRow = Rows("select * from AppointmentsMain where CustomerName='Cy Dean'")(0)
+        Assert.Equal({"2", "50"}, {"" & appt("CustomerID"), "" & appt("Length")})
         page.Close()
     End Sub
 
@@ -273,6 +314,25 @@ Public Class SchedulingTests
                                              list.Close()
                                          End Sub)
         Assert.Equal(0, Rows("select ID from WaitingListMain").Count + Rows("select ID from AppointmentsMain where CustomerName='Ann Ray'").Count)
+        page.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RemovingFromServiceAfterARefreshRemovesTheClickedClient()
+        Dim book As Action(Of String, String) = Sub(time, name)
+                                                     Call New renveNix.ApptProcs(cs).UpdateApptRecord(False, New renveNix.DBGetSetCommon(cs).GetMainID("AppointmentsMain", "Notes", "admin"), name, Date.Today, time, 1, name, 1, "Bo Lee", 0, 30, False, 5, False, False, 1, 1, "Cut", 0, "", 0, "", 0, "", 0, "", False, False, False, 0, "", name, False)
+                                                     Call New renveNix.RunSql(cs).RunQuery("update AppointmentsMain set CustomerInService=True, WaitingListID=0", "test")
+                                                 End Sub
+        book("10:00 AM", "Ann Ray")
+        Dim page As Form = OpenBook(Date.Today)
+        UI.Click(page, "btnWaitingList", Sub(list)
+                                             CellClick(UI.Ctl(Of DataGridView)(list, "dgvInService"), 0)
+                                             book("9:00 AM", "Cy Dean")
+                                             DirectCast(list, Scheduling.frmWaitingListMain).FillDataGrids()
+                                             UI.Click(list, "btnRemoveFromServiceList")
+                                             list.Close()
+                                         End Sub)
+        Assert.Equal({"Cy Dean"}, (From r As DataRow In Rows("select CustomerName from AppointmentsMain") Select "" & r("CustomerName")).ToArray())
         page.Close()
     End Sub
 
