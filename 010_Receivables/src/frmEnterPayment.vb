@@ -94,7 +94,7 @@ Public Class frmEnterPayment
             ds = New DataSet
             ds = GetData.ReadData(strSQL)
             For Each dr As DataRow In ds.Tables(0).Rows
-                cmbFind.Items.Add(New VDPair(dr("ID"), dr("FullName")))
+                cmbFind.Items.Add(New VDPair(dr("ID"), "" & dr("FullName")))
             Next
         Catch ex As Exception
             Dim Msg As String
@@ -383,7 +383,8 @@ Public Class frmEnterPayment
 
         Try
             ' The cast fails when the text does not match a list item, and that error is ignored,
-            ' so intCustomerID keeps its earlier value.
+            ' so intCustomerID stays 0.
+            intCustomerID = 0
             intCustomerID = CType(cmbFind.SelectedItem, VDPair).Value
             If intCustomerID > 0 Then
                 booGridClicked = False
