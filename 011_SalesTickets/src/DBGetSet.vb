@@ -217,11 +217,11 @@ Public Class DBGetSet
         sql += "CustomerCityStatePostalCode='" & SqlText(CustomerCityStatePostalCode) & "', "
         sql += "YearMakeModel='" & SqlText(YearMakeModel) & "', "
         ' TTLServices is stored as TTLLabor and TTLProducts as TTLParts.
-        sql += "TTLLabor=" & TTLServices & ", "
-        sql += "TTLParts=" & TTLProducts & ", "
-        sql += "TTLTax1=" & TTLTax1 & ", "
-        sql += "TTLTax2=" & TTLTax2 & ", "
-        sql += "TTLTotal=" & TTLTotal & " "
+        sql += "TTLLabor=" & TTLServices.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sql += "TTLParts=" & TTLProducts.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sql += "TTLTax1=" & TTLTax1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sql += "TTLTax2=" & TTLTax2.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sql += "TTLTotal=" & TTLTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
         sql += "where ID=" & estimatesInvoicesID
 
         Dim a As New renveNix.RunSql(ConnectionString)
