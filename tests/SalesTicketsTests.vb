@@ -197,6 +197,22 @@ Public Class SalesTicketsTests
     End Sub
 
     <Fact>
+    Public Sub CheckOutRecordsTheTip()
+        Dim cs As String = NewShop()
+        Dim frm As New SalesTickets.frmMain(cs, "se", "admin")
+        UI.Open(frm)
+        StartTicket(frm, "Ann Lee", AddressOf ShampooAndHaircut)
+        ClickRow(UI.Ctl(Of DataGridView)(frm, "DataGridView1"), 0, "FullName")
+        UI.Click(frm, "btnCheckOut", Sub(checkOut)
+                                         UI.SetText(checkOut, "txtTipAmt", "500")
+                                         UI.SetText(checkOut, "txtCash", "10000")
+                                         UI.Click(checkOut, "btnProcessPayment", Sub(receipt) receipt.Close())
+                                     End Sub)
+        Assert.Equal({"1 1 5"}, Lines(cs, "select TicketsMainID, CustomerID, Amount from TipsMain"))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub PrintReprintsAClosedTicketsReceipt()
         Dim cs As String = NewShop()
         Dim frm As New SalesTickets.frmMain(cs, "se", "admin")
