@@ -532,7 +532,7 @@ Public Class frmCheckOut
         strSQL = strSQL & "" & CStr(frmMain.intOrderID) & ","
         strSQL = strSQL & "" & CStr(intEmployee1ID) & ","
         strSQL = strSQL & "" & frmMain.intCustomerID & ","
-        strSQL = strSQL & "" & dblTip1 & ""
+        strSQL = strSQL & "" & dblTip1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
         strSQL = strSQL & ")"
 
         SQL1 = New renveNix.RunSql(PublicVars.PublicConnectionString)
@@ -556,7 +556,7 @@ Public Class frmCheckOut
             strSQL = strSQL & "" & CStr(frmMain.intOrderID) & ","
             strSQL = strSQL & "" & CStr(intEmployee2ID) & ","
             strSQL = strSQL & "" & frmMain.intCustomerID & ","
-            strSQL = strSQL & "" & dblTip2 & ""
+            strSQL = strSQL & "" & dblTip2.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
             strSQL = strSQL & ")"
 
             SQL1.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
