@@ -78,6 +78,32 @@ Public Class ReceivablesTests
     End Sub
 
     <Fact>
+    Public Sub EnterPaymentWantsAFreshClickAfterAnotherCustomerIsChosen()
+        For Each statement As String In {
+            "insert into CustomersMain (FullName, LastName, SortName) values ('Bo Kim', 'Kim', 'Kim Bo')",
+            "insert into OrdersMain (CustomerID, OrderNumber, CreationDateTime, Closed, TotalTotal) values (2, 1002, #1/6/2024#, True, 50)",
+            "insert into ReceivablesMain (DateTimeStamp, TransactionType, RefID, DebitAmount, CreditAmount, Description) values (#1/6/2024#, 25, 2, 50, 0, 'Invoice Total Owed')"}
+            Call New renveNix.RunSql(cs).RunQuery(statement, "ReceivablesTests")
+        Next
+        Dim main As New Receivables.frmMain(cs, "se", "admin")
+        UI.Open(main)
+        UI.Messages.Clear()
+        UI.Click(main, "btnEnterPayment",
+                 Sub(pay)
+                     ChooseOrder(pay)
+                     Dim customers As ComboBox = UI.Ctl(Of ComboBox)(pay, "cmbFind")
+                     customers.SelectedIndex = customers.FindStringExact("Bo Kim")
+                     UI.Click(pay, "btnGetInfo")
+                     UI.SetText(pay, "txtPaymentAmount", "10")
+                     UI.Click(pay, "btnMakePayment")
+                     pay.Close()
+                 End Sub)
+        main.Close()
+        Assert.Equal({"Please choose an item to make payment by clicking the grid."}, UI.Messages)
+        Assert.Equal(3, Rows("select * from ReceivablesMain").Length)
+    End Sub
+
+    <Fact>
     Public Sub ViewPaymentsListsTheCustomersPayments()
         Dim main As New Receivables.frmMain(cs, "se", "admin")
         UI.Open(main)
