@@ -203,6 +203,21 @@ Public Class OrdersTests
     End Sub
 
     <Fact>
+    Public Sub KeepsEquipmentThatAnOpenOrderUses()
+        EditOrder(5, Sub(order)
+                         UI.Click(order, "btnEquipment", Sub(equipment)
+                                                             Dim list As ListBox = UI.Ctl(Of ListBox)(equipment, "ListBox1")
+                                                             list.SelectedIndex = list.FindStringExact("Red Mower")
+                                                             UI.Click(equipment, "btnDelete")
+                                                             equipment.Close()
+                                                         End Sub)
+                     End Sub)
+        Assert.Equal(1, CInt(Value("select count(*) from EquipmentMain")))
+        Assert.Equal(2, UI.Messages.Count)
+        Assert.StartsWith("Cannot Delete.", UI.Messages(1))
+    End Sub
+
+    <Fact>
     Public Sub AddsUpdatesAndDeletesAPartTakenFromStockByLocation()
         Dim added As String = "", updated As String = "", tax As String = ""
         EditOrder(10, Sub(order)
