@@ -178,6 +178,13 @@ Public Class OrdersTests
     End Sub
 
     <Fact>
+    Public Sub KeepsAContactPhoneThatIsNoneOfTheCustomersPhones()
+        Sql("update CustomersMain set ContactPhone='555-0199' where ID=1")
+        EditOrder(5, Sub(order) UI.Click(order, "btnCustomer", Sub(customer) UI.Ctl(Of Button)(customer, "btnSaveAndClose").PerformClick()))
+        Assert.Equal("555-0199", Value("select ContactPhone from CustomersMain where ID=1"))
+    End Sub
+
+    <Fact>
     Public Sub AddsEditsAndDeletesTheCustomersEquipment()
         EditOrder(5, Sub(order)
                          UI.Click(order, "btnEquipment", Sub(equipment)
