@@ -152,6 +152,10 @@ Public Class frmFindCustomer
                     booReturnValue = False
                     frmMain.CustomerID = 0
                     MsgBox("Invalid Customer.")
+                ElseIf dsFromData.Tables(0).Select("ID=" & frmMain.CustomerID).Length = 0 Then
+                    ' A name typed rather than picked from the list leaves the ID unset, so the
+                    ' first customer of that name is taken.
+                    frmMain.CustomerID = dsFromData.Tables(0).Rows(0)("ID")
                 End If
             Catch ex As Exception
                 Dim objErrlog As New ErrorLogging
@@ -471,12 +475,13 @@ Public Class frmFindCustomer
             ' Parse the name into different parts after the customer clicked something.
             Dim strArrayName() As String
             Dim strFullName As String = cmbFind.Text
-            strArrayName = strFullName.Split(CChar(" "))
-            strFirstname = strArrayName(0)
-            ' A single word such as "Smith" throws at index 1, and the catch swallows it.
-            ' strFirstname becomes "Smith" while strLastName keeps its previous value. A double
-            ' space, as in "John  Smith", yields an empty last name.
-            strLastName = strArrayName(1)
+            strArrayName = strFullName.Split(" ".ToCharArray(), StringSplitOptions.RemoveEmptyEntries)
+            ' The last word is the last name and the words before it the first name, so "Mary Ann
+            ' Smith" gives Mary Ann and Smith. A single word such as "Smith" throws at index 1, and
+            ' the catch swallows it: strFirstname becomes "Smith" while strLastName keeps its
+            ' previous value.
+            strFirstname = String.Join(" ", strArrayName, 0, Math.Max(strArrayName.Length - 1, 1))
+            strLastName = strArrayName(Math.Max(strArrayName.Length - 1, 1))
         Catch ex As Exception
 
         End Try
