@@ -223,14 +223,14 @@ Public Class frmAddEditEquipment
     ''' </summary>
     Private Sub CheckIfPartOfOrder()
         booPartOfOrder = False
-        strSQL = "select EquipmentID, Status, CustomerName from OrdersMain where Status <> 'Closed Order' and EquipmentID = " & Me.EquipmentID
+        strSQL = "select EquipmentID from OrdersMain where Closed=False and EquipmentID = " & Me.EquipmentID
         Try
             Dim setGetData As New renveNix.GetData(PublicVars.PublicConnectionString)
             Dim ds As New DataSet
             ds = setGetData.ReadData(strSQL)
             For Each dr As DataRow In ds.Tables(0).Rows
                 booPartOfOrder = True
-                MsgBox("Cannot Delete.  This item is part of an open " & dr.Item("Status") & "." & vbCrLf & vbCrLf & "Either remove from order for Customer: " & dr.Item("CustomerName") & ", or close out the order.")
+                MsgBox("Cannot Delete.  This item is part of an open order." & vbCrLf & vbCrLf & "Either remove it from the order, or close out the order.")
             Next
         Catch ex As Exception
             Dim setErrorLogging As New renveNix.ErrorLogging
@@ -409,7 +409,10 @@ Public Class frmAddEditEquipment
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Dim strMsg = "Delete?"
         Dim result As DialogResult = MessageBox.Show(strMsg, "", MessageBoxButtons.YesNo)
-        If result.Equals(DialogResult.Yes) Then DeleteVehicle()
+        If result.Equals(DialogResult.Yes) Then
+            CheckIfPartOfOrder()
+            If Not booPartOfOrder Then DeleteVehicle()
+        End If
         FillListBox()
     End Sub
 
