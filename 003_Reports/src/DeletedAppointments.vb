@@ -78,11 +78,11 @@ Public Class DeletedAppointments
         Try
             Dim strSQL As String
             ' Access date literals between # marks are read month first, so both ends are
-            ' converted to US form; the end gets one extra day so times on the chosen last day
-            ' still match, e.g. end 5 March gives an upper bound of 6 March.
+            ' converted to US form. StartDate holds only the date, so BETWEEN includes the chosen
+            ' last day and none of the following day.
             strSQL = "select * from AppointmentsMain where StartDate BETWEEN #" & _
             Me.TranslateDates.MakeUSDate(Me.dtStartDate.Value.ToShortDateString) & "# AND #" & _
-            Me.TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# And Deleted = True"
+            Me.TranslateDates.MakeUSDate(dtEndDate.Value.ToShortDateString) & "# And Deleted = True"
 
             dbConnection = New OleDbConnection(ConnectionString)
             dbConnection.Open()
@@ -126,7 +126,7 @@ Public Class DeletedAppointments
 
         sql = sql & ") Values ( "
         ' Only the short date is stored, so the time of day is lost in the report.
-        sql = sql & "'" & Me.TranslateDates.MakeUSDate(StartDate.ToShortDateString) & "',"
+        sql = sql & "#" & Me.TranslateDates.MakeUSDate(StartDate.ToShortDateString) & "#,"
         ' Single quotes are doubled so names like O'Brien become O''Brien and stay inside the SQL
         ' string.
         sql = sql & "'" & Replace(CustomerName, "'", "''") & "',"

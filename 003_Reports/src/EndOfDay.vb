@@ -247,13 +247,13 @@ Public Class EndOfDay
         values += "ReportName,"
         values += "Logo1"
         values += ") Values ( "
-        values += "'" & TranslateDates.MakeUSDate(TransactionDate.ToShortDateString) & "',"
+        values += "#" & TranslateDates.MakeUSDate(TransactionDate.ToShortDateString) & "#,"
         values += "'" & Cash & "',"
         values += "'" & Checks & "',"
         values += "'" & CreditCard & "',"
         ' Tips goes in unquoted while the other amounts are quoted. Both forms land in money
         ' columns.
-        values += "" & Tips & ","
+        values += "" & Tips.ToString(Globalization.CultureInfo.InvariantCulture) & ","
         ' Single quotes are doubled so that names containing an apostrophe stay inside the SQL
         ' string literal.
         values += "'" & Replace("" & BusinessName, "'", "''") & "',"
@@ -272,11 +272,11 @@ Public Class EndOfDay
         values += "Tips, "
         values += "EmployeeID"
         values += ") Values ( "
-        values += "'" & TranslateDates.MakeUSDate(TransactionDate.ToShortDateString) & "',"
+        values += "#" & TranslateDates.MakeUSDate(TransactionDate.ToShortDateString) & "#,"
         values += "'" & Cash & "',"
         values += "'" & Checks & "',"
         values += "'" & CreditCard & "',"
-        values += "" & Tips & ","
+        values += "" & Tips.ToString(Globalization.CultureInfo.InvariantCulture) & ","
         values += "" & EmployeeID & ""
         values += ")"
         Dim runSql As New renveNix.RunSql(ConnectionString)

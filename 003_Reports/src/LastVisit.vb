@@ -98,7 +98,7 @@ Public Class LastVisit
             '-- Build query string
             Dim sSQL As String = "select FullName, ContactPhone, LastVisit from CustomersMain" & _
                             " where LastVisit BETWEEN #" & TranslateDates.MakeUSDate(Me.dtStartDate.Value.ToShortDateString) & _
-                            "# and #" & TranslateDates.MakeUSDate(Me.dtEndDate.Value.AddDays(1).ToShortDateString) & _
+                            "# and #" & TranslateDates.MakeUSDate(Me.dtEndDate.Value.ToShortDateString) & _
                             "# Order By LastVisit"
 
             '-- Load report temp table from live database

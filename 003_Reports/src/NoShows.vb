@@ -92,7 +92,7 @@ Public Class NoShows
         Sql &= "Logo1, "
         Sql &= "BusinessName"
         Sql &= ") Values ( "
-        Sql &= "'" & DTTranslate.MakeUSDate(CStr(NoShowDate)) & "',"
+        Sql &= "#" & DTTranslate.MakeUSDate(CStr(NoShowDate)) & "#,"
         Sql &= "'" & CStr(NoShowTime) & "',"
         ' Apostrophes are doubled so a value such as "Men's cut" does not end the SQL literal.
         Sql &= "'" & Replace(FullName, "'", "''") & "',"

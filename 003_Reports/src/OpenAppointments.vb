@@ -143,8 +143,8 @@ Public Class OpenAppointments
                 ' Date for NoShowTime, and WriteReportInfo stores it as text.
                 WriteReportInfo(myReader("StartDate"), _
                                 Format(myReader("StartTime"), "t"), _
-                                myReader("CustomerName"), _
-                                myReader("Service1Name"), _
+                                "" & myReader("CustomerName"), _
+                                "" & myReader("Service1Name"), _
                                 BusinessName, "")
             End While
             myReader.Close()
