@@ -839,8 +839,8 @@ Friend Class EstimatesInvoicesProcs
         strSql = strSql & ") Values ( "
         strSql = strSql & "'" & SqlText(ItemCode) & "',"
         strSql = strSql & "'" & SqlText(strValue) & "',"
-        strSql = strSql & "" & SinglePrice & ","
-        strSql = strSql & "" & ExtendedPrice & ","
+        strSql = strSql & "" & SinglePrice.ToString(Globalization.CultureInfo.InvariantCulture) & ","
+        strSql = strSql & "" & ExtendedPrice.ToString(Globalization.CultureInfo.InvariantCulture) & ","
         strSql = strSql & "" & Qty & ""
         strSql = strSql & ")"
         RunSql = New renveNix.RunSql(ConnectionString)
@@ -865,9 +865,9 @@ Friend Class EstimatesInvoicesProcs
         strSql = strSql & ") Values ( "
         strSql = strSql & "'" & SqlText(ItemCode) & "',"
         strSql = strSql & "'" & SqlText(strValue) & "',"
-        strSql = strSql & "" & SinglePrice & ","
-        strSql = strSql & "" & ExtendedPrice & ","
-        strSql = strSql & "" & LaborHours & ""
+        strSql = strSql & "" & SinglePrice.ToString(Globalization.CultureInfo.InvariantCulture) & ","
+        strSql = strSql & "" & ExtendedPrice.ToString(Globalization.CultureInfo.InvariantCulture) & ","
+        strSql = strSql & "" & LaborHours.ToString(Globalization.CultureInfo.InvariantCulture) & ""
         strSql = strSql & ")"
         RunSql = New renveNix.RunSql(ConnectionString)
         RunSql.RunQuery(strSql, "EstimatesInvoicesProcs:" & Reflection.MethodBase.GetCurrentMethod.Name)
@@ -895,8 +895,8 @@ Friend Class EstimatesInvoicesProcs
         strSql = strSql & "'" & SqlText(ItemCode) & "',"
         strSql = strSql & "'" & SqlText(strValue) & "',"
         strSql = strSql & "" & ItemType & ","
-        strSql = strSql & "" & SinglePrice & ","
-        strSql = strSql & "" & ExtendedPrice & ","
+        strSql = strSql & "" & SinglePrice.ToString(Globalization.CultureInfo.InvariantCulture) & ","
+        strSql = strSql & "" & ExtendedPrice.ToString(Globalization.CultureInfo.InvariantCulture) & ","
         strSql = strSql & "" & Qty & ""
         strSql = strSql & ")"
         RunSql = New renveNix.RunSql(ConnectionString)
