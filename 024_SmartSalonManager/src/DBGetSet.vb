@@ -815,7 +815,7 @@ Public Class DBGetSet
     End Function
     Public Function GetCustomerIDByEquipmentID(ByVal EquipmentID As Integer) As Integer
         Dim RetVal As Integer = 0
-        strSQL = "Select CustomerID from CustomerVehicles where EquipmentID=" & EquipmentID
+        strSQL = "Select CustomerID from CustomersEquipment where ID=" & EquipmentID
         Try
             Dim getdata As New GetData
             Dim ds As New DataSet
