@@ -103,6 +103,19 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub NoShowsRunAgainListsOnlyTheNewRange()
+        Appointments()
+        Dim report As New Reports.NoShows(cs, "ss")
+        Dim rows As DataTable = Run(report, "rptNoShows", "btnRunReport",
+                                    Sub()
+                                        Dates(report, -1, -1)
+                                        UI.Click(report, "btnRunReport")
+                                        Dates(report, 0, 0)
+                                    End Sub)
+        Assert.Equal("Ann Lee", Column(rows, "FullName"))
+    End Sub
+
+    <Fact>
     Public Sub LastVisitListsCustomersLastSeenInTheRange()
         Customers()
         Dim report As New Reports.LastVisit(cs, "ss")
@@ -134,6 +147,18 @@ Public Class ReportsTests
                                         Dates(report, -1, 0)
                                     End Sub)
         Assert.Equal("Bo Ng,Ann Lee,Bo Ng", Column(rows, "CustomerName"))
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeScheduleLeavesOutTheDayAfterTheRange()
+        Appointments()
+        Dim report As New Reports.ApptEmployeeSchedule(cs, "ss")
+        Dim rows As DataTable = Run(report, "rptApptSingleEmployeeSchedule", "btnGenerate",
+                                    Sub()
+                                        Choose(report, "ComboBox1", "Cy Diaz")
+                                        Dates(report, -1, -1)
+                                    End Sub)
+        Assert.Equal("Bo Ng", Column(rows, "CustomerName"))
     End Sub
 
     <Fact>
@@ -235,6 +260,18 @@ Public Class ReportsTests
         Dim report As New Reports.EndOfDay(cs, "ss")
         Dim rows As DataTable = Run(report, "rptTotalsEndOfDay", "btnGenerate")
         Assert.Equal("35.25", CStr(rows.Rows(0)("Cash")))
+    End Sub
+
+    <Fact>
+    Public Sub EndOfDayTotalsTwoSalesOnceWithTheTips()
+        Sales()
+        Sql("insert into SalesMain (DateOfSale, CustomerID, EmployeeID1, EmployeeID2, CashAmount, CheckAmount, CreditCardAmount) values (" & Day(0) & ", 2, 1, 0, 10, 0, 0)",
+            "insert into TipsMain (DatePurchased, EmployeeID, Amount) values (" & Day(0) & ", 1, 5)")
+        For Each employee In {"All Employees", "Cy Diaz"}
+            Dim report As New Reports.EndOfDay(cs, "ss")
+            Dim rows As DataTable = Run(report, "rptTotalsEndOfDay", "btnGenerate", Sub() Choose(report, "cmbEmployee", employee))
+            Assert.Equal("45.25:5", String.Join(",", rows.Rows.Cast(Of DataRow)().Select(Function(r) r("Cash") & ":" & r("Tips"))))
+        Next
     End Sub
 
     ''' <summary>Ann's closed order 1001 (invoice): a shampoo, a haircut, one symptom, and $10 paid on it.</summary>
