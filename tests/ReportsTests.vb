@@ -316,6 +316,19 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub InvoiceOfAnOrderNotClosedShowsItsCustomerAndEveryLine()
+        Order()
+        Sql("update OrdersMain set Closed=False, ClosedDateTime=Null", "update OrdersItems set ItemCode=Null where ItemType=5")
+        Dim main As DataTable = Nothing, parts As DataTable = Nothing
+        Invoice(Sub(f)
+                    main = Shown(f, "rptInvoiceAllMain")
+                    parts = Shown(f, "rptInvoiceAllParts")
+                End Sub)
+        Assert.Equal("1001:Ann Lee", main.Rows(0)("OrderNumber") & ":" & main.Rows(0)("CustomerName"))
+        Assert.Equal("-Shampoo ", Column(parts, "ItemName"))
+    End Sub
+
+    <Fact>
     Public Sub InvoiceLayoutFollowsTheInvoiceTypeSetting()
         Order()
         For Each pair In {({20, "Reports.EstimateInvoiceWide1Main.rdlc"}), ({30, "Reports.EstimateInvoiceCaliforniaMain.rdlc"})}
