@@ -46,14 +46,14 @@ Module Language
     End Sub
 
     ''' <summary>
-    ''' The base name comes from PublicVars.strPublicCulture. For example, en-US gives base name
+    ''' The base name comes from the Culture argument. For example, en-US gives base name
     ''' resource.en-US, looked up in the startup folder.
     ''' </summary>
     Function SetResource(ByVal Culture As String)
 
         'Make the resource manager
 
-        rm = ResourceManager.CreateFileBasedResourceManager("resource." & PublicVars.strPublicCulture, strResourcesPath & "\", Nothing)
+        rm = ResourceManager.CreateFileBasedResourceManager("resource." & Culture, strResourcesPath & "\", Nothing)
 
         Return rm
 
