@@ -100,6 +100,7 @@ Public Class frmToolsLogin
 
             Catch ex As Exception
                 LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+                MsgBox("There was an error processing your login." & vbCrLf & "Please try again.", MsgBoxStyle.Information)
             End Try
 
         End If
