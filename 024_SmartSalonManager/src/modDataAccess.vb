@@ -13,12 +13,14 @@ Module modDataAccess
             Dim OleDbCommandObj As New OleDbCommand
 
             oleDbConnectionObj = New OleDbConnection(PublicVars.strPublicConnectionString)
-            oleDbConnectionObj.Open()
+            Using oleDbConnectionObj
+                oleDbConnectionObj.Open()
 
-            OleDbCommandObj = New OleDbCommand(SQL, oleDbConnectionObj)
-            OleDbCommandObj.ExecuteNonQuery()
+                OleDbCommandObj = New OleDbCommand(SQL, oleDbConnectionObj)
+                OleDbCommandObj.ExecuteNonQuery()
 
-            oleDbConnectionObj.Close()
+                oleDbConnectionObj.Close()
+            End Using
 
         Catch ex As Exception
             ' For example, this gives "SaveCustomer: <exception message> " with a trailing space.
@@ -37,12 +39,14 @@ Module modDataAccess
             Dim OleDbCommandObj As New OleDbCommand
 
             oleDbConnectionObj = New OleDbConnection(PublicVars.strPublicConnectionString)
-            oleDbConnectionObj.Open()
+            Using oleDbConnectionObj
+                oleDbConnectionObj.Open()
 
-            OleDbCommandObj = New OleDbCommand(SQL, oleDbConnectionObj)
-            OleDbCommandObj.ExecuteNonQuery()
+                OleDbCommandObj = New OleDbCommand(SQL, oleDbConnectionObj)
+                OleDbCommandObj.ExecuteNonQuery()
 
-            oleDbConnectionObj.Close()
+                oleDbConnectionObj.Close()
+            End Using
 
         Catch ex As Exception
 
@@ -61,12 +65,14 @@ Module modDataAccess
             Dim SqlCommandObj As New SqlCommand
 
             SqlConnectionObj = New SqlConnection(ConnectionString)
-            SqlConnectionObj.Open()
+            Using SqlConnectionObj
+                SqlConnectionObj.Open()
 
-            SqlCommandObj = New SqlCommand(SQL, SqlConnectionObj)
-            SqlCommandObj.ExecuteNonQuery()
+                SqlCommandObj = New SqlCommand(SQL, SqlConnectionObj)
+                SqlCommandObj.ExecuteNonQuery()
 
-            SqlConnectionObj.Close()
+                SqlConnectionObj.Close()
+            End Using
 
         Catch ex As Exception
             LogError(ProcedureName & ": " & ex.Message & " ")
