@@ -55,25 +55,30 @@ Public Class frmItems
         Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppEnumID, renveNix.Enums.ItemTypes.Parts)
         ' Modal: the menu waits until the list window closes.
         frmIL.ShowDialog()
+        frmIL.Dispose()
     End Sub
 
     Private Sub btnLabor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLabor.Click
         Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppEnumID, renveNix.Enums.ItemTypes.Labor)
         frmIL.ShowDialog()
+        frmIL.Dispose()
     End Sub
 
     Private Sub btnSublets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSublets.Click
         Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppEnumID, renveNix.Enums.ItemTypes.Sublets)
         frmIL.ShowDialog()
+        frmIL.Dispose()
     End Sub
 
     Private Sub btnFuelOil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFuelOil.Click
         Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppEnumID, renveNix.Enums.ItemTypes.FuelOil)
         frmIL.ShowDialog()
+        frmIL.Dispose()
     End Sub
 
     Private Sub btnMiscItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMiscItems.Click
         Dim frmIL As New Reports.ItemsList(Me.ConnectionString, Me.AppEnumID, renveNix.Enums.ItemTypes.MiscItems)
         frmIL.ShowDialog()
+        frmIL.Dispose()
     End Sub
 End Class

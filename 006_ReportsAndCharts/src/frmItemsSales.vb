@@ -58,31 +58,37 @@ Public Class frmItemsSales
         ' waits until it closes.
         Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, 41)
         reports.ShowDialog()
+        reports.Dispose()
 
     End Sub
 
     Private Sub btnParts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnParts.Click
         Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, 41)
         reports.ShowDialog()
+        reports.Dispose()
     End Sub
 
     Private Sub btnLabor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLabor.Click
         Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, 41)
         reports.ShowDialog()
+        reports.Dispose()
     End Sub
 
     Private Sub btnSublets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSublets.Click
         Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, 41)
         reports.ShowDialog()
+        reports.Dispose()
     End Sub
 
     Private Sub btnFuelOil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFuelOil.Click
         Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, 41)
         reports.ShowDialog()
+        reports.Dispose()
     End Sub
 
     Private Sub btnMiscItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMiscItems.Click
         Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, 41)
         reports.ShowDialog()
+        reports.Dispose()
     End Sub
 End Class

@@ -43,31 +43,36 @@ Public Class frmMainMenuEquip
     End Sub
 
     Private Sub btnCustomers_Click(sender As Object, e As EventArgs) Handles btnCustomers.Click
-        Dim objfrmCustomers As New frmCustomers(Me.ConnectionString, Me.AppInitials)
-        objfrmCustomers.ShowDialog()
+        Using objfrmCustomers As New frmCustomers(Me.ConnectionString, Me.AppInitials)
+            objfrmCustomers.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnFinancial_Click(sender As Object, e As EventArgs) Handles btnFinancial.Click
-        Dim objfrmFinancial As New frmFinancial(Me.ConnectionString, Me.AppInitials)
-        objfrmFinancial.ShowDialog()
+        Using objfrmFinancial As New frmFinancial(Me.ConnectionString, Me.AppInitials)
+            objfrmFinancial.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnItems_Click(sender As Object, e As EventArgs) Handles btnItems.Click
-        Dim objfrmItems As New frmItems(Me.ConnectionString, Me.AppInitials)
-        objfrmItems.ShowDialog()
+        Using objfrmItems As New frmItems(Me.ConnectionString, Me.AppInitials)
+            objfrmItems.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnEquipmentVehicles_Click(sender As Object, e As EventArgs) Handles btnEquipmentVehicles.Click
-        Dim objfrmEquipmentVehicles As New Reports.VehicleHistory(Me.ConnectionString, Me.AppInitials)
-        objfrmEquipmentVehicles.ShowDialog()
+        Using objfrmEquipmentVehicles As New Reports.VehicleHistory(Me.ConnectionString, Me.AppInitials)
+            objfrmEquipmentVehicles.ShowDialog()
+        End Using
     End Sub
 
     ''' <summary>
     ''' This only runs once btnCost is enabled; the designer sets Enabled to False.
     ''' </summary>
     Private Sub btnCost_Click(sender As Object, e As EventArgs) Handles btnCost.Click
-        Dim objfrmCost As New frmCost(Me.ConnectionString, Me.AppInitials)
-        objfrmCost.ShowDialog()
+        Using objfrmCost As New frmCost(Me.ConnectionString, Me.AppInitials)
+            objfrmCost.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnReceivables_Click(sender As Object, e As EventArgs) Handles btnReceivables.Click
