@@ -231,6 +231,18 @@ Public Class BravoMexTests
     End Sub
 
     <Fact>
+    Public Sub ContinuingWithNoDatabaseChosenKeepsTheOneInUse()
+        Dim main As frmMain = Start()
+        Dim inUse As String = PublicConnectionString
+        Choose(main.SelectDatabaseToolStripMenuItem, Sub(f) UI.Click(f, "btnContinue"))
+        Dim saved As String = BravoMex.My.MySettings.Default.PathToData
+        BravoMex.My.MySettings.Default.PathToData = ""
+        BravoMex.My.MySettings.Default.Save()
+        Assert.Equal("", saved)
+        Assert.Equal(inUse, PublicConnectionString)
+    End Sub
+
+    <Fact>
     Public Sub AboutShowsTheBusinessNameAndVersion()
         Dim main As frmMain = Start()
         Call New renveNix.DBGetSetCommon(Database).WriteTextSetting("SettingsMain", "BusinessName", "Bob's Repair")
