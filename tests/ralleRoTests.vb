@@ -29,6 +29,8 @@ Public Class ralleRoTests
             Catch ended As ComponentModel.Win32Exception
                 ' It ended between the check and the kill.
             End Try
+            ' The output's last line may come after the kill; it must come before done is disposed.
+            program.WaitForExit()
         End Using
         Return seen.ToString()
     End Function
