@@ -58,7 +58,7 @@ Public Class DBGetSetTransactions
     strSql = strSql & "DateTimeStamp='" & dateTimeStamp_1.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', "
     strSql = strSql & "ReferenceID=" & referenceID_1 & ", "
     strSql = strSql & "TransactionType=" & transactionType_1 & ", "
-    strSql = strSql & "Amount=" & amount_1 & ", "
+    strSql = strSql & "Amount=" & amount_1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
     strSql = strSql & "Notes='" & Replace(notes_1, "'", "''") & "' "
     strSql = strSql & "where ID=" & dbID
 
