@@ -178,6 +178,13 @@ Public Class OrdersTests
     End Sub
 
     <Fact>
+    Public Sub KeepsAContactPhoneThatIsNoneOfTheCustomersPhones()
+        Sql("update CustomersMain set ContactPhone='555-0199' where ID=1")
+        EditOrder(5, Sub(order) UI.Click(order, "btnCustomer", Sub(customer) UI.Ctl(Of Button)(customer, "btnSaveAndClose").PerformClick()))
+        Assert.Equal("555-0199", Value("select ContactPhone from CustomersMain where ID=1"))
+    End Sub
+
+    <Fact>
     Public Sub AddsEditsAndDeletesTheCustomersEquipment()
         EditOrder(5, Sub(order)
                          UI.Click(order, "btnEquipment", Sub(equipment)
@@ -200,6 +207,21 @@ Public Class OrdersTests
         Assert.Equal("Red Mower|Red", Rows("select EquipmentName, Color from EquipmentMain where CustomerID=1"))
         Assert.Equal(1, CInt(Value("select count(*) from EquipmentMain")))
         Assert.Equal({"Delete?"}, UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub KeepsEquipmentThatAnOpenOrderUses()
+        EditOrder(5, Sub(order)
+                         UI.Click(order, "btnEquipment", Sub(equipment)
+                                                             Dim list As ListBox = UI.Ctl(Of ListBox)(equipment, "ListBox1")
+                                                             list.SelectedIndex = list.FindStringExact("Red Mower")
+                                                             UI.Click(equipment, "btnDelete")
+                                                             equipment.Close()
+                                                         End Sub)
+                     End Sub)
+        Assert.Equal(1, CInt(Value("select count(*) from EquipmentMain")))
+        Assert.Equal(2, UI.Messages.Count)
+        Assert.StartsWith("Cannot Delete.", UI.Messages(1))
     End Sub
 
     <Fact>

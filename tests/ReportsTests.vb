@@ -103,6 +103,19 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub NoShowsRunAgainListsOnlyTheNewRange()
+        Appointments()
+        Dim report As New Reports.NoShows(cs, "ss")
+        Dim rows As DataTable = Run(report, "rptNoShows", "btnRunReport",
+                                    Sub()
+                                        Dates(report, -1, -1)
+                                        UI.Click(report, "btnRunReport")
+                                        Dates(report, 0, 0)
+                                    End Sub)
+        Assert.Equal("Ann Lee", Column(rows, "FullName"))
+    End Sub
+
+    <Fact>
     Public Sub LastVisitListsCustomersLastSeenInTheRange()
         Customers()
         Dim report As New Reports.LastVisit(cs, "ss")
@@ -134,6 +147,18 @@ Public Class ReportsTests
                                         Dates(report, -1, 0)
                                     End Sub)
         Assert.Equal("Bo Ng,Ann Lee,Bo Ng", Column(rows, "CustomerName"))
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeScheduleLeavesOutTheDayAfterTheRange()
+        Appointments()
+        Dim report As New Reports.ApptEmployeeSchedule(cs, "ss")
+        Dim rows As DataTable = Run(report, "rptApptSingleEmployeeSchedule", "btnGenerate",
+                                    Sub()
+                                        Choose(report, "ComboBox1", "Cy Diaz")
+                                        Dates(report, -1, -1)
+                                    End Sub)
+        Assert.Equal("Bo Ng", Column(rows, "CustomerName"))
     End Sub
 
     <Fact>
@@ -221,11 +246,32 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub TotalTaxLeavesOutSalesOfTheDayAfterTheEndDate()
+        Sales()
+        Sql("insert into SalesMain (DateOfSale, CustomerID, TotalTax1, TotalTax2) values (" & Day(1) & ", 2, 9, 9)")
+        Dim report As New Reports.TotalTax(cs, "ss", 195)
+        Dim rows As DataTable = Run(report, "rptTotalTax", "btnGenerate", Sub() Dates(report, 0, 0))
+        Assert.Equal("0.5:0.25", String.Join(",", rows.Rows.Cast(Of DataRow)().Select(Function(r) r("TotalTax1") & ":" & r("TotalTax2"))))
+    End Sub
+
+    <Fact>
     Public Sub EndOfDayTotalsTodaysPayments()
         Sales()
         Dim report As New Reports.EndOfDay(cs, "ss")
         Dim rows As DataTable = Run(report, "rptTotalsEndOfDay", "btnGenerate")
         Assert.Equal("35.25", CStr(rows.Rows(0)("Cash")))
+    End Sub
+
+    <Fact>
+    Public Sub EndOfDayTotalsTwoSalesOnceWithTheTips()
+        Sales()
+        Sql("insert into SalesMain (DateOfSale, CustomerID, EmployeeID1, EmployeeID2, CashAmount, CheckAmount, CreditCardAmount) values (" & Day(0) & ", 2, 1, 0, 10, 0, 0)",
+            "insert into TipsMain (DatePurchased, EmployeeID, Amount) values (" & Day(0) & ", 1, 5)")
+        For Each employee In {"All Employees", "Cy Diaz"}
+            Dim report As New Reports.EndOfDay(cs, "ss")
+            Dim rows As DataTable = Run(report, "rptTotalsEndOfDay", "btnGenerate", Sub() Choose(report, "cmbEmployee", employee))
+            Assert.Equal("45.25:5", String.Join(",", rows.Rows.Cast(Of DataRow)().Select(Function(r) r("Cash") & ":" & r("Tips"))))
+        Next
     End Sub
 
     ''' <summary>Ann's closed order 1001 (invoice): a shampoo, a haircut, one symptom, and $10 paid on it.</summary>
@@ -270,6 +316,19 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub InvoiceOfAnOrderNotClosedShowsItsCustomerAndEveryLine()
+        Order()
+        Sql("update OrdersMain set Closed=False, ClosedDateTime=Null", "update OrdersItems set ItemCode=Null where ItemType=5")
+        Dim main As DataTable = Nothing, parts As DataTable = Nothing
+        Invoice(Sub(f)
+                    main = Shown(f, "rptInvoiceAllMain")
+                    parts = Shown(f, "rptInvoiceAllParts")
+                End Sub)
+        Assert.Equal("1001:Ann Lee", main.Rows(0)("OrderNumber") & ":" & main.Rows(0)("CustomerName"))
+        Assert.Equal("-Shampoo ", Column(parts, "ItemName"))
+    End Sub
+
+    <Fact>
     Public Sub InvoiceLayoutFollowsTheInvoiceTypeSetting()
         Order()
         For Each pair In {({20, "Reports.EstimateInvoiceWide1Main.rdlc"}), ({30, "Reports.EstimateInvoiceCaliforniaMain.rdlc"})}
@@ -286,6 +345,29 @@ Public Class ReportsTests
         Dim rows As DataTable = Run(New Reports.PaymentReceipt(cs, "ss", 1), "rptPaymentReceipt")
         Assert.Equal("Shampoo,Haircut", Column(rows, "ItemName"))
         Assert.Equal("Ann Lee:1001", rows.Rows(0)("CustomerName") & ":" & rows.Rows(0)("OrderNumber"))
+    End Sub
+
+    <Fact>
+    Public Sub PaymentReceiptShowsTheOrdersTotalsOnEachLine()
+        Order()
+        Dim rows As DataTable = Run(New Reports.PaymentReceipt(cs, "ss", 1), "rptPaymentReceipt")
+        Assert.Equal("25:35.25,25:35.25", String.Join(",", rows.Rows.Cast(Of DataRow)().Select(Function(r) r("TTLServices") & ":" & r("TTLTTL"))))
+    End Sub
+
+    <Fact>
+    Public Sub VehicleHistoryShowsEachOrdersCustomerAndItemQuantities()
+        Order()
+        Sql("insert into EquipmentMain (EquipmentName, TagNumber) values ('Van', 'TAG1')",
+            "update OrdersMain set EquipmentID=1, Employee1ID=1",
+            "insert into OrdersMain (CustomerID, OrderNumber, CreationDateTime, Closed, ClosedDateTime, EquipmentID, Employee1ID, TotalTotal) values (2, 1002, " & Day(0) & ", True, " & Day(0) & ", 1, 1, 28.5)",
+            "insert into OrdersItems (OrderID, ItemType, ItemCode, ItemName, Qty, SinglePrice, TotalPrice, Loc1PartQty, Loc2PartQty) values (2, 5, 'P1', 'Shampoo', 3, 9.5, 28.5, 2, 1)")
+        Dim report As New Reports.VehicleHistory(cs, "ss")
+        Dim rows As DataTable = Run(report, "rptVehicleHistory", "btnRunReport",
+                                    Sub()
+                                        UI.SetText(report, "cmbEINOrTagNumber", "TAG1")
+                                        Dates(report, -1, 0)
+                                    End Sub)
+        Assert.Equal("Ann Lee:Shampoo:1,Ann Lee:Haircut:0,Bo Ng:Shampoo:3", String.Join(",", rows.Rows.Cast(Of DataRow)().Select(Function(r) r("CustomerName") & ":" & r("ItemName") & ":" & r("Qty"))))
     End Sub
 
     <Fact>

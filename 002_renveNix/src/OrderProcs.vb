@@ -24,6 +24,7 @@ Public Class OrderProcs
             className = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
             methodName = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
             el.LogError(className, methodName, ex.Message.ToString)
+            Throw
         End Try
         Return isItemDuplicate
     End Function
@@ -174,20 +175,20 @@ Public Class OrderProcs
         sqlstring = sqlstring & "CreationDateTime='" & tran.MakeUSDateLongDate(Date.Now.ToString) & "', "
         sqlstring = sqlstring & "CustomerID=" & CustomerID & ", "
         sqlstring = sqlstring & "EquipmentID=" & EquipmentID & ", "
-        sqlstring = sqlstring & "EquipmentRunTimePrevious=" & EquipmentRunTimePrevious & ", "
-        sqlstring = sqlstring & "EquipmentRunTimeCurrent=" & EquipmentRunTimeCurrent & ", "
-        sqlstring = sqlstring & "TotalCost=" & TotalCost & ", "
-        sqlstring = sqlstring & "TotalParts=" & TotalParts & ", "
-        sqlstring = sqlstring & "TotalLabor=" & TotalLabor & ", "
-        sqlstring = sqlstring & "TotalSublets=" & TotalSublets & ","
-        sqlstring = sqlstring & "TotalMiscItems=" & TotalMiscItems & ","
-        sqlstring = sqlstring & "TotalFuelOil=" & TotalFuelOil & ","
-        sqlstring = sqlstring & "TotalJobPacks=" & TotalJobPacks & ","
-        sqlstring = sqlstring & "TotalShopMats=" & TotalShopMats & ","
-        sqlstring = sqlstring & "TotalFees=" & TotalFees & ","
-        sqlstring = sqlstring & "TotalTax1=" & TotalTax1 & ", "
-        sqlstring = sqlstring & "TotalTax2=" & TotalTax2 & ", "
-        sqlstring = sqlstring & "TotalTotal=" & TotalTotal & ", "
+        sqlstring = sqlstring & "EquipmentRunTimePrevious=" & EquipmentRunTimePrevious.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring = sqlstring & "EquipmentRunTimeCurrent=" & EquipmentRunTimeCurrent.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring = sqlstring & "TotalCost=" & TotalCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring = sqlstring & "TotalParts=" & TotalParts.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring = sqlstring & "TotalLabor=" & TotalLabor.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring = sqlstring & "TotalSublets=" & TotalSublets.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "TotalMiscItems=" & TotalMiscItems.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "TotalFuelOil=" & TotalFuelOil.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "TotalJobPacks=" & TotalJobPacks.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "TotalShopMats=" & TotalShopMats.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "TotalFees=" & TotalFees.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "TotalTax1=" & TotalTax1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring = sqlstring & "TotalTax2=" & TotalTax2.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlstring = sqlstring & "TotalTotal=" & TotalTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         sqlstring = sqlstring & "RepairStatus='" & Replace(RepairStatus, "'", "''") & "', "
         sqlstring = sqlstring & "RepairStatusComments='" & Replace(RepairStatusComments, "'", "''") & "', "
         sqlstring = sqlstring & "Employee1ID=" & Employee1ID & ", "
@@ -239,6 +240,7 @@ Public Class OrderProcs
             Dim className As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
             Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
             el.LogError(className, methodName, ex.Message.ToString)
+            Throw
         End Try
         If itemID = 0 Then
             Dim dbsgc As MelnoToDataLibrary.DBGetSetCommon = New MelnoToDataLibrary.DBGetSetCommon(ConnectionString)
@@ -275,25 +277,25 @@ Public Class OrderProcs
         sqlstring = sqlstring & "OrderID=" & OrderID & ","
         sqlstring = sqlstring & "ItemCode='" & Replace(ItemCode, "'", "''") & "',"
         sqlstring = sqlstring & "ItemName='" & Replace(ItemName, "'", "''") & "',"
-        sqlstring = sqlstring & "LaborHours=" & LaborHours & ","
+        sqlstring = sqlstring & "LaborHours=" & LaborHours.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
         sqlstring = sqlstring & "Qty=" & Qty & ","
-        sqlstring = sqlstring & "SinglePrice=" & SinglePrice & ","
-        sqlstring = sqlstring & "TotalPrice=" & TotalPrice & ","
+        sqlstring = sqlstring & "SinglePrice=" & SinglePrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "TotalPrice=" & TotalPrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
         sqlstring = sqlstring & "Comments='" & Replace(Comments, "'", "''") & "',"
         sqlstring = sqlstring & "PartCondition='" & Replace(PartCondition, "'", "''") & "',"
         sqlstring = sqlstring & "NonInventoriedPart=" & NonInventoriedPart & ","
-        sqlstring = sqlstring & "Loc1PartQty=" & Loc1PartQty & ","
-        sqlstring = sqlstring & "Loc2PartQty=" & Loc2PartQty & ","
-        sqlstring = sqlstring & "Loc3PartQty=" & Loc3PartQty & ","
-        sqlstring = sqlstring & "Loc4PartQty=" & Loc4PartQty & ","
-        sqlstring = sqlstring & "Loc5PartQty=" & Loc5PartQty & ","
-        sqlstring = sqlstring & "Loc6PartQty=" & Loc6PartQty & ","
-        sqlstring = sqlstring & "Loc7PartQty=" & Loc7PartQty & ","
-        sqlstring = sqlstring & "Loc8PartQty=" & Loc8PartQty & ","
-        sqlstring = sqlstring & "Loc9PartQty=" & Loc9PartQty & ","
-        sqlstring = sqlstring & "Loc10PartQty=" & Loc10PartQty & ","
-        sqlstring = sqlstring & "Tax1=" & Tax1 & ","
-        sqlstring = sqlstring & "Tax2=" & Tax2 & ","
+        sqlstring = sqlstring & "Loc1PartQty=" & Loc1PartQty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "Loc2PartQty=" & Loc2PartQty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "Loc3PartQty=" & Loc3PartQty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "Loc4PartQty=" & Loc4PartQty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "Loc5PartQty=" & Loc5PartQty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "Loc6PartQty=" & Loc6PartQty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "Loc7PartQty=" & Loc7PartQty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "Loc8PartQty=" & Loc8PartQty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "Loc9PartQty=" & Loc9PartQty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "Loc10PartQty=" & Loc10PartQty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "Tax1=" & Tax1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sqlstring = sqlstring & "Tax2=" & Tax2.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
         sqlstring = sqlstring & "OrderClosed=" & OrderClosed & ","
         sqlstring = sqlstring & "Cost='" & Cost & "', "
         sqlstring = sqlstring & "ExtendedDescription='" & Replace(ExtendedDescription, "'", "''") & "' "

@@ -25,7 +25,7 @@ Public Class ReceivablesProcs
 
         sql = sql & ") Values ( "
 
-        sql = sql & "'" & DateTimeEntered & "',"
+        sql = sql & "'" & dt.MakeUSDateLongDate(DateTimeEntered.ToString) & "',"
         sql = sql & "" & CustomerID & ","
         sql = sql & "" & OrderID & ","
         sql = sql & "" & TotalInvoiceAmount & ","
@@ -43,8 +43,8 @@ Public Class ReceivablesProcs
     ''' <summary>
     ''' Reads the current totals, then writes them back adjusted by the payment. If several rows
     ''' share the OrderID, the last one read is used, and the update changes all of them. If no row
-    ''' is found or the read fails, both totals start at 0, so the update stores AmountOwed =
-    ''' -PaymentAmount.
+    ''' is found, both totals start at 0, so the update stores AmountOwed =
+    ''' -PaymentAmount. If the read fails, nothing is updated.
     ''' </summary>
     Public Sub UpdateReceivablesMain(ByVal OrderID As Integer, ByVal PaymentAmount As Double)
         Dim dblAmountOwed As Double = 0.0
@@ -63,6 +63,7 @@ Public Class ReceivablesProcs
             Dim at As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
             Dim mb As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
             el.LogError(at, mb, ex.Message.ToString)
+            Exit Sub
         End Try
 
         sql = "Update ReceivablesMain SET "
@@ -108,8 +109,7 @@ Public Class ReceivablesProcs
 
     ''' <summary>
     ''' Changes the existing payment row with this ID rather than adding one. If no row has that ID,
-    ''' nothing is changed. PaymentDate is always stamped with today's date, PaymentMethod is
-    ''' cleared, and the row is marked unsynchronized again.
+    ''' nothing is changed. PaymentMethod is cleared, and the row is marked unsynchronized again.
     ''' </summary>
     Public Sub WriteReceivablesPayment(ByVal ID As Integer, ByVal PaymentDate As Date, ByVal OrderID As Integer, ByVal CustomerID As Integer,
                                        ByVal TotalInvoiceAmount As Double, ByVal AmountPaid As Double, ByVal AmountOwed As Double, ByVal PartialPaymentNumber As Integer, ByVal ReceivablesMainID As Integer)
@@ -117,7 +117,7 @@ Public Class ReceivablesProcs
         Dim dt As New TranslateDates
 
         Dim sql As String = "Update ReceivablesPayments SET "
-        sql = sql & "PaymentDate='" & dt.MakeUSDateLongDate(Date.Today.ToString) & "', "
+        sql = sql & "PaymentDate='" & dt.MakeUSDateLongDate(PaymentDate.ToString) & "', "
         sql = sql & "OrderID=" & OrderID & ", "
         sql = sql & "CustomerID=" & CustomerID & ", "
         sql = sql & "TotalInvoiceAmount=" & TotalInvoiceAmount & ", "

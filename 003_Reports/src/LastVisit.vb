@@ -98,23 +98,25 @@ Public Class LastVisit
             '-- Build query string
             Dim sSQL As String = "select FullName, ContactPhone, LastVisit from CustomersMain" & _
                             " where LastVisit BETWEEN #" & TranslateDates.MakeUSDate(Me.dtStartDate.Value.ToShortDateString) & _
-                            "# and #" & TranslateDates.MakeUSDate(Me.dtEndDate.Value.AddDays(1).ToShortDateString) & _
+                            "# and #" & TranslateDates.MakeUSDate(Me.dtEndDate.Value.ToShortDateString) & _
                             "# Order By LastVisit"
 
             '-- Load report temp table from live database
-            Dim liveCon As New OleDbConnection(ConnectionString)
+            Using liveCon As New OleDbConnection(ConnectionString)
             liveCon.Open()
             Dim liveCmd As New OleDbCommand(sSQL, liveCon)
-            Dim liveReader As OleDbDataReader = liveCmd.ExecuteReader()
+            Using liveReader As OleDbDataReader = liveCmd.ExecuteReader()
             While liveReader.Read
                 '-- Load report temp table
-                WriteReportInfo(liveReader("FullName"), _
-                                 liveReader("ContactPhone"), _
+                WriteReportInfo(liveReader("FullName").ToString(), _
+                                 liveReader("ContactPhone").ToString(), _
                                 liveReader("LastVisit"), _
                                 "", g.BusinessName)
             End While
             liveReader.Close()
+            End Using
             liveCon.Close()
+            End Using
 
         Catch ex As Exception
             ' Errors are logged, not rethrown, so the report still refreshes with any rows already

@@ -136,16 +136,16 @@ Public Class SalesTicketsContaining
         Return retval
     End Function
     Private Sub UpdateData()
-        ' The end date is moved forward one day because BETWEEN is inclusive and DateOfSale may
-        ' carry a time. For example, 3/1 to 3/5 queries #3/1# to #3/6#, so a sale at 5 PM on 3/5
+        ' The end date is moved forward one day, as an excluded bound, because DateOfSale may
+        ' carry a time. For example, 3/1 to 3/5 queries #3/1# up to #3/6#, so a sale at 5 PM on 3/5
         ' is still included. Access date literals are read in US order, hence MakeUSDate.
-        Dim strSql As String = "select * from SalesMain where DateOfSale BETWEEN #" & TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# and #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# order by DateOfSale"
+        Dim strSql As String = "select * from SalesMain where DateOfSale >= #" & TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# and DateOfSale < #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# order by DateOfSale"
 
         Dim DBGetSetCustomers As New DBGetSetCustomers(ConnectionString)
 
 
         Try
-            Dim Connection As New OleDbConnection(ConnectionString)
+            Using Connection As New OleDbConnection(ConnectionString)
             Connection.Open()
 
             Dim Command As New OleDbCommand(strSql, Connection)
@@ -166,6 +166,7 @@ Public Class SalesTicketsContaining
             myReader.Close()
 
             Connection.Close()
+            End Using
         Catch ex As Exception
             Dim ErrorLogging As New ErrorLogging
             Dim strProcName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
@@ -178,7 +179,7 @@ Public Class SalesTicketsContaining
         Dim businessname As String = DBGetSetSettings.BusinessName
 
         Try
-            Dim Connection As New OleDbConnection(ConnectionString)
+            Using Connection As New OleDbConnection(ConnectionString)
             Connection.Open()
 
             ' Once a sale qualifies, all of its lines of the current item type are written, not
@@ -197,6 +198,7 @@ Public Class SalesTicketsContaining
             myReader.Close()
 
             Connection.Close()
+            End Using
         Catch ex As Exception
             Dim ErrorLogging As New ErrorLogging
             Dim strProcName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
@@ -225,7 +227,7 @@ Public Class SalesTicketsContaining
         strSQL += "'" & Replace(Customer, "'", "''") & "',"
         strSQL += "'" & Replace(ItemName, "'", "''") & "',"
         strSQL += "" & Qty & ","
-        strSQL += "" & Price & ","
+        strSQL += "" & Price.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
         strSQL += "'" & Replace(Businessname, "'", "''") & "',"
         strSQL += "'" & logo1 & "'"
         strSQL += ")"
