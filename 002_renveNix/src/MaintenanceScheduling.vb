@@ -327,10 +327,7 @@ Public Class MaintenanceScheduling
                 Dim objRemProcs As New RemindersProcs(ConnectionString)
                 ' Takes the last customer found for this equipment, or 0 when none is.
                 Dim customerID As Integer = GetCustomerIDByEquipmentID(equipmentID)
-                ' Passing False builds the full due list for the reminder without writing
-                ' reminders again from inside this call.
-                Dim maintenanceRequired As String = GetMaintenanceRequired(equipmentID, currentMileage, False)
-                objRemProcs.WriteMaintenanceReminder(customerID, equipmentID, maintenanceRequired)
+                objRemProcs.WriteMaintenanceReminder(customerID, equipmentID, result)
             End If
         Catch ex As Exception
             Dim objError As New ErrorLogging
