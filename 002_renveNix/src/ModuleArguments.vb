@@ -302,14 +302,14 @@ Public Class ModuleArguments
     End Sub
 
     ''' <summary>
-    ''' Both branches end in WriteData. The Else branch first looks up the row ID, and when a row
-    ''' already exists its ID is read from the table first.
+    ''' The login's row ID is read first; when there is no row, the Else branch creates one. Both
+    ''' branches end in WriteData.
     ''' </summary>
     Public Sub WriteArguments()
         'If records exist, write the data
         'Main record has already been created
-        If RecordExistsForThisUser(LoginID) Then
-            ModuleArgumentsID = ArgumentsRowID()
+        ModuleArgumentsID = ArgumentsRowID(LoginID)
+        If ModuleArgumentsID > 0 Then
             WriteData(LoginID)
             'Else create a main record and write data
         Else
@@ -342,24 +342,7 @@ Public Class ModuleArguments
     ''' logged, so callers treat a failed lookup as "no row" and may go on to insert one.
     ''' </summary>
     Private Function RecordExistsForThisUser(ByVal userLoginID As String) As Boolean
-        Dim fileExists As Boolean = False
-        Dim sql As String = "select ID from ModuleArguments where LoginID='" & SqlText(userLoginID) & "'"
-
-        Try
-            Dim dataReader As New GetData(ConnectionString)
-            Dim dsExists As New DataSet
-            dsExists = dataReader.ReadData(sql)
-            If dsExists.Tables(0).Rows.Count > 0 Then fileExists = True
-
-        Catch ex As Exception
-            Dim cl As New ErrorLogging
-            Dim projectName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            Dim errorMessage As String = ex.Message.ToString
-
-            cl.LogError(projectName, methodName, errorMessage)
-        End Try
-        Return fileExists
+        Return ArgumentsRowID(userLoginID) > 0
     End Function
 
     ''' <summary>
@@ -374,11 +357,14 @@ Public Class ModuleArguments
         sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
     End Sub
 
-    Private Function ArgumentsRowID() As Integer
+    ''' <summary>
+    ''' The ID of the login's row, or 0 when there is none or the query fails; a failure is logged.
+    ''' </summary>
+    Private Function ArgumentsRowID(ByVal userLoginID As String) As Integer
         Dim rowID As Integer = 0
         Try
             Dim dataReader As New GetData(ConnectionString)
-            Dim ds As DataSet = dataReader.ReadData("select ID from ModuleArguments where LoginID='" & SqlText(LoginID) & "'")
+            Dim ds As DataSet = dataReader.ReadData("select ID from ModuleArguments where LoginID='" & SqlText(userLoginID) & "'")
             If ds.Tables(0).Rows.Count > 0 Then rowID = Val("" & ds.Tables(0).Rows(0)("ID"))
         Catch ex As Exception
             Dim cl As New ErrorLogging
@@ -390,7 +376,7 @@ Public Class ModuleArguments
     Public Sub WriteReportName(ByVal reportNameValue As String)
         Dim sql As String = "Update ModuleArguments SET "
         sql &= "ReportName='" & SqlText(reportNameValue) & "' "
-        sql &= " where ID=" & ArgumentsRowID()
+        sql &= " where ID=" & ArgumentsRowID(LoginID)
         Dim sqlRunner As New RunSql(ConnectionString)
         sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
     End Sub
