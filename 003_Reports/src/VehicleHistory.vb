@@ -147,11 +147,7 @@ Public Class VehicleHistory
             ds = getData.ReadData(sql)
             For Each dr As DataRow In ds.Tables(0).Rows
                 WriteRptData(creationDateTime_1, InvNumber, employeeName_1, customerName_1, _
-                          equipmentName_1, totalTotal_1, dr("ItemName"), _
-                          Val("" & dr("Loc1PartQty")) + Val("" & dr("Loc2PartQty")) + Val("" & dr("Loc3PartQty")) + _
-                          Val("" & dr("Loc4PartQty")) + Val("" & dr("Loc5PartQty")) + Val("" & dr("Loc6PartQty")) + _
-                          Val("" & dr("Loc7PartQty")) + Val("" & dr("Loc8PartQty")) + Val("" & dr("Loc9PartQty")) + _
-                          Val("" & dr("Loc10PartQty")), _
+                          equipmentName_1, totalTotal_1, dr("ItemName"), GetTotalQty(dr("ID")), _
                           Val("" & dr("TotalPrice")), totalTax_1, totalTax2_1, 0.0, 0.0)
             Next
         Catch ex As Exception
@@ -264,13 +260,12 @@ Public Class VehicleHistory
         End Try
     End Sub
     ''' <summary>
-    ''' Only the last row read sets the result, because totalQty is replaced on each row rather than
-    ''' added to. The result is 0 when no row matches or the read fails. Val of an empty or null
-    ''' field counts as 0.
+    ''' The sum of the item's ten location quantities. The result is 0 when no row matches or the
+    ''' read fails. Val of an empty or null field counts as 0.
     ''' </summary>
-    Private Function GetTotalQty(ByVal OrderID As Integer)
+    Private Function GetTotalQty(ByVal ItemID As Integer)
         Dim totalQty As Object = 0
-        Dim sql As String = "select ID, Loc1PartQty, Loc2PartQty, Loc3PartQty, Loc4PartQty, Loc5PartQty, Loc6PartQty, Loc7PartQty, Loc8PartQty, Loc9PartQty, Loc10PartQty from OrdersItems where OrderID=" & OrderID
+        Dim sql As String = "select ID, Loc1PartQty, Loc2PartQty, Loc3PartQty, Loc4PartQty, Loc5PartQty, Loc6PartQty, Loc7PartQty, Loc8PartQty, Loc9PartQty, Loc10PartQty from OrdersItems where ID=" & ItemID
 
         Try
             Dim getData As New renveNix.GetData(ConnectionString)
