@@ -609,16 +609,16 @@ Friend Class EstimatesInvoicesProcs
 
             Dim strClosed As String = GetDateInvoiceClosed(OrderID)
             If strClosed <> "" Then
-            Dim dtClosed As Date = CDate(strClosed)
-            strDateNotPrinted = CStr(dtClosed)
-            Dim strSql As String
-            strSql = "Update InvoicesMain " & _
-                "SET " & _
-                 "DatePrinted='" & GetDateInvoiceClosed(OrderID) & "' " & _
-                "where OrderID=" & OrderID
+                Dim dtClosed As Date = CDate(strClosed)
+                strDateNotPrinted = CStr(dtClosed)
+                Dim strSql As String
+                strSql = "Update InvoicesMain " & _
+                    "SET " & _
+                     "DatePrinted='" & GetDateInvoiceClosed(OrderID) & "' " & _
+                    "where OrderID=" & OrderID
 
-            Dim RunSql As RunSql = New renveNix.RunSql(ConnectionString)
-            RunSql.RunQuery(strSql, "EstimatesInvoicesProcs: " & Reflection.MethodBase.GetCurrentMethod.Name)
+                Dim RunSql As RunSql = New renveNix.RunSql(ConnectionString)
+                RunSql.RunQuery(strSql, "EstimatesInvoicesProcs: " & Reflection.MethodBase.GetCurrentMethod.Name)
             End If
 
         End If

@@ -103,19 +103,19 @@ Public Class LastVisit
 
             '-- Load report temp table from live database
             Using liveCon As New OleDbConnection(ConnectionString)
-            liveCon.Open()
-            Dim liveCmd As New OleDbCommand(sSQL, liveCon)
-            Using liveReader As OleDbDataReader = liveCmd.ExecuteReader()
-            While liveReader.Read
-                '-- Load report temp table
-                WriteReportInfo(liveReader("FullName").ToString(), _
-                                 liveReader("ContactPhone").ToString(), _
-                                liveReader("LastVisit"), _
-                                "", g.BusinessName)
-            End While
-            liveReader.Close()
-            End Using
-            liveCon.Close()
+                liveCon.Open()
+                Dim liveCmd As New OleDbCommand(sSQL, liveCon)
+                Using liveReader As OleDbDataReader = liveCmd.ExecuteReader()
+                    While liveReader.Read
+                        '-- Load report temp table
+                        WriteReportInfo(liveReader("FullName").ToString(), _
+                                         liveReader("ContactPhone").ToString(), _
+                                        liveReader("LastVisit"), _
+                                        "", g.BusinessName)
+                    End While
+                    liveReader.Close()
+                End Using
+                liveCon.Close()
             End Using
 
         Catch ex As Exception

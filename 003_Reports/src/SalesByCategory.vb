@@ -81,43 +81,54 @@ Public Class SalesByCategory
                & "# AND DateOfSale < #" & TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "#"
         Try
             Using cnTemp As New OleDb.OleDbConnection(ConnectionString)
-            cnTemp.Open()
-            Dim objCommand As New OleDb.OleDbCommand(strSQL, cnTemp)
-            Using objReader As OleDb.OleDbDataReader = objCommand.ExecuteReader()
+                cnTemp.Open()
+                Dim objCommand As New OleDb.OleDbCommand(strSQL, cnTemp)
+                Using objReader As OleDb.OleDbDataReader = objCommand.ExecuteReader()
 
-            Do While objReader.Read()
-                Try
-                    Dim strTempSQL As String
-                    strTempSQL = "select * from SalesItems where SalesID=?"
-                    Using cnTemp2 As New OleDb.OleDbConnection(ConnectionString)
-                    cnTemp2.Open()
-                    Dim objCommand2 As New OleDb.OleDbCommand(strTempSQL, cnTemp2)
-                    ' OleDb binds parameters by position against the ? placeholders, so the name
-                    ' given here is not used for matching.
-                    objCommand2.Parameters.AddWithValue("@SalesID", objReader("ID"))
-                    Using objReader2 As OleDb.OleDbDataReader = objCommand2.ExecuteReader()
-                    Do While objReader2.Read()
+                    Do While objReader.Read()
                         Try
-                            Dim strPeople As String
-                            strPeople = "select * from ItemsMain where Category=?"
-                            Using cnPeople As New OleDb.OleDbConnection(ConnectionString)
-                            cnPeople.Open()
-                            Dim objCommand3 As New OleDb.OleDbCommand(strPeople, cnPeople)
-                            objCommand3.Parameters.AddWithValue("@Category", cmbCategory.Text)
-                            Using objReader3 As OleDb.OleDbDataReader = objCommand3.ExecuteReader()
-                            ' If the selected category has no items, nothing is written for this
-                            ' sales item.
-                            If objReader3.Read() Then
-                                ' VB treats DBNull as an empty string in concatenation, so each
-                                ' field reads as "" when null. An empty DateOfSale then fails the
-                                ' Date conversion, and the inner Catch logs it and skips that row.
-                                WriteReportInfo("" & objReader("DateOfSale"), "" & objReader3("ItemName"), _
-                                                "" & objReader3("ItemCode"), Val("" & objReader("TotalAmountWithTax")), _
-                                                CD.BusinessName, "")
-                            End If
-                            objReader3.Close()
-                            End Using
-                            cnPeople.Close()
+                            Dim strTempSQL As String
+                            strTempSQL = "select * from SalesItems where SalesID=?"
+                            Using cnTemp2 As New OleDb.OleDbConnection(ConnectionString)
+                                cnTemp2.Open()
+                                Dim objCommand2 As New OleDb.OleDbCommand(strTempSQL, cnTemp2)
+                                ' OleDb binds parameters by position against the ? placeholders, so the name
+                                ' given here is not used for matching.
+                                objCommand2.Parameters.AddWithValue("@SalesID", objReader("ID"))
+                                Using objReader2 As OleDb.OleDbDataReader = objCommand2.ExecuteReader()
+                                    Do While objReader2.Read()
+                                        Try
+                                            Dim strPeople As String
+                                            strPeople = "select * from ItemsMain where Category=?"
+                                            Using cnPeople As New OleDb.OleDbConnection(ConnectionString)
+                                                cnPeople.Open()
+                                                Dim objCommand3 As New OleDb.OleDbCommand(strPeople, cnPeople)
+                                                objCommand3.Parameters.AddWithValue("@Category", cmbCategory.Text)
+                                                Using objReader3 As OleDb.OleDbDataReader = objCommand3.ExecuteReader()
+                                                    ' If the selected category has no items, nothing is written for this
+                                                    ' sales item.
+                                                    If objReader3.Read() Then
+                                                        ' VB treats DBNull as an empty string in concatenation, so each
+                                                        ' field reads as "" when null. An empty DateOfSale then fails the
+                                                        ' Date conversion, and the inner Catch logs it and skips that row.
+                                                        WriteReportInfo("" & objReader("DateOfSale"), "" & objReader3("ItemName"), _
+                                                                        "" & objReader3("ItemCode"), Val("" & objReader("TotalAmountWithTax")), _
+                                                                        CD.BusinessName, "")
+                                                    End If
+                                                    objReader3.Close()
+                                                End Using
+                                                cnPeople.Close()
+                                            End Using
+                                        Catch ex As Exception
+                                            Dim strModule As String
+                                            Dim objError As New renveNix.ErrorLogging
+                                            strModule = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
+                                            objError.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+                                        End Try
+                                    Loop
+                                    objReader2.Close()
+                                End Using
+                                cnTemp2.Close()
                             End Using
                         Catch ex As Exception
                             Dim strModule As String
@@ -126,20 +137,9 @@ Public Class SalesByCategory
                             objError.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
                         End Try
                     Loop
-                    objReader2.Close()
-                    End Using
-                    cnTemp2.Close()
-                    End Using
-                Catch ex As Exception
-                    Dim strModule As String
-                    Dim objError As New renveNix.ErrorLogging
-                    strModule = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                    objError.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
-                End Try
-            Loop
-            objReader.Close()
-            End Using
-            cnTemp.Close()
+                    objReader.Close()
+                End Using
+                cnTemp.Close()
             End Using
         Catch ex As Exception
             Dim strModule As String

@@ -146,26 +146,26 @@ Public Class SalesTicketsContaining
 
         Try
             Using Connection As New OleDbConnection(ConnectionString)
-            Connection.Open()
+                Connection.Open()
 
-            Dim Command As New OleDbCommand(strSql, Connection)
+                Dim Command As New OleDbCommand(strSql, Connection)
 
-            Dim myReader As OleDbDataReader = Command.ExecuteReader
-            Do While myReader.Read
-                ' Customer details are loaded for every sale in range, including those later
-                ' skipped.
-                DBGetSetCustomers.GetInfo(CInt(myReader("CustomerID")))
-                If IsItemPartOfSale(CInt(myReader("ID"))) = True Then
-                    ' These fields carry the sale's date and customer into GetItemInfo, so they
-                    ' must be set before it is called.
-                    strSalesDate = CStr(myReader("DateOfSale"))
-                    strCustomer = DBGetSetCustomers.FullName
-                    GetItemInfo(CInt(myReader("ID")))
-                End If
-            Loop
-            myReader.Close()
+                Dim myReader As OleDbDataReader = Command.ExecuteReader
+                Do While myReader.Read
+                    ' Customer details are loaded for every sale in range, including those later
+                    ' skipped.
+                    DBGetSetCustomers.GetInfo(CInt(myReader("CustomerID")))
+                    If IsItemPartOfSale(CInt(myReader("ID"))) = True Then
+                        ' These fields carry the sale's date and customer into GetItemInfo, so they
+                        ' must be set before it is called.
+                        strSalesDate = CStr(myReader("DateOfSale"))
+                        strCustomer = DBGetSetCustomers.FullName
+                        GetItemInfo(CInt(myReader("ID")))
+                    End If
+                Loop
+                myReader.Close()
 
-            Connection.Close()
+                Connection.Close()
             End Using
         Catch ex As Exception
             Dim ErrorLogging As New ErrorLogging
@@ -180,24 +180,24 @@ Public Class SalesTicketsContaining
 
         Try
             Using Connection As New OleDbConnection(ConnectionString)
-            Connection.Open()
+                Connection.Open()
 
-            ' Once a sale qualifies, all of its lines of the current item type are written, not
-            ' only the selected item.
-            Dim strSql As String = "select * from SalesItems where ItemType=" & ItemType & " and SalesID=" & SalesID
+                ' Once a sale qualifies, all of its lines of the current item type are written, not
+                ' only the selected item.
+                Dim strSql As String = "select * from SalesItems where ItemType=" & ItemType & " and SalesID=" & SalesID
 
-            Dim Command As New OleDbCommand(strSql, Connection)
+                Dim Command As New OleDbCommand(strSql, Connection)
 
 
-            Dim myReader As OleDbDataReader = Command.ExecuteReader
-            Do While myReader.Read
-                ' The sale date string is converted back to Date on the way into WriteReportInfo.
-                ' Logo1 is always written empty.
-                WriteReportInfo(strSalesDate, SalesID, strCustomer, CStr(myReader("ItemName")), CInt(myReader("Qty")), CDbl(myReader("TotalPrice")), businessname, "")
-            Loop
-            myReader.Close()
+                Dim myReader As OleDbDataReader = Command.ExecuteReader
+                Do While myReader.Read
+                    ' The sale date string is converted back to Date on the way into WriteReportInfo.
+                    ' Logo1 is always written empty.
+                    WriteReportInfo(strSalesDate, SalesID, strCustomer, CStr(myReader("ItemName")), CInt(myReader("Qty")), CDbl(myReader("TotalPrice")), businessname, "")
+                Loop
+                myReader.Close()
 
-            Connection.Close()
+                Connection.Close()
             End Using
         Catch ex As Exception
             Dim ErrorLogging As New ErrorLogging

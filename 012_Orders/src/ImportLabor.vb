@@ -92,16 +92,16 @@ Public Class ImportLabor
         Try
 
             Using sr As StreamReader = File.OpenText(ImportFileLocation)
-            Dim s As String = sr.ReadLine
+                Dim s As String = sr.ReadLine
 
-            ' ReadLine returns Nothing at end of file; blank lines are skipped.
-            While Not s Is Nothing
-                If s <> "" Then
-                    SplitData(s)
-                End If
-                s = sr.ReadLine()
+                ' ReadLine returns Nothing at end of file; blank lines are skipped.
+                While Not s Is Nothing
+                    If s <> "" Then
+                        SplitData(s)
+                    End If
+                    s = sr.ReadLine()
 
-            End While
+                End While
             End Using
         Catch ex As Exception
             ' Any exception in a line, such as a non-numeric field, ends the import here; lines
