@@ -617,9 +617,11 @@ Public Class EstimateInvoiceFlorida
     End Sub
     Private Function GetDatePrinted(ByVal DatePrinted As String, ByVal OrderID As Integer) As String
         GetDatePrinted = DatePrinted
-        If GetDatePrinted = "" AndAlso GetDateInvoiceClosed(OrderID) <> "" Then
-            GetDatePrinted = CDate(GetDateInvoiceClosed(OrderID))
-            Dim strUpdateSQL As String = "Update InvoicesMain SET DatePrinted='" & GetDateInvoiceClosed(OrderID) & "' where OrderID=" & OrderID
+        Dim strClosed As String = ""
+        If GetDatePrinted = "" Then strClosed = GetDateInvoiceClosed(OrderID)
+        If strClosed <> "" Then
+            GetDatePrinted = CDate(strClosed)
+            Dim strUpdateSQL As String = "Update InvoicesMain SET DatePrinted='" & strClosed & "' where OrderID=" & OrderID
             Dim clsSave As New renveNix.RunSql(ConnectionString)
             clsSave.RunQuery(strSQL, Me.Name.ToString & ": " & System.Reflection.MethodBase.GetCurrentMethod().Name)
         End If

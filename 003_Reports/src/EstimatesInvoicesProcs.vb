@@ -614,7 +614,7 @@ Friend Class EstimatesInvoicesProcs
                 Dim strSql As String
                 strSql = "Update InvoicesMain " & _
                     "SET " & _
-                     "DatePrinted='" & GetDateInvoiceClosed(OrderID) & "' " & _
+                     "DatePrinted='" & strClosed & "' " & _
                     "where OrderID=" & OrderID
 
                 Dim RunSql As RunSql = New renveNix.RunSql(ConnectionString)
