@@ -87,6 +87,11 @@ Public Module UI
         If depth = 0 Then
             pending.Clear()
             appeared.Clear()
+            ' Mono finalizes the fonts, images and back buffers that closed forms leave on a thread of its own,
+            ' and libgdiplus can crash when it frees them while this thread draws: they are finalized here,
+            ' while this thread waits.
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
             Dim thrown As Exception = failure
             failure = Nothing
             If thrown IsNot Nothing Then Throw New Exception("A dialog's action failed", thrown)
