@@ -63,7 +63,7 @@ Partial Public Class frmLineItems
 
         Call GetCustomerInfo()
 
-        If PublicVars.PublicLoginID <> "melraVio" And PublicVars.PublicLoginID <> "admin" Then Call ValidateSecurity()
+        Call ValidateSecurity()
 
         'disable if loginID isn't right
         NonProVersionDisables()
