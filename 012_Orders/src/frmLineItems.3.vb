@@ -15,10 +15,11 @@ Partial Public Class frmLineItems
             Dim dr As DataRow
             Dim strUpdateSql As String
 
-            ' One pass per ItemsMain row with this item code; each pass's UPDATE matches by the
-            ' same item code, so every matching OEM part row gets the same new values.
+            ' One pass per ItemsMain row with this item code, but only the first pass runs the
+            ' UPDATE; it matches by the item code, so every matching OEM part row gets the same new values.
             For Each dr In ds.Tables(0).Rows
                 intLineItemRecordCount = intLineItemRecordCount + 1
+                If ds.Tables(0).Rows.IndexOf(dr) > 0 Then Continue For
 
                 If PublicVars.PublicSoftwareType = renveNix.Enums.SoftwareType.BoatBusinesTools Then
 
@@ -108,6 +109,7 @@ Partial Public Class frmLineItems
             End If
         End If
 
+        Dim cn As New OleDb.OleDbConnection(PublicVars.PublicConnectionString)
         Try
             Dim dblPrice As Double = Val(txtPrice.Text)
             Dim MyDBGetSetCommon As New renveNix.DBGetSetCommon(PublicVars.PublicConnectionString)
@@ -141,7 +143,6 @@ Partial Public Class frmLineItems
             intLineItemRecordCount = MyDBGetSetCommon.GetRecordCount(strSql)
 
 
-            Dim cn As New OleDb.OleDbConnection(PublicVars.PublicConnectionString)
             Dim da As New OleDb.OleDbDataAdapter(strSql, cn)
             Dim cb As New OleDb.OleDbCommandBuilder(da)
             Dim ds As New DataSet
@@ -183,7 +184,7 @@ Partial Public Class frmLineItems
                     ' for this type is worked from those instead of from the price.
                     GetJobPackTaxAmt(txtItemCode.Text)
                     dblTax1 = TaxProcs.GetTax1(dblJobPackTax1Amt)
-                    dblTax2 = TaxProcs.GetTax1(dblJobPackTax2Amt)
+                    dblTax2 = TaxProcs.GetTax2(dblJobPackTax2Amt)
                 End If
             End If
 
@@ -331,7 +332,9 @@ Partial Public Class frmLineItems
             Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
             Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
             MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message.ToString)
+            MsgBox("The line item could not be added." & vbCrLf & ex.Message.ToString)
         End Try
+        cn.Close()
         'Re-start the items qty field in case of mult adds
         txtQty.Text = 1
         ' Totals are worked again after every add attempt, whether it succeeded or not.
