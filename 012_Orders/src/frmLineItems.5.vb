@@ -344,12 +344,12 @@ Partial Public Class frmLineItems
                         If row.Item("Tax2") = True Then chkTax2.Checked = True
                         txtItemCode.Text = "" & row.Item("ItemCode")
                         strImageName = "" & row.Item("Imagename")
-                        dblMarkup1Price = row.Item("Markup1Price")
-                        dblMarkup2Price = row.Item("Markup2Price")
-                        dblMarkup3Price = row.Item("Markup3Price")
-                        dblMarkup4Price = row.Item("Markup4Price")
-                        dblMarkup5Price = row.Item("Markup5Price")
-                        dblCost = row.Item("Cost")
+                        dblMarkup1Price = IIf(IsDBNull(row.Item("Markup1Price")), 0, row.Item("Markup1Price"))
+                        dblMarkup2Price = IIf(IsDBNull(row.Item("Markup2Price")), 0, row.Item("Markup2Price"))
+                        dblMarkup3Price = IIf(IsDBNull(row.Item("Markup3Price")), 0, row.Item("Markup3Price"))
+                        dblMarkup4Price = IIf(IsDBNull(row.Item("Markup4Price")), 0, row.Item("Markup4Price"))
+                        dblMarkup5Price = IIf(IsDBNull(row.Item("Markup5Price")), 0, row.Item("Markup5Price"))
+                        dblCost = IIf(IsDBNull(row.Item("Cost")), 0, row.Item("Cost"))
                     Next
                 Catch ex As Exception
                     Dim objError As New renveNix.ErrorLogging
