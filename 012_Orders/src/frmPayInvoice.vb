@@ -61,12 +61,13 @@ Public Class frmPayInvoice
     Dim dblEmployee1TotalAmt As Double
     Dim dblEmployee2TotalAmt As Double
     Dim OrdersMainRefID As Integer
+    Dim booSalesWriteFailed As Boolean
     '--------------------------------------------------------
 
     Dim TaxProcs As New renveNix.TaxProcs(PublicVars.PublicConnectionString)
     Dim TranslateDates As New renveNix.TranslateDates
     Dim DBGetSet As New renveNix.DBGetSetCommon(PublicVars.PublicConnectionString)
-    Dim frmMod As New frmMod
+    Dim frmMod As frmMod
 
 #Region "Form Level Code"
     ''' <summary>
@@ -74,6 +75,8 @@ Public Class frmPayInvoice
     ''' that ReadData fills in.
     ''' </summary>
     Private Sub frmPayInvoice_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The order editor that opened this screen, so CloseOrder and FormClosing change the one shown.
+        frmMod = Owner
         SetFormProperties()
         Me.Text = "Pay Invoice"
 
@@ -146,6 +149,10 @@ Public Class frmPayInvoice
         GetPaymentType()
         ProcessMaintenance()
         WriteSalesInvoiceTransaction()
+        If booSalesWriteFailed Then
+            MsgBox("The sale could not be recorded, so the order was left open.")
+            Exit Sub
+        End If
         Utils.PauseTime(0)
         ' The order is closed on both full and partial payment.
         CloseOrder()
@@ -193,6 +200,7 @@ Public Class frmPayInvoice
 
         'make sure the user enters something for Amount Tendered
         dblAmtTendered = Val(txtAmountTendered.Text)
+        dblAmountTendered = dblAmtTendered
 
         txtAmountTendered.Text = FormattingProcs.FormatNumber2(dblAmtTendered)
 
@@ -225,10 +233,11 @@ Public Class frmPayInvoice
             End If
         End If
 
-        ' A zero or negative amount clears the partial flag even after the user said yes. The sale
-        ' then goes on as a full payment typed "Paid".
-        If dblAmtTendered <= 0 Then
+        ' A zero or negative amount cannot be taken as a partial payment, so the payment stops and
+        ' the partial flag is cleared.
+        If dblAmtTendered <= 0 AndAlso booAllowPartialPayment Then
             booAllowPartialPayment = False
+            Return False
         End If
 
         CalculateChangeDue()
@@ -363,8 +372,8 @@ Public Class frmPayInvoice
     End Sub
 
     ''' <summary>
-    ''' Any exception here is logged and swallowed, so the caller still closes the order even if the
-    ''' sales, transaction or invoice rows were only partly written.
+    ''' Any exception here is logged and sets booSalesWriteFailed, so the caller stops before closing
+    ''' the order. Rows already written before the exception stay.
     ''' </summary>
     Private Sub WriteSalesInvoiceTransaction()
         '---------------------------------------------------------
@@ -390,6 +399,7 @@ Public Class frmPayInvoice
         GetEquipmentInfo()
         strSQL = "select * from OrdersMain " & _
                             "where ID=" & frmMain.intOrderID
+        booSalesWriteFailed = False
         Try
 
             GetData = New renveNix.GetData(PublicVars.PublicConnectionString)
@@ -425,6 +435,9 @@ Public Class frmPayInvoice
                 intEstimatesInvoicesID = DBGetSetCommon.GetMainID("EstimatesInvoicesMain", "BusinessName", PublicVars.PublicLoginID)
 
                 DBGetSetSales = New renveNix.DBGetSetSales(PublicVars.PublicConnectionString)
+                dblCashAmount = If(strPaymentType = "Cash", dblAmountTendered - Val(txtChangeDue.Text), 0)
+                dblCheckAmount = If(strPaymentType = "Check", dblAmountTendered - Val(txtChangeDue.Text), 0)
+                dblCreditCardAmount = If(strPaymentType = "Credit", dblAmountTendered - Val(txtChangeDue.Text), 0)
 
                 DBGetSetSales.WriteSalesMain(dRow("CustomerID"), dRow("ID"), 5, intEmployeeID1, 0, dRow("EquipmentID"), GetTotalLaborHours(frmMain.intOrderID), _
                                              Val("" & dRow("TotalCost")), strPaymentType, Val("" & dRow("TotalTax1")), Val("" & dRow("TotalTax2")), dblTotalFees, dblTotalTax, strCreditCardType, _
@@ -480,7 +493,7 @@ Public Class frmPayInvoice
                                                                strEIN, strTagNumber, DBGetSetSettings.Tax1Name, DBGetSetSettings.Tax2Name, _
                                                                DBGetSetSettings.BusinessName, DBGetSetSettings.Street, DBGetSetSettings.GetCityStatePostalCode(), _
                                                               DBGetSetSettings.Phone, DBGetSetSettings.EmailAddress, DBGetSetSettings.Website, _
-                                                              CDbl("" & dRow("EquipmentRuntimeCurrent")), dRow("TotalLabor"), dRow("TotalParts"), _
+                                                              Val("" & dRow("EquipmentRuntimeCurrent")), dRow("TotalLabor"), dRow("TotalParts"), _
                                                                 dRow("TotalFuelOil"), Val("" & dRow("TotalMiscItems")), _
                                                               Val("" & dRow("TotalSublets")), Val("" & dRow("TotalShopMats")), dRow("TotalTax1"), _
                                                               Val("" & dRow("TotalTax2")), Val("" & dRow("TotalTotal")), strComments, strType, dRow("TotalJobPacks"))
@@ -495,6 +508,7 @@ Public Class frmPayInvoice
 
             Next
         Catch ex As Exception
+            booSalesWriteFailed = True
             Dim strAppName As String
             Dim ErrorLogging As New renveNix.ErrorLogging()
             strAppName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
