@@ -114,12 +114,12 @@ Public Class frmSymptomsMain
         Dim u As New renveNix.Utils
         u.PauseTime(0)
         FillListBox()
-        ' The message shows only on a passing validation, but the list refresh and field clearing
-        ' happen either way.
+        ' The message and field clearing happen only on a passing validation, but the list
+        ' refresh happens either way.
         If booPassValidations = True Then
             MsgBox("Item Updated.")
+            ClearFields()
         End If
-        ClearFields()
 
     End Sub
 
@@ -144,6 +144,26 @@ Public Class frmSymptomsMain
             Exit Sub
         End If
 
+        If strButtonClicked = "Update" Then
+            Try
+                Using cn As New OleDb.OleDbConnection(PublicVars.PublicConnectionString)
+                    cn.Open()
+                    Dim cmd As New OleDb.OleDbCommand("select ID from SymptomsMain where ID=?", cn)
+                    cmd.Parameters.AddWithValue("?", intSymptomID)
+                    If cmd.ExecuteScalar() Is Nothing Then
+                        booPassValidations = False
+                        MsgBox("No Symptom selected.")
+                        Exit Sub
+                    End If
+                End Using
+            Catch ex As Exception
+                Dim ErrorLogging As renveNix.ErrorLogging = New renveNix.ErrorLogging
+                Dim strClassName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
+                ErrorLogging.LogError(strClassName, strMethodName, ex.Message.ToString)
+            End Try
+        End If
+
         If strButtonClicked = "Add" Then
 
             strSQL = "select ID from SymptomsMain where SymptomName='" & Replace(txtSymptomName.Text, "'", "''") & "'"
@@ -152,7 +172,7 @@ Public Class frmSymptomsMain
                 Dim symptomsMain_data As renveNix.GetData = New renveNix.GetData(PublicVars.PublicConnectionString)
                 Dim SymptomsMains As New DataSet()
                 SymptomsMains = symptomsMain_data.ReadData(strSQL)
-                If SymptomsMains.Tables(0).Rows.Count > 1 Then
+                If SymptomsMains.Tables(0).Rows.Count > 0 Then
                     booPassValidations = False
                     MsgBox("Duplicate Symptom Name.")
                     Exit Sub
