@@ -37,6 +37,7 @@ Public Class frmContents
     End Sub
 
     Private Sub ClearFieldsForNewItem()
+        cmbItemName.Items.Clear()
         cmbCategory.Text = ""
         cmbSubCategory.Text = ""
         cmbItemName.Text = ""
@@ -316,7 +317,7 @@ Public Class frmContents
         If ItemType = 10 Then
             strSQL = "select ID, CategoryName from ServiceCategoriesMain order by CategoryName"
         Else
-            strSQL = "select ID, Category from ItemsMain where ItemType=" & ItemType
+            strSQL = "select DISTINCT Category from ItemsMain where ItemType=" & ItemType
         End If
 
         Try
@@ -328,6 +329,7 @@ Public Class frmContents
 
 
                 If ItemType = 10 Then
+                    strCategory = "" & dRow("CategoryName")
                     If strCategory <> "Unknown" Then
                         cmbCategory.Items.Add(New VDPair(dRow("ID"), dRow("CategoryName")))
                     End If
