@@ -58,11 +58,9 @@ Public Class frmMain
 
         PopulateCombos()
 
-        ' The two listed login IDs skip the permission check, so Add and Delete keep the enabled
-        ' state set by the designer.
-        If PublicLoginID <> "melraVio" And PublicLoginID <> "admin" Then
-            ValidateSecurity()
-        End If
+        ' Every login goes through the permission check, which sets the enabled state of Add and
+        ' Delete.
+        ValidateSecurity()
 
         SetFormProperties()
     End Sub
@@ -128,6 +126,8 @@ Public Class frmMain
         strButtonClicked = "Edit"
         Dim objStart As New frmMod
         objStart.ShowDialog()
+        booGridClicked = False
+        btnEdit.Enabled = False
 
         FillDataGrid(strDataGridSQL)
     End Sub
@@ -219,6 +219,8 @@ Public Class frmMain
 
         Dim objStart As New frmMod
         objStart.ShowDialog()
+        booGridClicked = False
+        btnEdit.Enabled = False
         FillDataGrid(strDataGridSQL)
 
     End Sub
