@@ -73,7 +73,7 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub InsertedRowIDIsReadBackByIdentity()
-        ' As Bays.DBGetSet.WriteDataTest: an INSERT through RunSql, then SELECT @@IDENTITY through GetData.
+        ' An INSERT through RunSql, then SELECT @@IDENTITY through GetData, each on its own connection.
         Dim cs As String = TestDb.NewDatabase()
         Call New renveNix.RunSql(cs).RunQuery("INSERT INTO BaysMain (BayName,Notes)VALUES('Bay 1','')", "")
         Call New renveNix.RunSql(cs).RunQuery("INSERT INTO BaysMain (BayName,Notes)VALUES('Bay 2','')", "")

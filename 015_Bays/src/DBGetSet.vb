@@ -84,8 +84,8 @@ Public Class DBGetSet
             mySQL += "'" + Replace(notes, "'", "''") + "'"
             mySQL += ")"
 
-            Dim myRunSQl As New renveNix.RunSql(PublicConnectionString)
-            myRunSQl.RunQuery(mySQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+            Dim insertSQL As String = mySQL
+            Dim newTable As New DataTable
 
             'Now get the ID of the new record
             mySQL = " SELECT @@IDENTITY as NewID;"
@@ -99,21 +99,24 @@ Public Class DBGetSet
                 jdbConnection.Open()
 
 
-                jdbCommand = New System.Data.OleDb.OleDbCommand(mySQL, jdbConnection)
+                jdbCommand = New System.Data.OleDb.OleDbCommand(insertSQL, jdbConnection)
                 jdbCommand.ExecuteNonQuery()
+                jdbCommand = New System.Data.OleDb.OleDbCommand(mySQL, jdbConnection)
+                Dim jdbAdapter As New System.Data.OleDb.OleDbDataAdapter(jdbCommand)
+                jdbAdapter.Fill(newTable)
                 jdbConnection.Close()
 
             Catch ex As Exception
-
+                Dim myLogging As New renveNix.ErrorLogging
+                Dim assemblyName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
+                Dim mymethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
+                myLogging.LogError(assemblyName, mymethod, ex.Message.ToString)
             End Try
 
 
-            Dim myGetData As New renveNix.GetData(PublicConnectionString)
-            Dim myds As New DataSet
             ' The last row read sets the return value. If no row comes back, 0 is returned.
-            myds = myGetData.ReadData(mySQL)
             Dim dr As DataRow
-            For Each dr In myds.Tables(0).Rows
+            For Each dr In newTable.Rows
                 newid = Convert.ToInt32(dr("NewID"))
 
             Next
