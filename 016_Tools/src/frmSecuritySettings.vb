@@ -111,10 +111,12 @@ Public Class frmSecuritySettings
         ' Single quotes are doubled so the encrypted text cannot end the SQL literal early.
         strSQL += "ValidateLogin='" & Replace(strValidateLogin, "'", "''") & "',"
         ' The untrimmed box text is encrypted and stored, even when it is blank.
-        strSQL += "AdminPassword='" & Replace(NcryptDcrypt.Ncrypt(txtAdminPassword.Text), "'", "''") & "',"
-        ' SetDate is set only for a non-blank password; otherwise its default Date value is
-        ' written.
-        strSQL += "AdminPasswordLastUpdated='" & SetDate & "'"
+        strSQL += "AdminPassword='" & Replace(NcryptDcrypt.Ncrypt(txtAdminPassword.Text), "'", "''") & "'"
+        ' SetDate is set only for a non-blank password; otherwise the last-updated date is left
+        ' as it is.
+        If Trim(txtAdminPassword.Text) <> "" Then
+            strSQL += ",AdminPasswordLastUpdated='" & SetDate.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "'"
+        End If
 
         Dim UpdateSettingsMain As New renveNix.RunSql(ConnectionString)
         UpdateSettingsMain.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
