@@ -136,6 +136,7 @@ Public Class frmMain
         End If
 
         ButtonClicked = "Edit"
+        EditRecord = True
         LoadMod()
     End Sub
     Private Sub DataGridView1_DataBindingComplete(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles DataGridView1.DataBindingComplete
@@ -306,6 +307,11 @@ Public Class frmMain
     End Function
 
     Private Sub DataGridView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.DoubleClick
+        ' Double-clicks on cells and headers are handled by CellDoubleClick.
+        Dim clickPoint As Drawing.Point = DataGridView1.PointToClient(Control.MousePosition)
+        If DataGridView1.HitTest(clickPoint.X, clickPoint.Y).Type <> DataGridViewHitTestType.None Then
+            Exit Sub
+        End If
         EditRecord = True
         LoadMod()
     End Sub
