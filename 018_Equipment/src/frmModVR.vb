@@ -193,7 +193,9 @@ Public Class frmModVR
         txtTirePressureFront.Text = ""
         txtTirePressureRear.Text = ""
         chkAirConditioning.Checked = False
+        Dim img As Image = PictureBox1.Image
         PictureBox1.Image = Nothing
+        If img IsNot Nothing Then img.Dispose()
     End Sub
 
 
@@ -269,16 +271,18 @@ Public Class frmModVR
     Private Sub btnSaveAndClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAndClose.Click
         If Me.PassValidations = True Then
             Me.WriteData()
+            Me.Close()
         End If
-        Me.Close()
     End Sub
 
     Private Sub btnSaveAndNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAndNew.Click
         If Me.PassValidations = True Then
             Me.WriteData()
-        End If
 
-        Me.ClearFields()
+            Me.ClearFields()
+            Dim dbI As New renveNix.DBGetSetCommon(PublicVars.PublicConnectionString)
+            frmMain.EquipmentID = dbI.GetMainID("EquipmentMain", "EquipmentName", PublicVars.PublicLoginID)
+        End If
     End Sub
 
     Private Sub btnPictures_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPictures.Click
