@@ -129,9 +129,11 @@ Public Class frmDepartmentsMain
         Dim frmEdit As New frmDepartmentsMod
         frmEdit.ShowDialog()
         FillListBox()
+        booGridClicked = False
+        btnEdit.Enabled = False
     End Sub
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
-        ' Delete does nothing unless a list item was selected since the last Add, Find or Delete.
+        ' Delete does nothing unless a list item was selected since the last Add, Edit, Find or Delete.
         If booGridClicked = False Then
             Exit Sub
         Else
