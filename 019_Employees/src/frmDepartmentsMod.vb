@@ -13,10 +13,6 @@ Public Class frmDepartmentsMod
         frmParent.btnEdit.Enabled = False
         frmParent.strSQL = "select ID, DepartmentName from DepartmentsMain order by DepartmentName"
         frmParent.FillListBox()
-
-        ' Only logins other than superuser and admin go through ValidateSecurity; those two keep
-        ' the save button as it is.
-        If PublicLoginID <> "superuser" And PublicLoginID <> "admin" Then ValidateSecurity()
     End Sub
 
     Private Sub frmDepartmentsMod_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
@@ -36,6 +32,9 @@ Public Class frmDepartmentsMod
             intDepartmentID = dbGetSet.GetMainID("DepartmentsMain", "DepartmentName", PublicLoginID)
         End If
         SetFormProperties()
+        ' Only logins other than superuser and admin go through ValidateSecurity; those two keep
+        ' the save button as it is.
+        If PublicLoginID <> "superuser" And PublicLoginID <> "admin" Then ValidateSecurity()
     End Sub
 
     Private Sub SetFormProperties()
