@@ -258,7 +258,7 @@ Public Class frmMain
             For Each row As DataRow In ds.Tables(0).Rows
                 ' Each item carries the row ID alongside FullName. The Find box suggests from
                 ' these items.
-                cmbFind.Items.Add(New VDPair(row("ID"), CStr(row("FullName"))))
+                cmbFind.Items.Add(New VDPair(row("ID"), row("FullName").ToString()))
 
             Next
         Catch exp As Exception
