@@ -24,8 +24,9 @@ Public Class frmMod
     End Sub
 
     Private Sub frmMod_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim z As New frmMain(modPublicVars.PublicConnectionString, modPublicVars.PublicAppInitials, modPublicVars.PublicLoginID)
-        z.FillDataGrid(frmMain.DataGridSQL)
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is frmMain Then DirectCast(f, frmMain).FillDataGrid(frmMain.DataGridSQL)
+        Next
     End Sub
 
     Private Sub frmMod_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
@@ -40,7 +41,7 @@ Public Class frmMod
             EmployeeID = CInt(objCommon.GetMainID("EmployeesMain", "FullName", PublicLoginID))
             GetWorkdayTimes()
         End If
-        If PublicLoginID <> "melraVio" And PublicLoginID <> "admin" Then ValidateSecurity()
+        ValidateSecurity()
         'Change form config based on type
         If PublicSoftwareType = "Express" Then ExpressDisables()
         SetFormProperties()
