@@ -11,6 +11,9 @@ Public Class frmModPC
     Private Sub frmModPC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Esc closes the form through btnClose without saving.
         Me.CancelButton = btnClose
+        ' Runs in both modes before the mode-specific step, so the department list is filled for
+        ' add and edit alike and the loaded department text is kept.
+        PopulateCombos()
         If Edit = True Then
             Me.Text = "Edit Employee"
             ReadData()
@@ -22,9 +25,6 @@ Public Class frmModPC
             ' has an ID to pass on.
             EmployeeID = CInt(M4.GetMainID("EmployeesMain", "FullName", PublicLoginID))
         End If
-        ' Runs in both modes after the mode-specific step, so the department list is filled for
-        ' add and edit alike.
-        PopulateCombos()
     End Sub
     Private Sub PopulateCombos()
         'Department 
@@ -123,6 +123,7 @@ Public Class frmModPC
                 Dim CN As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
                 Dim MN As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
                 eL.LogError(CN, MN, ex.Message.ToString)
+                myReturn = False
             End Try
         End If
         Return myReturn
