@@ -89,6 +89,7 @@ Public Class frmServiceExclusions
         objUtils.PauseTime(0)
 
         ListBox1.Items.Clear()
+        intServiceExclusionID = 0
 
         ' The list is sorted by name, so its order need not match the ID order, which follows
         ' insert order.
