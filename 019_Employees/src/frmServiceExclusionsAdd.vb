@@ -98,9 +98,7 @@ Public Class frmServiceExclusionsAdd
 
 #Region "Database Transactions"
 
-    Private Sub AddToEmployeeServicesTbl(ByVal ServiceName As String)
-        Dim dbGIB As New renveNix.DBGetSetItems(PublicConnectionString)
-
+    Private Sub AddToEmployeeServicesTbl(ByVal ServiceID As Integer)
         Dim strSQL As String = String.Empty
         strSQL = ("Insert into EmployeesServiceExclusions (")
         strSQL &= "EmployeeID, "
@@ -108,8 +106,7 @@ Public Class frmServiceExclusionsAdd
         strSQL &= ") Values ( "
 
         strSQL &= "" & EmployeeID & ","
-        ' The ID is looked up by name, so the list text must match ItemName exactly as stored.
-        strSQL &= "" & dbGIB.GetIDFromItemName(ServiceName) & ")" 'make sure that you pass the id of the selected service
+        strSQL &= "" & ServiceID & ")" 'make sure that you pass the id of the selected service
 
         Dim sqlWrite As New renveNix.RunSql(PublicConnectionString)
 
@@ -119,8 +116,8 @@ Public Class frmServiceExclusionsAdd
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         For Each i In CheckedListBox1.CheckedIndices
-            ' ToString yields the VDPair description, that is, the ItemName, not its ID.
-            AddToEmployeeServicesTbl(CheckedListBox1.Items(i).ToString())
+            ' The list entry's Value is the service's ItemsMain ID.
+            AddToEmployeeServicesTbl(CType(CheckedListBox1.Items(i), VDPair).Value)
         Next
         ' Closes even when nothing is ticked; no row is written in that case.
         Me.Close()
