@@ -194,7 +194,7 @@ Public Class frmAddMaintenance
     Private Function ServiceExistsInMaintenanceList(ServiceId As Int32) As Boolean
         ServiceExistsInMaintenanceList = False
 
-        strSQL = "select ID from VehicleMaintenance where ServiceID=" & intMaintSchedServiceID
+        strSQL = "select ID from VehicleMaintenance where ServiceID=" & ServiceId
 
         Try
             Dim MyRecords As DataSet
