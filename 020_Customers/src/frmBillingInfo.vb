@@ -185,10 +185,13 @@ Public Class frmBillingInfo
         If PassValidations() Then
             ' WriteData runs only after validation passes, and the customer list is refilled after
             ' the write.
-            Dim tempMain As New frmMain(PublicConnectionString, PublicAppInitials, PublicLoginID, PublicEquipmentType, PublicSoftwareType)
             Call WriteData()
             Dim strReadAllTemp As String = "select ID, FullName, CompanyName, ContactPhone from CustomersMain order by SortName"
-            tempMain.FillDataGrid(strReadAllTemp)
+            For Each openForm As Form In Application.OpenForms
+                If TypeOf openForm Is frmMain Then
+                    CType(openForm, frmMain).FillDataGrid(strReadAllTemp)
+                End If
+            Next
             Me.Close()
         End If
     End Sub
@@ -211,10 +214,9 @@ Public Class frmBillingInfo
 
     End Sub
 
-    Private Sub txtPartsDiscount_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPartsDiscount.TextChanged
-        ' This rounds on every keystroke, so a typed decimal point is dropped at once ("1."
-        ' becomes "1"). Math.Round rounds halves to even: "2.5" gives 2 and "3.5" gives 4. Text
-        ' with no leading number gives 0.
+    Private Sub txtPartsDiscount_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPartsDiscount.LostFocus
+        ' This rounds on leaving the box, so decimals can be typed first. Math.Round rounds
+        ' halves to even: "2.5" gives 2 and "3.5" gives 4. Text with no leading number gives 0.
         txtPartsDiscount.Text = Math.Round(Val(txtPartsDiscount.Text))
     End Sub
 
