@@ -29,8 +29,21 @@ Public Class frmFindPictureCustomerVehicle
         strImageName = frmAddEditEquipment.strImageName
         ' An empty path means the record has no picture yet, so the box stays blank.
         If Not strImageName = "" Then
-            PictureBox1.Image = System.Drawing.Image.FromFile(strImageName)
+            ShowPicture(strImageName)
         End If
+    End Sub
+
+    Private Sub ShowPicture(ByVal strPath As String)
+        Dim oldImage As System.Drawing.Image = PictureBox1.Image
+        Using img As System.Drawing.Image = System.Drawing.Image.FromFile(strPath)
+            PictureBox1.Image = New System.Drawing.Bitmap(img)
+        End Using
+        If oldImage IsNot Nothing Then oldImage.Dispose()
+    End Sub
+
+    Private Sub frmFindPictureCustomerVehicle_FormClosed(ByVal sender As System.Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
+        PictureBox1.Image = Nothing
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -59,7 +72,7 @@ Public Class frmFindPictureCustomerVehicle
 
         Dim AttachInsert As String = ""
         With fbSingle
-            .Filter = "Supported Images|*.jpg;*.jpg|Bitmap Images|*.bmp|JPEG Images|*.jpg|PNG Images|*.png|All Files|*.*"
+            .Filter = "Supported Images|*.jpg;*.bmp;*.png|Bitmap Images|*.bmp|JPEG Images|*.jpg|PNG Images|*.png|All Files|*.*"
             .Title = "Select Image to Open"
             .Multiselect = True
             .CheckFileExists = True
@@ -73,7 +86,7 @@ Public Class frmFindPictureCustomerVehicle
         End With
 
         If Not Trim(strImageName) = "" Then
-            PictureBox1.Image = System.Drawing.Image.FromFile(strImageName)
+            ShowPicture(strImageName)
         End If
     End Sub
 
@@ -89,6 +102,7 @@ Public Class frmFindPictureCustomerVehicle
     End Sub
 
     Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         PictureBox1.Image = Nothing
         ' Clearing the path also makes Save And Close do nothing.
         strImageName = ""
