@@ -51,8 +51,11 @@ Public Class frmInvoiceStatementChooseInvoice
             Dim custDs As New DataSet
 
             customerscn.Open()
-            custDA.Fill(custDs)
-            customerscn.Close()
+            Try
+                custDA.Fill(custDs)
+            Finally
+                customerscn.Close()
+            End Try
             DataGridView1.DataSource = custDs.Tables(0)
             Dim u As New renveNix.Utils
             u.PauseTime(0)
@@ -83,9 +86,8 @@ Public Class frmInvoiceStatementChooseInvoice
 
             ds = g.ReadData(strSQL)
             For Each dr In ds.Tables(0).Rows
-                ' A DBNull FullName makes CStr throw and ends the list early. Items already added
-                ' remain.
-                Me.cmbFind.Items.Add(New VDPair(dr.Item("ID"), CStr(dr.Item("FullName"))))
+                ' A DBNull FullName is added as an empty name, and the list continues.
+                Me.cmbFind.Items.Add(New VDPair(dr.Item("ID"), "" & dr.Item("FullName")))
             Next
         Catch ex As Exception
             Dim strError As String
@@ -177,11 +179,11 @@ Public Class frmInvoiceStatementChooseInvoice
                 .Columns(2).Visible = True
                 .Columns(2).Width = 80
                 .Columns(3).Visible = False
-                .Columns(4).DefaultCellStyle.Format = "C2"
+                .Columns(4).DefaultCellStyle.Format = ""
                 .Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                .Columns(4).Visible = True
+                .Columns(4).Visible = False
                 .Columns(4).Width = 80
-                .Columns(5).Visible = False
+                If .Columns.Count > 5 Then .Columns(5).Visible = False
                 .SelectionMode = DataGridViewSelectionMode.FullRowSelect
                 .MultiSelect = False
                 .ReadOnly = True
