@@ -17,7 +17,7 @@ Public Class frmPictureAddEdit
             ImageName = FormModSalon.ImageNameMain
             ' An empty name means no stored picture. Image.FromFile keeps the file open until the
             ' image is disposed.
-            If ImageName <> "" Then
+            If ImageName <> "" AndAlso File.Exists(ImageName) Then
                 PictureBox1.Image = Image.FromFile(ImageName)
             End If
         ElseIf PublicPictureAddEditCalledFrom = "frmModSalon-Before" Then
@@ -71,7 +71,9 @@ Public Class frmPictureAddEdit
         End With
 
         If ImageName <> "" Then
+            Dim oldImage As Image = PictureBox1.Image
             PictureBox1.Image = Image.FromFile(ImageName)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
     End Sub
 
