@@ -63,8 +63,11 @@ Public Class frmPurchaseDetail
             ds = New DataSet
 
             objCN.Open()
-            da.Fill(ds)
-            objCN.Close()
+            Try
+                da.Fill(ds)
+            Finally
+                objCN.Close()
+            End Try
 
             ' On any earlier failure the grid keeps its previous rows and the error is only
             ' logged.
@@ -170,21 +173,24 @@ Public Class frmPurchaseDetail
 #End Region
     Private Sub GetTotal()
         Try
-            Dim myReader As OleDbDataReader
+            Dim myReader As OleDbDataReader = Nothing
             Dim myConnection As New OleDbConnection(PublicConnectionString)
             Dim myCommand As OleDbCommand
 
             myConnection.Open()
-            myCommand = New OleDbCommand(strTotalSQL, myConnection)
+            Try
+                myCommand = New OleDbCommand(strTotalSQL, myConnection)
 
-            myReader = myCommand.ExecuteReader
-            If myReader.Read Then
-                ' SUM gives NULL when no item matches; "" & NULL is "" and Val turns it into 0, so
-                ' the label reads "Total: 0.00". A sum of 12.5 shows as "12.50".
-                lblTotal.Text = "Total: " & FormatNumber(Val("" & myReader.Item("Total")), 2)
-            End If
-            myReader.Close()
-            myConnection.Close()
+                myReader = myCommand.ExecuteReader
+                If myReader.Read Then
+                    ' SUM gives NULL when no item matches; NULL converts to "" and Val turns it into 0, so
+                    ' the label reads "Total: 0.00". A sum of 12.5 shows as "12.50".
+                    lblTotal.Text = "Total: " & FormatNumber(Val(Convert.ToString(myReader.Item("Total"), Globalization.CultureInfo.InvariantCulture)), 2)
+                End If
+            Finally
+                If myReader IsNot Nothing Then myReader.Close()
+                myConnection.Close()
+            End Try
         Catch ex As Exception
             Dim strErrFunctionName As String
             Dim objErrorLogger As ErrorLogging
