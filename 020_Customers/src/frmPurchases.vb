@@ -43,9 +43,12 @@ Public Class frmPurchases
             adapter = New OleDb.OleDbDataAdapter(command)
             ds = New DataSet
             connection.Open()
-            adapter.Fill(ds)
-            ' The DataSet keeps the rows, so the grid stays bound after the connection is closed.
-            connection.Close()
+            Try
+                adapter.Fill(ds)
+            Finally
+                ' The DataSet keeps the rows, so the grid stays bound after the connection is closed.
+                connection.Close()
+            End Try
 
             Me.DataGridView1.DataSource = ds.Tables.Item(0)
 
