@@ -43,17 +43,21 @@ Public Class frmReferralInfo
             ' DISTINCT offers each earlier answer once, in alphabetical order.
             Dim mySelectCommand As String = "SELECT DISTINCT ReferredBy from CustomersMain order by ReferredBy"
             connection = New OleDb.OleDbConnection(PublicConnectionString)
-            connection.Open()
+            Using connection
+                connection.Open()
 
-            cmd = New OleDb.OleDbCommand(mySelectCommand, connection)
-            dr = cmd.ExecuteReader()
+                cmd = New OleDb.OleDbCommand(mySelectCommand, connection)
+                dr = cmd.ExecuteReader()
 
-            While dr.Read()
-                Me.cmbReferredBy.Items.Add((dr("ReferredBy")))
-            End While
-            dr.Close()
+                Using dr
+                    While dr.Read()
+                        Me.cmbReferredBy.Items.Add((dr("ReferredBy")))
+                    End While
+                    dr.Close()
+                End Using
 
-            connection.Close()
+                connection.Close()
+            End Using
         Catch ex As Exception
             ' On failure the list stays empty, but a name can still be typed.
             Dim EL As New renveNix.ErrorLogging
