@@ -51,7 +51,17 @@ Public Class frmVehiclesPictures
         ' strImageName keeps its last value when the dialog is cancelled, so this reloads the
         ' previous file; it is empty only before any pick or after Remove.
         If Trim(strImageName) <> "" Then
-            PictureBox1.Image = System.Drawing.Image.FromFile(strImageName) ' set picture box with image
+            Try
+                Dim oldImage As System.Drawing.Image = PictureBox1.Image
+                Using fs As New System.IO.FileStream(strImageName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                    Using img As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
+                        PictureBox1.Image = New System.Drawing.Bitmap(img) ' set picture box with image
+                    End Using
+                End Using
+                If oldImage IsNot Nothing Then oldImage.Dispose()
+            Catch ex As Exception
+                MessageBox.Show("The selected file could not be opened as an image.", "Select Image to Open")
+            End Try
         End If
     End Sub
 
