@@ -58,7 +58,7 @@ Public Class frmViewHistory
                 strSQL2 += "" & dr("ID") & ","
                 strSQL2 += "" & dr("OrderNumber") & ","
                 ' Only the date is quoted; ID and OrderNumber go in as bare numbers.
-                strSQL2 += "'" & dr("ClosedDateTime") & "'"
+                strSQL2 += "'" & CDate(dr("ClosedDateTime")).ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
                 strSQL2 &= ")"
                 Dim RunQuery2 As New renveNix.RunSql(PublicConnectionString)
                 RunQuery2.RunQuery(strSQL2, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
