@@ -80,9 +80,10 @@ Public Class frmVisits
                 Dim strProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
                 Dim strModuleName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
                 Dim eL As New renveNix.ErrorLogging()
-                ' On failure the error is only logged, and the grid keeps its previous data
+                ' On failure the error is logged, and the grid keeps its previous data
                 ' source.
                 eL.LogError(strModuleName, strProcedureName, ex.Message.ToString)
+                connaccess.Close()
             End Try
 
     End Sub
@@ -127,17 +128,18 @@ Public Class frmVisits
         txtDetail.Text = ""
 
         Dim Detail As String
+        Dim connaccess2 As OleDb.OleDbConnection = Nothing
+        Dim eappt As OleDbDataReader = Nothing
 
         Try
 
             ' This reuses the shared strSQL field. Any later FillDataGrid call must set the grid
             ' query again before running.
             strSQL = "select ID, StartDate, StartTime, Service1Name, Service2Name, Service3Name, Service4Name, Service5Name from AppointmentsMain where ID=" & ApptID
-            Dim connaccess2 As New OleDb.OleDbConnection(PublicConnectionString)
+            connaccess2 = New OleDb.OleDbConnection(PublicConnectionString)
             connaccess2.Open()
 
             Dim cmd As New OleDbCommand(strSQL, connaccess2)
-            Dim eappt As OleDbDataReader
 
             eappt = cmd.ExecuteReader()
 
@@ -164,6 +166,8 @@ Public Class frmVisits
             Dim strModuleName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
             Dim eL As New renveNix.ErrorLogging()
             eL.LogError(strModuleName, strProcedureName, ex.Message.ToString)
+            If eappt IsNot Nothing Then eappt.Close()
+            If connaccess2 IsNot Nothing Then connaccess2.Close()
         End Try
 
     End Sub
@@ -193,7 +197,7 @@ Public Class frmVisits
         txtDetail.Text = ""
         If radFutureVisits.Checked = True Then
             strSQL = "select ID, StartDate, StartTime, Service1Name from AppointmentsMain where CustomerID=" & _
-           frmMain.intCustomerID & " and StartDate > #" & Date.Now & "# order by StartDate DESC"
+           frmMain.intCustomerID & " and StartDate > #" & TranslateDates.MakeUSDateLongDate(Date.Now) & "# order by StartDate DESC"
 
             FillDataGrid()
         End If
@@ -204,7 +208,7 @@ Public Class frmVisits
         txtDetail.Text = ""
         If radNoShows.Checked = True Then
             strSQL = "select ID, StartDate, StartTime, Service1Name from AppointmentsMain where CustomerID=" & _
-           frmMain.intCustomerID & " and StartDate < #" & Date.Now & "# and NoShow=False order by StartDate DESC"
+           frmMain.intCustomerID & " and StartDate < #" & TranslateDates.MakeUSDateLongDate(Date.Now) & "# and NoShow=True order by StartDate DESC"
 
             FillDataGrid()
         End If
