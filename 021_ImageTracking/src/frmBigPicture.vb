@@ -27,6 +27,13 @@ Public Class frmBigPicture
 
     End Sub
 
+    Private Sub frmBigPicture_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If Me.PictureBox1.Image IsNot Nothing Then
+            Me.PictureBox1.Image.Dispose()
+            Me.PictureBox1.Image = Nothing
+        End If
+    End Sub
+
     Private Sub GetImage(ByVal fileLocation As String)
 
         Me.PictureBox1.Visible = True
