@@ -120,12 +120,14 @@ Public Class frmMain
             PictureBox1.Visible = False
         Else
             PictureBox1.Visible = True
+            Dim oldImage As Image = PictureBox1.Image
             Try
                 PictureBox1.Image = Image.FromFile(fileLocation)
             Catch
                 MsgBox("Invalid Image. Make sure the file location is correct.")
                 PictureBox1.Image = Nothing
             End Try
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
 
     End Sub
