@@ -66,6 +66,9 @@ Public Class frmMod
 
     Private Sub GetImage(ByVal fileLocation As String)
         PictureBox1.Visible = True
+        Dim oldImage As Image = PictureBox1.Image
+        PictureBox1.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         Try
             ' Any load failure is caught here and the preview is cleared.
             PictureBox1.Image = Image.FromFile(fileLocation)
@@ -110,7 +113,7 @@ Public Class frmMod
     Private Sub btnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
         Dim dialog As New OpenFileDialog
         With dialog
-            .Filter = "Supported Images|*.jpg;*.jpg|Bitmap Images|*.bmp|JPEG Images|*.jpg|PNG Images|*.png|All Files|*.*"
+            .Filter = "Supported Images|*.jpg;*.bmp;*.png|Bitmap Images|*.bmp|JPEG Images|*.jpg|PNG Images|*.png|All Files|*.*"
             .Title = "Select Image to Open"
             ' Only FileName, the first selected file, is used.
             .Multiselect = True
