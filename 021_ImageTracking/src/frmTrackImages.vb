@@ -150,7 +150,9 @@ Public Class frmTrackImages
 
         Me.PictureBox1.Visible = True
         Try
+            Dim oldImage As Image = Me.PictureBox1.Image
             Me.PictureBox1.Image = System.Drawing.Bitmap.FromFile(fileLocation)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch
 
             ' A missing or unreadable file clears the preview instead of ending the row load.
@@ -180,6 +182,9 @@ Public Class frmTrackImages
             FillDataGrid(strDataGridSQL)
             MsgBox("Picture saved.")
             ClearFields()
+            ImageID = 0
+            AddingARecord = False
+            AddEnableDisables()
         End If
 
     End Sub
@@ -304,7 +309,7 @@ Public Class frmTrackImages
         End With
 
         If txtLocation.Text <> String.Empty Then
-            Me.PictureBox1.Image = System.Drawing.Bitmap.FromFile(txtLocation.Text)
+            GetImage(txtLocation.Text)
         End If
 
     End Sub
