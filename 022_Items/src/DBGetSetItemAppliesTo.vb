@@ -10,7 +10,7 @@ Public Class DBGetSetItemAppliesTo
     Public Model As String
 
     Public Sub GetInfoByID(ByVal itemID As Integer)
-        Dim strSQL As String = ("Select * from PartAppliesTo where ID=" & itemID)
+        Dim strSQL As String = ("Select * from PartsAppliesTo where ID=" & itemID)
         Dim objGetData As renveNix.GetData
         Dim dsAppliesTo As DataSet
         Dim drAppliesTo As DataRow
