@@ -19,6 +19,7 @@ Public Class frmLaborPackagesMod
     Public Shared strButtonClicked As String
     Private strName As String
     Private Utils As New renveNix.Utils
+    Private booReadFailed As Boolean
 
 #End Region
 
@@ -55,6 +56,7 @@ Public Class frmLaborPackagesMod
 
         ' On Edit the record is loaded from frmMain.intItemID. Otherwise a new ID is obtained now,
         ' and WriteData later writes to that same ID.
+        booReadFailed = False
         If frmMain.strButtonClicked = "Edit" Then
             If frmMain.strButtonClicked = "Edit" Then
                 ReadData()
@@ -70,6 +72,9 @@ Public Class frmLaborPackagesMod
         ' them.
         If PublicLoginID <> "supportlogin" And PublicLoginID <> "admin" Then
             ValidateSecurity()
+        End If
+        If booReadFailed Then
+            btnSave.Enabled = False
         End If
     End Sub
 
@@ -180,6 +185,8 @@ Public Class frmLaborPackagesMod
                 txtNotes.Text = "" & r.Item("Notes")
             Next
         Catch ex As Exception
+            booReadFailed = True
+            MsgBox("Unable to read item information.")
             Dim LogError As New renveNix.ErrorLogging
             Dim strClassName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
             Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
@@ -452,7 +459,7 @@ Public Class frmLaborPackagesMod
         ' After the first save the form behaves as Edit. Later saves skip the duplicate check and
         ' rewrite the same ID.
         frmMain.strButtonClicked = "Edit"
-        fMain.FillDataGrid("select ID, ItemName from ItemsMain where ItemType=" & 45 & " order by ItemName")
+        fMain.FillDataGrid("select ID, ItemName from ItemsMain where ItemType=" & PublicItemType & " order by ItemName")
         MsgBox("Service Package information saved.", MsgBoxStyle.Information)
     End Sub
     Private Sub PopulateVariables()
@@ -468,8 +475,8 @@ Public Class frmLaborPackagesMod
         Try
             Dim GetData As New renveNix.GetData(PublicConnectionString)
             Dim ds As New DataSet
-            ds = GetData.ReadData(strSQL)
-            If ds.Tables.Count < 1 Then
+            ds = GetData.ReadData("SELECT ID FROM ItemsMain where ItemType=10")
+            If ds.Tables(0).Rows.Count < 1 Then
                 MsgBox("No Labor Items.  Please Add Services before adding Items to Service Package.")
             End If
         Catch ex As Exception
