@@ -300,9 +300,9 @@ Public Class frmMain
         If PublicVars.PublicItemType = 5 Then
             strFormName = "Parts"
         ElseIf PublicVars.PublicItemType = 10 Then
-            strFormName = "LaborMain"
+            strFormName = "Labor"
         ElseIf PublicVars.PublicItemType = 25 Then
-            strFormName = "MiscItemsMain"
+            strFormName = "MiscItems"
 
         ElseIf PublicVars.PublicItemType = 15 Then
             strFormName = "Sublets"
@@ -311,7 +311,7 @@ Public Class frmMain
         End If
 
         Security = New renveNix.Security(PublicVars.PublicConnectionString)
-        booSecurityAllowModify = Security.AllowModify("Parts", PublicVars.PublicLoginID)
+        booSecurityAllowModify = Security.AllowModify(strFormName, PublicVars.PublicLoginID)
         ' Only Add and Delete follow the modify right. Edit is enabled by a grid click alone.
         If booSecurityAllowModify = True Then
             btnAdd.Enabled = True
