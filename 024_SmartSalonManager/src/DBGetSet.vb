@@ -8,7 +8,7 @@ Public Class DBGetSet
     End Function
 
     Public Sub WriteNumberValue(ByVal Tablename As String, ByVal Fieldname As String, ByVal Value As Double)
-        Dim strSQL As String = "Update " & Tablename & " SET " & Fieldname & " = '" & Value & "'"
+        Dim strSQL As String = "Update " & Tablename & " SET " & Fieldname & " = '" & Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
         RunSQL(strSQL, "DBGetSet")
     End Sub
 
