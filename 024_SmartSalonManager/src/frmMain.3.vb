@@ -11,22 +11,23 @@ Partial Public Class frmMain
             strSQL = "select ID, Price, SalePrice, SaleStartDate, SaleEndDate, NormalPrice, CurrentPricingType " & _
                      "from ItemsMain " & _
                      "where ItemType='Services' and CurrentPricingType = 'Sales Pricing' and '" & cApptProc.MakeUSDate(Date.Now.ToShortDateString) & "' > SaleEndDate"
-            Dim cn As New OleDb.OleDbConnection(strPublicConnectionString)
-            cn.Open()
-            Dim cmd As New OleDb.OleDbCommand(strSQL, cn)
-            Dim oRead As OleDb.OleDbDataReader
-            Dim strPrice As String
-            oRead = cmd.ExecuteReader
-            Do While oRead.Read
-                If Not oRead("SaleEndDate") < Date.Now Then
-                    If Val(oRead("Price")) <> Val(oRead("SalePrice")) Then
-                        strPrice = ("Update ItemsMain SET Price=" & oRead("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead("ID"))
-                        RunSQL(strPrice, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+            Using cn As New OleDb.OleDbConnection(strPublicConnectionString)
+                cn.Open()
+                Dim cmd As New OleDb.OleDbCommand(strSQL, cn)
+                Dim oRead As OleDb.OleDbDataReader
+                Dim strPrice As String
+                oRead = cmd.ExecuteReader
+                Do While oRead.Read
+                    If oRead("SaleEndDate") < Date.Now Then
+                        If Val(oRead("Price")) <> Val(oRead("SalePrice")) Then
+                            strPrice = ("Update ItemsMain SET Price=" & oRead("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead("ID"))
+                            RunSQL(strPrice, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+                        End If
                     End If
-                End If
-            Loop
-            oRead.Close()
-            cn.Close()
+                Loop
+                oRead.Close()
+                cn.Close()
+            End Using
         Catch ex As Exception
             LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
@@ -37,23 +38,24 @@ Partial Public Class frmMain
 
 
 
-            Dim cn2 As New OleDb.OleDbConnection(strPublicConnectionString)
+            Using cn2 As New OleDb.OleDbConnection(strPublicConnectionString)
 
-            cn2.Open()
-            Dim cmd2 As New OleDb.OleDbCommand(strSQL, cn2)
-            Dim oRead2 As OleDb.OleDbDataReader
-            Dim strPrice2 As String
-            oRead2 = cmd2.ExecuteReader
-            Do While oRead2.Read
-                If Not oRead2("SaleEndDate") < Date.Now Then
-                    If Val(oRead2("Price")) <> Val(oRead2("SalePrice")) Then
-                        strPrice2 = ("Update ItemsMain SET Price=" & oRead2("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead2("ID"))
-                        RunSQL(strPrice2, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+                cn2.Open()
+                Dim cmd2 As New OleDb.OleDbCommand(strSQL, cn2)
+                Dim oRead2 As OleDb.OleDbDataReader
+                Dim strPrice2 As String
+                oRead2 = cmd2.ExecuteReader
+                Do While oRead2.Read
+                    If oRead2("SaleEndDate") < Date.Now Then
+                        If Val(oRead2("Price")) <> Val(oRead2("SalePrice")) Then
+                            strPrice2 = ("Update ItemsMain SET Price=" & oRead2("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead2("ID"))
+                            RunSQL(strPrice2, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+                        End If
                     End If
-                End If
-            Loop
-            oRead2.Close()
-            cn2.Close()
+                Loop
+                oRead2.Close()
+                cn2.Close()
+            End Using
         Catch ex As Exception
             LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
@@ -61,22 +63,23 @@ Partial Public Class frmMain
             strSQL = "select ID, Price, SalePrice, SaleStartDate, SaleEndDate, NormalPrice, CurrentPricingType " & _
                      "from ItemsMain " & _
                      "where ItemType='Product' and CurrentPricingType = 'Sales Pricing' and '" & cApptProc.MakeUSDate(Date.Now.ToShortDateString) & "' > SaleEndDate"
-            Dim cn As New OleDb.OleDbConnection(strPublicConnectionString)
-            cn.Open()
-            Dim cmd As New OleDb.OleDbCommand(strSQL, cn)
-            Dim oRead As OleDb.OleDbDataReader
-            Dim strPrice As String
-            oRead = cmd.ExecuteReader
-            Do While oRead.Read
-                If Not oRead("SaleEndDate") < Date.Now Then
-                    If Val(oRead("Price")) <> Val(oRead("SalePrice")) Then
-                        strPrice = ("Update ItemsMain SET Price=" & oRead("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead("ID"))
-                        RunSQL(strPrice, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+            Using cn As New OleDb.OleDbConnection(strPublicConnectionString)
+                cn.Open()
+                Dim cmd As New OleDb.OleDbCommand(strSQL, cn)
+                Dim oRead As OleDb.OleDbDataReader
+                Dim strPrice As String
+                oRead = cmd.ExecuteReader
+                Do While oRead.Read
+                    If oRead("SaleEndDate") < Date.Now Then
+                        If Val(oRead("Price")) <> Val(oRead("SalePrice")) Then
+                            strPrice = ("Update ItemsMain SET Price=" & oRead("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead("ID"))
+                            RunSQL(strPrice, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+                        End If
                     End If
-                End If
-            Loop
-            oRead.Close()
-            cn.Close()
+                Loop
+                oRead.Close()
+                cn.Close()
+            End Using
         Catch ex As Exception
             LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
@@ -221,20 +224,22 @@ Partial Public Class frmMain
             Dim oRead As OleDb.OleDbDataReader
             strSQL = "select * from LiveLogins where LoginID=? and MachineName=? order by LastPing"
             oConnect = New OleDb.OleDbConnection(strPublicConnectionString)
-            oConnect.Open()
-            oCmd = New OleDb.OleDbCommand(strSQL, oConnect)
-            oCmd.Parameters.AddWithValue("@LoginID", If(strPublicLoginID, ""))
-            oCmd.Parameters.AddWithValue("@MachineName", Environment.MachineName.ToString)
-            oRead = oCmd.ExecuteReader
-            If oRead.Read Then
-                If DateAdd("n", 10, oRead.Item("LastPing")) < Now Then
-                    RunSQL("DELETE from LiveLogins where ID=" & oRead.Item("ID"), Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+            Using oConnect
+                oConnect.Open()
+                oCmd = New OleDb.OleDbCommand(strSQL, oConnect)
+                oCmd.Parameters.AddWithValue("@LoginID", If(strPublicLoginID, ""))
+                oCmd.Parameters.AddWithValue("@MachineName", Environment.MachineName.ToString)
+                oRead = oCmd.ExecuteReader
+                If oRead.Read Then
+                    If DateAdd("n", 10, oRead.Item("LastPing")) < Now Then
+                        RunSQL("DELETE from LiveLogins where ID=" & oRead.Item("ID"), Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+                    End If
+                    oRead.Close()
+                    oConnect.Close()
                 End If
                 oRead.Close()
                 oConnect.Close()
-            End If
-            oRead.Close()
-            oConnect.Close()
+            End Using
         Catch ex As Exception
             strPublicProcedureName = System.Reflection.MethodBase.GetCurrentMethod.Name
             LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
@@ -246,7 +251,7 @@ Partial Public Class frmMain
         Dim [cdate] As New TranslateDates
 
 
-        strSQL = "Update LiveLogins SET LastPing = '" & [cdate].MakeUSDate(Date.Now.ToShortDateString) & "' where LoginID='" & Replace(strPublicLoginID, "'", "''") & "' and MachineName='" & Replace(Environment.MachineName.ToString, "'", "''") & "'"
+        strSQL = "Update LiveLogins SET LastPing = '" & [cdate].MakeUSDate(Date.Now.ToShortDateString) & " " & Date.Now.ToString("HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "' where LoginID='" & Replace(strPublicLoginID, "'", "''") & "' and MachineName='" & Replace(Environment.MachineName.ToString, "'", "''") & "'"
         RunSQL(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
