@@ -3,6 +3,7 @@ Imports renveNix
 Public Class frmSecuritySettings
     Dim strSQL As String
     Dim strReadValidateLogin As String
+    Dim strReadAdminPassword As String = ""
     Private Sub frmSecuritySettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.CancelButton = btnClose
 
@@ -27,9 +28,9 @@ Public Class frmSecuritySettings
     End Sub
     Private Sub ReadData()
         Dim aNcDc As New NcryptDcrypt
+        Dim aCN As New OleDbConnection(PublicVars.strPublicConnectionString)
         Try
             strSQL = "SELECT * from SettingsMain"
-            Dim aCN As New OleDbConnection(PublicVars.strPublicConnectionString)
             aCN.Open()
             Dim aCmd As New OleDbCommand(strSQL, aCN)
             Dim aDR As OleDbDataReader = aCmd.ExecuteReader
@@ -40,6 +41,7 @@ Public Class frmSecuritySettings
 
                 txtAdminPassword.Text = aNcDc.Dcrypt(aDR.Item("AdminPassword"))
                 txtAdminPassword2.Text = txtAdminPassword.Text
+                strReadAdminPassword = txtAdminPassword.Text
 
                 strReadValidateLogin = "" & aDR.Item("ValidateLogin")
             End If
@@ -50,6 +52,8 @@ Public Class frmSecuritySettings
         Catch ex As Exception
             PublicVars.strPublicProcedureName = System.Reflection.MethodBase.GetCurrentMethod.Name
             LogError(Me.Name.ToString & ": " & PublicVars.strPublicProcedureName & ": " & ex.Message & " ")
+        Finally
+            aCN.Close()
         End Try
     End Sub
 
@@ -90,14 +94,16 @@ Public Class frmSecuritySettings
         If txtAdminPassword.Text <> txtAdminPassword2.Text Then
             PassValidations = False
             MsgBox("Passwords must match.")
-        Else
+        ElseIf chkUseSecurity.Checked AndAlso Trim(txtAdminPassword.Text) = "" Then
+            PassValidations = False
+            MsgBox("Password cannot be blank.")
         End If
     End Function
 
     Private Sub WriteData()
         Dim aNcDc As New NcryptDcrypt
 
-        Dim strAdminPassword As String
+        Dim strAdminPassword As String = ""
         Dim strValidateLogin As String
 
         If chkUseSecurity.Checked Then
@@ -112,15 +118,17 @@ Public Class frmSecuritySettings
 
 
         Dim aDTM As DateTime
-        If Trim(txtAdminPassword.Text) <> "" Then
+        If Trim(txtAdminPassword.Text) <> "" AndAlso Trim(txtAdminPassword.Text) <> strReadAdminPassword Then
             strAdminPassword = "" & aNcDc.Ncrypt(Trim(txtAdminPassword.Text))
             aDTM = DateTime.Now
         End If
 
         strSQL = "Update SettingsMain SET "
-        strSQL = strSQL & "ValidateLogin='" & Replace("" & strValidateLogin, "'", "''") & "',"
-        strSQL = strSQL & "AdminPassword='" & Replace("" & aNcDc.Ncrypt(txtAdminPassword.Text), "'", "''") & "',"
-        strSQL = strSQL & "AdminPasswordLastUpdated='" & aDTM & "'"
+        strSQL = strSQL & "ValidateLogin='" & Replace("" & strValidateLogin, "'", "''") & "'"
+        If strAdminPassword <> "" Then
+            strSQL = strSQL & ",AdminPassword='" & Replace("" & strAdminPassword, "'", "''") & "',"
+            strSQL = strSQL & "AdminPasswordLastUpdated='" & aDTM & "'"
+        End If
         modDataAccess.RunSQL(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
