@@ -180,7 +180,7 @@ Public Class frmSecuritySettingsModuleAccess
             ' Create a data reader.
             tmpDR = tmpcom.ExecuteReader()
             ' Select the first record in the data reader object.
-            If tmpDR.Read() Then txtLoginName.Text = tmpDR("FullName")
+            If tmpDR.Read() Then txtLoginName.Text = tmpDR("FullName") Else txtLoginName.Text = ""
             ' Close the data reader.
             tmpDR.Close()
             ' Close the connection to the database.
@@ -199,8 +199,8 @@ Public Class frmSecuritySettingsModuleAccess
     Private Sub ReadData()
         PublicVars.strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
+        Dim tmpcmdtext As String, tmpCon As OleDbConnection = Nothing, tmpCom As OleDbCommand, tmpDR As OleDbDataReader = Nothing
         Try
-            Dim tmpcmdtext As String, tmpCon As OleDbConnection, tmpCom As OleDbCommand, tmpDR As OleDbDataReader
             tmpcmdtext = "select * from SecuritySettings where LoginID=?"
             tmpCon = New OleDbConnection(PublicVars.strPublicConnectionString)
             ' Open the database.
@@ -575,6 +575,9 @@ Public Class frmSecuritySettingsModuleAccess
             tmpCon.Close()
         Catch ex As Exception
             LogError(Me.Name.ToString & ": " & PublicVars.strPublicProcedureName & ": " & ex.Message & " ")
+            If tmpDR IsNot Nothing Then tmpDR.Close()
+            If tmpCon IsNot Nothing Then tmpCon.Close()
+            ClearFields()
         End Try
 
 
