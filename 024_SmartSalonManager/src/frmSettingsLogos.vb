@@ -18,22 +18,23 @@ Public Class frmSettingsLogos
         Try
             strSQL = "SELECT Logo1, Logo2 from SettingsMain"
             'Connect to the database
-            Dim db As OleDb.OleDbConnection = New OleDb.OleDbConnection(strPublicConnectionString)
-            db.Open()
+            Using db As OleDb.OleDbConnection = New OleDb.OleDbConnection(strPublicConnectionString)
+                db.Open()
 
-            Dim dbcmd As OleDb.OleDbCommand
-            dbcmd = New OleDb.OleDbCommand(strSQL, db)
+                Dim dbcmd As OleDb.OleDbCommand
+                dbcmd = New OleDb.OleDbCommand(strSQL, db)
 
-            Dim rs As OleDb.OleDbDataReader
-            rs = dbcmd.ExecuteReader
-            If rs.Read Then
-                ' Only the first SettingsMain row is used, and a null column fails the String
-                ' assignment and jumps to the log.
-                strImageName1 = rs("Logo1")
-                strImageName2 = rs("Logo2")
-            End If
-            rs.Close()
-            db.Close()
+                Using rs As OleDb.OleDbDataReader = dbcmd.ExecuteReader
+                    If rs.Read Then
+                        ' Only the first SettingsMain row is used, and a null column fails the String
+                        ' assignment and jumps to the log.
+                        strImageName1 = rs("Logo1")
+                        strImageName2 = rs("Logo2")
+                    End If
+                    rs.Close()
+                End Using
+                db.Close()
+            End Using
         Catch ex As Exception
             LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
