@@ -70,35 +70,38 @@ Public Class frmToolsLogin
 
             Try
                 strSQL = "select ID, FirstName, LastName, LoginID, TechPassword from EmployeesMain where LoginID=?"
-                Dim DbConsultasComision As New OleDb.OleDbConnection(strPublicConnectionString)
-                'OleDbConnection must be of the "System.Data.OleDb" type.
-                DbConsultasComision.Open()
-                Dim command As New OleDb.OleDbCommand(strSQL, DbConsultasComision)
-                'OleDbCommand must be of "System.Data.OleDb" type.
-                command.Parameters.AddWithValue("LoginID", Trim(txtLoginID.Text))
-                Dim dr2 As OleDb.OleDbDataReader = command.ExecuteReader()
-                If dr2.Read() Then
-                    If dr2("TechPassword") <> txtPassword.Text Then
-                        MsgBox("Invalid Password.", MsgBoxStyle.Information)
-                        booPassValidation = False
-                        Exit Sub
-                    ElseIf dr2("TechPassword") = txtPassword.Text Then
-                        booPassValidation = True
-                        strFirstName = dr2("FirstName")
-                    Else
-                        MsgBox("Invalid LoginID.", MsgBoxStyle.Information)
-                        booPassValidation = False
-                        Exit Sub
-                    End If
-                Else
-                    MsgBox("Invalid LoginID.", MsgBoxStyle.Information)
-                    booPassValidation = False
-                    Exit Sub
-                End If
-                dr2.Close()
-                DbConsultasComision.Close()
+                Using DbConsultasComision As New OleDb.OleDbConnection(strPublicConnectionString)
+                    'OleDbConnection must be of the "System.Data.OleDb" type.
+                    DbConsultasComision.Open()
+                    Dim command As New OleDb.OleDbCommand(strSQL, DbConsultasComision)
+                    'OleDbCommand must be of "System.Data.OleDb" type.
+                    command.Parameters.AddWithValue("LoginID", Trim(txtLoginID.Text))
+                    Using dr2 As OleDb.OleDbDataReader = command.ExecuteReader()
+                        If dr2.Read() Then
+                            If dr2("TechPassword") <> txtPassword.Text Then
+                                MsgBox("Invalid Password.", MsgBoxStyle.Information)
+                                booPassValidation = False
+                                Exit Sub
+                            ElseIf dr2("TechPassword") = txtPassword.Text Then
+                                booPassValidation = True
+                                strFirstName = dr2("FirstName")
+                            Else
+                                MsgBox("Invalid LoginID.", MsgBoxStyle.Information)
+                                booPassValidation = False
+                                Exit Sub
+                            End If
+                        Else
+                            MsgBox("Invalid LoginID.", MsgBoxStyle.Information)
+                            booPassValidation = False
+                            Exit Sub
+                        End If
+                        dr2.Close()
+                    End Using
+                    DbConsultasComision.Close()
+                End Using
 
             Catch ex As Exception
+                booPassValidation = False
                 LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
                 MsgBox("There was an error processing your login." & vbCrLf & "Please try again.", MsgBoxStyle.Information)
             End Try
@@ -128,7 +131,9 @@ Public Class frmToolsLogin
     End Sub
 
     Private Sub txtLoginID_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoginID.TextChanged
+        Dim intCaretPos As Integer = txtLoginID.SelectionStart
         txtLoginID.Text = LCase(txtLoginID.Text)
+        txtLoginID.SelectionStart = intCaretPos
     End Sub
 
     Private Sub btnSelectDB_Click(sender As Object, e As EventArgs) Handles btnSelectDB.Click
