@@ -15,7 +15,7 @@ Public Class frmToolsPictureAddEdit
 
             strImageName = frmSettingsMain.strMainImageName
 
-            If Not (strImageName = "") Then
+            If Not (strImageName = "") AndAlso IO.File.Exists(strImageName) Then
                 ' Image.FromFile keeps the file open until the image is disposed.
                 PictureBox1.Image = Image.FromFile(strImageName)
             End If
@@ -45,6 +45,7 @@ Public Class frmToolsPictureAddEdit
 
         ' On cancel strImageName keeps its earlier value, so that picture reloads.
         If Not (strImageName = "") Then
+            If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
             PictureBox1.Image = Image.FromFile(strImageName)
         End If
 
@@ -58,13 +59,13 @@ Public Class frmToolsPictureAddEdit
             frmSettingsLogos.strImageName1 = strImageName
 
             If Not (Trim(strImageName) = "") Then
+                If frmSettingsLogos.PictureBox1.Image IsNot Nothing Then frmSettingsLogos.PictureBox1.Image.Dispose()
                 frmSettingsLogos.PictureBox1.Image = Image.FromFile(strImageName)
                 frmSettingsLogos.PictureBox1.Visible = True
             Else
-                If PublicVars.strPublicPictureAddEditCalledFrom = "frmLogos2" Then
-                    frmSettingsLogos.PictureBox1.Image = Image.FromFile("")
-                    frmSettingsLogos.PictureBox1.Visible = False
-                End If
+                If frmSettingsLogos.PictureBox1.Image IsNot Nothing Then frmSettingsLogos.PictureBox1.Image.Dispose()
+                frmSettingsLogos.PictureBox1.Image = Nothing
+                frmSettingsLogos.PictureBox1.Visible = False
             End If
 
         ElseIf PublicVars.strPublicPictureAddEditCalledFrom = "frmSettingsMain" Then
