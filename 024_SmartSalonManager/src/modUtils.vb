@@ -197,14 +197,14 @@ Module modUtils
         GetServiceNameName = "Unknown"
         Try
             Dim strSQL As String
-            strSQL = "Select ID, FirstName, LastName from CustomersMain where ID=" & ServiceID
+            strSQL = "Select ID, ItemName from ItemsMain where ID=" & ServiceID
             Dim cnItems As New System.Data.OleDb.OleDbConnection(strPublicConnectionString)
             cnItems.Open()
             Dim myCommand As New System.Data.OleDb.OleDbCommand(strSQL, cnItems)
             Dim dtrItems As System.Data.OleDb.OleDbDataReader
             dtrItems = myCommand.ExecuteReader()
             If dtrItems.Read Then
-                GetServiceNameName = dtrItems("FirstName") & " " & dtrItems("LastName")
+                GetServiceNameName = dtrItems("ItemName")
             End If
             dtrItems.Close()
             cnItems.Close()
@@ -312,7 +312,7 @@ Module modUtils
             dtrSuppliers.Close()
             cnSuppliers.Close()
         Catch ex As Exception
-
+            LogError("modUtils: " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
     End Function
     Function GetSupplierName(ByVal SupplierID As Integer)
@@ -372,6 +372,7 @@ Module modUtils
             myCommand.ExecuteNonQuery()
             cnCustomers.Close()
         Catch ex As Exception
+            LogError("modUtils: " & System.Reflection.MethodBase.GetCurrentMethod.Name & ": " & ex.Message & " ")
         End Try
     End Sub
     Function GetEmployeeName(ByVal EmployeeID)
@@ -475,6 +476,8 @@ Module modUtils
             dtrVar = myCommand.ExecuteReader()
             If dtrVar.Read Then
                 If IsDBNull(dtrVar(FieldName)) Then
+                    dtrVar.Close()
+                    cnVar.Close()
                     Exit Function
                 End If
                 GetBooleanSetting = dtrVar(FieldName)
@@ -652,6 +655,7 @@ Module modUtils
             myCommand.Parameters.AddWithValue("?", "" & Value)
 
             myCommand.ExecuteNonQuery()
+            cnSettings.Close()
         Catch ex As Exception
             LogError("modUtils: " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
@@ -685,7 +689,7 @@ Module modUtils
         End Try
         Return ""
     End Function
-    Function SaveTextToFile(ByVal strData As String, ByVal FullPath As String, Optional ByVal ErrInfo As String = "") As Boolean
+    Function SaveTextToFile(ByVal strData As String, ByVal FullPath As String, Optional ByRef ErrInfo As String = "") As Boolean
         Dim bAns As Boolean = False
         Dim objReader As StreamWriter
         Try
@@ -864,9 +868,9 @@ Module modUtils
         End If
     End Function
     Public Sub PublicTruncateTable(ByVal TableName As String)
+        Dim cnData As New OleDb.OleDbConnection
         Try
             Dim myCommand As New OleDb.OleDbCommand
-            Dim cnData As New OleDb.OleDbConnection
             Dim strSQL As String
             strSQL = "TRUNCATE TABLE " & TableName
             cnData = New OleDb.OleDbConnection(strPublicConnectionString)
@@ -874,7 +878,9 @@ Module modUtils
             cnData.Open()
             myCommand = New OleDb.OleDbCommand(strSQL, cnData)
             myCommand.ExecuteNonQuery()
+            cnData.Close()
         Catch ex As Exception
+            cnData.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -973,7 +979,7 @@ Module modUtils
         CreateUniqueID = Replace(CreateUniqueID, " ", "")
         Randomize()
         intValue = Int((100 * Rnd()) + 1)
-        CreateUniqueID = CreateUniqueID & CStr(intValue + intPublicUniqueIDCounter)
+        CreateUniqueID = CreateUniqueID & Format(intValue, "000") & CStr(intPublicUniqueIDCounter)
         Return CreateUniqueID
     End Function
     Sub WriteTextValue(ByVal TableName As String, ByVal FieldName As String, ByVal Value As String, ByVal ID As Integer)
