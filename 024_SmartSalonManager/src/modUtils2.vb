@@ -60,22 +60,25 @@ Module modUtils2
         Try
 
 
-            Dim imgNewImage As System.Drawing.Bitmap
+            Dim imgNewImage As System.Drawing.Bitmap = Nothing
             Dim graImageObject As System.Drawing.Graphics
             Dim imgSourceImage As New System.Drawing.Bitmap(SourceImageName)
-            imgNewImage = New System.Drawing.Bitmap(Width, Height)
-            graImageObject = System.Drawing.Graphics.FromImage(imgNewImage)
+            Try
+                imgNewImage = New System.Drawing.Bitmap(Width, Height)
+                graImageObject = System.Drawing.Graphics.FromImage(imgNewImage)
 
-            graImageObject.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
-            ' The image is stretched to exactly Width by Height, so the aspect ratio is not kept.
-            graImageObject.DrawImage(imgSourceImage, New System.Drawing.Rectangle(0, 0, Width, Height), New System.Drawing.Rectangle(0, 0, imgSourceImage.Width, imgSourceImage.Height), System.Drawing.GraphicsUnit.Pixel)
-            graImageObject.Dispose()
-            ' The file is always written as BMP, whatever extension TargetImageName has. The
-            ' source bitmap keeps its file locked until it is disposed, so saving over the source
-            ' path fails. Any error is swallowed, and no target file is written.
-            imgNewImage.Save(TargetImageName, System.Drawing.Imaging.ImageFormat.Bmp)
-            imgSourceImage.Dispose()
-            imgNewImage.Dispose()
+                graImageObject.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
+                ' The image is stretched to exactly Width by Height, so the aspect ratio is not kept.
+                graImageObject.DrawImage(imgSourceImage, New System.Drawing.Rectangle(0, 0, Width, Height), New System.Drawing.Rectangle(0, 0, imgSourceImage.Width, imgSourceImage.Height), System.Drawing.GraphicsUnit.Pixel)
+                graImageObject.Dispose()
+                ' The file is always written as BMP, whatever extension TargetImageName has. The
+                ' source bitmap keeps its file locked until it is disposed, so saving over the source
+                ' path fails. Any error is swallowed, and no target file is written.
+                imgNewImage.Save(TargetImageName, System.Drawing.Imaging.ImageFormat.Bmp)
+            Finally
+                imgSourceImage.Dispose()
+                If imgNewImage IsNot Nothing Then imgNewImage.Dispose()
+            End Try
         Catch ex As Exception
         End Try
 
@@ -118,24 +121,27 @@ Module modUtils2
 
             Dim strSQL As String
             strSQL = "Select * from SecuritySettings where LoginID=?"
-            Dim cn As New OleDb.OleDbConnection(strPublicConnectionString)
-            cn.Open()
-            Dim cmd As New OleDb.OleDbCommand(strSQL, cn)
-            cmd.Parameters.AddWithValue("@LoginID", If(strPublicLoginID, ""))
-            Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader()
-            If (dr.Read()) = True Then
-                If (dr.Item(strSecurityViewCheckModuleName & "View") = True) Then
-                    booPublicSecurityAllowView = True
-                End If
-            End If
-            dr.Close()
-            cn.Close()
+            Using cn As New OleDb.OleDbConnection(strPublicConnectionString)
+                cn.Open()
+                Dim cmd As New OleDb.OleDbCommand(strSQL, cn)
+                cmd.Parameters.AddWithValue("@LoginID", If(strPublicLoginID, ""))
+                Using dr As OleDb.OleDbDataReader = cmd.ExecuteReader()
+                    If (dr.Read()) = True Then
+                        If (dr.Item(strSecurityViewCheckModuleName & "View") = True) Then
+                            booPublicSecurityAllowView = True
+                        End If
+                    End If
+                    dr.Close()
+                End Using
+                cn.Close()
+            End Using
         Catch ex As Exception
             LogError("modUtils2: " & strPublicProcedureName & ": " & ex.Message() & " ")
         End Try
 
     End Sub
     Public Sub SecurityModifyCheck(ByVal SecurityModifyCheckModuleName As String)
+        strPublicProcedureName = System.Reflection.MethodBase.GetCurrentMethod.Name
 
         ' Denied by default. Only a login ID equal to "admin" in any letter case skips the lookup.
         ' This check reads SecuritySettingsMain, while the view check reads SecuritySettings.
@@ -151,18 +157,20 @@ Module modUtils2
 
                 Dim strSQL As String
                 strSQL = "Select * from SecuritySettingsMain where LoginID=?"
-                Dim cn As New OleDb.OleDbConnection(strPublicConnectionString)
-                cn.Open()
-                Dim cmd As New OleDb.OleDbCommand(strSQL, cn)
-                cmd.Parameters.AddWithValue("@LoginID", If(strPublicLoginID, ""))
-                Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader()
-                If (dr.Read()) = True Then
-                    If (dr(SecurityModifyCheckModuleName & "Modify") = True) Then
-                        booPublicSecurityAllowModify = True
-                    End If
-                End If
-                dr.Close()
-                cn.Close()
+                Using cn As New OleDb.OleDbConnection(strPublicConnectionString)
+                    cn.Open()
+                    Dim cmd As New OleDb.OleDbCommand(strSQL, cn)
+                    cmd.Parameters.AddWithValue("@LoginID", If(strPublicLoginID, ""))
+                    Using dr As OleDb.OleDbDataReader = cmd.ExecuteReader()
+                        If (dr.Read()) = True Then
+                            If (dr(SecurityModifyCheckModuleName & "Modify") = True) Then
+                                booPublicSecurityAllowModify = True
+                            End If
+                        End If
+                        dr.Close()
+                    End Using
+                    cn.Close()
+                End Using
             Catch ex As Exception
                 LogError("modUtils:" & strPublicProcedureName & ": " & ex.Message() & " ")
             End Try
@@ -177,16 +185,18 @@ Module modUtils2
             ' This is an exact match on FullName, and any matching row counts. Errors are logged
             ' and return False.
             strSQL = "Select ID from CustomersMain where FullName=?"
-            Dim cn As New OleDb.OleDbConnection(strPublicConnectionString)
-            cn.Open()
-            Dim cmd As New OleDb.OleDbCommand(strSQL, cn)
-            cmd.Parameters.AddWithValue("@FullName", If(ClientName, ""))
-            Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader()
-            If (dr.Read()) Then
-                booRetval = True
-            End If
-            dr.Close()
-            cn.Close()
+            Using cn As New OleDb.OleDbConnection(strPublicConnectionString)
+                cn.Open()
+                Dim cmd As New OleDb.OleDbCommand(strSQL, cn)
+                cmd.Parameters.AddWithValue("@FullName", If(ClientName, ""))
+                Using dr As OleDb.OleDbDataReader = cmd.ExecuteReader()
+                    If (dr.Read()) Then
+                        booRetval = True
+                    End If
+                    dr.Close()
+                End Using
+                cn.Close()
+            End Using
         Catch ex As Exception
             LogError("modUtils2: " & strPublicProcedureName & ": " & ex.Message() & " ")
         End Try
@@ -195,7 +205,7 @@ Module modUtils2
     Public Sub DisplayHelp(ByVal HelpFile As String)
         Dim strPath As String
 
-        strPath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase)
+        strPath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location)
 
         'Open the help file
         RunExternalProgram(strPath & "\" & HelpFile)
