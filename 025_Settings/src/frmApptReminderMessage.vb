@@ -54,6 +54,7 @@ Public Class frmApptReminderMessage
                 txtBody.Text = "" & dr("AppointmentReminderMessageBody")
             Next
         Catch ex As Exception
+            MsgBox("Unable to load the appointment reminder message." & vbCrLf & ex.Message)
         End Try
     End Sub
 #End Region
