@@ -79,35 +79,38 @@ Public Class frmFooters
             ' Only the first row returned is read, and the update in btnSaveAndClose_Click has no
             ' WHERE clause. Both treat SettingsMain as holding one settings row.
             strSQL = "SELECT * from SettingsMain"
-            Dim conn As New OleDbConnection(ConnectionString)
-            conn.Open()
-            Dim command As New OleDbCommand(strSQL, conn)
-            Dim reader As OleDbDataReader = command.ExecuteReader
-            If reader.Read Then
-                Select Case FooterType
-                    Case Enums.FooterTypes.PayReceipt
-                        ' Concatenating with "" turns a DBNull column into an empty string instead
-                        ' of failing the assignment.
-                        txtFooter.Text = "" & reader("PaymentReceiptFooter")
-                    Case Enums.FooterTypes.ReturnFooter
-                        txtFooter.Text = "" & reader("ReturnFooter")
-                    Case Enums.FooterTypes.Estimate
-                        txtFooter.Text = "" & reader("EstimateFooter")
-                    Case Enums.FooterTypes.Invoice
-                        txtFooter.Text = "" & reader("InvoiceFooter")
-                    Case Enums.FooterTypes.CustomerStatement
-                        txtFooter.Text = "" & reader("CustomerStatementFooter")
-                    Case Enums.FooterTypes.RepairOrder
-                        txtFooter.Text = "" & reader("RepairOrderFooter")
-                    Case Enums.FooterTypes.RepairOrder2
-                        txtFooter.Text = "" & reader("RepairOrder2Footer")
-                End Select
-            End If
-            reader.Close()
-            conn.Close()
+            Using conn As New OleDbConnection(ConnectionString)
+                conn.Open()
+                Dim command As New OleDbCommand(strSQL, conn)
+                Using reader As OleDbDataReader = command.ExecuteReader
+                    If reader.Read Then
+                        Select Case FooterType
+                            Case Enums.FooterTypes.PayReceipt
+                                ' Concatenating with "" turns a DBNull column into an empty string instead
+                                ' of failing the assignment.
+                                txtFooter.Text = "" & reader("PaymentReceiptFooter")
+                            Case Enums.FooterTypes.ReturnFooter
+                                txtFooter.Text = "" & reader("ReturnFooter")
+                            Case Enums.FooterTypes.Estimate
+                                txtFooter.Text = "" & reader("EstimateFooter")
+                            Case Enums.FooterTypes.Invoice
+                                txtFooter.Text = "" & reader("InvoiceFooter")
+                            Case Enums.FooterTypes.CustomerStatement
+                                txtFooter.Text = "" & reader("CustomerStatementFooter")
+                            Case Enums.FooterTypes.RepairOrder
+                                txtFooter.Text = "" & reader("RepairOrderFooter")
+                            Case Enums.FooterTypes.RepairOrder2
+                                txtFooter.Text = "" & reader("RepairOrder2Footer")
+                        End Select
+                    End If
+                    reader.Close()
+                End Using
+                conn.Close()
+            End Using
         Catch ex As Exception
-            ' On a read error the text box stays empty. Save and Close would then store that empty
-            ' text over the existing footer.
+            ' On a read error the text box stays empty, and Save and Close is disabled so that
+            ' empty text cannot be stored over the existing footer.
+            btnSaveAndClose.Enabled = False
             Dim ErrFile As New ErrorLogging
             Dim AppName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
             Dim ProcName As String = MethodBase.GetCurrentMethod.Name.ToString
