@@ -131,12 +131,12 @@ Public Class frmLaborRates
 
         ' Val reads only the leading number, with a period as decimal point: "12.50/hr" saves
         ' 12.5, and blank or "abc" saves 0.
-        sqlString &= "LaborRate1PerHourAmt=" & Val(Me.txtLaborRate1PerHourAmt.Text) & ", "
-        sqlString &= "LaborRate2PerHourAmt=" & Val(Me.txtLaborRate2PerHourAmt.Text) & ", "
-        sqlString &= "LaborRate3PerHourAmt=" & Val(Me.txtLaborRate3PerHourAmt.Text) & ", "
-        sqlString &= "LaborRate4PerHourAmt=" & Val(Me.txtLaborRate4PerHourAmt.Text) & ", "
+        sqlString &= "LaborRate1PerHourAmt=" & Val(Me.txtLaborRate1PerHourAmt.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlString &= "LaborRate2PerHourAmt=" & Val(Me.txtLaborRate2PerHourAmt.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlString &= "LaborRate3PerHourAmt=" & Val(Me.txtLaborRate3PerHourAmt.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlString &= "LaborRate4PerHourAmt=" & Val(Me.txtLaborRate4PerHourAmt.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         ' Last column, so it ends with a space instead of a comma.
-        sqlString &= "LaborRate5PerHourAmt=" & Val(Me.txtLaborRate5PerHourAmt.Text) & " "
+        sqlString &= "LaborRate5PerHourAmt=" & Val(Me.txtLaborRate5PerHourAmt.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
 
         runSqlClass = New RunSql(Me.ConnectionString)
         ' The caller tag comes out as "frmLaborRates:WriteData".
@@ -241,30 +241,50 @@ Public Class frmLaborRates
     End Sub
 
     ''' <summary>
-    ''' Renames run in slot order. Swapping names A and B between slots 1 and 2 moves A customers to
-    ''' B, then moves every B customer, including those just moved, to A. A name cleared to empty
-    ''' gives its customers an empty LaborRate.
+    ''' Renames run in two passes: each renamed slot first moves its customers to a temporary name,
+    ''' then from that temporary name to the new name, so names swapped between slots keep their
+    ''' customers apart. A name cleared to empty gives its customers an empty LaborRate.
     ''' </summary>
     Private Sub CheckIfChangedLaborRates()
 
         If Me.LaborRateName1 <> Me.txtLaborRate1Name.Text Then
-            Me.ChangeCustomerLaborRates(Me.txtLaborRate1Name.Text, Me.LaborRateName1)
+            Me.ChangeCustomerLaborRates(ChrW(1) & "1", Me.LaborRateName1)
         End If
 
         If Me.LaborRateName2 <> Me.txtLaborRate2Name.Text Then
-            Me.ChangeCustomerLaborRates(Me.txtLaborRate2Name.Text, Me.LaborRateName2)
+            Me.ChangeCustomerLaborRates(ChrW(1) & "2", Me.LaborRateName2)
         End If
 
         If Me.LaborRateName3 <> Me.txtLaborRate3Name.Text Then
-            Me.ChangeCustomerLaborRates(Me.txtLaborRate3Name.Text, Me.LaborRateName3)
+            Me.ChangeCustomerLaborRates(ChrW(1) & "3", Me.LaborRateName3)
         End If
 
         If Me.LaborRateName4 <> Me.txtLaborRate4Name.Text Then
-            Me.ChangeCustomerLaborRates(Me.txtLaborRate4Name.Text, Me.LaborRateName4)
+            Me.ChangeCustomerLaborRates(ChrW(1) & "4", Me.LaborRateName4)
         End If
 
         If Me.LaborRateName5 <> Me.txtLaborRate5Name.Text Then
-            Me.ChangeCustomerLaborRates(Me.txtLaborRate5Name.Text, Me.LaborRateName5)
+            Me.ChangeCustomerLaborRates(ChrW(1) & "5", Me.LaborRateName5)
+        End If
+
+        If Me.LaborRateName1 <> Me.txtLaborRate1Name.Text Then
+            Me.ChangeCustomerLaborRates(Me.txtLaborRate1Name.Text, ChrW(1) & "1")
+        End If
+
+        If Me.LaborRateName2 <> Me.txtLaborRate2Name.Text Then
+            Me.ChangeCustomerLaborRates(Me.txtLaborRate2Name.Text, ChrW(1) & "2")
+        End If
+
+        If Me.LaborRateName3 <> Me.txtLaborRate3Name.Text Then
+            Me.ChangeCustomerLaborRates(Me.txtLaborRate3Name.Text, ChrW(1) & "3")
+        End If
+
+        If Me.LaborRateName4 <> Me.txtLaborRate4Name.Text Then
+            Me.ChangeCustomerLaborRates(Me.txtLaborRate4Name.Text, ChrW(1) & "4")
+        End If
+
+        If Me.LaborRateName5 <> Me.txtLaborRate5Name.Text Then
+            Me.ChangeCustomerLaborRates(Me.txtLaborRate5Name.Text, ChrW(1) & "5")
         End If
 
     End Sub
