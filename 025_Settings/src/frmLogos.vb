@@ -67,6 +67,9 @@ Public Class frmLogos
         LoadLogo2(classGetSet.Logo2)
     End Sub
     Private Sub LoadLogo1(ByVal imageLocation As String)
+        Dim oldImage As Image = PictureBox1.Image
+        PictureBox1.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         Try
             ' An empty, missing or unreadable path throws and is ignored, so the form still opens
             ' when no logo is stored.
@@ -75,6 +78,9 @@ Public Class frmLogos
         End Try
     End Sub
     Private Sub LoadLogo2(ByVal imageLocation As String)
+        Dim oldImage As Image = PictureBox2.Image
+        PictureBox2.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         Try
             PictureBox2.Image = Image.FromFile("" & imageLocation)
         Catch
