@@ -166,8 +166,8 @@ Public Class frmMain2
         strLaborRateName1 = classGS.LaborRate1Name
         strLaborRateName2 = classGS.LaborRate2Name
         strLaborRateName3 = classGS.LaborRate3Name
-        strLaborRateName4 = classGS.LaborRate5Name
-        strLaborRateName5 = classGS.LaborRate3Name
+        strLaborRateName4 = classGS.LaborRate4Name
+        strLaborRateName5 = classGS.LaborRate5Name
 
         txtEstInvHeader1.Text = classGS.EstInvHeader1
         txtEstInvHeader2.Text = classGS.EstInvHeader2
