@@ -335,20 +335,33 @@ Public Class frmMaintenanceScheduling
         btnAdd.Cursor = Cursors.WaitCursor
 
         If Trim(cmbMaintSchedService.Text) = String.Empty Then
+            btnAdd.Cursor = Cursors.Default
             MsgBox("Choose a Service.")
             Exit Sub
         End If
 
-        ' Passes when either field is nonzero, whichever option is checked. For example, "0"
-        ' months with "3000" typed in the odometer box passes.
-        If Val(cmbMonthsInterval.Text) = 0 And Val(txtRunTimeInterval.Text) = 0 Then
+        Dim intServiceIndex As Integer = cmbMaintSchedService.SelectedIndex
+        If intServiceIndex < 0 OrElse cmbMaintSchedService.Text <> cmbMaintSchedService.GetItemText(cmbMaintSchedService.SelectedItem) Then
+            intServiceIndex = cmbMaintSchedService.FindStringExact(Trim(cmbMaintSchedService.Text))
+        End If
+        If intServiceIndex < 0 Then
+            btnAdd.Cursor = Cursors.Default
+            MsgBox("Choose a Service.")
+            Exit Sub
+        End If
+        intMaintSchedServiceID = CType(cmbMaintSchedService.Items(intServiceIndex), VDPair).Value
+
+        ' Passes only when the field for the checked option is nonzero.
+        If (optMileageMaintenance.Checked = True AndAlso Val(txtRunTimeInterval.Text) = 0) OrElse (optMileageMaintenance.Checked = False AndAlso Val(cmbMonthsInterval.Text) = 0) Then
+            btnAdd.Cursor = Cursors.Default
             MsgBox("Enter Months or Mileage.")
             Exit Sub
         End If
 
-        ' Only one schedule per service is kept. The check uses the ID from the last combo
-        ' selection, and ServiceExists shows its own message.
+        ' Only one schedule per service is kept. The check uses the ID of the selected item, or of
+        ' the first item matching the typed text, and ServiceExists shows its own message.
         If ServiceExists(intMaintSchedServiceID) = True Then
+            btnAdd.Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -393,9 +406,9 @@ Public Class frmMaintenanceScheduling
             If thisDialogResult.Equals(DialogResult.Yes) Then
                 If booAutoAddDefaultMaintenance = -1 Then
                     Dim thisMaintenanceScheduling As New renveNix.MaintenanceScheduling(ConnectionString)
-                    ' Passes both field values through Val, so the interval that was not used
-                    ' arrives as 0 or whatever is still typed there.
-                    thisMaintenanceScheduling.AddDefaultMaintenanceRecordsToEachEquipment(intMaintSchedServiceID, cmbMaintSchedService.Text, CInt(Val(cmbMonthsInterval.Text)), CInt(Val(txtRunTimeInterval.Text)), intMaintType)
+                    ' Passes the same intervals as the stored row, so the interval that was not
+                    ' used arrives as 0.
+                    thisMaintenanceScheduling.AddDefaultMaintenanceRecordsToEachEquipment(intMaintSchedServiceID, cmbMaintSchedService.Text, intMonthsInterval, intRunTimeInterval, intMaintType)
                 End If
             End If
         End If
