@@ -87,6 +87,7 @@ Public Class frmPictureAddEdit
 
         Dim ofd As OpenFileDialog = New OpenFileDialog()
         Dim filetypes As String = ""
+        Dim previousName As String = ImageName
 
         With ofd
             .Filter = "Supported Images|*.bmp;*.jpg|Bitmap Images|*.bmp|JPEG Images|*.jpg|All Files|*.*"
@@ -104,7 +105,14 @@ Public Class frmPictureAddEdit
         ' If the dialog is cancelled, ImageName keeps its earlier value and that picture is loaded
         ' again.
         If ImageName <> "" Then
-            PictureBox1.Image = Image.FromFile(ImageName)
+            Try
+                Dim newImage As Image = Image.FromFile(ImageName)
+                If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
+                PictureBox1.Image = newImage
+            Catch ex As Exception
+                ImageName = previousName
+                MessageBox.Show("The selected file could not be opened as an image.", Me.Text)
+            End Try
         End If
 
     End Sub
