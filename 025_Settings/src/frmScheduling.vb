@@ -262,11 +262,11 @@ Public Class frmScheduling
 
     Private Sub btnTimeOffColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTimeOffColor.Click
 
-        ' The dialog result is not checked, so after Cancel the dialog's current Color is still
-        ' applied.
-        ColorDialog1.ShowDialog()
-        intTimeOffColor = ColorDialog1.Color.ToArgb()
-        picTimeOffColor.BackColor = Color.FromArgb(intTimeOffColor)
+        ' The chosen Color is applied only when the dialog returns OK.
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then
+            intTimeOffColor = ColorDialog1.Color.ToArgb()
+            picTimeOffColor.BackColor = Color.FromArgb(intTimeOffColor)
+        End If
 
     End Sub
 
