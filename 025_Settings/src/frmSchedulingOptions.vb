@@ -50,19 +50,21 @@ Public Class frmSchedulingOptions
         Try
             strSQL = "SELECT * from SettingsMain"
             Dim objCmd As OleDb.OleDbCommand
-            Dim objConnect As New OleDb.OleDbConnection(Me.ConnectionString)
-            objConnect.Open()
-            objCmd = New OleDb.OleDbCommand(strSQL, objConnect)
-            Dim colValor As OleDb.OleDbDataReader = objCmd.ExecuteReader
+            Using objConnect As New OleDb.OleDbConnection(Me.ConnectionString)
+                objConnect.Open()
+                objCmd = New OleDb.OleDbCommand(strSQL, objConnect)
+                Using colValor As OleDb.OleDbDataReader = objCmd.ExecuteReader
 
-            ' Only the first row is read.
-            If colValor.Read Then
-                ' Val turns a null or missing column into 0, so the box shows "0 minutes"; 15
-                ' becomes "15 minutes".
-                Me.cmbDefaultApptInterval.Text = Val("" & colValor("DefaultApptInterval")) & " minutes"
-            End If
-            colValor.Close()
-            objConnect.Close()
+                    ' Only the first row is read.
+                    If colValor.Read Then
+                        ' Val turns a null or missing column into 0, so the box shows "0 minutes"; 15
+                        ' becomes "15 minutes".
+                        Me.cmbDefaultApptInterval.Text = Val("" & colValor("DefaultApptInterval")) & " minutes"
+                    End If
+                    colValor.Close()
+                    objConnect.Close()
+                End Using
+            End Using
         Catch ex As Exception
             Dim objErr As New renveNix.ErrorLogging
             Dim strClsNm As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
@@ -80,8 +82,8 @@ Public Class frmSchedulingOptions
 
     Private Function PassValidations() As Boolean
         Dim blnPass As Boolean = True
-        ' Only blank text is rejected; any typed text passes.
-        If Me.cmbDefaultApptInterval.Text.Trim = "" Then
+        ' The text must be that of a listed item that is selected.
+        If Me.cmbDefaultApptInterval.SelectedIndex < 0 OrElse Me.cmbDefaultApptInterval.Text <> Me.cmbDefaultApptInterval.GetItemText(Me.cmbDefaultApptInterval.SelectedItem) Then
             blnPass = False
             MsgBox("Invalid Appt Interval.")
         End If
