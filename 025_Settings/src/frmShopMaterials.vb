@@ -47,6 +47,7 @@ Public Class frmShopMaterials
         ' Escape acts as the Close button, which closes without saving.
         Me.CancelButton = btnClose
         Call PopulateInstructions()
+        Call GetTaxLabels()
         ' Must run before ReadData, or the defaults would overwrite the loaded values.
         Call ClearFields()
         Call ReadData()
