@@ -200,8 +200,6 @@ Public Class frmTaxationSettings
             Tax1Rate = Val(txtPartsTaxRate.Text)
             Tax2Rate = Val(txtLaborTaxRate.Text)
         Else
-            Tax1Name = txtTax1Name.Text
-            Tax2Name = txtTax2Name.Text
             TaxationType = 1
             Tax1Rate = Val(txtTax1Rate.Text)
             Tax2Rate = Val(txtTax2Rate.Text)
