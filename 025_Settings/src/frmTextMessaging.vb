@@ -231,15 +231,17 @@ Public Class frmTextMessaging
     Private Sub ReadData()
 
         Dim objMessagingProcs As MessagingProcs = New MessagingProcs(ConnectionString)
+        Dim objConnection As OleDbConnection = Nothing
+        Dim myReader As OleDbDataReader = Nothing
 
         Try
             ' Only the first row returned is read. If no row comes back, the fields keep the
             ' values set by ClearFields.
             Dim strSQL As String = "SELECT * from SettingsMain"
-            Dim objConnection As OleDbConnection = New OleDbConnection(ConnectionString)
+            objConnection = New OleDbConnection(ConnectionString)
             objConnection.Open()
             Dim objCommand As New OleDbCommand(strSQL, objConnection)
-            Dim myReader As OleDbDataReader = objCommand.ExecuteReader()
+            myReader = objCommand.ExecuteReader()
 
             If myReader.Read Then
 
@@ -258,6 +260,8 @@ Public Class frmTextMessaging
             Dim strMethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
             objErrorLogging.LogError(strAppName, strMethodName, Ex.Message.ToString)
         Finally
+            If myReader IsNot Nothing Then myReader.Close()
+            If objConnection IsNot Nothing Then objConnection.Close()
         End Try
         Return
     End Sub
