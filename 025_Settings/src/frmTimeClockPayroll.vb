@@ -95,9 +95,9 @@ Public Class frmTimeClockPayroll
     End Sub
     Private Sub txtPayPeriodOvertimeHours_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPayPeriodOvertimeHours.TextChanged
     End Sub
-    Private Sub txtDailyOvertimeHours_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDailyOvertimeHours.TextChanged
-        ' Writing Text here raises TextChanged once more; it stops because Val of "12" gives "12"
-        ' again, leaving the text unchanged.
+    Private Sub txtDailyOvertimeHours_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDailyOvertimeHours.LostFocus
+        ' Runs when the box loses focus, so typing is not changed; Val keeps only the leading
+        ' number.
         txtDailyOvertimeHours.Text = Val(txtDailyOvertimeHours.Text)
     End Sub
     Private Sub EmployeePINMessage()
@@ -113,12 +113,12 @@ Public Class frmTimeClockPayroll
                 ' Counts employees whose PIN is blank after trimming. An error while reading ends
                 ' the count, but employees already counted are still reported.
                 For Each myrow As DataRow In oDS.Tables(0).Rows
-                    If Trim(myrow.Item("PIN")) = "" Then
+                    If Trim(myrow.Item("PIN").ToString()) = "" Then
                         intCount = intCount + 1
                     End If
                 Next
             Catch ex As Exception
-
+                MsgBox("Could not check employee PINs: " & ex.Message)
             End Try
 
             If intCount > 0 Then
