@@ -292,11 +292,8 @@ Partial Public Class frmLineItems
                         If row.Item("Tax1") = True Then chkTax1.Checked = True
                         If row.Item("Tax2") = True Then chkTax2.Checked = True
                         txtItemCode.Text = "" & row.Item("ItemCode")
-                        ' A null price cannot convert to Double and throws. The catch only logs
-                        ' it, so fields assigned before it take the new row's values and the rest
-                        ' keep the old ones.
-                        dblMarkup1Price = row.Item("Markup1Price")
-                        dblMarkup2Price = row.Item("Markup2Price")
+                        dblMarkup1Price = IIf(IsDBNull(row.Item("Markup1Price")), 0, row.Item("Markup1Price"))
+                        dblMarkup2Price = IIf(IsDBNull(row.Item("Markup2Price")), 0, row.Item("Markup2Price"))
                         ' Software type 10 has no third to fifth markup or cost, so these are
                         ' zeroed.
                         dblMarkup3Price = 0
