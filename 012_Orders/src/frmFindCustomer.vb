@@ -146,8 +146,8 @@ Public Class frmFindCustomer
                 dsFromData = GetData.ReadData(strSQL)
 
 
-                ' If the read throws, the error is only logged and booReturnValue stays True, so
-                ' validation passes.
+                ' If the read throws, the error is logged and booReturnValue is set to False, so
+                ' validation fails.
                 If dsFromData.Tables(0).Rows.Count < 1 Then
                     booReturnValue = False
                     frmMain.CustomerID = 0
@@ -158,6 +158,7 @@ Public Class frmFindCustomer
                     frmMain.CustomerID = dsFromData.Tables(0).Rows(0)("ID")
                 End If
             Catch ex As Exception
+                booReturnValue = False
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
                 Dim Subroutine As String = GetCurrentMethod.Name.ToString()
@@ -177,8 +178,11 @@ Public Class frmFindCustomer
                     booReturnValue = False
                     frmMain.CustomerID = 0
                     MsgBox("Invalid Customer.")
+                ElseIf dsFromData.Tables(0).Select("ID=" & frmMain.CustomerID).Length = 0 Then
+                    frmMain.CustomerID = dsFromData.Tables(0).Rows(0)("ID")
                 End If
             Catch ex As Exception
+                booReturnValue = False
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
                 Dim Subroutine As String = GetCurrentMethod.Name.ToString()
@@ -187,7 +191,7 @@ Public Class frmFindCustomer
             'Matching VIN
         ElseIf radFindByVIN.Checked = True Then
             ' VINs are held in the EIN column of EquipmentMain.
-            strSQL = "select ID, EIN from EquipmentMain where EIN = '" & Replace(cmbFind.Text, "'", "''") & "'"
+            strSQL = "select ID, EIN, CustomerID from EquipmentMain where EIN = '" & Replace(cmbFind.Text, "'", "''") & "'"
             Try
                 Dim GetData As New GetData(PublicVars.PublicConnectionString)
                 Dim dsFromData As New DataSet
@@ -198,8 +202,14 @@ Public Class frmFindCustomer
                     booReturnValue = False
                     frmMain.CustomerID = 0
                     MsgBox("Invalid Vehicle.")
+                ElseIf dsFromData.Tables(0).Select("ID=" & intVehicleID).Length = 0 Then
+                    ' A VIN or plate typed rather than picked from the list leaves both IDs unset, so
+                    ' the first vehicle with it and its customer are taken.
+                    intVehicleID = dsFromData.Tables(0).Rows(0)("ID")
+                    frmMain.CustomerID = dsFromData.Tables(0).Rows(0)("CustomerID")
                 End If
             Catch ex As Exception
+                booReturnValue = False
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
                 Dim Subroutine As String = GetCurrentMethod.Name.ToString()
@@ -208,7 +218,7 @@ Public Class frmFindCustomer
         Else
             ' The plate search is the only choice left here, since one of the four radios is
             ' always checked.
-            strSQL = "select ID, TagNumber from EquipmentMain where TagNumber = '" & Replace(cmbFind.Text, "'", "''") & "'"
+            strSQL = "select ID, TagNumber, CustomerID from EquipmentMain where TagNumber = '" & Replace(cmbFind.Text, "'", "''") & "'"
             Try
                 Dim GetData As New GetData(PublicVars.PublicConnectionString)
                 Dim dsFromData As New DataSet
@@ -219,8 +229,12 @@ Public Class frmFindCustomer
                     booReturnValue = False
 
                     MsgBox("Invalid Vehicle.")
+                ElseIf dsFromData.Tables(0).Select("ID=" & intVehicleID).Length = 0 Then
+                    intVehicleID = dsFromData.Tables(0).Rows(0)("ID")
+                    frmMain.CustomerID = dsFromData.Tables(0).Rows(0)("CustomerID")
                 End If
             Catch ex As Exception
+                booReturnValue = False
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
                 Dim Subroutine As String = GetCurrentMethod.Name.ToString()
@@ -381,8 +395,7 @@ Public Class frmFindCustomer
         Dim DResponse As Windows.Forms.DialogResult
         Dim strYMessageSecondLine As String
 
-        ' The prompt for a name search shows the parsed first and last name, not the raw text. For
-        ' "Mary Ann Smith" it asks about "Mary Ann".
+        ' The prompt for a name search shows the parsed first and last name joined by a space.
         If radFindByCompany.Checked = False Then
             strYMessageSecondLine = strFirstname & " " & strLastName & " does not exist.  Add as a new customer?"
         Else
@@ -417,10 +430,9 @@ Public Class frmFindCustomer
             strSQL = strSQL + "FirstName='" & Replace(strFirstname, "'", "''") & "', "
             strSQL = strSQL + "LastName='" & Replace(strLastName, "'", "''") & "', "
             strSQL = strSQL + "CompanyName='', "
-            ' FullName and SortName are both built as "first last", so a name typed as "John Q
-            ' Smith" is stored as "John Q". The later FullName check in PassValidations then fails
-            ' for the typed text and shows "Invalid Customer.".
-            strSQL = strSQL + "FullName='" & Replace(strFirstname, "'", "''") & " " & Replace(strLastName, "'", "''") & "', "
+            ' FullName holds the typed text and SortName is built as "first last", so the later
+            ' FullName check in PassValidations matches the typed text.
+            strSQL = strSQL + "FullName='" & Replace(cmbFind.Text, "'", "''") & "', "
             strSQL = strSQL + "SortName='" & Replace(strFirstname, "'", "''") & " " & Replace(strLastName, "'", "''") & "', "
             strSQL = strSQL + "CompanyNameDefault=0, "
         Else
@@ -477,11 +489,10 @@ Public Class frmFindCustomer
             Dim strFullName As String = cmbFind.Text
             strArrayName = strFullName.Split(" ".ToCharArray(), StringSplitOptions.RemoveEmptyEntries)
             ' The last word is the last name and the words before it the first name, so "Mary Ann
-            ' Smith" gives Mary Ann and Smith. A single word such as "Smith" throws at index 1, and
-            ' the catch swallows it: strFirstname becomes "Smith" while strLastName keeps its
-            ' previous value.
+            ' Smith" gives Mary Ann and Smith. A single word such as "Smith" is the first name, with
+            ' an empty last name.
             strFirstname = String.Join(" ", strArrayName, 0, Math.Max(strArrayName.Length - 1, 1))
-            strLastName = strArrayName(Math.Max(strArrayName.Length - 1, 1))
+            strLastName = If(strArrayName.Length > 1, strArrayName(strArrayName.Length - 1), "")
         Catch ex As Exception
 
         End Try
@@ -504,12 +515,13 @@ Public Class frmFindCustomer
             dsFromData = GetData.ReadData(strSQL)
 
             ' Any returned row sets the result, so duplicate matches still count as existing. If
-            ' the read fails, the error is logged and False is returned, so the user is offered to
-            ' add the customer.
+            ' the read fails, the error is logged and True is returned, so no new customer is
+            ' offered.
             For Each dr As DataRow In dsFromData.Tables(0).Rows
                 blnReturn = True
             Next
         Catch ex As Exception
+            blnReturn = True
             Dim objErrlog As New ErrorLogging
             Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
             Dim Subroutine As String = GetCurrentMethod.Name.ToString()
