@@ -136,6 +136,21 @@ Public Class OrdersTests
     End Sub
 
     <Fact>
+    Public Sub AddsAnEstimateForATypedLicensePlate()
+        UI.Click(Main(5), "btnAdd",
+                 Sub(find)
+                     UI.Ctl(Of RadioButton)(find, "radFindByLicensePlate").Checked = True
+                     Dim combo As ComboBox = UI.Ctl(Of ComboBox)(find, "cmbFind")
+                     ' Typed into the combo's edit box, as a user does, without picking from its list.
+                     DirectCast(GetType(ComboBox).GetField("textbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(combo), TextBox).Text = "T1"
+                     UI.Ctl(Of Button)(find, "btnSelectCustomer").PerformClick()
+                 End Sub,
+                 Sub(order) order.Close())
+        Assert.Equal("1|1", Rows("select CustomerID, EquipmentID from OrdersMain"))
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
     Public Sub AddsAnInvoiceForANewCustomerWithNewEquipment()
         UI.Click(Main(10), "btnAdd",
                  Sub(find)
@@ -257,6 +272,20 @@ Public Class OrdersTests
         Assert.Equal(0, CInt(Value("select count(*) from OrdersItems")))
         Assert.Equal("5|3", Rows("select Loc1QtyOnHand, Loc2QtyOnHand from ItemsMain"))
         Assert.Equal(0, CDbl(Value("select TotalTotal from OrdersMain")))
+    End Sub
+
+    <Fact>
+    Public Sub TakesAPartFromStockOnceWhenALaborItemHasItsCode()
+        Sql("insert into ItemsMain (ItemType, ItemCode, ItemName, Price, Cost, Tax1, Tax2) values (10, 'P1', 'Fit filter', 20, 0, 0, 0)")
+        EditOrder(10, Sub(order) LineItems(order, "radParts", Sub(items)
+                                                                  UI.Ctl(Of ComboBox)(items, "cmbDescription").SelectedIndex = 0
+                                                                  UI.Click(items, "btnGetQty", Sub(locations)
+                                                                                                   UI.SetText(locations, "txtPartLoc1QtyAmt", "1")
+                                                                                                   UI.Click(locations, "btnClose")
+                                                                                               End Sub)
+                                                                  UI.Click(items, "btnAddItem")
+                                                              End Sub))
+        Assert.Equal("4|3", Rows("select Loc1QtyOnHand, Loc2QtyOnHand from ItemsMain where ItemType=5"))
     End Sub
 
     <Fact>
@@ -486,6 +515,24 @@ Public Class OrdersTests
         PayInvoice("50")
         Assert.Equal("25|1|102|0 5|1|0|50", Rows("select TransactionType, RefID, DebitAmount, CreditAmount from ReceivablesMain order by ID"))
         Assert.Equal({"Allow Partial Payment?" & vbCrLf, "Print Invoice?"}, UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub RecordsTheCashTakenLessTheChange()
+        PayInvoice("110")
+        Assert.Equal("Cash|102|0|0", Rows("select PaymentType, CashAmount, CheckAmount, CreditCardAmount from SalesMain where OrderID=1"))
+    End Sub
+
+    <Fact>
+    Public Sub NothingTenderedAsAPartialPaymentLeavesTheInvoiceOpen()
+        Sql("insert into OrdersItems (OrderID, ItemType, ItemCode, ItemName, LaborHours, SinglePrice, TotalPrice, Tax1, Tax2) values (1, 10, 'L1', 'Brake job', 1.5, 80, 120, 12, 0)")
+        EditOrder(10, Sub(order) UI.Click(order, "btnPayInvoice", Sub(pay)
+                                                                      UI.SetText(pay, "txtAmountTendered", "0")
+                                                                      UI.Click(pay, "btnProcessPayment")
+                                                                      pay.Close()
+                                                                  End Sub))
+        Assert.Equal(0, CInt(Value("select Closed from OrdersMain")))
+        Assert.Equal(0, CInt(Value("select (select count(*) from SalesMain) + (select count(*) from InvoicesMain)")))
     End Sub
 
     <Fact>
