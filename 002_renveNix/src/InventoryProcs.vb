@@ -278,6 +278,8 @@ Public Class InventoryProcs
                 subSQL = subSQL & "where ItemCode='" & Replace(ItemCode, "'", "''") & "'"
                 Dim sqlRunner As New RunSql(ConnectionString)
                 sqlRunner.RunQuery(subSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+                ' The update matches every row with this code, so it runs once, not once per row.
+                Exit For
             Next
         Catch ex As Exception
             Dim gErrorLogging As New ErrorLogging

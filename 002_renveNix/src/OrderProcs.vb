@@ -376,6 +376,8 @@ Public Class OrderProcs
                 rsqstring = rsqstring & "where ItemCode='" & Replace(ItemCode, "'", "''") & "'"
                 Dim rsq As New MelnoToDataLibrary.RunSql(ConnectionString)
                 rsq.RunQuery(rsqstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString() & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+                ' The update matches every row with this code, so it runs once, not once per row.
+                Exit For
             Next
         Catch ex As Exception 'For generic exception
             Dim el As New MelnoToDataLibrary.ErrorLogging
