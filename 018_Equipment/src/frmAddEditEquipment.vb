@@ -281,6 +281,9 @@ Public Class frmAddEditEquipment
     ''' </summary>
     Sub LoadImage(ByVal itemID As Integer)
         PictureBox1.Visible = True
+        Dim oldImage As Image = PictureBox1.Image
+        PictureBox1.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         Try
             PictureBox1.Image = Image.FromFile(Me.strImageName)
         Catch ex As Exception
