@@ -206,6 +206,9 @@ Public Class frmCustomersEquipment
     ''' </summary>
     Public Sub LoadImage(ByVal imageName As String)
         PictureBox2.Visible = True
+        Dim oldImage As Image = PictureBox2.Image
+        PictureBox2.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         Try
             PictureBox2.Image = Image.FromFile(imageName)
         Catch
