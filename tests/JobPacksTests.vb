@@ -167,6 +167,36 @@ Public Class JobPacksTests
     End Sub
 
     <Fact>
+    Public Sub WithCategoriesAnotherTypeListsEachCategoryOnceAndNotTheLastTypesItems()
+        Dim cs = TestDb.NewDatabase()
+        Call New renveNix.RunSql(cs).RunQuery("update SettingsMain set UseCategories=True", "test")
+        Dim categoryID As Integer = New renveNix.DBGetSetCommon(cs).GetMainID("ServiceCategoriesMain", "CategoryName", "seed")
+        Call New renveNix.DBGetSetServiceCategories(cs).WriteData(categoryID, "Brakes", 0, cs)
+        AddJobPack(cs, "Brake Job")
+        AddItem(cs, 10, "Replace pads", "Brakes", categoryID, 1, False, 80, 30)
+        AddItem(cs, 5, "Brake pad", "Brakes", 0, 0, True, 20, 8)
+        AddItem(cs, 5, "Rotor", "Brakes", 0, 0, True, 50, 25)
+        Dim list As New JobPacks.frmMain(cs, "se", "admin")
+        UI.Open(list)
+        ClickRow(list, 0)
+        UI.Click(list, "btnEdit", Sub(editor)
+                                      UI.Click(editor, "btnContents", Sub(contents)
+                                                                          Dim category = UI.Ctl(Of ComboBox)(contents, "cmbCategory")
+                                                                          category.SelectedIndex = category.FindStringExact("Brakes")
+                                                                          LeaveField(contents, "cmbCategory")
+                                                                          UI.Ctl(Of ComboBox)(contents, "cmbSubCategory").SelectedIndex = 0
+                                                                          LeaveField(contents, "cmbSubCategory")
+                                                                          UI.Ctl(Of RadioButton)(contents, "radParts").Checked = True
+                                                                          Assert.Equal({"Brakes"}, category.Items.Cast(Of Object).Select(Function(i) i.ToString()))
+                                                                          Assert.Empty(UI.Ctl(Of ComboBox)(contents, "cmbItemName").Items)
+                                                                          UI.Click(contents, "btnClose")
+                                                                      End Sub)
+                                      UI.Click(editor, "btnClose")
+                                  End Sub)
+        list.Close()
+    End Sub
+
+    <Fact>
     Public Sub DeleteRemovesTheClickedPackOnlyAfterARowClickAndYes()
         Dim cs = TestDb.NewDatabase()
         AddJobPack(cs, "Brake Job")
@@ -179,6 +209,24 @@ Public Class JobPacksTests
         UI.Click(list, "btnDelete")
         Assert.Equal({"Brake Job"}, Listed(list))
         Assert.Equal({"Brake Job"}, Rows(cs, "select JobPackName from JobPacksMain").Select(Function(r) CStr(r(0))))
+        list.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAfterAnEditNeedsARowClickAgain()
+        Dim cs = TestDb.NewDatabase()
+        AddJobPack(cs, "Brake Job")
+        AddJobPack(cs, "Oil Change")
+        Dim list As New JobPacks.frmMain(cs, "se", "admin")
+        UI.Open(list)
+        Dim grid = UI.Ctl(Of DataGridView)(list, "DataGridView1")
+        ClickRow(list, 1)
+        UI.Click(list, "btnEdit", Sub(editor) UI.Click(editor, "btnClose"))
+        UI.Click(list, "btnDelete")
+        ClickRow(list, 0)
+        UI.Run(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, 0)}), {Sub(editor) UI.Click(editor, "btnClose")})
+        UI.Click(list, "btnDelete")
+        Assert.Equal({"Brake Job", "Oil Change"}, Listed(list))
         list.Close()
     End Sub
 

@@ -57,6 +57,16 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub SavingWithABlankAdminPasswordKeepsItsLastUpdatedDate()
+        Dim cs As String = TestDb.NewDatabase()
+        Call New renveNix.RunSql(cs).RunQuery("update SettingsMain set AdminPasswordLastUpdated=#3/14/2026 9:30:00 AM#", "")
+        Dim form As New Tools.frmSecuritySettings(cs, "se")
+        UI.Open(form)
+        UI.Click(form, "btnSaveAndClose")
+        Assert.Equal(#3/14/2026 9:30:00 AM#, CDate(Value(cs, "select AdminPasswordLastUpdated from SettingsMain")))
+    End Sub
+
+    <Fact>
     Public Sub ModuleAccessGivesALoginTheTickedModulesOnly()
         Dim cs As String = TestDb.NewDatabase()
         Dim common As New renveNix.DBGetSetCommon(cs)
