@@ -81,6 +81,8 @@ Public Class frmMain
         strButtonClicked = "Edit"
         Dim form As New frmMod
         form.ShowDialog(Me)
+        booGridClicked = False
+        btnEdit.Enabled = False
     End Sub
 
     Private Sub DataGridView1_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles DataGridView1.DataBindingComplete
@@ -134,6 +136,8 @@ Public Class frmMain
         strButtonClicked = "Edit"
         Dim form As New frmMod
         form.ShowDialog(Me)
+        booGridClicked = False
+        btnEdit.Enabled = False
     End Sub
 
     Private Sub ToolStripButtonEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -166,7 +170,7 @@ Public Class frmMain
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
-        ' Delete needs a row clicked since the last add, find or delete, because those reset the
+        ' Delete needs a row clicked since the last add, edit, find or delete, because those reset the
         ' flag.
         If Not booGridClicked Then Exit Sub
         strButtonClicked = "Delete"
