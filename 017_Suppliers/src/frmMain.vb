@@ -96,6 +96,8 @@ Public Class frmMain
         strButtonClicked = "Edit"
         Dim f As New frmMod
         f.ShowDialog()
+        booGridClicked = False
+        btnEdit.Enabled = False
         FillListBox()
 
     End Sub
@@ -161,11 +163,13 @@ Public Class frmMain
         strButtonClicked = "Edit"
         Dim f As New frmMod
         f.ShowDialog()
+        booGridClicked = False
+        btnEdit.Enabled = False
         FillListBox()
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
-        ' Delete needs a row chosen since the last add or delete; otherwise it does nothing.
+        ' Delete needs a row chosen since the last add, edit or delete; otherwise it does nothing.
         If Not booGridClicked Then
             Exit Sub
         End If
