@@ -23,13 +23,13 @@ Public Class frmPictureAddEdit
         ElseIf PublicPictureAddEditCalledFrom = "frmModSalon-Before" Then
             Me.Text = "Customers BeforePicture"
             ImageName = FormModSalon.ImageNameBefore
-            If ImageName <> "" Then
+            If ImageName <> "" AndAlso File.Exists(ImageName) Then
                 PictureBox1.Image = Image.FromFile(ImageName)
             End If
         ElseIf PublicPictureAddEditCalledFrom = "frmModSalon-After" Then
             Me.Text = "Customers After Picture"
             ImageName = FormModSalon.ImageNameAfter
-            If ImageName <> "" Then
+            If ImageName <> "" AndAlso File.Exists(ImageName) Then
                 PictureBox1.Image = Image.FromFile(ImageName)
             End If
         End If
@@ -70,7 +70,7 @@ Public Class frmPictureAddEdit
             .Dispose()
         End With
 
-        If ImageName <> "" Then
+        If ImageName <> "" AndAlso File.Exists(ImageName) Then
             Dim oldImage As Image = PictureBox1.Image
             PictureBox1.Image = Image.FromFile(ImageName)
             If oldImage IsNot Nothing Then oldImage.Dispose()
