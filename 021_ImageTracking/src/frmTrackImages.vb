@@ -296,7 +296,7 @@ Public Class frmTrackImages
         Dim strImageName As String = ""
 
         With OpenFileDialog
-            .Filter = "Supported Images|*.jpg;*.jpg|Bitmap Images|*.bmp|JPEG Images|*.jpg|PNG Images|*.png|All Files|*.*"
+            .Filter = "Supported Images|*.jpg;*.bmp;*.png|Bitmap Images|*.bmp|JPEG Images|*.jpg|PNG Images|*.png|All Files|*.*"
             .Title = "Select Image to Open"
             .Multiselect = True
             .CheckFileExists = True
