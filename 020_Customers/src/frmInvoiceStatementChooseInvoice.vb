@@ -154,9 +154,8 @@ Public Class frmInvoiceStatementChooseInvoice
         strWork = strWork & ") Values ( "
         strWork = strWork & "'" & CStr(OrderID) & "',"
         strWork = strWork & "'" & CStr(InvoiceNo) & "',"
-        ' CStr formats the date in the current culture, so the database must parse that form. Each
-        ' insert is its own statement, so earlier rows survive a later failure.
-        strWork = strWork & "'" & CStr(InvoiceDate) & "',"
+        ' Each insert is its own statement, so earlier rows survive a later failure.
+        strWork = strWork & "'" & InvoiceDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "',"
         strWork = strWork & "" & CStr(ReceivablesMainID) & ""
         strWork = strWork & ")"
         Dim b As New renveNix.RunSql(PublicConnectionString)
