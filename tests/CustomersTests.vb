@@ -207,6 +207,22 @@ Public Class CustomersTests
     End Sub
 
     <Fact>
+    Public Sub APartsDiscountTypedIntoTheClearedBoxIsSavedAsTyped()
+        Dim cs = TwoCustomers()
+        Dim frm = OpenMain(cs)
+        Edit(frm, 1, Sub(dlg) UI.Click(dlg, "btnBillingInfo", Sub(billing)
+                                                                  UI.SetText(billing, "txtBillName", "Ray Farms")
+                                                                  Dim discount = UI.Ctl(Of TextBox)(billing, "txtPartsDiscount")
+                                                                  discount.SelectAll()
+                                                                  discount.SelectedText = ""
+                                                                  discount.SelectedText = "5"
+                                                                  UI.Click(billing, "btnSaveAndClose")
+                                                              End Sub))
+        Assert.Equal({"5"}, Rows(cs, "select PartsDiscount from CustomersMain where ID=2"))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub HistoryListsClosedOrdersAndPrintsTheInvoice()
         Dim cs = TwoCustomers()
         Sql(cs, "insert into OrdersMain (CustomerID, OrderNumber, Closed, ClosedDateTime) values (1, 1001, True, #3/4/2024#)",
@@ -226,6 +242,24 @@ Public Class CustomersTests
                                                               End Sub))
         Assert.Equal("EstimateInvoice", report)
         Assert.Empty(Rows(cs, "select ID from OpenInvoicesMain"))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub HistoryShowsTheClosedDateOnADayFirstMachine()
+        Dim cs = TwoCustomers()
+        Sql(cs, "insert into OrdersMain (CustomerID, OrderNumber, Closed, ClosedDateTime) values (1, 1001, True, #3/4/2024#)")
+        Dim frm = OpenMain(cs)
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Edit(frm, 0, Sub(dlg) UI.Click(dlg, "btnViewHistory", Sub(history)
+                                                                      Assert.Equal({"04/03/2024 1001"}, UI.Ctl(Of ListBox)(history, "ListBox1").Items.Cast(Of Object)().Select(Function(o) o.ToString()))
+                                                                      history.Close()
+                                                                  End Sub))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
         frm.Close()
     End Sub
 
