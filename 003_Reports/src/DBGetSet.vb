@@ -5,7 +5,7 @@ Public Class DBGetSet
 
     Public Sub WriteNumberValue(ByVal Tablename As String, ByVal Fieldname As String, ByVal Value As Double)
         Dim strSQL As String
-        strSQL = "Update " & Tablename & " SET " & Fieldname & " = '" & Value & "'"
+        strSQL = "Update " & Tablename & " SET " & Fieldname & " = '" & Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
         RunSQL(strSQL, "DBGetSet")
     End Sub
     Public Function GetCustomerName(ByVal CustomerID) As String
