@@ -127,7 +127,7 @@ Public Class frmSecuritySettings
         strSQL = strSQL & "ValidateLogin='" & Replace("" & strValidateLogin, "'", "''") & "'"
         If strAdminPassword <> "" Then
             strSQL = strSQL & ",AdminPassword='" & Replace("" & strAdminPassword, "'", "''") & "',"
-            strSQL = strSQL & "AdminPasswordLastUpdated='" & aDTM & "'"
+            strSQL = strSQL & "AdminPasswordLastUpdated='" & aDTM.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "'"
         End If
         modDataAccess.RunSQL(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
