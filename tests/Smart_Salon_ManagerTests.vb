@@ -87,6 +87,13 @@ Public Class Smart_Salon_ManagerTests
     End Sub
 
     <Fact>
+    Public Sub TheStartsPingKeepsTheTimeOfDay()
+        Start()
+        Dim ping As Date = CDate(Rows("select LastPing from LiveLogins").Single()(0))
+        Assert.InRange(ping, Date.Now.AddMinutes(-10), Date.Now)
+    End Sub
+
+    <Fact>
     Public Sub ExpiredTrialLeavesOnlyActivateAndClose()
         Start()
         Call New DBGetSet().WriteSettings2("GD1", New renveNix.NcryptDcrypt().Ncrypt("1/1/2020"))
@@ -135,6 +142,21 @@ Public Class Smart_Salon_ManagerTests
         Assert.Equal({"Invalid Login ID or Password, please re-enter.", "Invalid Password."}, UI.Messages.Take(2).ToArray())
         Assert.Equal("admin", PublicVars.strPublicLoginID)
         Assert.True(main.ToolsToolStripMenuItem.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub SecuritySettingsRefuseLoginsWithABlankPassword()
+        Dim main As frmMain = Start()
+        Dim before As Object = Rows("select ValidateLogin from SettingsMain").Single()(0)
+        MenuClick(main.SecuritySettingsToolStripMenuItem, Sub(security)
+                                                              UI.Ctl(Of CheckBox)(security, "chkUseSecurity").Checked = True
+                                                              UI.SetText(security, "txtAdminPassword", "")
+                                                              UI.SetText(security, "txtAdminPassword2", "")
+                                                              UI.Click(security, "btnSaveAndClose")
+                                                              security.Close()
+                                                          End Sub)
+        Assert.Contains("Password cannot be blank.", UI.Messages)
+        Assert.Equal(before, Rows("select ValidateLogin from SettingsMain").Single()(0))
     End Sub
 
     <Fact>
