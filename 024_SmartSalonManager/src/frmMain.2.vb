@@ -357,27 +357,28 @@ Partial Public Class frmMain
         ' Each item type has its own Try, so a failure in one block still lets the other two run.
         Try
             strSQL = "select ID, Price, SalePrice, SaleStartDate, SaleEndDate, NormalPrice, CurrentPricingType from ItemsMain where ItemType='Services' and SaleStartDate <= '" & objTranslatedDates.MakeUSDate(Date.Now.ToShortDateString) & "' and SaleEndDate > '" & objTranslatedDates.MakeUSDate(Date.Now.ToShortDateString) & "'"
-            Dim myConnection As New OleDb.OleDbConnection(strPublicConnectionString)
-            myConnection.Open()
-            Dim myCommand As New OleDb.OleDbCommand(strSQL, myConnection)
-            Dim myReader As OleDb.OleDbDataReader = myCommand.ExecuteReader()
+            Using myConnection As New OleDb.OleDbConnection(strPublicConnectionString)
+                myConnection.Open()
+                Dim myCommand As New OleDb.OleDbCommand(strSQL, myConnection)
+                Dim myReader As OleDb.OleDbDataReader = myCommand.ExecuteReader()
 
-            Dim strSQLUpdate As String
-            Do While myReader.Read()
-                ' The SQL compares by date only, so this check also drops a sale whose end time
-                ' earlier today has already passed.
-                If Not (myReader("SaleEndDate") < Date.Now) Then
-                    ' The row is rewritten only when the price differs. Val turns non-numeric text
-                    ' into 0, so a price and sale price that are both non-numeric count as equal.
-                    If Val(myReader("Price")) <> Val(myReader("SalePrice")) Then
-                        strSQLUpdate = "Update ItemsMain SET Price=" & myReader("SalePrice") & ", CurrentPricingType='Sales Pricing' where ID=" & myReader("ID")
-                        RunSQL(strSQLUpdate, Me.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
+                Dim strSQLUpdate As String
+                Do While myReader.Read()
+                    ' The SQL compares by date only, so this check also drops a sale whose end time
+                    ' earlier today has already passed.
+                    If Not (myReader("SaleEndDate") < Date.Now) Then
+                        ' The row is rewritten only when the price differs. Val turns non-numeric text
+                        ' into 0, so a price and sale price that are both non-numeric count as equal.
+                        If Val(myReader("Price")) <> Val(myReader("SalePrice")) Then
+                            strSQLUpdate = "Update ItemsMain SET Price=" & myReader("SalePrice") & ", CurrentPricingType='Sales Pricing' where ID=" & myReader("ID")
+                            RunSQL(strSQLUpdate, Me.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
+                        End If
                     End If
-                End If
-            Loop
+                Loop
 
-            myReader.Close()
-            myConnection.Close()
+                myReader.Close()
+                myConnection.Close()
+            End Using
 
         Catch ex As Exception
             strPublicProcedureName = Reflection.MethodBase.GetCurrentMethod.Name
@@ -388,23 +389,24 @@ Partial Public Class frmMain
         '   SERVICES PACKAGES
         Try
             strSQL = "select ID, Price, SalePrice, SaleStartDate, SaleEndDate, NormalPrice, CurrentPricingType from ItemsMain where SaleStartDate <= '" & objTranslatedDates.MakeUSDate(Date.Now.ToShortDateString) & "' and SaleEndDate > '" & objTranslatedDates.MakeUSDate(Date.Now.ToShortDateString) & "' and ItemType='Service Packages'"
-            Dim myConnection As New OleDb.OleDbConnection(strPublicConnectionString)
-            myConnection.Open()
-            Dim myCommand As New OleDb.OleDbCommand(strSQL, myConnection)
-            Dim myReader As OleDb.OleDbDataReader = myCommand.ExecuteReader()
+            Using myConnection As New OleDb.OleDbConnection(strPublicConnectionString)
+                myConnection.Open()
+                Dim myCommand As New OleDb.OleDbCommand(strSQL, myConnection)
+                Dim myReader As OleDb.OleDbDataReader = myCommand.ExecuteReader()
 
-            Dim strSQLUpdate As String
-            Do While myReader.Read()
-                If Not (myReader("SaleEndDate") < Date.Now) Then
-                    If Val(myReader("Price")) <> Val(myReader("SalePrice")) Then
-                        strSQLUpdate = "Update ItemsMain SET Price=" & myReader("SalePrice") & ", CurrentPricingType='Sales Pricing' where ID=" & myReader("ID")
-                        RunSQL(strSQLUpdate, Me.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
+                Dim strSQLUpdate As String
+                Do While myReader.Read()
+                    If Not (myReader("SaleEndDate") < Date.Now) Then
+                        If Val(myReader("Price")) <> Val(myReader("SalePrice")) Then
+                            strSQLUpdate = "Update ItemsMain SET Price=" & myReader("SalePrice") & ", CurrentPricingType='Sales Pricing' where ID=" & myReader("ID")
+                            RunSQL(strSQLUpdate, Me.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
+                        End If
                     End If
-                End If
-            Loop
+                Loop
 
-            myReader.Close()
-            myConnection.Close()
+                myReader.Close()
+                myConnection.Close()
+            End Using
 
         Catch ex As Exception
             strPublicProcedureName = Reflection.MethodBase.GetCurrentMethod.Name
@@ -416,23 +418,24 @@ Partial Public Class frmMain
         '   PRODUCTS
         Try
             strSQL = "select ID, Price, SalePrice, SaleStartDate, SaleEndDate, NormalPrice, CurrentPricingType from ItemsMain where ItemType='Products' and SaleStartDate <= '" & objTranslatedDates.MakeUSDate(Date.Now.ToShortDateString) & "' and SaleEndDate > '" & objTranslatedDates.MakeUSDate(Date.Now.ToShortDateString) & "'"
-            Dim myConnection As New OleDb.OleDbConnection(strPublicConnectionString)
-            myConnection.Open()
-            Dim myCommand As New OleDb.OleDbCommand(strSQL, myConnection)
-            Dim myReader As OleDb.OleDbDataReader = myCommand.ExecuteReader()
+            Using myConnection As New OleDb.OleDbConnection(strPublicConnectionString)
+                myConnection.Open()
+                Dim myCommand As New OleDb.OleDbCommand(strSQL, myConnection)
+                Dim myReader As OleDb.OleDbDataReader = myCommand.ExecuteReader()
 
-            Dim strSQLUpdate As String
-            Do While myReader.Read()
-                If Not (myReader("SaleEndDate") < Date.Now) Then
-                    If Val(myReader("Price")) <> Val(myReader("SalePrice")) Then
-                        strSQLUpdate = "Update ItemsMain SET Price=" & myReader("SalePrice") & ", CurrentPricingType='Sales Pricing' where ID=" & myReader("ID")
-                        RunSQL(strSQLUpdate, Me.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
+                Dim strSQLUpdate As String
+                Do While myReader.Read()
+                    If Not (myReader("SaleEndDate") < Date.Now) Then
+                        If Val(myReader("Price")) <> Val(myReader("SalePrice")) Then
+                            strSQLUpdate = "Update ItemsMain SET Price=" & myReader("SalePrice") & ", CurrentPricingType='Sales Pricing' where ID=" & myReader("ID")
+                            RunSQL(strSQLUpdate, Me.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
+                        End If
                     End If
-                End If
-            Loop
+                Loop
 
-            myReader.Close()
-            myConnection.Close()
+                myReader.Close()
+                myConnection.Close()
+            End Using
 
         Catch ex As Exception
             strPublicProcedureName = Reflection.MethodBase.GetCurrentMethod.Name
