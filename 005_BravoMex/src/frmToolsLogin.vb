@@ -114,6 +114,7 @@ Public Class frmToolsLogin
             Next
 
         Catch excp As Exception
+            booPassValidation = False
             Dim el As New renveNix.ErrorLogging
             Dim source As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
             Dim methodType As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
