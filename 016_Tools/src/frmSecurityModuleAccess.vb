@@ -540,6 +540,7 @@ Public Class frmSecurityModuleAccess
             Dim componentName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
             Dim thisMethod As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
             errorLogging.LogError(componentName, thisMethod, ex.Message.ToString)
+            ClearFields()
         End Try
     End Sub
 
@@ -612,8 +613,8 @@ Public Class frmSecurityModuleAccess
     End Sub
 
     ''' <summary>
-    ''' Fills the read-only name box from EmployeesMain. With no matching employee the box keeps the
-    ''' previous name; with several matches, the last FullName wins.
+    ''' Fills the read-only name box from EmployeesMain. With no matching employee the box is left
+    ''' empty; with several matches, the last FullName wins.
     ''' </summary>
     Private Sub GetLoginName()
         Dim m_SqlSelect As String = String.Empty
@@ -625,6 +626,7 @@ Public Class frmSecurityModuleAccess
             readData = New renveNix.GetData(ConnectionString)
             ds = New DataSet
             ds = readData.ReadData(m_SqlSelect)
+            txtLoginName.Text = ""
             For Each dr In ds.Tables(0).Rows
                 txtLoginName.Text = dr.Item("FullName")
             Next
