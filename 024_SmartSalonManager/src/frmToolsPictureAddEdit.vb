@@ -28,6 +28,7 @@ Public Class frmToolsPictureAddEdit
 
         Dim FileOpenDialog As New OpenFileDialog
         Dim strSelected As String = ""
+        Dim strPreviousName As String = strImageName
         With FileOpenDialog
             .Filter = "Supported Images|*.bmp;*.jpg|Bitmap Images|*.bmp|JPEG Images|*.jpg|All Files|*.*"
             .Title = "Select Image to Open"
@@ -45,8 +46,14 @@ Public Class frmToolsPictureAddEdit
 
         ' On cancel strImageName keeps its earlier value, so that picture reloads.
         If Not (strImageName = "") Then
-            If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
-            PictureBox1.Image = Image.FromFile(strImageName)
+            Try
+                Dim newImage As Image = Image.FromFile(strImageName)
+                If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
+                PictureBox1.Image = newImage
+            Catch ex As Exception
+                strImageName = strPreviousName
+                MsgBox("The selected file could not be opened as an image.")
+            End Try
         End If
 
     End Sub
