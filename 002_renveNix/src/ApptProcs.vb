@@ -301,7 +301,7 @@ Public Class ApptProcs
         Dim intRndID As Int32
         Randomize()
         intRndID = CInt(Int(100 * Rnd() + 1))
-        myID = myID & CStr(intRndID + UniqueIDCounter)
+        myID = myID & Format(intRndID, "000") & CStr(UniqueIDCounter)
         Return myID
     End Function
     Public Function GetCustomerFirstVehicle(ByVal CustomerID As Integer)
