@@ -21,4 +21,12 @@ Public Class RenveNixRulesTests
         Assert.Equal("Ann Lee: Cut on 1/2/2027 at 9:00 AM with Bo, call 555-0100 or a@b.example", text)
     End Sub
 
+    <Fact>
+    Public Sub CreateUniqueIDGivesEachAppointmentOfASeriesItsOwnReference()
+        ' A recurring series makes one reference per occurrence, all within the same second.
+        Dim appointments As New renveNix.ApptProcs("")
+        Dim ids As String() = Enumerable.Range(1, 200).Select(Function(i) CStr(appointments.CreateUniqueID("admin"))).ToArray()
+        Assert.Equal(ids.Length, ids.Distinct().Count())
+    End Sub
+
 End Class
