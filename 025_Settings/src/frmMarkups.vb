@@ -186,28 +186,49 @@ Public Class frmMarkups
     End Sub
 
     ''' <summary>
-    ''' Slots are checked in order 1 to 5. If two slots swap names, customers moved by an earlier
-    ''' slot can be moved again by a later one.
+    ''' Renames run in two passes, as in frmLaborRates: each renamed slot first moves its customers
+    ''' to a temporary name, then from that temporary name to the new name, so names swapped
+    ''' between slots keep their customers apart.
     ''' </summary>
     Private Sub CheckIfChangedMarkups()
         If Not Me.MarkupName1 = Me.txtMarkup1Name.Text Then
-            ChangeCustomerDefaultMarkups(Me.MarkupName1, Me.txtMarkup1Name.Text)
+            ChangeCustomerDefaultMarkups(Me.MarkupName1, ChrW(1) & "1")
         End If
 
         If Not Me.MarkupName2 = Me.txtMarkup2Name.Text Then
-            ChangeCustomerDefaultMarkups(Me.MarkupName2, Me.txtMarkup2Name.Text)
+            ChangeCustomerDefaultMarkups(Me.MarkupName2, ChrW(1) & "2")
         End If
 
         If Not Me.MarkupName3 = Me.txtMarkup3Name.Text Then
-            ChangeCustomerDefaultMarkups(Me.MarkupName3, Me.txtMarkup3Name.Text)
+            ChangeCustomerDefaultMarkups(Me.MarkupName3, ChrW(1) & "3")
         End If
 
         If Not Me.MarkupName4 = Me.txtMarkup4Name.Text Then
-            ChangeCustomerDefaultMarkups(Me.MarkupName4, Me.txtMarkup4Name.Text)
+            ChangeCustomerDefaultMarkups(Me.MarkupName4, ChrW(1) & "4")
         End If
 
         If Not Me.MarkupName5 = Me.txtMarkup5Name.Text Then
-            ChangeCustomerDefaultMarkups(Me.MarkupName5, Me.txtMarkup5Name.Text)
+            ChangeCustomerDefaultMarkups(Me.MarkupName5, ChrW(1) & "5")
+        End If
+
+        If Not Me.MarkupName1 = Me.txtMarkup1Name.Text Then
+            ChangeCustomerDefaultMarkups(ChrW(1) & "1", Me.txtMarkup1Name.Text)
+        End If
+
+        If Not Me.MarkupName2 = Me.txtMarkup2Name.Text Then
+            ChangeCustomerDefaultMarkups(ChrW(1) & "2", Me.txtMarkup2Name.Text)
+        End If
+
+        If Not Me.MarkupName3 = Me.txtMarkup3Name.Text Then
+            ChangeCustomerDefaultMarkups(ChrW(1) & "3", Me.txtMarkup3Name.Text)
+        End If
+
+        If Not Me.MarkupName4 = Me.txtMarkup4Name.Text Then
+            ChangeCustomerDefaultMarkups(ChrW(1) & "4", Me.txtMarkup4Name.Text)
+        End If
+
+        If Not Me.MarkupName5 = Me.txtMarkup5Name.Text Then
+            ChangeCustomerDefaultMarkups(ChrW(1) & "5", Me.txtMarkup5Name.Text)
         End If
     End Sub
 
