@@ -93,11 +93,12 @@ Public Class frmMod
         End Try
     End Sub
     Private Sub btnChooseNewColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChooseNewColor.Click
-        ColorDialog1.ShowDialog()
-        ' ToArgb packs alpha, red, green and blue into one Integer, so opaque colours are
-        ' negative; Color.Red gives -65536.
-        intColor = ColorDialog1.Color.ToArgb
-        PictureBox1.BackColor = Color.FromArgb(intColor)
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then
+            ' ToArgb packs alpha, red, green and blue into one Integer, so opaque colours are
+            ' negative; Color.Red gives -65536.
+            intColor = ColorDialog1.Color.ToArgb
+            PictureBox1.BackColor = Color.FromArgb(intColor)
+        End If
 
 
     End Sub
