@@ -332,4 +332,64 @@ Public Class SettingsTests
         Assert.Equal(0, New renveNix.GetData(cs).ReadData("select * from SettingsEquipmentMaintSched").Tables(0).Rows.Count + New renveNix.GetData(cs).ReadData("select * from EquipmentMaintenance").Tables(0).Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub SwappedMarkupAndLaborRateNamesKeepTheirCustomersApart()
+        Dim cs = TestDb.NewDatabase()
+        Dim run As New renveNix.RunSql(cs)
+        Dim hub = ShopHub(cs)
+        ClickOnTab(hub, "btnMarkups", SaveWith("txtMarkup1Name", "Retail", "txtMarkup2Name", "Fleet"))
+        ClickOnTab(hub, "btnLaborRates", SaveWith("txtLaborRate1Name", "Shop", "txtLaborRate2Name", "Field"))
+        run.RunQuery("insert into CustomersMain (LastName, PartsMarkup, LaborRate) values ('Lee', 'Fleet', 'Shop')", "test")
+        run.RunQuery("insert into CustomersMain (LastName, PartsMarkup, LaborRate) values ('Kim', 'Retail', 'Field')", "test")
+        ClickOnTab(hub, "btnMarkups", SaveWith("txtMarkup1Name", "Fleet", "txtMarkup2Name", "Retail"))
+        ClickOnTab(hub, "btnLaborRates", SaveWith("txtLaborRate1Name", "Field", "txtLaborRate2Name", "Shop"))
+        hub.Close()
+        Dim customers = New renveNix.GetData(cs).ReadData("select LastName, PartsMarkup, LaborRate from CustomersMain order by LastName").Tables(0).Rows.Cast(Of DataRow)()
+        Assert.Equal({"Kim Fleet Shop", "Lee Retail Field"}, customers.Select(Function(c) String.Join(" ", c.ItemArray)))
+    End Sub
+
+    <Fact>
+    Public Sub FractionalRateAndMarkupTypedWithADecimalCommaAreSavedWhole()
+        Dim cs = TestDb.NewDatabase()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim hub = ShopHub(cs)
+            ClickOnTab(hub, "btnLaborRates", SaveWith("txtLaborRate1Name", "Shop", "txtLaborRate1PerHourAmt", "95,5"))
+            ClickOnTab(hub, "btnMarkups", SaveWith("txtMarkup1Name", "Retail", "txtAutoMarkupNonInventoriedPartsMarkupPercentage", "12,5"))
+            hub.Close()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Dim r = Row(cs)
+        Assert.Equal({"Shop", "Retail"}, {r("LaborRate1Name").ToString(), r("Markup1Name").ToString()})
+        Assert.Equal({95.5, 0.125}, {CDbl(r("LaborRate1PerHourAmt")), CDbl(r("AutoMarkupNonInventoriedPartsMarkupPercentage"))})
+    End Sub
+
+    <Fact>
+    Public Sub MaintenanceDefaultTakesOnlyTheIntervalOfTheCheckedOption()
+        Dim cs = TestDb.NewDatabase()
+        Dim run As New renveNix.RunSql(cs)
+        run.RunQuery("insert into ItemsMain (ItemType, ItemName) values (10, 'Oil change')", "test")
+        run.RunQuery("insert into EquipmentMain (CustomerID) values (1)", "test")
+        Dim hub = ShopHub(cs)
+        UI.Messages.Clear()
+        ClickOnTab(hub, "btnMaintenanceScheduling", Sub(f)
+                                                         UI.Ctl(Of ComboBox)(f, "cmbMaintSchedService").SelectedIndex = 0
+                                                         UI.SetText(f, "txtRunTimeInterval", "3000")
+                                                         UI.Ctl(Of RadioButton)(f, "optMonthsMaintenance").Checked = True
+                                                         UI.Click(f, "btnAdd")
+                                                         UI.SetText(f, "cmbMonthsInterval", "6")
+                                                         UI.Ctl(Of RadioButton)(f, "optMileageMaintenance").Checked = True
+                                                         UI.Click(f, "btnAdd")
+                                                         f.Close()
+                                                     End Sub)
+        hub.Close()
+        Assert.Equal({"Enter Months or Mileage.", "Add Default Maintenance to all?" & vbCrLf}, UI.Messages)
+        Dim rows = From t In {"SettingsEquipmentMaintSched", "EquipmentMaintenance"}
+                   From m In New renveNix.GetData(cs).ReadData("select MonthsInterval, RunTimeInterval, MaintType from " & t).Tables(0).Rows.Cast(Of DataRow)()
+                   Select String.Join(" ", m.ItemArray)
+        Assert.Equal({"0 3000 10", "0 3000 10"}, rows)
+    End Sub
+
 End Class
