@@ -84,4 +84,21 @@ Public Class ServiceCategoriesTests
         list.Close()
     End Sub
 
+    <Fact>
+    Public Sub CancelInTheColourDialogKeepsTheCategorysColour()
+        Dim cs = TestDb.NewDatabase("ss")
+        Dim categoryID As Integer = New renveNix.DBGetSetCommon(cs).GetMainID("ServiceCategoriesMain", "CategoryName", "seed")
+        Call New renveNix.DBGetSetServiceCategories(cs).WriteData(categoryID, "Nails", Color.Red.ToArgb(), cs)
+
+        Dim list As New ServiceCategories.frmMain(cs, "ss", "admin")
+        UI.Open(list)
+        UI.Ctl(Of ListBox)(list, "ListBox1").SelectedIndex = 0
+        UI.Click(list, "btnEdit", Sub(editor)
+                                      UI.Click(editor, "btnChooseNewColor", Sub(d) d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Cancel").PerformClick())
+                                      UI.Click(editor, "btnSaveAndCLose")
+                                  End Sub)
+        list.Close()
+        Assert.Equal(Color.Red.ToArgb(), CInt(Rows(cs, "select Color from ServiceCategoriesMain").Single()("Color")))
+    End Sub
+
 End Class
