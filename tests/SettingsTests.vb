@@ -148,6 +148,25 @@ Public Class SettingsTests
         Assert.Equal("", CStr(Row(cs)("Logo2")))
     End Sub
 
+    <Fact>
+    Public Sub AFileThatIsNoPictureIsRefusedAndTheLogoKept()
+        Dim cs = TestDb.NewDatabase()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".txt")
+        IO.File.WriteAllText(file, "not a picture")
+        Dim hub = ShopHub(cs)
+        UI.Messages.Clear()
+        ClickOnTab(hub, "btnLogos", Sub(logos)
+                                        UI.Click(logos, "btnFindLogo1", Sub(pick)
+                                                                            UI.Click(pick, "btnFindPicture", Sub(dialog) UI.ChooseFile(dialog, file))
+                                                                            UI.Click(pick, "btnSaveAndClose")
+                                                                        End Sub)
+                                        logos.Close()
+                                    End Sub)
+        hub.Close()
+        Assert.Equal({"The selected file could not be opened as an image."}, UI.Messages)
+        Assert.Equal("", Row(cs)("Logo1").ToString())
+    End Sub
+
     ''' <summary>A mail server on 127.0.0.1 for one session: it answers each command and keeps the lines it gets.</summary>
     Private Shared Function MailServer(ByVal received As List(Of String)) As Integer
         Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
