@@ -75,6 +75,8 @@ Public Class frmDepartmentsMain
         Dim frmEdit As New frmDepartmentsMod
         frmEdit.ShowDialog()
         Call FillListBox()
+        booGridClicked = False
+        btnEdit.Enabled = False
     End Sub
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
         Try

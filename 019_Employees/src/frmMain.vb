@@ -205,6 +205,8 @@ Public Class frmMain
         End If
         ' The grid is reloaded after the dialog closes so it shows changes made there.
         FillDataGrid(DataGridSQL)
+        booGridClicked = False
+        btnEdit.Enabled = False
 
     End Sub
 
