@@ -404,6 +404,9 @@ Public Class frmMain
                 f.ShowDialog()
             End If
         End If
+        ' The caller's refresh leaves no row picked.
+        booGridClicked = False
+        btnEdit.Enabled = False
     End Sub
     Private Sub SetVehicleEquipmentOptions(ByVal applicationEnum As Integer)
         btnAdvancedFind.Visible = False
