@@ -191,7 +191,7 @@ Public Class Commissions
             dtr = cmd.ExecuteReader()
             While dtr.Read()
                 ' The ID is kept as Value, and the list shows FullName through ToString.
-                ComboBox1.Items.Add(New VDPair(dtr.Item("ID"), dtr.Item("FullName")))
+                ComboBox1.Items.Add(New VDPair(dtr.Item("ID"), "" & dtr.Item("FullName")))
             End While
             dtr.Close()
             MyConnection.Close()

@@ -73,7 +73,7 @@ Public Class OpenAppointments
 
             Dim myReader As System.Data.OleDb.OleDbDataReader = myCommand.ExecuteReader()
             While myReader.Read()
-                ComboBox1.Items.Add(New VDPair(myReader("ID"), myReader("FullName")))
+                ComboBox1.Items.Add(New VDPair(myReader("ID"), "" & myReader("FullName")))
             End While
             myReader.Close()
 

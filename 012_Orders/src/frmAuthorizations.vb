@@ -107,7 +107,7 @@ Public Class frmAuthorizations
             Dim dsList As New DataSet
             dsList = oGetData.ReadData(strSQL)
             For Each row As DataRow In dsList.Tables(0).Rows
-                cmbEmployee.Items.Add(New VDPair(row.Item("ID"), row.Item("FullName")))
+                cmbEmployee.Items.Add(New VDPair(row.Item("ID"), "" & row.Item("FullName")))
             Next
         Catch ex As Exception
             Dim strAppName As String

@@ -76,7 +76,7 @@ Public Class frmEditCustomer
             For Each dr In ds.Tables(0).Rows
 
                 ' Each item pairs the employee ID with the FullName shown in the list.
-                cmbPreferredTechnician.Items.Add(New VDPair(dr("ID"), CStr(dr("FullName"))))
+                cmbPreferredTechnician.Items.Add(New VDPair(dr("ID"), "" & dr("FullName")))
             Next
         Catch ex As Exception
             Dim strAssembly As String

@@ -92,7 +92,7 @@ Public Class frmMod
             For Each dr As DataRow In ds.Tables(0).Rows
                 ' The item's Value carries the employee ID and its text shows FullName. The
                 ' selection handler reads the ID back from Value.
-                cmbPreferredTechnician.Items.Add(New VDPair(dr("ID"), dr("FullName")))
+                cmbPreferredTechnician.Items.Add(New VDPair(dr("ID"), "" & dr("FullName")))
             Next
         Catch ex As Exception
             Dim GetErrorInfo As New renveNix.ErrorLogging
