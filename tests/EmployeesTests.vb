@@ -187,4 +187,40 @@ Public Class EmployeesTests
         Assert.Equal("Color", Rows(cs, "select ItemName from ItemsMain where ID=" & CInt(kept("ServiceID"))).Single()(0))
     End Sub
 
+    <Fact>
+    Public Sub ServiceExclusionIsTheTickedServiceAndASecondDeleteWantsAPick()
+        Dim cs = TestDb.NewDatabase("ss")
+        NewEmployee(cs, "Jane", "Doe")
+        Dim ids As New List(Of Integer)
+        For Each item In {(10, "Color"), (10, "Haircut"), (5, "Haircut")}
+            Dim id As Integer = New renveNix.DBGetSetCommon(cs).GetMainID("ItemsMain", "ItemName", "seed")
+            Call New renveNix.DBGetSetItems(cs).WriteLaborItem(item.Item1, id, "", "", "", item.Item2, 0, 0, False, False, 0, 0, "")
+            ids.Add(id)
+        Next
+        Dim added, kept As String()
+        Dim list As New Employees.frmMain(cs, "ss", "admin")
+        UI.Open(list)
+        PickFirstRow(list)
+        UI.Click(list, "btnEdit", Sub(editor) UI.Click(editor, "btnServiceExclusions", Sub(exclusions)
+            Dim listed = UI.Ctl(Of ListBox)(exclusions, "ListBox1")
+            For Each index In {0, 1}
+                UI.Click(exclusions, "btnAdd", Sub(chooser)
+                                                   UI.Ctl(Of CheckedListBox)(chooser, "CheckedListBox1").SetItemChecked(index, True)
+                                                   UI.Click(chooser, "btnAdd")
+                                               End Sub)
+            Next
+            added = listed.Items.Cast(Of Object)().Select(Function(i) i.ToString()).ToArray()
+            listed.SelectedIndex = 0
+            UI.Click(exclusions, "btnDelete")
+            UI.Click(exclusions, "btnDelete")
+            kept = listed.Items.Cast(Of Object)().Select(Function(i) i.ToString()).ToArray()
+            UI.Click(exclusions, "btnClose")
+            UI.Click(editor, "btnClose")
+        End Sub))
+        list.Close()
+        Assert.Equal({"Color", "Haircut"}, added)
+        Assert.Equal({"Haircut"}, kept)
+        Assert.Equal(ids(1), CInt(Rows(cs, "select ServiceID from EmployeesServiceExclusions").Single()(0)))
+    End Sub
+
 End Class
