@@ -254,4 +254,21 @@ Public Class ItemsTests
         list.Close()
     End Sub
 
+    <Fact>
+    Public Sub LaborListFollowsTheLoginsLaborRight()
+        Dim cs = TestDb.NewDatabase()
+        Dim common As New renveNix.DBGetSetCommon(cs)
+        common.GetMainID("SecuritySettings", "LoginID", "jane")
+        common.WriteTextSetting("SecuritySettings", "LoginID", "jane")
+        common.WriteTextSetting("SecuritySettings", "LaborModify", "1")
+        Dim list As New Items.frmMain(cs, "se", "jane", 10, 5)
+        UI.Open(list)
+        Assert.True(UI.Ctl(Of Button)(list, "btnAdd").Enabled)
+        list.Close()
+        list = New Items.frmMain(cs, "se", "jane", 5, 5)
+        UI.Open(list)
+        Assert.False(UI.Ctl(Of Button)(list, "btnAdd").Enabled)
+        list.Close()
+    End Sub
+
 End Class
