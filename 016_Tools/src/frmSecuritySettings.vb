@@ -1,6 +1,7 @@
 Public Class frmSecuritySettings
     Dim strSQL As String
     Dim strReadValidateLogin As String
+    Dim strReadAdminPassword As String = ""
     Private NcryptDcrypt As New renveNix.NcryptDcrypt
     Private Property ConnectionString As String
     Private Property AppInitials As String
@@ -49,6 +50,7 @@ Public Class frmSecuritySettings
         txtAdminPassword.Text = NcryptDcrypt.Dcrypt(SetSecurity.AdminPassword)
         ' Both boxes get the same text so an unchanged password passes the match check.
         txtAdminPassword2.Text = txtAdminPassword.Text
+        strReadAdminPassword = txtAdminPassword.Text
         strReadValidateLogin = SetSecurity.ValidateLogin
     End Sub
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -84,7 +86,9 @@ Public Class frmSecuritySettings
         If txtAdminPassword.Text <> txtAdminPassword2.Text Then
             PassedValidationsFlag = False
             MsgBox("Passwords must match.")
-        Else
+        ElseIf chkUseSecurity.Checked AndAlso Trim(txtAdminPassword.Text) = "" Then
+            PassedValidationsFlag = False
+            MsgBox("Password cannot be blank.")
         End If
         Return PassedValidationsFlag
     End Function
@@ -110,11 +114,11 @@ Public Class frmSecuritySettings
         strSQL = "Update SettingsMain SET "
         ' Single quotes are doubled so the encrypted text cannot end the SQL literal early.
         strSQL += "ValidateLogin='" & Replace(strValidateLogin, "'", "''") & "',"
-        ' The untrimmed box text is encrypted and stored, even when it is blank.
-        strSQL += "AdminPassword='" & Replace(NcryptDcrypt.Ncrypt(txtAdminPassword.Text), "'", "''") & "'"
-        ' SetDate is set only for a non-blank password; otherwise the last-updated date is left
-        ' as it is.
-        If Trim(txtAdminPassword.Text) <> "" Then
+        ' The trimmed box text is encrypted and stored, as the login compares the trimmed entry.
+        strSQL += "AdminPassword='" & Replace(NcryptDcrypt.Ncrypt(Trim(txtAdminPassword.Text)), "'", "''") & "'"
+        ' SetDate is set only for a non-blank password; the last-updated date changes only when
+        ' the password does.
+        If Trim(txtAdminPassword.Text) <> "" AndAlso Trim(txtAdminPassword.Text) <> strReadAdminPassword Then
             strSQL += ",AdminPasswordLastUpdated='" & SetDate.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "'"
         End If
 
