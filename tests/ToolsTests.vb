@@ -67,6 +67,21 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub SecuritySettingsWantAPasswordAndStoreItAsTheLoginComparesIt()
+        Dim cs As String = TestDb.NewDatabase()
+        Dim form As New Tools.frmSecuritySettings(cs, "se")
+        UI.Open(form)
+        UI.Ctl(Of CheckBox)(form, "chkUseSecurity").Checked = True
+        UI.Click(form, "btnSaveAndClose")
+        Assert.Contains("Password cannot be blank.", UI.Messages)
+        ' 005's login compares the trimmed entry with the stored password.
+        UI.SetText(form, "txtAdminPassword", "secret ")
+        UI.SetText(form, "txtAdminPassword2", "secret ")
+        UI.Click(form, "btnSaveAndClose")
+        Assert.Equal("secret", New renveNix.NcryptDcrypt().Dcrypt(New renveNix.DBGetSetSettings(cs).AdminPassword))
+    End Sub
+
+    <Fact>
     Public Sub ModuleAccessGivesALoginTheTickedModulesOnly()
         Dim cs As String = TestDb.NewDatabase()
         Dim common As New renveNix.DBGetSetCommon(cs)
