@@ -358,6 +358,9 @@ Partial Public Class frmLineItems
     End Sub
 
     Private Sub LoadPicture()
+        Dim oldImage As Image = PictureBox1.Image
+        PictureBox1.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         Try
             PictureBox1.Image = Image.FromFile(strImageName)
         Catch ex As Exception

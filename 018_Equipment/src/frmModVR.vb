@@ -160,6 +160,9 @@ Public Class frmModVR
     Public Sub LoadImage(ByVal imageName_1 As String)
         'Load the photo object
         PictureBox1.Visible = True
+        Dim oldImage As Image = PictureBox1.Image
+        PictureBox1.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         Try
             ' Image.FromFile throws on an empty path, a missing file or a file that is not an
             ' image, and any failure leaves the box blank. The file stays open while the image is

@@ -441,6 +441,9 @@ Partial Public Class frmPartsMod
     End Sub
     Private Sub LoadPicture(ByVal itemID As Integer)
         Dim Images As New renveNix.DBGetSetImages(PublicConnectionString)
+        Dim oldImage As Image = PictureBox1.BackgroundImage
+        PictureBox1.BackgroundImage = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         Try
             PictureBox1.BackgroundImage = Image.FromFile(Images.GetMainImageLocation(itemID, frmMain.EnumImages.PartPictures))
         Catch ex As Exception
