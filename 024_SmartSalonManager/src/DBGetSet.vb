@@ -709,7 +709,7 @@ Public Class DBGetSet
 
     Public Sub TruncateTable(ByVal TableName As String)
         strSQL = "DELETE from " & TableName
-        RunSQLNoError(strSQL, "")
+        RunSQL(strSQL, "DBGetSet: " & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     Public Function GetJobPackID(ByVal JobPackCode As String) As Integer

@@ -664,7 +664,7 @@ Module modUtils
         strPublicProcedureName = System.Reflection.MethodBase.GetCurrentMethod.Name
         Dim strSQL As String
 
-        strSQL = "Update " & Tablename & " SET " & Fieldname & " = '" & Value & "'"
+        strSQL = "Update " & Tablename & " SET " & Fieldname & " = '" & Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
         RunSQL(strSQL, "modUtils:" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
     Sub WriteBooleanValue(ByVal Tablename As String, ByVal Fieldname As String, ByVal Value As Boolean)
