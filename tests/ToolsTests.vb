@@ -57,6 +57,31 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub SavingWithABlankAdminPasswordKeepsItsLastUpdatedDate()
+        Dim cs As String = TestDb.NewDatabase()
+        Call New renveNix.RunSql(cs).RunQuery("update SettingsMain set AdminPasswordLastUpdated=#3/14/2026 9:30:00 AM#", "")
+        Dim form As New Tools.frmSecuritySettings(cs, "se")
+        UI.Open(form)
+        UI.Click(form, "btnSaveAndClose")
+        Assert.Equal(#3/14/2026 9:30:00 AM#, CDate(Value(cs, "select AdminPasswordLastUpdated from SettingsMain")))
+    End Sub
+
+    <Fact>
+    Public Sub SecuritySettingsWantAPasswordAndStoreItAsTheLoginComparesIt()
+        Dim cs As String = TestDb.NewDatabase()
+        Dim form As New Tools.frmSecuritySettings(cs, "se")
+        UI.Open(form)
+        UI.Ctl(Of CheckBox)(form, "chkUseSecurity").Checked = True
+        UI.Click(form, "btnSaveAndClose")
+        Assert.Contains("Password cannot be blank.", UI.Messages)
+        ' 005's login compares the trimmed entry with the stored password.
+        UI.SetText(form, "txtAdminPassword", "secret ")
+        UI.SetText(form, "txtAdminPassword2", "secret ")
+        UI.Click(form, "btnSaveAndClose")
+        Assert.Equal("secret", New renveNix.NcryptDcrypt().Dcrypt(New renveNix.DBGetSetSettings(cs).AdminPassword))
+    End Sub
+
+    <Fact>
     Public Sub ModuleAccessGivesALoginTheTickedModulesOnly()
         Dim cs As String = TestDb.NewDatabase()
         Dim common As New renveNix.DBGetSetCommon(cs)

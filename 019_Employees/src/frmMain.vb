@@ -205,6 +205,8 @@ Public Class frmMain
         End If
         ' The grid is reloaded after the dialog closes so it shows changes made there.
         FillDataGrid(DataGridSQL)
+        booGridClicked = False
+        btnEdit.Enabled = False
 
     End Sub
 
@@ -258,7 +260,7 @@ Public Class frmMain
             For Each row As DataRow In ds.Tables(0).Rows
                 ' Each item carries the row ID alongside FullName. The Find box suggests from
                 ' these items.
-                cmbFind.Items.Add(New VDPair(row("ID"), CStr(row("FullName"))))
+                cmbFind.Items.Add(New VDPair(row("ID"), row("FullName").ToString()))
 
             Next
         Catch exp As Exception

@@ -17,19 +17,19 @@ Public Class frmPictureAddEdit
             ImageName = FormModSalon.ImageNameMain
             ' An empty name means no stored picture. Image.FromFile keeps the file open until the
             ' image is disposed.
-            If ImageName <> "" Then
+            If ImageName <> "" AndAlso File.Exists(ImageName) Then
                 PictureBox1.Image = Image.FromFile(ImageName)
             End If
         ElseIf PublicPictureAddEditCalledFrom = "frmModSalon-Before" Then
             Me.Text = "Customers BeforePicture"
             ImageName = FormModSalon.ImageNameBefore
-            If ImageName <> "" Then
+            If ImageName <> "" AndAlso File.Exists(ImageName) Then
                 PictureBox1.Image = Image.FromFile(ImageName)
             End If
         ElseIf PublicPictureAddEditCalledFrom = "frmModSalon-After" Then
             Me.Text = "Customers After Picture"
             ImageName = FormModSalon.ImageNameAfter
-            If ImageName <> "" Then
+            If ImageName <> "" AndAlso File.Exists(ImageName) Then
                 PictureBox1.Image = Image.FromFile(ImageName)
             End If
         End If
@@ -70,8 +70,10 @@ Public Class frmPictureAddEdit
             .Dispose()
         End With
 
-        If ImageName <> "" Then
+        If ImageName <> "" AndAlso File.Exists(ImageName) Then
+            Dim oldImage As Image = PictureBox1.Image
             PictureBox1.Image = Image.FromFile(ImageName)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
     End Sub
 

@@ -8,7 +8,7 @@ Public Class DBGetSet
     End Function
 
     Public Sub WriteNumberValue(ByVal Tablename As String, ByVal Fieldname As String, ByVal Value As Double)
-        Dim strSQL As String = "Update " & Tablename & " SET " & Fieldname & " = '" & Value & "'"
+        Dim strSQL As String = "Update " & Tablename & " SET " & Fieldname & " = '" & Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
         RunSQL(strSQL, "DBGetSet")
     End Sub
 
@@ -709,7 +709,7 @@ Public Class DBGetSet
 
     Public Sub TruncateTable(ByVal TableName As String)
         strSQL = "DELETE from " & TableName
-        RunSQLNoError(strSQL, "")
+        RunSQL(strSQL, "DBGetSet: " & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     Public Function GetJobPackID(ByVal JobPackCode As String) As Integer
