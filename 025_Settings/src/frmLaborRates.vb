@@ -132,12 +132,12 @@ Public Class frmLaborRates
         ' Val reads only the leading number, with a period as decimal point, so the culture's
         ' decimal separator is turned into one first: "12.50/hr" saves 12.5, and blank or "abc"
         ' saves 0.
-        sqlString &= "LaborRate1PerHourAmt=" & Val(Me.txtLaborRate1PerHourAmt.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
-        sqlString &= "LaborRate2PerHourAmt=" & Val(Me.txtLaborRate2PerHourAmt.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
-        sqlString &= "LaborRate3PerHourAmt=" & Val(Me.txtLaborRate3PerHourAmt.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
-        sqlString &= "LaborRate4PerHourAmt=" & Val(Me.txtLaborRate4PerHourAmt.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlString &= "LaborRate1PerHourAmt=" & ValLocal(Me.txtLaborRate1PerHourAmt.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlString &= "LaborRate2PerHourAmt=" & ValLocal(Me.txtLaborRate2PerHourAmt.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlString &= "LaborRate3PerHourAmt=" & ValLocal(Me.txtLaborRate3PerHourAmt.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sqlString &= "LaborRate4PerHourAmt=" & ValLocal(Me.txtLaborRate4PerHourAmt.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         ' Last column, so it ends with a space instead of a comma.
-        sqlString &= "LaborRate5PerHourAmt=" & Val(Me.txtLaborRate5PerHourAmt.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
+        sqlString &= "LaborRate5PerHourAmt=" & ValLocal(Me.txtLaborRate5PerHourAmt.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
 
         runSqlClass = New RunSql(Me.ConnectionString)
         ' The caller tag comes out as "frmLaborRates:WriteData".
@@ -209,35 +209,35 @@ Public Class frmLaborRates
         ' Leaving the box replaces its text with the formatted Val result, so non-numeric text
         ' turns into 0.
         Dim formatClass As New FormattingProcs
-        Me.txtLaborRate1PerHourAmt.Text = formatClass.FormatNumber2(Val(Me.txtLaborRate1PerHourAmt.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")))
+        Me.txtLaborRate1PerHourAmt.Text = formatClass.FormatNumber2(ValLocal(Me.txtLaborRate1PerHourAmt.Text))
 
     End Sub
 
     Private Sub txtLaborRate2PerHourAmt_Leave(sender As Object, e As EventArgs) Handles txtLaborRate2PerHourAmt.Leave
 
         Dim formatClass As New FormattingProcs
-        Me.txtLaborRate2PerHourAmt.Text = formatClass.FormatNumber2(Val(Me.txtLaborRate2PerHourAmt.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")))
+        Me.txtLaborRate2PerHourAmt.Text = formatClass.FormatNumber2(ValLocal(Me.txtLaborRate2PerHourAmt.Text))
 
     End Sub
 
     Private Sub txtLaborRate3PerHourAmt_Leave(sender As Object, e As EventArgs) Handles txtLaborRate3PerHourAmt.Leave
 
         Dim formatClass As New FormattingProcs
-        Me.txtLaborRate3PerHourAmt.Text = formatClass.FormatNumber2(Val(Me.txtLaborRate3PerHourAmt.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")))
+        Me.txtLaborRate3PerHourAmt.Text = formatClass.FormatNumber2(ValLocal(Me.txtLaborRate3PerHourAmt.Text))
 
     End Sub
 
     Private Sub txtLaborRate4PerHourAmt_Leave(sender As Object, e As EventArgs) Handles txtLaborRate4PerHourAmt.Leave
 
         Dim formatClass As New FormattingProcs
-        Me.txtLaborRate4PerHourAmt.Text = formatClass.FormatNumber2(Val(Me.txtLaborRate4PerHourAmt.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")))
+        Me.txtLaborRate4PerHourAmt.Text = formatClass.FormatNumber2(ValLocal(Me.txtLaborRate4PerHourAmt.Text))
 
     End Sub
 
     Private Sub txtLaborRate5PerHourAmt_Leave(sender As Object, e As EventArgs) Handles txtLaborRate5PerHourAmt.Leave
 
         Dim formatClass As New FormattingProcs
-        Me.txtLaborRate5PerHourAmt.Text = formatClass.FormatNumber2(Val(Me.txtLaborRate5PerHourAmt.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")))
+        Me.txtLaborRate5PerHourAmt.Text = formatClass.FormatNumber2(ValLocal(Me.txtLaborRate5PerHourAmt.Text))
 
     End Sub
 

@@ -137,7 +137,7 @@ Public Class frmMarkups
 
         ' Val reads only the leading number, so "12.5" is saved as 0.125, "12%" as 0.12, and text
         ' with no leading number as 0.
-        strSql = strSql & "AutoMarkupNonInventoriedPartsMarkupPercentage=" & (Val(Me.txtAutoMarkupNonInventoriedPartsMarkupPercentage.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")) * 0.01).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        strSql = strSql & "AutoMarkupNonInventoriedPartsMarkupPercentage=" & (ValLocal(Me.txtAutoMarkupNonInventoriedPartsMarkupPercentage.Text) * 0.01).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
 
         ' There is no WHERE clause, so every row of SettingsMain gets these values.
         strSql = strSql & "MarkupType=" & intMarkupType
@@ -236,6 +236,6 @@ Public Class frmMarkups
     Private Sub txtAutoMarkupNonInventoriedPartsMarkupPercentage_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAutoMarkupNonInventoriedPartsMarkupPercentage.Leave
         ' The box is reduced to its numeric value on leaving, so text with no leading number
         ' becomes "0".
-        Me.txtAutoMarkupNonInventoriedPartsMarkupPercentage.Text = Val(Me.txtAutoMarkupNonInventoriedPartsMarkupPercentage.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, "."))
+        Me.txtAutoMarkupNonInventoriedPartsMarkupPercentage.Text = ValLocal(Me.txtAutoMarkupNonInventoriedPartsMarkupPercentage.Text)
     End Sub
 End Class

@@ -227,8 +227,8 @@ Public Class frmShopMaterials
         sql = sql & "ShopMaterialsName='" & Replace(txtShopMaterialsName.Text, "'", "''") & "',"
         ' The percent text is stored as a fraction, so 15 becomes 0.15. This is the inverse of the
         ' * 100 in ReadData.
-        sql = sql & "ShopMaterialsPercentageAmount=" & (Val(txtShopMaterialsPercentageAmount.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")) * 0.01).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
-        sql = sql & "ShopMaterialsCostPercentage=" & (Val(txtShopMaterialsCostPercentage.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")) * 0.01).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sql = sql & "ShopMaterialsPercentageAmount=" & (ValLocal(txtShopMaterialsPercentageAmount.Text) * 0.01).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+        sql = sql & "ShopMaterialsCostPercentage=" & (ValLocal(txtShopMaterialsCostPercentage.Text) * 0.01).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
 
         sql = sql & "ShopMaterialsTax1=" & ShopMaterialsTax1 & ","
         sql = sql & "ShopMaterialsTax2=" & ShopMaterialsTax2 & ""
@@ -252,7 +252,7 @@ Public Class frmShopMaterials
     Private Sub txtShopMaterialsPercentageAmount_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtShopMaterialsPercentageAmount.LostFocus
         ' Rounds to two decimals when focus leaves the box. Val keeps only the leading number, so
         ' "7.5abc" becomes 7.5 and "abc" becomes 0.
-        txtShopMaterialsPercentageAmount.Text = Math.Round(Val(txtShopMaterialsPercentageAmount.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")), 2)
+        txtShopMaterialsPercentageAmount.Text = Math.Round(ValLocal(txtShopMaterialsPercentageAmount.Text), 2)
     End Sub
 
     Private Sub txtShopMaterialsPercentageAmount_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtShopMaterialsPercentageAmount.TextChanged
@@ -269,7 +269,7 @@ Public Class frmShopMaterials
     End Sub
 
     Private Sub txtShopMaterialsCostPercentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtShopMaterialsCostPercentage.LostFocus
-        txtShopMaterialsCostPercentage.Text = Math.Round(Val(txtShopMaterialsCostPercentage.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")), 2)
+        txtShopMaterialsCostPercentage.Text = Math.Round(ValLocal(txtShopMaterialsCostPercentage.Text), 2)
     End Sub
 
     Private Sub txtShopMaterialsCostPercentage_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtShopMaterialsCostPercentage.TextChanged

@@ -197,12 +197,12 @@ Public Class frmTaxationSettings
             Tax1Name = "PartsTax"
             Tax2Name = "LaborTax"
             ' Val returns 0 for text with no leading number, and reads "7.5%" as 7.5.
-            Tax1Rate = Val(txtPartsTaxRate.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, "."))
-            Tax2Rate = Val(txtLaborTaxRate.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, "."))
+            Tax1Rate = ValLocal(txtPartsTaxRate.Text)
+            Tax2Rate = ValLocal(txtLaborTaxRate.Text)
         Else
             TaxationType = 1
-            Tax1Rate = Val(txtTax1Rate.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, "."))
-            Tax2Rate = Val(txtTax2Rate.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, "."))
+            Tax1Rate = ValLocal(txtTax1Rate.Text)
+            Tax2Rate = ValLocal(txtTax2Rate.Text)
         End If
 
         Dim objTaxProcs As New renveNix.TaxProcs(ConnectionString)
@@ -299,7 +299,7 @@ Public Class frmTaxationSettings
     ''' will save.
     ''' </summary>
     Private Sub txtTax1Rate_LostFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTax1Rate.LostFocus
-        Me.txtTax1Rate.Text = Val(Me.txtTax1Rate.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, "."))
+        Me.txtTax1Rate.Text = ValLocal(Me.txtTax1Rate.Text)
     End Sub
 
     Private Sub txtTax1Rate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTax1Rate.TextChanged
@@ -307,7 +307,7 @@ Public Class frmTaxationSettings
     End Sub
 
     Private Sub txtTax2Rate_LostFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTax2Rate.LostFocus
-        Me.txtTax2Rate.Text = Val(Me.txtTax2Rate.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, "."))
+        Me.txtTax2Rate.Text = ValLocal(Me.txtTax2Rate.Text)
     End Sub
 
     Private Sub txtTax2Rate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTax2Rate.TextChanged
@@ -352,7 +352,7 @@ Public Class frmTaxationSettings
     ''' value.
     ''' </summary>
     Private Sub txtPartsTaxRate_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPartsTaxRate.LostFocus
-        Me.txtTax1Rate.Text = Val(Me.txtPartsTaxRate.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, "."))
+        Me.txtTax1Rate.Text = ValLocal(Me.txtPartsTaxRate.Text)
     End Sub
 
     Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPartsTaxRate.TextChanged
@@ -364,7 +364,7 @@ Public Class frmTaxationSettings
     ''' value.
     ''' </summary>
     Private Sub txtLaborTaxRate_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLaborTaxRate.LostFocus
-        Me.txtTax2Rate.Text = Val(Me.txtLaborTaxRate.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, "."))
+        Me.txtTax2Rate.Text = ValLocal(Me.txtLaborTaxRate.Text)
     End Sub
 
     Private Sub txtLaborTaxRate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLaborTaxRate.TextChanged
