@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' 018_Equipment: a customer's items as 020's customer editor opens them (frmCustomersEquipment, with
+''' 018 Equipment: a customer's items as 020's customer editor opens them (frmCustomersEquipment, with
 ''' EquipType 10 for the equipment edition), their add/edit list (frmAddEditEquipment), pictures (021) and
 ''' maintenance (013's frmAddMaintenance, renveNix.MaintenanceScheduling, Tools.frmMaintenanceRequired).
 ''' </summary>

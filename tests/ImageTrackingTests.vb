@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' 021_ImageTracking: the pictures of one owner (frmMain), a picture record (frmMod), a picture shown large
+''' 021 ImageTracking: the pictures of one owner (frmMain), a picture record (frmMod), a picture shown large
 ''' (frmBigPicture), opened as 018 and 022 open them.
 ''' </summary>
 Public Class ImageTrackingTests

@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' 022_Items: the item list (frmMain) of each type, opened as 005 and 025 open it, with its editors (frmMod,
+''' 022 Items: the item list (frmMain) of each type, opened as 005 and 025 open it, with its editors (frmMod,
 ''' frmPartsMod, frmLaborPackagesMod and its contents, frmItemPartsAppliesTo, frmAdvancedFind).
 ''' </summary>
 Public Class ItemsTests

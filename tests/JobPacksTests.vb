@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' 014_JobPacks: the job pack list (frmMain), opened as 005's JobPacks button opens it, its editor (frmMod)
+''' 014 JobPacks: the job pack list (frmMain), opened as 005's JobPacks button opens it, its editor (frmMod)
 ''' and the pack's contents (frmContents).
 ''' </summary>
 Public Class JobPacksTests

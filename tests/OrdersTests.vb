@@ -3,7 +3,7 @@ Imports Xunit
 Imports Orders
 
 ''' <summary>
-''' 012_Orders: estimates and invoices, opened as 005 opens them: New frmMain(cs, "se", login, type, softwareType).
+''' 012 Orders: estimates and invoices, opened as 005 opens them: New frmMain(cs, "se", login, type, softwareType).
 ''' </summary>
 Public Class OrdersTests
     Implements IDisposable

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' The reports of 003_Reports, opened as Reports.exe and the other parts open them, on data entered first:
+''' The reports of 003 Reports, opened as Reports.exe and the other parts open them, on data entered first:
 ''' each computes its rows into its scratch table and hands them to the viewer, which shows them.
 ''' </summary>
 Public Class ReportsTests

@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' 011_SalesTickets: the list of sales tickets (frmMain, as 005's Counter Sales button opens it), a ticket
+''' 011 SalesTickets: the list of sales tickets (frmMain, as 005's Counter Sales button opens it), a ticket
 ''' started for a found or new customer (frmFindCustomer), its items (frmMod), check-out (frmCheckOut) and the
 ''' payment receipt printed through 003.
 ''' </summary>

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' 007_Scheduling's jobs, from the appointment book frmMainPage1 as 005 constructs it, on a new
+''' 007 Scheduling's jobs, from the appointment book frmMainPage1 as 005 constructs it, on a new
 ''' database holding one employee in the book (Bo Lee), one customer (Ann Ray) and one 30-minute
 ''' service (Cut, category Hair). The day starts at 8:00 AM in 15-minute slots, so row 4 is 9:00.
 ''' </summary>
