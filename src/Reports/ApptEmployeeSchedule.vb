@@ -58,8 +58,8 @@ Public Class ApptEmployeeSchedule
         Catch ex As Exception
             Dim objErrorLogging As New renveNix.ErrorLogging
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            objErrorLogging.LogError(strAppName, strMethodName, ex.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodBase.GetCurrentMethod().Name
+            objErrorLogging.LogError(strAppName, strMethodName, ex.Message)
         End Try
 
     End Sub
@@ -111,8 +111,8 @@ Public Class ApptEmployeeSchedule
         Catch ex As Exception
             Dim objErrorLogging As New renveNix.ErrorLogging
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            objErrorLogging.LogError(strAppName, strMethodName, ex.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodBase.GetCurrentMethod().Name
+            objErrorLogging.LogError(strAppName, strMethodName, ex.Message)
 
         Finally
             If sqlReader IsNot Nothing Then sqlReader.Close()

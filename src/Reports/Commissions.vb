@@ -82,9 +82,9 @@ Public Class Commissions
             'set error into errorlogging
             Dim errorLog As New renveNix.ErrorLogging
             Dim strProjectName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
 
-            errorLog.LogError(strProjectName, strMethodName, ex.Message.ToString)
+            errorLog.LogError(strProjectName, strMethodName, ex.Message)
         End Try
 
         'Then go through and get all sales by EmployeeID2 in between the date ranges. We want an additional day because the format changes the time to 00:00:00am which doesn't include sales on the day selected.
@@ -105,9 +105,9 @@ Public Class Commissions
             'set error into errorlogging
             Dim errorLog As New renveNix.ErrorLogging
             Dim strProjectName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
 
-            errorLog.LogError(strProjectName, strMethodName, ex.Message.ToString)
+            errorLog.LogError(strProjectName, strMethodName, ex.Message)
         End Try
     End Sub
 
@@ -144,7 +144,7 @@ Public Class Commissions
         strSQL &= ")"
 
         Dim dcRunSql As New renveNix.RunSql(ConnectionString)
-        dcRunSql.RunQuery(strSQL, Me.Name.ToString & System.Reflection.MethodInfo.GetCurrentMethod().Name)
+        dcRunSql.RunQuery(strSQL, Me.Name & System.Reflection.MethodInfo.GetCurrentMethod().Name)
     End Sub
 
     ''' <summary>
@@ -169,7 +169,7 @@ Public Class Commissions
         strSQL &= ")"
 
         Dim dcRunSql As New renveNix.RunSql(ConnectionString)
-        dcRunSql.RunQuery(strSQL, Me.Name.ToString & System.Reflection.MethodInfo.GetCurrentMethod().Name)
+        dcRunSql.RunQuery(strSQL, Me.Name & System.Reflection.MethodInfo.GetCurrentMethod().Name)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -199,9 +199,9 @@ Public Class Commissions
             'set error into errorlogging
             Dim errorLog As New renveNix.ErrorLogging
             Dim strProjectName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
 
-            errorLog.LogError(strProjectName, strMethodName, ex.Message.ToString)
+            errorLog.LogError(strProjectName, strMethodName, ex.Message)
         End Try
     End Sub
 

@@ -70,7 +70,7 @@ Public Class Cost
         Catch ex As Exception
             ' Errors are logged and swallowed. Rows already inserted stay in rptCost, and the
             ' report shows them.
-            LogError(Me.Name.ToString & ": " & System.Reflection.MethodBase.GetCurrentMethod.Name & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & System.Reflection.MethodBase.GetCurrentMethod.Name & ": " & ex.Message & " ")
         End Try
     End Sub
 
@@ -122,7 +122,7 @@ Public Class Cost
                 WriteCostRpt(SalesDate, "" & ThisDataRow("ItemName"), Val("" & ThisDataRow("Qty")), Val("" & ThisDataRow("TotalCost")), Val("" & ThisDataRow("TotalPrice")))
             Next
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & System.Reflection.MethodBase.GetCurrentMethod.Name & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & System.Reflection.MethodBase.GetCurrentMethod.Name & ": " & ex.Message & " ")
         End Try
     End Sub
 
@@ -149,7 +149,7 @@ Public Class Cost
         strSQL = strSQL & "" & TTLPrice & ""
         strSQL = strSQL & ")"
         dbCommon = New renveNix.RunSql(ConnectionString)
-        dbCommon.RunQuery(strSQL, Me.Text.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        dbCommon.RunQuery(strSQL, Me.Text & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Public Sub CreateTables()
@@ -165,7 +165,7 @@ Public Class Cost
         strSQL = strSQL & "[SalesPrice] double"
         strSQL = strSQL & ")"
         dbCommon = New renveNix.RunSql(ConnectionString)
-        dbCommon.RunQuery(strSQL, Me.Text.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        dbCommon.RunQuery(strSQL, Me.Text & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 #End Region
 

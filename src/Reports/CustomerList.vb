@@ -75,7 +75,7 @@ Public Class CustomerList
                           )
             Next
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & MethodInfo.GetCurrentMethod().Name & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & MethodInfo.GetCurrentMethod().Name & ": " & ex.Message & " ")
         End Try
 
     End Sub
@@ -133,7 +133,7 @@ Public Class CustomerList
         Query += ")"
 
         RunSql = New renveNix.RunSql(Me.ConnectionString)
-        RunSql.RunQuery(Query, Me.Text.ToString & ":" & MethodInfo.GetCurrentMethod().Name)
+        RunSql.RunQuery(Query, Me.Text & ":" & MethodInfo.GetCurrentMethod().Name)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

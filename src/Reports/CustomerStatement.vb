@@ -56,7 +56,7 @@ Public Class CustomerStatement
                 cmbCustomer.Items.Add(New VDPair(MyDataRow("ID"), CStr(MyDataRow("FullName"))))
             Next
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & System.Reflection.MethodInfo.GetCurrentMethod.Name & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & System.Reflection.MethodInfo.GetCurrentMethod.Name & ": " & ex.Message & " ")
 
         End Try
 
@@ -89,7 +89,7 @@ Public Class CustomerStatement
                 cmbReferenceID.Items.Add(New VDPair(MyDataRow("RefID"), CStr(MyDataRow("OrderNumber"))))
             Next
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & System.Reflection.MethodInfo.GetCurrentMethod.Name & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & System.Reflection.MethodInfo.GetCurrentMethod.Name & ": " & ex.Message & " ")
 
         End Try
 
@@ -184,7 +184,7 @@ Public Class CustomerStatement
                 DebitBalance += Val("" & MyDataRow("DebitAmount"))
             Next
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & System.Reflection.MethodInfo.GetCurrentMethod.Name & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & System.Reflection.MethodInfo.GetCurrentMethod.Name & ": " & ex.Message & " ")
 
         End Try
         ' This is the net for the whole selected range, not a running balance, and every report
@@ -215,7 +215,7 @@ Public Class CustomerStatement
                                 TotalBalance)
             Next
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & System.Reflection.MethodInfo.GetCurrentMethod.Name & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & System.Reflection.MethodInfo.GetCurrentMethod.Name & ": " & ex.Message & " ")
 
         End Try
     End Sub
@@ -260,7 +260,7 @@ Public Class CustomerStatement
                 MyOrderID = CInt(Val("" & MyDataRow("OrderNumber")))
             Next
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & System.Reflection.MethodInfo.GetCurrentMethod.Name & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & System.Reflection.MethodInfo.GetCurrentMethod.Name & ": " & ex.Message & " ")
 
         End Try
 
@@ -355,7 +355,7 @@ Public Class CustomerStatement
 
         RunIt = New renveNix.RunSql(ConnectionString)
         RunIt.RunQuery(MySQL, _
-                       Me.Text.ToString & ":" & _
+                       Me.Text & ":" & _
                        System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
     End Sub

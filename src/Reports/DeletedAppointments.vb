@@ -56,7 +56,7 @@ Public Class DeletedAppointments
         sql = sql & ")"
 
         Dim RunSQL As New renveNix.RunSql(ConnectionString)
-        RunSQL.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        RunSQL.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
 
@@ -103,9 +103,9 @@ Public Class DeletedAppointments
 
             strModName = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
 
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
 
-            objErr.LogError(strModName, strMethodName, ex.Message.ToString)
+            objErr.LogError(strModName, strMethodName, ex.Message)
             MessageBox.Show("The deleted appointments could not be loaded; the report may be incomplete." & vbCrLf & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             If reader IsNot Nothing Then reader.Close()
@@ -136,7 +136,7 @@ Public Class DeletedAppointments
         sql = sql & ")"
         Dim RunSQL As New renveNix.RunSql(ConnectionString)
 
-        RunSQL.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        RunSQL.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

@@ -91,7 +91,7 @@ Public Class EmployeeList
       Con.Close()
 
     Catch ex As Exception
-      LogError(Me.Name.ToString & ": : " & ex.Message & " ")
+      LogError(Me.Name & ": : " & ex.Message & " ")
     Finally
       If rs IsNot Nothing Then rs.Close()
       If Con IsNot Nothing Then Con.Dispose()
@@ -133,7 +133,7 @@ Public Class EmployeeList
     SQL += ")"
 
     Dim RunSQL = New renveNix.RunSql(ConnectionString)
-    RunSQL.RunQuery(SQL, Me.Text.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+    RunSQL.RunQuery(SQL, Me.Text & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
   End Sub
 

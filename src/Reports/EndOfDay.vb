@@ -61,7 +61,7 @@ Public Class EndOfDay
         Catch ex As Exception
             ' Errors are logged and not rethrown, so Generate goes on to show whatever rows were
             ' written.
-            modLogFile.LogError(Me.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
+            modLogFile.LogError(Me.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
         End Try
     End Sub
 
@@ -87,7 +87,7 @@ Public Class EndOfDay
                 Exit For
             Next r
         Catch ex As Exception
-            modLogFile.LogError(Me.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
+            modLogFile.LogError(Me.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
         End Try
         strSqlSelect = "select * from SalesMain where DateOfSale between #" & TranslateDates.MakeUSDate(Date.Now.ToShortDateString) & "# and #" & TranslateDates.MakeUSDate(Date.Now.AddDays(1).ToShortDateString) & "# and EmployeeID2=" & EmployeeID
         Try
@@ -100,7 +100,7 @@ Public Class EndOfDay
                 Exit For
             Next r
         Catch ex As Exception
-            modLogFile.LogError(Me.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
+            modLogFile.LogError(Me.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
         End Try
 
         strSqlSelect = "select * from rptTotalsEndOfDayTmpSingleEmployee where EmployeeID=" & EmployeeID
@@ -114,7 +114,7 @@ Public Class EndOfDay
                 Exit For
             Next r
         Catch ex As Exception
-            modLogFile.LogError(Me.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
+            modLogFile.LogError(Me.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
         End Try
         strSqlSelect = "select * from rptTotalsEndOfDayTmpSingleEmployee where EmployeeID2=" & EmployeeID
         Try
@@ -126,7 +126,7 @@ Public Class EndOfDay
                 WriteReportInfo(Date.Now, GetDataSingleEmployee("Cash"), GetDataSingleEmployee("Checks"), GetDataSingleEmployee("CreditCard"), Tips, BusinessName, ReportName, "")
             Next r
         Catch ex As Exception
-            modLogFile.LogError(Me.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
+            modLogFile.LogError(Me.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
         End Try
 
     End Sub
@@ -147,7 +147,7 @@ Public Class EndOfDay
                 retValue = Val("" & r.Item("TotalAmount"))
             Next r
         Catch ex As Exception
-            modLogFile.LogError(Me.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
+            modLogFile.LogError(Me.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
         End Try
         Return retValue
     End Function
@@ -167,7 +167,7 @@ Public Class EndOfDay
                 retValue = r.Item("TotalAmount")
             Next r
         Catch ex As Exception
-            modLogFile.LogError(Me.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
+            modLogFile.LogError(Me.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
         End Try
         Return retValue
     End Function
@@ -185,7 +185,7 @@ Public Class EndOfDay
                 retValue = r.Item("TotalAmount")
             Next r
         Catch ex As Exception
-            modLogFile.LogError(Me.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
+            modLogFile.LogError(Me.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
         End Try
         Return retValue
     End Function
@@ -206,7 +206,7 @@ Public Class EndOfDay
                 retValue = r.Item("TotalAmount")
             Next r
         Catch ex As Exception
-            modLogFile.LogError(Me.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
+            modLogFile.LogError(Me.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
         End Try
         Return retValue
     End Function
@@ -232,7 +232,7 @@ Public Class EndOfDay
                 retValue = Val("" & r.Item("Amt"))
             Next r
         Catch ex As Exception
-            modLogFile.LogError(Me.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
+            modLogFile.LogError(Me.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
         End Try
         Return retValue
     End Function
@@ -261,7 +261,7 @@ Public Class EndOfDay
         values += "'" & Replace("" & Logo1, "'", "''") & "'"
         values += ")"
         Dim runSql As New renveNix.RunSql(ConnectionString)
-        runSql.RunQuery(values, Me.Text.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name())
+        runSql.RunQuery(values, Me.Text + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name())
     End Sub
     Private Sub WriteTempReportInfo(ByVal TransactionDate As Date, ByVal Cash As Double, ByVal Checks As Double, ByVal CreditCard As Double, ByVal Tips As Double, ByVal EmployeeID As Integer)
         Dim values As String = "Insert into rptTotalsEndOfDayTmpSingleEmployee ("
@@ -280,7 +280,7 @@ Public Class EndOfDay
         values += "" & EmployeeID & ""
         values += ")"
         Dim runSql As New renveNix.RunSql(ConnectionString)
-        runSql.RunQuery(values, Me.Text.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name())
+        runSql.RunQuery(values, Me.Text + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name())
     End Sub
 
     ''' <summary>
@@ -301,7 +301,7 @@ Public Class EndOfDay
         values += "Logo1 ntext"
         values += ")"
         Dim runSql As New renveNix.RunSql(ConnectionString)
-        runSql.RunQuery(values, Me.Text.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name())
+        runSql.RunQuery(values, Me.Text + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name())
 
         values = "CREATE TABLE rptTotalsEndOfDayTmpSingleEmployee ("
         values += "[ID] AUTOINCREMENT PRIMARY KEY,"
@@ -314,7 +314,7 @@ Public Class EndOfDay
         values += "EmployeeID2 int"
         values += ")"
         ' The same RunSql instance is reused for the second CREATE.
-        runSql.RunQuery(values, Me.Text.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name())
+        runSql.RunQuery(values, Me.Text + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name())
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -339,7 +339,7 @@ Public Class EndOfDay
                 cmbEmployee.Items.Add(New VDPair(r.Item("ID"), "" & r.Item("FullName")))
             Next r
         Catch ex As Exception
-            modLogFile.LogError(Me.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
+            modLogFile.LogError(Me.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name() + ": " + ex.Message + " ")
         End Try
     End Sub
 

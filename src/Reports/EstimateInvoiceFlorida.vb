@@ -272,8 +272,8 @@ Public Class EstimateInvoiceFlorida
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
-            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message.ToString)
+            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message)
         End Try
 
         'Set Warranty information
@@ -294,8 +294,8 @@ Public Class EstimateInvoiceFlorida
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
-            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message.ToString)
+            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message)
         End Try
 
         'Create Logos
@@ -379,8 +379,8 @@ Public Class EstimateInvoiceFlorida
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
-            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message.ToString)
+            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message)
         End Try
 
         'Add Symptoms--------------------------------------------------------------------------------------
@@ -407,8 +407,8 @@ Public Class EstimateInvoiceFlorida
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
-            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message.ToString)
+            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message)
         End Try
 
         'Get Payment Type
@@ -454,8 +454,8 @@ Public Class EstimateInvoiceFlorida
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
-            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message.ToString)
+            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message)
         End Try
 
         'Add Labor
@@ -479,8 +479,8 @@ Public Class EstimateInvoiceFlorida
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
-            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message.ToString)
+            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message)
         End Try
 
         'Add Sublets
@@ -504,8 +504,8 @@ Public Class EstimateInvoiceFlorida
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
-            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message.ToString)
+            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message)
         End Try
 
         'Add Fuel-Oil
@@ -531,8 +531,8 @@ Public Class EstimateInvoiceFlorida
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
-            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message.ToString)
+            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message)
         End Try
 
         'Add Other Items
@@ -557,8 +557,8 @@ Public Class EstimateInvoiceFlorida
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
-            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message.ToString)
+            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message)
         End Try
 
         'Add Job Pack Items
@@ -581,8 +581,8 @@ Public Class EstimateInvoiceFlorida
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
-            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message.ToString)
+            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message)
         End Try
 
         'Add Shop Supplies Items
@@ -609,8 +609,8 @@ Public Class EstimateInvoiceFlorida
             Catch ex As Exception
                 Dim LogError As New renveNix.ErrorLogging
                 Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
-                LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message.ToString)
+                Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+                LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message)
             End Try
         End If
 
@@ -623,7 +623,7 @@ Public Class EstimateInvoiceFlorida
             GetDatePrinted = CDate(strClosed)
             Dim strUpdateSQL As String = "Update InvoicesMain SET DatePrinted='" & strClosed & "' where OrderID=" & OrderID
             Dim clsSave As New renveNix.RunSql(ConnectionString)
-            clsSave.RunQuery(strSQL, Me.Name.ToString & ": " & System.Reflection.MethodBase.GetCurrentMethod().Name)
+            clsSave.RunQuery(strSQL, Me.Name & ": " & System.Reflection.MethodBase.GetCurrentMethod().Name)
         End If
     End Function
     Private Function GetDateInvoiceClosed(ByVal OrderID As Integer) As String
@@ -645,8 +645,8 @@ Public Class EstimateInvoiceFlorida
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
-            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message.ToString)
+            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message)
         End Try
 
     End Function
@@ -671,8 +671,8 @@ Public Class EstimateInvoiceFlorida
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
-            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message.ToString)
+            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message)
         End Try
 
     End Function
@@ -703,8 +703,8 @@ Public Class EstimateInvoiceFlorida
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
-            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message.ToString)
+            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message)
         End Try
 
     End Sub
@@ -733,8 +733,8 @@ Public Class EstimateInvoiceFlorida
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
-            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message.ToString)
+            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message)
         End Try
     End Sub
     Private Sub PopulateForOpenInvoicePrint()
@@ -787,8 +787,8 @@ Public Class EstimateInvoiceFlorida
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim ThisAssembly As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
-            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message.ToString)
+            Dim sCurrentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(ThisAssembly, sCurrentMethod, ex.Message)
         End Try
 
     End Sub
@@ -927,7 +927,7 @@ Public Class EstimateInvoiceFlorida
 
         'Insert Data
         Dim clsSave As New renveNix.RunSql(ConnectionString)
-        clsSave.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        clsSave.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
     Private Sub WriteReportInfoParts(ByVal ItemCode As String, ByVal ItemName As String, ByVal SinglePrice As Double, _
@@ -956,7 +956,7 @@ Public Class EstimateInvoiceFlorida
 
         'Insert Data
         Dim clsSave As New renveNix.RunSql(ConnectionString)
-        clsSave.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        clsSave.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     Private Sub WriteReportInfoLabor(ByVal ItemCode As String, ByVal ItemName As String, ByVal SinglePrice As Double, _
                                         ByVal ExtendedPrice As Double, ByVal LaborHours As Double)
@@ -984,7 +984,7 @@ Public Class EstimateInvoiceFlorida
 
         'Insert Data
         Dim clsSave As New renveNix.RunSql(ConnectionString)
-        clsSave.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        clsSave.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     Private Sub WriteReportInfoOther(ByVal ItemType As String, ByVal ItemCode As String, ByVal ItemName As String, _
                                     ByVal SinglePrice As Double, ByVal ExtendedPrice As Double, ByVal Qty As Integer)
@@ -1012,7 +1012,7 @@ Public Class EstimateInvoiceFlorida
 
         'Insert Data
         Dim clsSave As New renveNix.RunSql(ConnectionString)
-        clsSave.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        clsSave.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     Private Sub WriteReportInfoSymptoms(ByVal Symptom As String)
         Dim strInCmd As String
@@ -1026,7 +1026,7 @@ Public Class EstimateInvoiceFlorida
 
         'Insert Data
         Dim clsSave As New renveNix.RunSql(ConnectionString)
-        clsSave.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        clsSave.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
     Public Sub CreateTables()
@@ -1078,7 +1078,7 @@ Public Class EstimateInvoiceFlorida
         strSQL = strSQL & "Logo1Location ntext,"
         strSQL = strSQL & "Logo2Location ntext)"
         clsSave = New renveNix.RunSql(ConnectionString)
-        clsSave.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        clsSave.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         'Create rptInvoiceAllParts
         strSQL = "CREATE TABLE rptInvoiceAllParts ("
@@ -1089,7 +1089,7 @@ Public Class EstimateInvoiceFlorida
         strSQL = strSQL & "SinglePrice money,"
         strSQL = strSQL & "ExtendedPrice money"
         strSQL = strSQL & ")"
-        clsSave.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        clsSave.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         'Create rptInvoiceAllLabor
         strSQL = "CREATE TABLE rptInvoiceAllLabor ("
@@ -1100,7 +1100,7 @@ Public Class EstimateInvoiceFlorida
         strSQL = strSQL & "SinglePrice money,"
         strSQL = strSQL & "ExtendedPrice money"
         strSQL = strSQL & ")"
-        clsSave.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        clsSave.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         'Create rptInvoiceAllOther
         strSQL = "CREATE TABLE rptInvoiceAllOther ("
@@ -1112,7 +1112,7 @@ Public Class EstimateInvoiceFlorida
         strSQL = strSQL & "SinglePrice money,"
         strSQL = strSQL & "ExtendedPrice money"
         strSQL = strSQL & ")"
-        clsSave.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        clsSave.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         'Create rptInvoiceAllJobPacks
         strSQL = "CREATE TABLE rptInvoiceAllJobPacks ("
@@ -1124,14 +1124,14 @@ Public Class EstimateInvoiceFlorida
         strSQL = strSQL & "SinglePrice money,"
         strSQL = strSQL & "ExtendedPrice money"
         strSQL = strSQL & ")"
-        clsSave.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        clsSave.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         'Create rptInvoiceAllSymptoms
         strSQL = "CREATE TABLE rptInvoiceAllSymptoms ("
         strSQL = strSQL & "[ID] AUTOINCREMENT PRIMARY KEY,"
         strSQL = strSQL & "Symptom ntext"
         strSQL = strSQL & ")"
-        clsSave.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        clsSave.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
 

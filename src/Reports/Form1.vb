@@ -176,7 +176,7 @@ Public Class Form1
 
 		Dim clsSave As New renveNix.RunSql(ConnectionString)
 		' The second argument labels the caller, for example "Form1:CreateTables".
-		clsSave.RunQuery(SQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+		clsSave.RunQuery(SQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
 	End Sub
 

@@ -128,7 +128,7 @@ Public Class ItemsList
         'Run the query
         Dim objRunSQL As New renveNix.RunSql(ConnectionString)
 
-        objRunSQL.RunQuery(strSQL, Me.Text.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod().Name)
+        objRunSQL.RunQuery(strSQL, Me.Text & ":" & System.Reflection.MethodInfo.GetCurrentMethod().Name)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

@@ -123,8 +123,8 @@ Public Class LastVisit
             ' inserted.
             Dim err As New renveNix.ErrorLogging
             Dim app As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim func As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            err.LogError(app, func, ex.Message.ToString())
+            Dim func As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            err.LogError(app, func, ex.Message)
         End Try
     End Sub
 
@@ -150,7 +150,7 @@ Public Class LastVisit
         sSQL += ")"
 
         Dim u As New renveNix.RunSql(ConnectionString)
-        u.RunQuery(sSQL, MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod().Name.ToString)
+        u.RunQuery(sSQL, MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & MethodBase.GetCurrentMethod().Name)
     End Sub
 
     Sub CreateTables()
@@ -167,7 +167,7 @@ Public Class LastVisit
         sSQL += ")"
 
         Dim u As New renveNix.RunSql(ConnectionString)
-        u.RunQuery(sSQL, MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod().Name.ToString)
+        u.RunQuery(sSQL, MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & MethodBase.GetCurrentMethod().Name)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

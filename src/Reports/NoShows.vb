@@ -75,8 +75,8 @@ Public Class NoShows
         Catch ex As Exception
             Dim ELog As New ErrorLogging
             Call ELog.LogError(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, _
-                Reflection.MethodBase.GetCurrentMethod.Name.ToString, _
-                ex.Message.ToString)
+                Reflection.MethodBase.GetCurrentMethod.Name, _
+                ex.Message)
         Finally
             If RS IsNot Nothing Then RS.Close()
             If Conn IsNot Nothing Then Conn.Close()
@@ -101,8 +101,8 @@ Public Class NoShows
         Sql &= "'" & Replace(BusinessName, "'", "''") & "'"
         Sql &= ")"
         Dim DBExecute As New RunSql(ConnectionString)
-        DBExecute.RunQuery(Sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString _
-            & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        DBExecute.RunQuery(Sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name _
+            & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
     Public Sub CreateTables()
         Dim Sql As String
@@ -118,8 +118,8 @@ Public Class NoShows
         Sql &= "Logo1 longtext"
         Sql &= ")"
         Dim DBExecute As New RunSql(ConnectionString)
-        DBExecute.RunQuery(Sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString _
-            & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        DBExecute.RunQuery(Sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name _
+            & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Private Sub btnClose_Click(sender As System.Object, e As System.EventArgs) Handles btnClose.Click

@@ -81,8 +81,8 @@ Public Class OpenAppointments
         Catch ex As Exception
             Dim objErr As New renveNix.ErrorLogging
             Dim FormName As String = Assembly.GetExecutingAssembly().GetName().Name
-            Dim MethodName As String = MethodInfo.GetCurrentMethod.Name.ToString
-            objErr.LogError(FormName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = MethodInfo.GetCurrentMethod.Name
+            objErr.LogError(FormName, MethodName, ex.Message)
         End Try
     End Sub
 
@@ -153,8 +153,8 @@ Public Class OpenAppointments
         Catch ex As Exception
             Dim objErr As New renveNix.ErrorLogging
             Dim FormName As String = Assembly.GetExecutingAssembly().GetName().Name
-            Dim MethodName As String = MethodInfo.GetCurrentMethod.Name.ToString
-            objErr.LogError(FormName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = MethodInfo.GetCurrentMethod.Name
+            objErr.LogError(FormName, MethodName, ex.Message)
         Finally
             If myReader IsNot Nothing AndAlso Not myReader.IsClosed Then myReader.Close()
             If myConnection IsNot Nothing Then myConnection.Close()
@@ -183,7 +183,7 @@ Public Class OpenAppointments
         strsql += "'" & Replace(Logo1, "'", "''") & "'"
         strsql += ")"
         Dim objRunSQL As New renveNix.RunSql(ConnectionString)
-        objRunSQL.RunQuery(strsql, Me.Name.ToString & ":" & MethodInfo.GetCurrentMethod.Name)
+        objRunSQL.RunQuery(strsql, Me.Name & ":" & MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     Public Sub CreateTables()
@@ -199,7 +199,7 @@ Public Class OpenAppointments
         strsql += "Logo1 ntext"
         strsql += ")"
         Dim objRunSQL As New renveNix.RunSql(ConnectionString)
-        objRunSQL.RunQuery(strsql, Me.Name.ToString & ":" & MethodInfo.GetCurrentMethod.Name)
+        objRunSQL.RunQuery(strsql, Me.Name & ":" & MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

@@ -167,9 +167,9 @@ Public Class PartialPaymentReceipt
     Catch ex As Exception
       Dim LogError As New ErrorLogging
       Dim App As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-      Dim Method As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+      Dim Method As String = Reflection.MethodInfo.GetCurrentMethod.Name
 
-      LogError.LogError(App, Method, ex.Message.ToString)
+      LogError.LogError(App, Method, ex.Message)
     End Try
 
   End Sub
@@ -201,7 +201,7 @@ Public Class PartialPaymentReceipt
       Next
 
     Catch ex As Exception
-      modLogFile.LogError(Me.Name.ToString & ": " & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
+      modLogFile.LogError(Me.Name & ": " & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
       Throw
     End Try
   End Sub
@@ -294,7 +294,7 @@ Public Class PartialPaymentReceipt
     strSQL &= ")"
 
     Dim dData As New RunSql(ConnectionString)
-    dData.RunQuery(strSQL, Me.Text.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+    dData.RunQuery(strSQL, Me.Text & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
   End Sub
   Private Sub btnClose_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

@@ -120,7 +120,7 @@ Public Class PartsReorder
         mySQL &= "CompanyName varchar(50)"
         mySQL &= ")"
         Dim classRunSql = New RunSql(ConnectionString)
-        classRunSql.RunQuery(mySQL, Me.Text.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
+        classRunSql.RunQuery(mySQL, Me.Text & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()

@@ -281,8 +281,8 @@ Public Class PaymentReceipt
         Catch ex As Exception
             Dim errlog As New renveNix.ErrorLogging
             Dim tmpAsm As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim tmpMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            errlog.LogError(tmpAsm, tmpMethod, ex.Message.ToString)
+            Dim tmpMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            errlog.LogError(tmpAsm, tmpMethod, ex.Message)
         End Try
 
         'add parts items to report
@@ -306,8 +306,8 @@ Public Class PaymentReceipt
         Catch ex As Exception
             Dim errlog As New renveNix.ErrorLogging
             Dim tmpAsm As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim tmpMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            errlog.LogError(tmpAsm, tmpMethod, ex.Message.ToString)
+            Dim tmpMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            errlog.LogError(tmpAsm, tmpMethod, ex.Message)
         End Try
 
         'add labor items to report
@@ -328,8 +328,8 @@ Public Class PaymentReceipt
         Catch ex As Exception
             Dim errlog As New renveNix.ErrorLogging
             Dim tmpAsm As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim tmpMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            errlog.LogError(tmpAsm, tmpMethod, ex.Message.ToString)
+            Dim tmpMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            errlog.LogError(tmpAsm, tmpMethod, ex.Message)
         End Try
 
     End Sub
@@ -455,7 +455,7 @@ Public Class PaymentReceipt
         Dim rsData As New renveNix.RunSql(ConnectionString)
         ' The second argument labels the caller. While the form's Text is unchanged it reads
         ' "PaymentReceipt:CreateTables".
-        rsData.RunQuery(strTableSQL, Me.Text.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        rsData.RunQuery(strTableSQL, Me.Text & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

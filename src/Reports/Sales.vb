@@ -122,7 +122,7 @@ ByVal classEndDate As Date)
             Next
 
         Catch Ex As Exception
-            LogError(Me.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name & ": " & Ex.Message & " ")
+            LogError(Me.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name & ": " & Ex.Message & " ")
         End Try
     End Sub
 
@@ -174,7 +174,7 @@ CustomerInfo.GetInfo(CustomerID)
             Next
 
         Catch Ex As Exception
-            LogError(Me.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name & ": " & Ex.Message & " ")
+            LogError(Me.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name & ": " & Ex.Message & " ")
         End Try
 
     End Sub
@@ -212,7 +212,7 @@ CustomerInfo.GetInfo(CustomerID)
         strSQL = strSQL & ")"
 
         Dim W As New renveNix.RunSql(ConnectionString)
-        W.RunQuery(strSQL, Me.Text.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
+        W.RunQuery(strSQL, Me.Text & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
 
     End Sub
     ''' <summary>
@@ -238,7 +238,7 @@ CustomerInfo.GetInfo(CustomerID)
         strSQL = strSQL & "[NetProfit] double)"
 
         Dim W As New renveNix.RunSql(ConnectionString)
-        W.RunQuery(strSQL, Me.Text.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
+        W.RunQuery(strSQL, Me.Text & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
 
     End Sub
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -272,7 +272,7 @@ CustomerInfo.GetInfo(CustomerID)
             DBConn.Close()
 
         Catch Ex As Exception
-            LogError(Me.Name.ToString & ": : " & Ex.Message & " ")
+            LogError(Me.Name & ": : " & Ex.Message & " ")
 
         End Try
     End Sub
@@ -303,7 +303,7 @@ CustomerInfo.GetInfo(CustomerID)
             Next
 
         Catch Ex As Exception
-            LogError(Me.Name.ToString & ": " & Reflection.MethodInfo.GetCurrentMethod.Name & ": " & Ex.Message & " ")
+            LogError(Me.Name & ": " & Reflection.MethodInfo.GetCurrentMethod.Name & ": " & Ex.Message & " ")
 
         End Try
 

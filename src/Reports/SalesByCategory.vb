@@ -63,7 +63,7 @@ Public Class SalesByCategory
             Dim strModule As String
             Dim objError As New renveNix.ErrorLogging
             strModule = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            objError.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            objError.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
 
@@ -123,7 +123,7 @@ Public Class SalesByCategory
                                             Dim strModule As String
                                             Dim objError As New renveNix.ErrorLogging
                                             strModule = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                                            objError.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+                                            objError.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
                                         End Try
                                     Loop
                                     objReader2.Close()
@@ -134,7 +134,7 @@ Public Class SalesByCategory
                             Dim strModule As String
                             Dim objError As New renveNix.ErrorLogging
                             strModule = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                            objError.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+                            objError.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
                         End Try
                     Loop
                     objReader.Close()
@@ -145,7 +145,7 @@ Public Class SalesByCategory
             Dim strModule As String
             Dim objError As New renveNix.ErrorLogging
             strModule = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            objError.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            objError.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
 
@@ -168,7 +168,7 @@ Public Class SalesByCategory
         strSQL += "'" & Replace(Logo1, "'", "''") & "'"
         strSQL += ")"
         Dim RS As New renveNix.RunSql(ConnectionString)
-        RS.RunQuery(strSQL, Me.Name.ToString & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        RS.RunQuery(strSQL, Me.Name & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Public Sub CreateTables()
@@ -184,7 +184,7 @@ Public Class SalesByCategory
         strSQL += "Logo1 ntext"
         strSQL += ")"
         Dim RS As New renveNix.RunSql(ConnectionString)
-        RS.RunQuery(strSQL, Me.Name.ToString & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        RS.RunQuery(strSQL, Me.Name & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

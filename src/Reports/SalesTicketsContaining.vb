@@ -71,8 +71,8 @@ Public Class SalesTicketsContaining
         Catch ex As Exception
             Dim ErrorLogging As New ErrorLogging
             Dim strProcName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strModName As String = MethodBase.GetCurrentMethod().Name.ToString
-            ErrorLogging.LogError(strProcName, strModName, ex.Message.ToString)
+            Dim strModName As String = MethodBase.GetCurrentMethod().Name
+            ErrorLogging.LogError(strProcName, strModName, ex.Message)
         End Try
     End Sub
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
@@ -128,8 +128,8 @@ Public Class SalesTicketsContaining
         Catch ex As Exception
             Dim ErrorLogging As New ErrorLogging
             Dim strProcName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strModName As String = MethodBase.GetCurrentMethod().Name.ToString
-            ErrorLogging.LogError(strProcName, strModName, ex.Message.ToString)
+            Dim strModName As String = MethodBase.GetCurrentMethod().Name
+            ErrorLogging.LogError(strProcName, strModName, ex.Message)
         End Try
         ' Any error leaves the result False, so a failed lookup silently drops that sale from the
         ' report.
@@ -170,8 +170,8 @@ Public Class SalesTicketsContaining
         Catch ex As Exception
             Dim ErrorLogging As New ErrorLogging
             Dim strProcName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strModName As String = MethodBase.GetCurrentMethod().Name.ToString
-            ErrorLogging.LogError(strProcName, strModName, ex.Message.ToString)
+            Dim strModName As String = MethodBase.GetCurrentMethod().Name
+            ErrorLogging.LogError(strProcName, strModName, ex.Message)
         End Try
     End Sub
     Private Sub GetItemInfo(ByVal SalesID As Integer)
@@ -202,8 +202,8 @@ Public Class SalesTicketsContaining
         Catch ex As Exception
             Dim ErrorLogging As New ErrorLogging
             Dim strProcName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strModName As String = MethodBase.GetCurrentMethod().Name.ToString
-            ErrorLogging.LogError(strProcName, strModName, ex.Message.ToString)
+            Dim strModName As String = MethodBase.GetCurrentMethod().Name
+            ErrorLogging.LogError(strProcName, strModName, ex.Message)
         End Try
     End Sub
 
@@ -233,7 +233,7 @@ Public Class SalesTicketsContaining
         strSQL += ")"
 
         Dim RunSQL As New RunSql(Me.ConnectionString)
-        RunSQL.RunQuery(strSQL, Me.Name.ToString & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        RunSQL.RunQuery(strSQL, Me.Name & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
     Public Sub CreateTables()
 
@@ -250,7 +250,7 @@ Public Class SalesTicketsContaining
         strSQL += ")"
 
         Dim RunSQL As New RunSql(Me.ConnectionString)
-        RunSQL.RunQuery(strSQL, Me.Name.ToString & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        RunSQL.RunQuery(strSQL, Me.Name & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

@@ -107,7 +107,7 @@ Public Class TotalSales
         strSQL = strSQL & ")"
 
         Sql = New renveNix.RunSql(ConnectionString)
-        Sql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString)
+        Sql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod().Name)
     End Sub
 
     Private Sub btnGenerate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGenerate.Click
@@ -197,8 +197,8 @@ Public Class TotalSales
             ' were written.
             Dim errlogging As New renveNix.ErrorLogging
             Dim ModuleName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim RoutineName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString
-            errlogging.LogError(ModuleName, RoutineName, ex.Message.ToString)
+            Dim RoutineName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            errlogging.LogError(ModuleName, RoutineName, ex.Message)
         Finally
             If reader IsNot Nothing Then reader.Close()
             If dbConnection IsNot Nothing Then dbConnection.Close()
@@ -233,7 +233,7 @@ Public Class TotalSales
         strSQL = strSQL & ")"
 
         sql = New renveNix.RunSql(ConnectionString)
-        sql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString)
+        sql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod().Name)
     End Sub
 
 #End Region

@@ -61,7 +61,7 @@ Public Class TotalTax
                 WriteReportInfo(row("DateOfSale"), TotalTax1, TotalTax2, GetSettings.BusinessName, String.Empty)
             Next
         Catch ex As Exception
-            LogError(Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
+            LogError(Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
         End Try
     End Sub
     Private Sub WriteReportInfo(ByVal DateOfSale As Date, ByVal TotalTax1 As Double, ByVal TotalTax2 As Double, ByVal BusinessName As String, ByVal Logo1 As String)
@@ -84,7 +84,7 @@ Public Class TotalTax
         Sql &= "'" & Replace(Logo1, "'", "''") & "'"
         Sql &= ")"
         RunSql = New renveNix.RunSql(ConnectionString)
-        RunSql.RunQuery(Sql, Me.Text.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        RunSql.RunQuery(Sql, Me.Text & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     Sub CreateTables()
         Dim RunSql As renveNix.RunSql
@@ -98,7 +98,7 @@ Public Class TotalTax
         Sql &= "Logo1 ntext"
         Sql &= ")"
         RunSql = New renveNix.RunSql(ConnectionString)
-        RunSql.RunQuery(Sql, Me.Text.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        RunSql.RunQuery(Sql, Me.Text & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
     Private Sub frmRptTotalTax_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

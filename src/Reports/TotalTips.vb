@@ -59,7 +59,7 @@ Public Class TotalTips
                     DBGetSettings.BusinessName, String.Empty)
             Next
         Catch ex As Exception
-            Call modLogFile.LogError(Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
+            Call modLogFile.LogError(Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name & ": " & ex.Message & " ")
         End Try
     End Sub
 
@@ -88,7 +88,7 @@ Public Class TotalTips
         sqlstr += ")"
 
         Dim RunSQL As New RunSql(ConnectionString)
-        RunSQL.RunQuery(sqlstr, Me.Text.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        RunSQL.RunQuery(sqlstr, Me.Text & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
     Public Sub CreateTables()
@@ -104,7 +104,7 @@ Public Class TotalTips
         sqlStr = sqlStr & ")"
 
         Dim RunSQL As New RunSql(ConnectionString)
-        RunSQL.RunQuery(sqlStr, Me.Text.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        RunSQL.RunQuery(sqlStr, Me.Text & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
 

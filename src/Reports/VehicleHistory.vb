@@ -203,7 +203,7 @@ Public Class VehicleHistory
         sql = sql & "" & NetProfit.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
         sql = sql & ")"
         Dim runsql As New renveNix.RunSql(ConnectionString)
-        runsql.RunQuery(sql, Me.Text.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        runsql.RunQuery(sql, Me.Text & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -229,7 +229,7 @@ Public Class VehicleHistory
         sql = sql & "[NetProfit] double"
         sql = sql & ")"
         Dim runsql As New renveNix.RunSql(ConnectionString)
-        runsql.RunQuery(sql, Me.Text.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        runsql.RunQuery(sql, Me.Text & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
 

@@ -208,7 +208,7 @@ Public Class ViewHoursEmployee
             strSqlText += "[TTLTimeDisplay] varchar(25),"
             strSqlText += "[GrandTTLTimeDisplay] varchar(35))"
             Dim objRunSql As New renveNix.RunSql(ConnectionString)
-            objRunSql.RunQuery(strSqlText, Me.Text.ToString + ":" + System.Reflection.MethodInfo.GetCurrentMethod.Name)
+            objRunSql.RunQuery(strSqlText, Me.Text + ":" + System.Reflection.MethodInfo.GetCurrentMethod.Name)
         Catch myException As Exception
             MsgBox(strPublicProcedureName + ": " + myException.Message + " ")
         End Try

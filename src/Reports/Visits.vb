@@ -66,8 +66,8 @@ Public Class Visits
         Catch ex As Exception
             Dim objclsErrorLogging As New renveNix.ErrorLogging
             Dim AppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objclsErrorLogging.LogError(AppName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            objclsErrorLogging.LogError(AppName, MethodName, ex.Message)
         Finally
             If dtr IsNot Nothing Then dtr.Close()
             If cnn IsNot Nothing Then cnn.Close()
@@ -94,7 +94,7 @@ Public Class Visits
         strSQL = strSQL & ")"
 
         Dim objRunSQL As New renveNix.RunSql(ConnectionString)
-        objRunSQL.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        objRunSQL.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
     Public Sub CreateTables()
         Dim strSQL As String = "CREATE TABLE rptCustomerVisits ("
@@ -109,7 +109,7 @@ Public Class Visits
         strSQL = strSQL & ")"
 
         Dim objRunSQL As New renveNix.RunSql(ConnectionString)
-        objRunSQL.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        objRunSQL.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 
@@ -160,8 +160,8 @@ Public Class Visits
         Catch ex As Exception
             Dim objclsErrorLogging As New renveNix.ErrorLogging
             Dim AppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objclsErrorLogging.LogError(AppName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            objclsErrorLogging.LogError(AppName, MethodName, ex.Message)
         End Try
 
     End Sub
