@@ -163,8 +163,8 @@ Public Class CustomerStatement
         ' full timestamps; with an end of 31 March the range ends at midnight of 1 April, so every
         ' transaction on 31 March is included. The # delimiters make these Access date literals.
         MySQL += "ReceivablesMain.DateTimeStamp between #" & _
-                 TranslateDates.MakeUSDate(CStr(dtStartDate.Value.ToShortDateString)) & "# and #" & _
-                 TranslateDates.MakeUSDate(CStr(dtEndDate.Value.AddDays(1).ToShortDateString)) & "# "
+                 TranslateDates.MakeUSDate(dtStartDate.Value.ToShortDateString) & "# and #" & _
+                 TranslateDates.MakeUSDate(dtEndDate.Value.AddDays(1).ToShortDateString) & "# "
 
 
         ReceivablesMainClass = New renveNix.DBGetSetReceivablesMain(ConnectionString)

@@ -70,8 +70,8 @@ Public Class TotalSales
     Private Sub GetLastCalendarMonth()
         ' Month and year both come from the date one month back, so running in January gives
         ' December of the year before.
-        Dim limonth As Integer = CInt(DatePart("m", Now.AddMonths(-1), vbSunday, vbFirstJan1))
-        Dim PreviousYear As Integer = CInt(DatePart(DateInterval.Year, Now.AddMonths(-1), vbSunday, vbFirstJan1))
+        Dim limonth As Integer = DatePart("m", Now.AddMonths(-1), vbSunday, vbFirstJan1)
+        Dim PreviousYear As Integer = DatePart(DateInterval.Year, Now.AddMonths(-1), vbSunday, vbFirstJan1)
         dtStartDate.Value = New Date(PreviousYear, limonth, 1)
         ' Start of the month plus one month minus one day gives its last day, e.g. run in March
         ' 2024 gives 1 Feb 2024 to 29 Feb 2024.
@@ -81,7 +81,7 @@ Public Class TotalSales
 
     Private Sub GetLastCalendarYear()
         ' This holds the current year; one is subtracted below.
-        Dim PreviousYear As Integer = CInt(DatePart(DateInterval.Year, Now, vbSunday, vbFirstJan1))
+        Dim PreviousYear As Integer = DatePart(DateInterval.Year, Now, vbSunday, vbFirstJan1)
         ' "1/1/" reads the same whether the culture puts day or month first. Run during 2024 this
         ' gives 1/1/2023 to 31/12/2023.
         dtStartDate.Value = CDate("1/1/" & PreviousYear - 1)
