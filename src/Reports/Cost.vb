@@ -106,7 +106,7 @@ Public Class Cost
         Else
             If cmbItem.Text = "All Items" Then
                 strSQL = "select * from SalesItems where SalesID=" & SalesMainID & " and ItemType=" & ItemType
-            ElseIf ItemType = 5 Or ItemType = 10 Or ItemType = 25 Or ItemType = 15 Then
+            ElseIf ItemType = ItemTypes.Parts Or ItemType = ItemTypes.Labor Or ItemType = ItemTypes.MiscItems Or ItemType = ItemTypes.Sublets Then
                 strSQL = "select * from SalesItems where SalesID=" & SalesMainID & " and ItemType=" & ItemType
             Else
                 strSQL = "select * from SalesItems where SalesID=" & SalesMainID & " and ItemType=" & ItemType & " and ItemCode='" & Replace(ItemCode, "'", "''") & "'"

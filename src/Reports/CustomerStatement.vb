@@ -230,11 +230,11 @@ Public Class CustomerStatement
     Private Function GetTransactionType(ByVal transactionType As Integer) As String
 
         Dim FlagTransactionType As String = String.Empty
-        If transactionType = 5 Then
+        If transactionType = ReceivablesTransactionTypes.PartialPaymentInvoice Then
             FlagTransactionType = "Invoice"
-        ElseIf transactionType = 10 Then
+        ElseIf transactionType = ReceivablesTransactionTypes.PartialPaymentSalesTicket Then
             FlagTransactionType = "SalesTicket"
-        ElseIf transactionType = 15 Then
+        ElseIf transactionType = ReceivablesTransactionTypes.PaymentOnAmountOutstanding Then
             FlagTransactionType = "OnOutstanding"
         End If
         Return FlagTransactionType

@@ -226,7 +226,7 @@ Friend Class EstimatesInvoicesProcs
 
         Dim strLogo1 As String = ""
         Dim strLogo2 As String = ""
-        If PublicVars.PublicReportName = 60 Then
+        If PublicVars.PublicReportName = ReportNames.Invoice Then
             ' This is for Invoice Reports
 
             If IsDBNull(dbGetSet.InvoiceFooter) Then
@@ -289,7 +289,7 @@ Friend Class EstimatesInvoicesProcs
         ' Report 70 reads EstimatesMain. Every other value reads an invoice table, while the label
         ' below is "Invoice" only for 60, so any other value prints invoice data under an
         ' "Estimate" label.
-        If PublicVars.PublicReportName = 70 Then
+        If PublicVars.PublicReportName = ReportNames.Estimate Then
             strSql = "select * from EstimatesMain where OrderID=" & PublicVars.intPublicOrderID
 
         Else
@@ -409,7 +409,7 @@ Friend Class EstimatesInvoicesProcs
         End If
 
 
-        If PublicVars.PublicReportName = 60 Then
+        If PublicVars.PublicReportName = ReportNames.Invoice Then
             strReportType = "Invoice"
         Else
             strReportType = "Estimate"
@@ -473,7 +473,7 @@ Friend Class EstimatesInvoicesProcs
             For Each dr As DataRow In ds.Tables(0).Rows
 
                 ' Type 15 rows always get quantity 1. Types 30, 25 and 35 use the Qty column.
-                WriteReportInfoOther(15, "" & dr("ItemCode"), "" & dr("ItemName") & " " & dr("ExtendedDescription"), Val("" & dr("SinglePrice")), Val("" & dr("TotalPrice")), 1)
+                WriteReportInfoOther(ItemTypes.Sublets, "" & dr("ItemCode"), "" & dr("ItemName") & " " & dr("ExtendedDescription"), Val("" & dr("SinglePrice")), Val("" & dr("TotalPrice")), 1)
                 totalOther = totalOther + 1
 
             Next
@@ -493,7 +493,7 @@ Friend Class EstimatesInvoicesProcs
                 ' Val returns a Double that is rounded into an Integer, e.g. 2.5 gives 2 and 3.5
                 ' gives 4.
                 intQty = Val("" & dr("Qty"))
-                WriteReportInfoOther(30, "" & dr("ItemCode"), "" & dr("ItemName") & " " & dr("ExtendedDescription"), Val("" & dr("SinglePrice")), Val("" & dr("TotalPrice")), intQty)
+                WriteReportInfoOther(ItemTypes.FuelOil, "" & dr("ItemCode"), "" & dr("ItemName") & " " & dr("ExtendedDescription"), Val("" & dr("SinglePrice")), Val("" & dr("TotalPrice")), intQty)
                 totalOther = totalOther + 1
 
             Next
@@ -510,7 +510,7 @@ Friend Class EstimatesInvoicesProcs
             ds = GetData.ReadData(strSql)
             For Each dr As DataRow In ds.Tables(0).Rows
                 intQty = Val(dr("Qty"))
-                WriteReportInfoOther(25, "" & dr("ItemCode"), "" & dr("ItemName") & " " & dr("ExtendedDescription"), Val("" & dr("SinglePrice")), Val("" & dr("TotalPrice")), intQty)
+                WriteReportInfoOther(ItemTypes.MiscItems, "" & dr("ItemCode"), "" & dr("ItemName") & " " & dr("ExtendedDescription"), Val("" & dr("SinglePrice")), Val("" & dr("TotalPrice")), intQty)
                 totalOther = totalOther + 1
 
             Next
@@ -526,7 +526,7 @@ Friend Class EstimatesInvoicesProcs
             ds = GetData.ReadData(strSql)
             For Each dr As DataRow In ds.Tables(0).Rows
                 ' Type 20 rows omit ExtendedDescription and always use quantity 1.
-                WriteReportInfoOther(20, "" & dr("ItemCode"), "" & dr("ItemName"), Val("" & dr("SinglePrice")), Val("" & dr("TotalPrice")), 1)
+                WriteReportInfoOther(ItemTypes.JobPacks, "" & dr("ItemCode"), "" & dr("ItemName"), Val("" & dr("SinglePrice")), Val("" & dr("TotalPrice")), 1)
 
                 totalOther = totalOther + 1
             Next
@@ -542,7 +542,7 @@ Friend Class EstimatesInvoicesProcs
             ds = GetData.ReadData(strSql)
             For Each dr As DataRow In ds.Tables(0).Rows
                 intQty = Val("" & dr("Qty"))
-                WriteReportInfoOther(35, "" & dr("ItemCode"), "" & dr("ItemName"), Val("" & dr("SinglePrice")), Val("" & dr("TotalPrice")), intQty)
+                WriteReportInfoOther(ItemTypes.ShopMats, "" & dr("ItemCode"), "" & dr("ItemName"), Val("" & dr("SinglePrice")), Val("" & dr("TotalPrice")), intQty)
 
                 totalOther = totalOther + 1
             Next
@@ -553,7 +553,7 @@ Friend Class EstimatesInvoicesProcs
         '
 
 
-        If dbGetSet.InvoiceType = 30 Then
+        If dbGetSet.InvoiceType = EstimateInvoiceReportTypes.California Then
             If intTotalParts = 0 Then
                 WriteReportInfoParts("", "", 0, 0, 0)
             End If

@@ -66,7 +66,7 @@ Public Class ItemsList
             For Each objDR As DataRow In objDS.Tables(0).Rows
                 ' For any other report type the total stays 0, so every row is written with
                 ' AmountInStock 0.
-                If ReportItemType = 5 Then
+                If ReportItemType = ItemTypes.Parts Then
                     ' Prefixing "" turns a null field into an empty string, which Val reads as 0.
                     ' The Double sum is rounded into an Integer, so 2 + 3.5 gives 6; a sum beyond
                     ' the Integer range throws, and the catch below stops the loop, leaving the

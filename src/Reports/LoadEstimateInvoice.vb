@@ -27,10 +27,10 @@ Public Class LoadEstimateInvoice
         ' The layout comes from the InvoiceType setting: 30 opens the California layout, 20 opens
         ' Wide1, and any other value opens the standard EstimateInvoice.
         Select Case reportTypeEnum
-            Case 30
+            Case EstimateInvoiceReportTypes.California
                 Dim frmInvoiceCalifornia As EstimateInvoiceCalifornia = New EstimateInvoiceCalifornia(connectionString, appInitials)
                 frmInvoiceCalifornia.ShowDialog()
-            Case 20
+            Case EstimateInvoiceReportTypes.Wide1
                 Dim frmInvoiceWide1 As EstimateInvoiceWide1 = New EstimateInvoiceWide1(connectionString, appInitials)
                 frmInvoiceWide1.ShowDialog()
             Case Else

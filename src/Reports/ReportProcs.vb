@@ -54,16 +54,16 @@ Public Class ReportProcs
                 ' Report numbers 41 to 45 choose which items of the sale count. 41 takes every
                 ' item; 42, 43, 44 and 45 take only ItemType 5, 10, 15 and 25. Any other number
                 ' adds nothing for this sale.
-                If PublicVars.PublicReportName = 41 Then
+                If PublicVars.PublicReportName = ReportNames.AllSales Then
                    PopulateReportSales2("select * from SalesItems where SalesID=" & dr("ID"))
-                ElseIf PublicVars.PublicReportName = 42 Then
-                   PopulateReportSales2("select * from SalesItems where ItemType=" & 5 & " and SalesID=" & dr("ID"))
-                ElseIf PublicVars.PublicReportName = 43 Then
-                   PopulateReportSales2("select * from SalesItems where ItemType=" & 10 & " and SalesID=" & dr("ID"))
-                ElseIf PublicVars.PublicReportName = 44 Then
-                   PopulateReportSales2("select * from SalesItems where ItemType=" & 15 & " and SalesID=" & dr("ID"))
-                ElseIf PublicVars.PublicReportName = 45 Then
-                   PopulateReportSales2("select * from SalesItems where ItemType=" & 25 & " and SalesID=" & dr("ID"))
+                ElseIf PublicVars.PublicReportName = ReportNames.PartsSales Then
+                   PopulateReportSales2("select * from SalesItems where ItemType=" & ItemTypes.Parts & " and SalesID=" & dr("ID"))
+                ElseIf PublicVars.PublicReportName = ReportNames.ServicesSales Then
+                   PopulateReportSales2("select * from SalesItems where ItemType=" & ItemTypes.Labor & " and SalesID=" & dr("ID"))
+                ElseIf PublicVars.PublicReportName = ReportNames.SubletsSales Then
+                   PopulateReportSales2("select * from SalesItems where ItemType=" & ItemTypes.Sublets & " and SalesID=" & dr("ID"))
+                ElseIf PublicVars.PublicReportName = ReportNames.MiscItemsSales Then
+                   PopulateReportSales2("select * from SalesItems where ItemType=" & ItemTypes.MiscItems & " and SalesID=" & dr("ID"))
                 End If
             Next
         Catch ex As Exception
@@ -99,16 +99,16 @@ Public Class ReportProcs
             dsTemp = GD.ReadData(SQL)
             Dim dr As DataRow
             For Each dr In dsTemp.Tables(0).Rows
-                If PublicVars.PublicReportName = 41 Then
+                If PublicVars.PublicReportName = ReportNames.AllSales Then
                    PopulateReportSales2("select * from SalesItems where SalesID=" & dr("ID"))
-                ElseIf PublicVars.PublicReportName = 42 Then
-                   PopulateReportSales2("select * from SalesItems where ItemType=" & 5 & " and SalesID=" & dr("ID"))
-                ElseIf PublicVars.PublicReportName = 43 Then
-                   PopulateReportSales2("select * from SalesItems where ItemType=" & 10 & " and SalesID=" & dr("ID"))
-                ElseIf PublicVars.PublicReportName = 44 Then
-                   PopulateReportSales2("select * from SalesItems where ItemType=" & 15 & " and SalesID=" & dr("ID"))
-                ElseIf PublicVars.PublicReportName = 45 Then
-                   PopulateReportSales2("select * from SalesItems where ItemType=" & 25 & " and SalesID=" & dr("ID"))
+                ElseIf PublicVars.PublicReportName = ReportNames.PartsSales Then
+                   PopulateReportSales2("select * from SalesItems where ItemType=" & ItemTypes.Parts & " and SalesID=" & dr("ID"))
+                ElseIf PublicVars.PublicReportName = ReportNames.ServicesSales Then
+                   PopulateReportSales2("select * from SalesItems where ItemType=" & ItemTypes.Labor & " and SalesID=" & dr("ID"))
+                ElseIf PublicVars.PublicReportName = ReportNames.SubletsSales Then
+                   PopulateReportSales2("select * from SalesItems where ItemType=" & ItemTypes.Sublets & " and SalesID=" & dr("ID"))
+                ElseIf PublicVars.PublicReportName = ReportNames.MiscItemsSales Then
+                   PopulateReportSales2("select * from SalesItems where ItemType=" & ItemTypes.MiscItems & " and SalesID=" & dr("ID"))
                 End If
             Next
         Catch ex As Exception
@@ -135,7 +135,7 @@ Public Class ReportProcs
     Public Sub PopulateReportPartsReorder()
         CreateTables("Parts Reorder")
         Dim InStock As Integer = 0
-        Dim SQL As String = "select * from ItemsMain where ItemType=" & 5 & " order by ItemName"
+        Dim SQL As String = "select * from ItemsMain where ItemType=" & ItemTypes.Parts & " order by ItemName"
         Try
             Dim GD As New GetData(ConnectionString)
             Dim dsTemp As New DataSet
@@ -209,7 +209,7 @@ Public Class ReportProcs
         CreateTables("Parts List")
         ' Uses the same ItemType filter as the reorder report, so both reports cover the same
         ' items.
-        Dim SQL As String = "select * from ItemsMain where ItemType=" & 5 & " order by ItemName"
+        Dim SQL As String = "select * from ItemsMain where ItemType=" & ItemTypes.Parts & " order by ItemName"
         Try
             Dim GD As New GetData(ConnectionString)
             Dim dsTemp As New DataSet
@@ -255,8 +255,8 @@ Public Class ReportProcs
         Dim cons As New Enums
         CreateTables("Inventory List")
         Dim SQL As String = ""
-        If PublicVars.PublicReportName = 21 Then
-            If ReportType = "All" Then SQL = ("select * from ItemsMain where ItemType=" & 5)
+        If PublicVars.PublicReportName = ReportNames.InventoryList Then
+            If ReportType = "All" Then SQL = ("select * from ItemsMain where ItemType=" & ItemTypes.Parts)
         End If
         Try
             Dim GD As New GetData(ConnectionString)
