@@ -66,7 +66,7 @@ Public Class frmCost
 
         ' The third argument selects the category; 0 means all items, the other buttons pass 5,
         ' 10, 25, 15 and 30.
-        Dim objCost As New Reports.Cost(ConnectionString, AppInitials, 0)
+        Dim objCost As New Reports.Cost(ConnectionString, AppInitials, renveNix.Enums.ItemTypes.All)
         objCost.ShowDialog()
         objCost.Dispose()
 
@@ -74,7 +74,7 @@ Public Class frmCost
 
     Private Sub btnParts_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnParts.Click
 
-        Dim objCost As New Reports.Cost(ConnectionString, AppInitials, 5)
+        Dim objCost As New Reports.Cost(ConnectionString, AppInitials, renveNix.Enums.ItemTypes.Parts)
         objCost.ShowDialog()
         objCost.Dispose()
 
@@ -82,7 +82,7 @@ Public Class frmCost
 
     Private Sub btnLabor_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnLabor.Click
 
-        Dim objCost As New Reports.Cost(ConnectionString, AppInitials, 10)
+        Dim objCost As New Reports.Cost(ConnectionString, AppInitials, renveNix.Enums.ItemTypes.Labor)
         objCost.ShowDialog()
         objCost.Dispose()
 
@@ -90,7 +90,7 @@ Public Class frmCost
 
     Private Sub btnMiscItems_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnMiscItems.Click
 
-        Dim objCost As New Reports.Cost(ConnectionString, AppInitials, 25)
+        Dim objCost As New Reports.Cost(ConnectionString, AppInitials, renveNix.Enums.ItemTypes.MiscItems)
         objCost.ShowDialog()
         objCost.Dispose()
 
@@ -98,7 +98,7 @@ Public Class frmCost
 
     Private Sub btnSublets_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSublets.Click
 
-        Dim objCost As New Reports.Cost(ConnectionString, AppInitials, 15)
+        Dim objCost As New Reports.Cost(ConnectionString, AppInitials, renveNix.Enums.ItemTypes.Sublets)
         objCost.ShowDialog()
         objCost.Dispose()
 
@@ -106,7 +106,7 @@ Public Class frmCost
 
     Private Sub btnFuelOil_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFuelOil.Click
 
-        Dim objCost As New Reports.Cost(ConnectionString, AppInitials, 30)
+        Dim objCost As New Reports.Cost(ConnectionString, AppInitials, renveNix.Enums.ItemTypes.FuelOil)
         objCost.ShowDialog()
         objCost.Dispose()
 

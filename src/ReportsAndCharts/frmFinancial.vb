@@ -42,9 +42,9 @@ Public Class frmFinancial
     Private Sub btnDaily_Click(sender As Object, e As EventArgs) Handles btnDaily.Click
         Dim rptSales As Sales
         Dim salesProcs As New SalesReportProcs()
-        Dim startDate As DateTime = salesProcs.GetSalesReportStartDate(160)
+        Dim startDate As DateTime = salesProcs.GetSalesReportStartDate(Enums.ReportNames.TotalSalesDailySales)
         ' The same date is passed as both start and end, so the range covers a single day.
-        rptSales = New Sales(Me.ConnectionString, Me.AppInitials, 41, startDate, startDate)
+        rptSales = New Sales(Me.ConnectionString, Me.AppInitials, Enums.ReportNames.AllSales, startDate, startDate)
         rptSales.ShowDialog()
         rptSales.Dispose()
     End Sub
@@ -52,8 +52,8 @@ Public Class frmFinancial
     Private Sub btnYearly_Click(sender As Object, e As EventArgs) Handles btnYearly.Click
         Dim rptSales As Sales
         Dim salesProcs As New SalesReportProcs()
-        Dim startDate As DateTime = salesProcs.GetSalesReportStartDate(180)
-        rptSales = New Sales(Me.ConnectionString, Me.AppInitials, 41, startDate, startDate.AddYears(1))
+        Dim startDate As DateTime = salesProcs.GetSalesReportStartDate(Enums.ReportNames.TotalSalesYearlySales)
+        rptSales = New Sales(Me.ConnectionString, Me.AppInitials, Enums.ReportNames.AllSales, startDate, startDate.AddYears(1))
         rptSales.ShowDialog()
         rptSales.Dispose()
     End Sub
@@ -61,9 +61,9 @@ Public Class frmFinancial
     Private Sub btnWeekly_Click(sender As Object, e As EventArgs) Handles btnWeekly.Click
         Dim rptSales As Sales
         Dim salesProcs As New SalesReportProcs()
-        Dim startDate As DateTime = salesProcs.GetSalesReportStartDate(165)
+        Dim startDate As DateTime = salesProcs.GetSalesReportStartDate(Enums.ReportNames.TotalSalesWeeklySales)
         ' The end date is seven days after the start, the same weekday one week later.
-        rptSales = New Sales(Me.ConnectionString, Me.AppInitials, 41, startDate, startDate.AddDays(7))
+        rptSales = New Sales(Me.ConnectionString, Me.AppInitials, Enums.ReportNames.AllSales, startDate, startDate.AddDays(7))
         rptSales.ShowDialog()
         rptSales.Dispose()
     End Sub
@@ -71,10 +71,10 @@ Public Class frmFinancial
     Private Sub btnLastCalMonth_Click(sender As Object, e As EventArgs) Handles btnLastCalMonth.Click
         Dim rptSales As Sales
         Dim salesProcs As New SalesReportProcs()
-        Dim startDate As DateTime = salesProcs.GetSalesReportStartDate(185)
+        Dim startDate As DateTime = salesProcs.GetSalesReportStartDate(Enums.ReportNames.TotalSalesLastCalendarMonth)
         ' AddMonths clamps to the month's end, so a start on day 31 gives an end of day 30 in a
         ' 30-day month.
-        rptSales = New Sales(Me.ConnectionString, Me.AppInitials, 41, startDate, startDate.AddMonths(1))
+        rptSales = New Sales(Me.ConnectionString, Me.AppInitials, Enums.ReportNames.AllSales, startDate, startDate.AddMonths(1))
         rptSales.ShowDialog()
         rptSales.Dispose()
     End Sub
@@ -82,10 +82,10 @@ Public Class frmFinancial
     Private Sub btnLastCalYear_Click(sender As Object, e As EventArgs) Handles btnLastCalYear.Click
         Dim rptSales As Sales
         Dim salesProcs As New SalesReportProcs()
-        Dim startDate As DateTime = salesProcs.GetSalesReportStartDate(190)
+        Dim startDate As DateTime = salesProcs.GetSalesReportStartDate(Enums.ReportNames.TotalSalesLastCalendarYear)
         ' This matches the Yearly handler except for the code passed to GetSalesReportStartDate.
         ' That code alone decides which year is covered.
-        rptSales = New Sales(Me.ConnectionString, Me.AppInitials, 41, startDate, startDate.AddYears(1))
+        rptSales = New Sales(Me.ConnectionString, Me.AppInitials, Enums.ReportNames.AllSales, startDate, startDate.AddYears(1))
         rptSales.ShowDialog()
         rptSales.Dispose()
     End Sub
@@ -93,8 +93,8 @@ Public Class frmFinancial
     Private Sub btnMonthly_Click(sender As Object, e As EventArgs) Handles btnMonthly.Click
         Dim rptSales As Sales
         Dim salesProcs As New SalesReportProcs()
-        Dim startDate As DateTime = salesProcs.GetSalesReportStartDate(170)
-        rptSales = New Sales(Me.ConnectionString, Me.AppInitials, 41, startDate, startDate.AddMonths(1))
+        Dim startDate As DateTime = salesProcs.GetSalesReportStartDate(Enums.ReportNames.TotalSalesMonthlySales)
+        rptSales = New Sales(Me.ConnectionString, Me.AppInitials, Enums.ReportNames.AllSales, startDate, startDate.AddMonths(1))
         rptSales.ShowDialog()
         rptSales.Dispose()
     End Sub
@@ -102,28 +102,28 @@ Public Class frmFinancial
     Private Sub btnQuarterly_Click(sender As Object, e As EventArgs) Handles btnQuarterly.Click
         Dim rptSales As Sales
         Dim salesProcs As New SalesReportProcs()
-        Dim startDate As DateTime = salesProcs.GetSalesReportStartDate(175)
+        Dim startDate As DateTime = salesProcs.GetSalesReportStartDate(Enums.ReportNames.TotalSalesQuarterlySales)
         ' A quarter is taken as three months from the start date.
-        rptSales = New Sales(Me.ConnectionString, Me.AppInitials, 41, startDate, startDate.AddMonths(3))
+        rptSales = New Sales(Me.ConnectionString, Me.AppInitials, Enums.ReportNames.AllSales, startDate, startDate.AddMonths(3))
         rptSales.ShowDialog()
         rptSales.Dispose()
     End Sub
 
     Private Sub btnSalesTax2_Click(sender As Object, e As EventArgs) Handles btnSalesTax2.Click
         ' The three tax buttons differ only in the code passed to TotalTax.
-        Dim rptSalesTax As TotalTax = New TotalTax(Me.ConnectionString, Me.AppInitials, 205)
+        Dim rptSalesTax As TotalTax = New TotalTax(Me.ConnectionString, Me.AppInitials, Enums.ReportNames.Tax2)
         rptSalesTax.ShowDialog()
         rptSalesTax.Dispose()
     End Sub
 
     Private Sub btnSalesTax1_Click(sender As Object, e As EventArgs) Handles btnSalesTax1.Click
-        Dim rptSalesTax As TotalTax = New TotalTax(Me.ConnectionString, Me.AppInitials, 200)
+        Dim rptSalesTax As TotalTax = New TotalTax(Me.ConnectionString, Me.AppInitials, Enums.ReportNames.Tax1)
         rptSalesTax.ShowDialog()
         rptSalesTax.Dispose()
     End Sub
 
     Private Sub btnSalesTaxAll_Click(sender As Object, e As EventArgs) Handles btnSalesTaxAll.Click
-        Dim rptSalesTax As TotalTax = New TotalTax(Me.ConnectionString, Me.AppInitials, 195)
+        Dim rptSalesTax As TotalTax = New TotalTax(Me.ConnectionString, Me.AppInitials, Enums.ReportNames.TaxAll)
         rptSalesTax.ShowDialog()
         rptSalesTax.Dispose()
     End Sub
@@ -143,25 +143,25 @@ Public Class frmFinancial
     Private Sub btnServiceSales_Click(sender As Object, e As EventArgs) Handles btnServiceSales.Click
         ' This overload takes no dates, unlike the period reports, which pass 41 with a start and
         ' end.
-        Dim rptServiceSales As New Sales(Me.ConnectionString, Me.AppInitials, 43)
+        Dim rptServiceSales As New Sales(Me.ConnectionString, Me.AppInitials, Enums.ReportNames.ServicesSales)
         rptServiceSales.ShowDialog()
         rptServiceSales.Dispose()
     End Sub
 
     Private Sub btnSalesTixContainingSpecificService_Click(sender As Object, e As EventArgs) Handles btnSalesTixContainingSpecificService.Click
-        Dim rptSales As SalesTicketsContaining = New SalesTicketsContaining(Me.ConnectionString, Me.AppInitials, 145)
+        Dim rptSales As SalesTicketsContaining = New SalesTicketsContaining(Me.ConnectionString, Me.AppInitials, Enums.ReportNames.SalesTicketsContainingSpecificService)
         rptSales.ShowDialog()
         rptSales.Dispose()
     End Sub
 
     Private Sub btnSalesTixContainingSpecificInventory_Click(sender As Object, e As EventArgs) Handles btnSalesTixContainingSpecificInventory.Click
-        Dim rptSales As SalesTicketsContaining = New SalesTicketsContaining(Me.ConnectionString, Me.AppInitials, 140)
+        Dim rptSales As SalesTicketsContaining = New SalesTicketsContaining(Me.ConnectionString, Me.AppInitials, Enums.ReportNames.SalesTicketsContainingSpecificProduct)
         rptSales.ShowDialog()
         rptSales.Dispose()
     End Sub
 
     Private Sub btnInventory_Click(sender As Object, e As EventArgs) Handles btnInventory.Click
-        Dim rptSales As New Sales(Me.ConnectionString, Me.AppInitials, 42)
+        Dim rptSales As New Sales(Me.ConnectionString, Me.AppInitials, Enums.ReportNames.PartsSales)
         rptSales.ShowDialog()
         rptSales.Dispose()
     End Sub

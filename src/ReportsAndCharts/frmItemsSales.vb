@@ -56,38 +56,38 @@ Public Class frmItemsSales
     Private Sub btnAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAll.Click
         ' Each report opens modally with the shared connection string and initials, and this menu
         ' waits until it closes.
-        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, 41)
+        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ReportNames.AllSales)
         reports.ShowDialog()
         reports.Dispose()
 
     End Sub
 
     Private Sub btnParts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnParts.Click
-        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, 41)
+        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ReportNames.AllSales)
         reports.ShowDialog()
         reports.Dispose()
     End Sub
 
     Private Sub btnLabor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLabor.Click
-        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, 41)
+        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ReportNames.AllSales)
         reports.ShowDialog()
         reports.Dispose()
     End Sub
 
     Private Sub btnSublets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSublets.Click
-        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, 41)
+        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ReportNames.AllSales)
         reports.ShowDialog()
         reports.Dispose()
     End Sub
 
     Private Sub btnFuelOil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFuelOil.Click
-        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, 41)
+        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ReportNames.AllSales)
         reports.ShowDialog()
         reports.Dispose()
     End Sub
 
     Private Sub btnMiscItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMiscItems.Click
-        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, 41)
+        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ReportNames.AllSales)
         reports.ShowDialog()
         reports.Dispose()
     End Sub

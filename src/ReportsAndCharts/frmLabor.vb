@@ -48,7 +48,7 @@ Public Class frmLabor
     Private Sub btnList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnList.Click
         Dim reports As ItemsList
         ' Opens modally, and this window waits until the list is closed.
-        reports = New ItemsList(Me.ConnectionString, Me.AppInitials, 10)
+        reports = New ItemsList(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ItemTypes.Labor)
         reports.ShowDialog()
         reports.Dispose()
     End Sub
