@@ -110,8 +110,8 @@ Public Class CustomerStatement
     End Sub
 
     Private Sub UpdateData()
-        Dim CustomerCityStateZip As String
         Dim BusinessCityStateZip As String
+        Dim CustomerCityStateZip As String
         Dim CustomerInfo As renveNix.DBGetSetCustomers
         Dim Settings As renveNix.DBGetSetSettings
 
@@ -131,12 +131,10 @@ Public Class CustomerStatement
         Settings.GetInfo()
         CustomerInfo = New renveNix.DBGetSetCustomers(ConnectionString)
         CustomerInfo.GetInfo(CustomerID)
-        ' This holds the customer's city line and CustomerCityStateZip holds the business's. The
-        ' argument order in WriteReportInfo puts each into its matching column.
-        BusinessCityStateZip = CustomerInfo.City & " " & _
+        CustomerCityStateZip = CustomerInfo.City & " " & _
                                 CustomerInfo.State & " " & _
                                 CustomerInfo.PostalCode
-        CustomerCityStateZip = Settings.City & " " & _
+        BusinessCityStateZip = Settings.City & " " & _
                                Settings.State & " " & _
                                Settings.PostalCode
 
@@ -201,10 +199,10 @@ Public Class CustomerStatement
             For Each MyDataRow As DataRow In MyDataSet.Tables(0).Rows
                 WriteReportInfo(Settings.BusinessName, _
                                 Settings.Street, _
-                                CustomerCityStateZip, _
+                                BusinessCityStateZip, _
                                 CustomerInfo.FullName, _
                                 CustomerInfo.Street, _
-                                BusinessCityStateZip, _
+                                CustomerCityStateZip, _
                                 CustomerInfo.AccountNumber, _
                                 CDate(MyDataRow("DateTimeStamp")), _
                                 GetTransactionType(CInt(Val("" & MyDataRow("TransactionType")))), _

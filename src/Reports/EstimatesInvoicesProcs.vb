@@ -190,7 +190,7 @@ Friend Class EstimatesInvoicesProcs
 
         Dim enums As Enums
 
-        Dim intOrderTypeType As Integer
+        Dim intCurrentEstimateInvoiceNumber As Integer
         enums = New Enums
 
         'This procedure will get the items associated with the current order and
@@ -198,10 +198,10 @@ Friend Class EstimatesInvoicesProcs
 
         Dim dbGetSet As DBGetSetSettings = New DBGetSetSettings(Me.ConnectionString)
 
-        If PublicVars.intPublicEstimateInvoiceOrderTypeType = 10 Then
-            intOrderTypeType = dbGetSet.CurrentInvoiceNumber
+        If PublicVars.strPublicEstimateInvoiceOrderType = 10 Then
+            intCurrentEstimateInvoiceNumber = dbGetSet.CurrentInvoiceNumber
         Else
-            intOrderTypeType = dbGetSet.CurrentEstimateNumber
+            intCurrentEstimateInvoiceNumber = dbGetSet.CurrentEstimateNumber
         End If
 
         ' Only these fields are cleared. Totals, notes, tax names, employee name and order number

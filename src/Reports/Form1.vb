@@ -103,7 +103,7 @@ Public Class Form1
         PublicVars.intPublicOrderID = clsGet.OrderID
         PublicVars.strPublicOrderType = clsGet.ReportType
         PublicVars.booPublicOpenInvoice = clsGet.OpenInvoice
-        PublicVars.intPublicEstimateInvoiceOrderTypeType = CStr(clsGet.Option1Numeric)
+        PublicVars.strPublicEstimateInvoiceOrderType = CStr(clsGet.Option1Numeric)
 
     End Sub
 

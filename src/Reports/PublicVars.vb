@@ -14,7 +14,7 @@ Module PublicVars
     Public strPublicLogo1 As String
     Public strPublicLogo2 As String
     Public strPublicOrderType As String
-    Public intPublicEstimateInvoiceOrderTypeType As String
+    Public strPublicEstimateInvoiceOrderType As String
     Public intPublicOrderID As Integer
     Public strPublicTimeClockEmployeeNameClicked As String
     Public strPublicInvoiceReportType As String

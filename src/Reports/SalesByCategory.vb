@@ -98,11 +98,11 @@ Public Class SalesByCategory
                                 Using objReader2 As OleDb.OleDbDataReader = objCommand2.ExecuteReader()
                                     Do While objReader2.Read()
                                         Try
-                                            Dim strPeople As String
-                                            strPeople = "select * from ItemsMain where Category=?"
-                                            Using cnPeople As New OleDb.OleDbConnection(ConnectionString)
-                                                cnPeople.Open()
-                                                Dim objCommand3 As New OleDb.OleDbCommand(strPeople, cnPeople)
+                                            Dim strItemsSQL As String
+                                            strItemsSQL = "select * from ItemsMain where Category=?"
+                                            Using cnItems As New OleDb.OleDbConnection(ConnectionString)
+                                                cnItems.Open()
+                                                Dim objCommand3 As New OleDb.OleDbCommand(strItemsSQL, cnItems)
                                                 objCommand3.Parameters.AddWithValue("@Category", cmbCategory.Text)
                                                 Using objReader3 As OleDb.OleDbDataReader = objCommand3.ExecuteReader()
                                                     ' If the selected category has no items, nothing is written for this
@@ -117,7 +117,7 @@ Public Class SalesByCategory
                                                     End If
                                                     objReader3.Close()
                                                 End Using
-                                                cnPeople.Close()
+                                                cnItems.Close()
                                             End Using
                                         Catch ex As Exception
                                             Dim strModule As String

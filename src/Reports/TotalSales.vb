@@ -70,9 +70,9 @@ Public Class TotalSales
     Private Sub GetLastCalendarMonth()
         ' Month and year both come from the date one month back, so running in January gives
         ' December of the year before.
-        Dim limonth As Integer = DatePart("m", Now.AddMonths(-1), vbSunday, vbFirstJan1)
+        Dim PreviousMonth As Integer = DatePart("m", Now.AddMonths(-1), vbSunday, vbFirstJan1)
         Dim PreviousYear As Integer = DatePart(DateInterval.Year, Now.AddMonths(-1), vbSunday, vbFirstJan1)
-        dtStartDate.Value = New Date(PreviousYear, limonth, 1)
+        dtStartDate.Value = New Date(PreviousYear, PreviousMonth, 1)
         ' Start of the month plus one month minus one day gives its last day, e.g. run in March
         ' 2024 gives 1 Feb 2024 to 29 Feb 2024.
         dtEndDate.Value = dtStartDate.Value.AddMonths(1)
@@ -80,11 +80,10 @@ Public Class TotalSales
     End Sub
 
     Private Sub GetLastCalendarYear()
-        ' This holds the current year; one is subtracted below.
-        Dim PreviousYear As Integer = DatePart(DateInterval.Year, Now, vbSunday, vbFirstJan1)
+        Dim CurrentYear As Integer = DatePart(DateInterval.Year, Now, vbSunday, vbFirstJan1)
         ' "1/1/" reads the same whether the culture puts day or month first. Run during 2024 this
         ' gives 1/1/2023 to 31/12/2023.
-        dtStartDate.Value = CDate("1/1/" & PreviousYear - 1)
+        dtStartDate.Value = CDate("1/1/" & CurrentYear - 1)
         dtEndDate.Value = dtStartDate.Value.AddYears(1)
         dtEndDate.Value = dtEndDate.Value.AddDays(-1)
     End Sub
