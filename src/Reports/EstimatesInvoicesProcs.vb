@@ -571,12 +571,12 @@ Friend Class EstimatesInvoicesProcs
     ''' "Paid" here means the OrdersMain row is marked Closed. Payment records are not read. Any
     ''' read error returns False.
     ''' </summary>
-    Private Function IsPaid(ByVal orderID_1 As Integer) As Boolean
+    Private Function IsPaid(ByVal orderID As Integer) As Boolean
 
         Dim booPaid As Boolean = False
 
         Dim strSql As String
-        strSql = "select ID from OrdersMain where ID=" & orderID_1 & " and Closed=true"
+        strSql = "select ID from OrdersMain where ID=" & orderID & " and Closed=true"
 
 
         Try

@@ -422,10 +422,10 @@ Public Class ReportProcs
     ''' below create a new one; any other value, such as "Cost-All Items", leaves the user with no
     ''' report table, so callers must pass one of these strings.
     ''' </summary>
-    Public Sub CreateTables(ByVal ReportTye)
+    Public Sub CreateTables(ByVal ReportType)
         Dim DB As New DBGetSetCommon(ConnectionString)
         DB.PublicDropTable("rptReport" & PublicVars.strPublicLoginID)
-        If ReportTye = "Customer List" Then
+        If ReportType = "Customer List" Then
             Dim TableSql As String
             TableSql = "CREATE TABLE rptReport" & PublicVars.strPublicLoginID & " ("
             TableSql = TableSql & "ID INTEGER PRIMARY KEY,"
@@ -436,7 +436,7 @@ Public Class ReportProcs
             TableSql = TableSql & ")"
             Dim CT As New RunSql(ConnectionString)
             CT.RunQuery(TableSql, "ReportProcs:" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
-        ElseIf ReportTye = "Services List" Then
+        ElseIf ReportType = "Services List" Then
             Dim TableSql As String
             TableSql = "CREATE TABLE rptReport" & PublicVars.strPublicLoginID & " ("
             TableSql = TableSql & "ID INTEGER PRIMARY KEY,"
@@ -448,7 +448,7 @@ Public Class ReportProcs
             TableSql = TableSql & ")"
             Dim CT As New RunSql(ConnectionString)
             CT.RunQuery(TableSql, "ReportProcs:" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
-        ElseIf ReportTye = "Parts List" Then
+        ElseIf ReportType = "Parts List" Then
             Dim TableSql As String
             TableSql = "CREATE TABLE rptReport" & PublicVars.strPublicLoginID & " ("
             TableSql = TableSql & "ID INTEGER PRIMARY KEY,"
@@ -460,7 +460,7 @@ Public Class ReportProcs
             TableSql = TableSql & ")"
             Dim CT As New RunSql(ConnectionString)
             CT.RunQuery(TableSql, "ReportProcs:" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
-        ElseIf ReportTye = "Technician List" Then
+        ElseIf ReportType = "Technician List" Then
             Dim TableSql As String
             TableSql = "CREATE TABLE rptReport" & PublicVars.strPublicLoginID & " ("
             TableSql = TableSql & "ID INTEGER PRIMARY KEY,"
@@ -471,7 +471,7 @@ Public Class ReportProcs
             TableSql = TableSql & ")"
             Dim CT As New RunSql(ConnectionString)
             CT.RunQuery(TableSql, "ReportProcs:" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
-        ElseIf ReportTye = "Sales" Then
+        ElseIf ReportType = "Sales" Then
             Dim TableSql As String
             TableSql = "CREATE TABLE rptReport" & PublicVars.strPublicLoginID & " ("
             TableSql = TableSql & "ID INTEGER PRIMARY KEY,"
@@ -490,7 +490,7 @@ Public Class ReportProcs
             TableSql = TableSql & "[NetProfit] money)"
             Dim CT As New RunSql(ConnectionString)
             CT.RunQuery(TableSql, "ReportProcs:" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
-        ElseIf ReportTye = "Cost" Then
+        ElseIf ReportType = "Cost" Then
             Dim TableSql As String
             TableSql = "CREATE TABLE rptReport" & PublicVars.strPublicLoginID & " ("
             TableSql = TableSql & "ID INTEGER PRIMARY KEY,"
@@ -503,7 +503,7 @@ Public Class ReportProcs
             TableSql = TableSql & ")"
             Dim CT As New RunSql(ConnectionString)
             CT.RunQuery(TableSql, "ReportProcs:" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
-        ElseIf ReportTye = "Inventory List" Then
+        ElseIf ReportType = "Inventory List" Then
             Dim TableSql As String
             TableSql = "CREATE TABLE rptReport" & PublicVars.strPublicLoginID & " ("
             TableSql = TableSql & "ID INTEGER PRIMARY KEY,"
@@ -513,7 +513,7 @@ Public Class ReportProcs
             TableSql = TableSql & ")"
             Dim CT As New RunSql(ConnectionString)
             CT.RunQuery(TableSql, "ReportProcs:" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
-        ElseIf ReportTye = "Equipment History" Then
+        ElseIf ReportType = "Equipment History" Then
             Dim TableSql As String
             TableSql = "CREATE TABLE rptReport" & PublicVars.strPublicLoginID & " ("
             TableSql = TableSql & "ID INTEGER PRIMARY KEY,"
@@ -521,7 +521,7 @@ Public Class ReportProcs
             TableSql = TableSql & ")"
             Dim CT As New RunSql(ConnectionString)
             CT.RunQuery(TableSql, "ReportProcs:" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
-        ElseIf ReportTye = "Parts Reorder" Then
+        ElseIf ReportType = "Parts Reorder" Then
             Dim TableSql As String
             TableSql = "CREATE TABLE rptReport" & PublicVars.strPublicLoginID & " ("
             TableSql = TableSql & "ID INTEGER PRIMARY KEY,"

@@ -130,14 +130,14 @@ Public Class VehicleHistory
     ''' This writes one report row per order item. The order's total and taxes repeat on each item
     ''' row, and gross and net profit are always written as 0.
     ''' </summary>
-    Private Sub GetOrderIDs2(ByVal OrderID As Integer, ByVal creationDateTime_1 As Date, _
-    ByVal employeeName_1 As String, _
+    Private Sub GetOrderIDs2(ByVal OrderID As Integer, ByVal creationDateTime As Date, _
+    ByVal employeeName As String, _
     ByVal InvNumber As Integer, _
-    ByVal customerName_1 As String, _
-    ByVal equipmentName_1 As String, _
-    ByVal totalTotal_1 As Double, _
-    ByVal totalTax_1 As Double, _
-    ByVal totalTax2_1 As Double)
+    ByVal customerName As String, _
+    ByVal equipmentName As String, _
+    ByVal totalTotal As Double, _
+    ByVal totalTax As Double, _
+    ByVal totalTax2 As Double)
 
         Dim sql As String = String.Empty
         sql = "select * from OrdersItems where OrderID=" & OrderID
@@ -146,9 +146,9 @@ Public Class VehicleHistory
             Dim ds As New DataSet
             ds = getData.ReadData(sql)
             For Each dr As DataRow In ds.Tables(0).Rows
-                WriteRptData(creationDateTime_1, InvNumber, employeeName_1, customerName_1, _
-                          equipmentName_1, totalTotal_1, dr("ItemName"), GetTotalQty(dr("ID")), _
-                          Val("" & dr("TotalPrice")), totalTax_1, totalTax2_1, 0.0, 0.0)
+                WriteRptData(creationDateTime, InvNumber, employeeName, customerName, _
+                          equipmentName, totalTotal, dr("ItemName"), GetTotalQty(dr("ID")), _
+                          Val("" & dr("TotalPrice")), totalTax, totalTax2, 0.0, 0.0)
             Next
         Catch ex As Exception
             LogError("EstimatesInvoicesProcs: " & Reflection.MethodBase.GetCurrentMethod.Name & ": " & ex.Message & " ")
