@@ -53,10 +53,10 @@ Public Class EndOfDay
         ' short date strings carry no time part. The # delimiters mark Access/Jet date literals.
         strSqlSelect = "select * from SalesMain where DateOfSale between  #" & TranslateDates.MakeUSDate(Date.Now.ToShortDateString) & "# and #" & TranslateDates.MakeUSDate(Date.Now.AddDays(1).ToShortDateString) & "#"
         Try
-            Dim dsGetData As renveNix.GetData
-            dsGetData = New renveNix.GetData(ConnectionString)
+            Dim dbGetData As renveNix.GetData
+            dbGetData = New renveNix.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = dsGetData.ReadData(strSqlSelect)
+            ds = dbGetData.ReadData(strSqlSelect)
             WriteReportInfo(Date.Now, GetRptData("CashAmount"), GetRptData("CheckAmount"), GetRptData("CreditCardAmount"), Tips, BusinessName, ReportName, "")
         Catch ex As Exception
             ' Errors are logged and not rethrown, so Generate goes on to show whatever rows were
@@ -78,10 +78,10 @@ Public Class EndOfDay
         ' separately into the temp table, and those rows are then added up.
         strSqlSelect = "select * from SalesMain where DateOfSale between #" & TranslateDates.MakeUSDate(Date.Now.ToShortDateString) & "# and #" & TranslateDates.MakeUSDate(Date.Now.AddDays(1).ToShortDateString) & "# and EmployeeID1=" & EmployeeID
         Try
-            Dim dsGetData As renveNix.GetData
-            dsGetData = New renveNix.GetData(ConnectionString)
+            Dim dbGetData As renveNix.GetData
+            dbGetData = New renveNix.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = dsGetData.ReadData(strSqlSelect)
+            ds = dbGetData.ReadData(strSqlSelect)
             For Each r As DataRow In ds.Tables(0).Rows
                 WriteTempReportInfo(Date.Now, GetDataEmp1("CashAmount"), GetDataEmp1("CheckAmount"), GetDataEmp1("CreditCardAmount"), Tips, EmployeeID)
                 Exit For
@@ -91,10 +91,10 @@ Public Class EndOfDay
         End Try
         strSqlSelect = "select * from SalesMain where DateOfSale between #" & TranslateDates.MakeUSDate(Date.Now.ToShortDateString) & "# and #" & TranslateDates.MakeUSDate(Date.Now.AddDays(1).ToShortDateString) & "# and EmployeeID2=" & EmployeeID
         Try
-            Dim dsGetData As renveNix.GetData
-            dsGetData = New renveNix.GetData(ConnectionString)
+            Dim dbGetData As renveNix.GetData
+            dbGetData = New renveNix.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = dsGetData.ReadData(strSqlSelect)
+            ds = dbGetData.ReadData(strSqlSelect)
             For Each r As DataRow In ds.Tables(0).Rows
                 WriteTempReportInfo(Date.Now, GetDataEmp2("CashAmount"), GetDataEmp2("CheckAmount"), GetDataEmp2("CreditCardAmount"), Tips, EmployeeID)
                 Exit For
@@ -105,10 +105,10 @@ Public Class EndOfDay
 
         strSqlSelect = "select * from rptTotalsEndOfDayTmpSingleEmployee where EmployeeID=" & EmployeeID
         Try
-            Dim dsGetData As renveNix.GetData
-            dsGetData = New renveNix.GetData(ConnectionString)
+            Dim dbGetData As renveNix.GetData
+            dbGetData = New renveNix.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = dsGetData.ReadData(strSqlSelect)
+            ds = dbGetData.ReadData(strSqlSelect)
             For Each r As DataRow In ds.Tables(0).Rows
                 WriteReportInfo(Date.Now, GetDataSingleEmployee("Cash"), GetDataSingleEmployee("Checks"), GetDataSingleEmployee("CreditCard"), Tips, BusinessName, ReportName, "")
                 Exit For
@@ -118,10 +118,10 @@ Public Class EndOfDay
         End Try
         strSqlSelect = "select * from rptTotalsEndOfDayTmpSingleEmployee where EmployeeID2=" & EmployeeID
         Try
-            Dim dsGetData As renveNix.GetData
-            dsGetData = New renveNix.GetData(ConnectionString)
+            Dim dbGetData As renveNix.GetData
+            dbGetData = New renveNix.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = dsGetData.ReadData(strSqlSelect)
+            ds = dbGetData.ReadData(strSqlSelect)
             For Each r As DataRow In ds.Tables(0).Rows
                 WriteReportInfo(Date.Now, GetDataSingleEmployee("Cash"), GetDataSingleEmployee("Checks"), GetDataSingleEmployee("CreditCard"), Tips, BusinessName, ReportName, "")
             Next r
@@ -137,10 +137,10 @@ Public Class EndOfDay
         Dim strSqlSelect As String = String.Empty
         strSqlSelect = "select SUM(" + FieldName + ") as TotalAmount from SalesMain where DateOfSale between #" & TranslateDates.MakeUSDate(Date.Now.ToShortDateString) & "# and #" & TranslateDates.MakeUSDate(Date.Now.AddDays(1).ToShortDateString) & "#"
         Try
-            Dim dsGetData As renveNix.GetData
-            dsGetData = New renveNix.GetData(ConnectionString)
+            Dim dbGetData As renveNix.GetData
+            dbGetData = New renveNix.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = dsGetData.ReadData(strSqlSelect)
+            ds = dbGetData.ReadData(strSqlSelect)
             For Each r As DataRow In ds.Tables(0).Rows
                 ' SUM over no matching rows returns NULL. Prefixing "" and applying Val turns that
                 ' into 0. If the query fails or returns no row, the preset 0 is returned.
@@ -157,10 +157,10 @@ Public Class EndOfDay
         Dim strSqlSelect As String = String.Empty
         strSqlSelect = "select SUM(" + FieldName + ") as TotalAmount from SalesMain where DateOfSale between #" & TranslateDates.MakeUSDate(Date.Now.ToShortDateString) & "# and #" & TranslateDates.MakeUSDate(Date.Now.AddDays(1).ToShortDateString) & "# and EmployeeID1=" & EmployeeID
         Try
-            Dim dsGetData As renveNix.GetData
-            dsGetData = New renveNix.GetData(ConnectionString)
+            Dim dbGetData As renveNix.GetData
+            dbGetData = New renveNix.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = dsGetData.ReadData(strSqlSelect)
+            ds = dbGetData.ReadData(strSqlSelect)
             For Each r As DataRow In ds.Tables(0).Rows
                 ' Unlike GetRptData, this returns the raw column value, so a day with no sales
                 ' yields DBNull here rather than 0.
@@ -177,10 +177,10 @@ Public Class EndOfDay
         Dim strSqlSelect As String = String.Empty
         strSqlSelect = "select SUM(" + FieldName + ") as TotalAmount from SalesMain where DateOfSale between #" & TranslateDates.MakeUSDate(Date.Now.ToShortDateString) & "# and #" & TranslateDates.MakeUSDate(Date.Now.AddDays(1).ToShortDateString) & "# and EmployeeID2=" & EmployeeID
         Try
-            Dim dsGetData As renveNix.GetData
-            dsGetData = New renveNix.GetData(ConnectionString)
+            Dim dbGetData As renveNix.GetData
+            dbGetData = New renveNix.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = dsGetData.ReadData(strSqlSelect)
+            ds = dbGetData.ReadData(strSqlSelect)
             For Each r As DataRow In ds.Tables(0).Rows
                 retValue = r.Item("TotalAmount")
             Next r
@@ -198,10 +198,10 @@ Public Class EndOfDay
         ' table was recreated empty in this run and filled for that employee alone.
         strSqlSelect = "select SUM(" + FieldName + ") as TotalAmount from rptTotalsEndOfDayTmpSingleEmployee where TransactionDate between #" & TranslateDates.MakeUSDate(Date.Now.ToShortDateString) & "# and #" & TranslateDates.MakeUSDate(Date.Now.AddDays(1).ToShortDateString) & "#"
         Try
-            Dim dsGetData As renveNix.GetData
-            dsGetData = New renveNix.GetData(ConnectionString)
+            Dim dbGetData As renveNix.GetData
+            dbGetData = New renveNix.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = dsGetData.ReadData(strSqlSelect)
+            ds = dbGetData.ReadData(strSqlSelect)
             For Each r As DataRow In ds.Tables(0).Rows
                 retValue = r.Item("TotalAmount")
             Next r
@@ -224,10 +224,10 @@ Public Class EndOfDay
             strSqlSelect = "select SUM(Amount) as Amt from TipsMain where DatePurchased = #" & TranslateDates.MakeUSDate(Date.Now.ToShortDateString) & "# and EmployeeID=" & EmployeeID
         End If
         Try
-            Dim dsGetData As renveNix.GetData
-            dsGetData = New renveNix.GetData(ConnectionString)
+            Dim dbGetData As renveNix.GetData
+            dbGetData = New renveNix.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = dsGetData.ReadData(strSqlSelect)
+            ds = dbGetData.ReadData(strSqlSelect)
             For Each r As DataRow In ds.Tables(0).Rows
                 retValue = Val("" & r.Item("Amt"))
             Next r
@@ -331,10 +331,10 @@ Public Class EndOfDay
         Dim strSqlSelect As String = String.Empty
         strSqlSelect = "select ID, FullName, LastName from EmployeesMain order by LastName"
         Try
-            Dim dsGetData As renveNix.GetData
-            dsGetData = New renveNix.GetData(ConnectionString)
+            Dim dbGetData As renveNix.GetData
+            dbGetData = New renveNix.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = dsGetData.ReadData(strSqlSelect)
+            ds = dbGetData.ReadData(strSqlSelect)
             For Each r As DataRow In ds.Tables(0).Rows
                 cmbEmployee.Items.Add(New VDPair(r.Item("ID"), "" & r.Item("FullName")))
             Next r
