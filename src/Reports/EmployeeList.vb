@@ -17,8 +17,7 @@ Public Class EmployeeList
     Me.CancelButton = Me.btnClose
     GetIcon()
 
-    Dim _CancelButton As System.Windows.Forms.IButtonControl = btnClose
-    Me.CancelButton = _CancelButton
+    Me.CancelButton = btnClose
 
     'We need to drop the tables before we fill them.
     Dim dbGet As New renveNix.DBGetSetCommon(ConnectionString)

@@ -130,10 +130,7 @@ Public Class Form1
     ''' </summary>
     Private Function BuildConnectionString(ByVal dbPath As String) As String
 
-        Dim cnString As String
-        cnString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & dbPath & ";Persist Security Info=False;"
-
-        Return cnString
+        Return "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & dbPath & ";Persist Security Info=False;"
 
     End Function
     Private Sub GetIcon()

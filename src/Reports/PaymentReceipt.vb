@@ -77,15 +77,12 @@ Public Class PaymentReceipt
         ' Pressing Esc triggers btnClose, which closes the form.
         CancelButton = btnClose
 
-        Dim tmpName As String
-
         'drop rpt table if it exists
         Dim RunFuncs As New renveNix.DBGetSetCommon(ConnectionString)
-        tmpName = "rptPaymentReceipt"
         ' The table is dropped and rebuilt on every load so rows left from an earlier receipt
         ' never appear. CreateTables must run after this, or every insert below meets a missing
         ' table.
-        RunFuncs.PublicDropTable(tmpName)
+        RunFuncs.PublicDropTable("rptPaymentReceipt")
 
         'create rpt table if it does not exist
         CreateTables()

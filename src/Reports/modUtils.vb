@@ -7,9 +7,8 @@ Module modUtils
     ''' </summary>
     Public Function PauseTime(ByVal Seconds As Long)
 
-        Dim intResult As Object = 0
         Threading.Thread.Sleep(Seconds * 1000)
-        Return intResult
+        Return 0
 
     End Function
 End Module
