@@ -357,7 +357,7 @@ Public Class frmEditSimple
                 objDBGetSetServiceCategories.Color, _
                 frmMainPage1.intDurationAdd, _
                 False, _
-                5, _
+                renveNix.Enums.AppointmentTypes.Normal, _
                 False, _
                 False, _
                 frmMainPage1.intServiceCategory1ID, _

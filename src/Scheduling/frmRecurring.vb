@@ -785,7 +785,7 @@ Public Class frmRecurring
                 ' each occurrence is written with its own identifiers.
                 Dim intTempID As Integer = DBGetSetCommon.GetMainID("AppointmentsMain", "Notes", PublicVars.PublicLoginID)
                 Appointments.UpdateApptRecord(False, intTempID, strRefID, datIncrementDate, dtTempTime, frmMainPage1.intCustomerIDAdd, strProposedCustName, frmMainPage1.intEmployeeID, _
-                frmMainPage1.strRoom, DBGetSetServiceCategories.Color, Val(cmbDuration.Text), False, 15, False, False, frmMainPage1.intServiceCategory1ID, _
+                frmMainPage1.strRoom, DBGetSetServiceCategories.Color, Val(cmbDuration.Text), False, renveNix.Enums.AppointmentTypes.Recurring, False, False, frmMainPage1.intServiceCategory1ID, _
                 frmMainPage1.intService1IDAdd, frmMainPage1.strService1NameAdd, frmMainPage1.intService2IDAdd, _
                 frmMainPage1.strService2NameAdd, frmMainPage1.intService3IDAdd, frmMainPage1.strService3NameAdd, _
                 frmMainPage1.intService4IDAdd, frmMainPage1.strService4NameAdd, frmMainPage1.intService5IDAdd, _
@@ -805,7 +805,7 @@ Public Class frmRecurring
                 Dim strProposedNote As String = dtTempTime.ToString("t") & " " & strProposedCustName & " " & frmMainPage1.strService1NameAdd
                 Dim intTempID As Integer = DBGetSetCommon.GetMainID("AppointmentsMain", "Notes", PublicVars.PublicLoginID)
                 Appointments.UpdateApptRecord(False, intTempID, strRefID, datIncrementDate, dtTempTime, frmMainPage1.intCustomerIDAdd, strProposedCustName, frmMainPage1.intEmployeeID, _
-                frmMainPage1.strRoom, DBGetSetServiceCategories.Color, Val(cmbDuration.Text), False, 15, False, False, frmMainPage1.intServiceCategory1ID, _
+                frmMainPage1.strRoom, DBGetSetServiceCategories.Color, Val(cmbDuration.Text), False, renveNix.Enums.AppointmentTypes.Recurring, False, False, frmMainPage1.intServiceCategory1ID, _
                 frmMainPage1.intService1IDAdd, frmMainPage1.strService1NameAdd, frmMainPage1.intService2IDAdd, _
                 frmMainPage1.strService2NameAdd, frmMainPage1.intService3IDAdd, frmMainPage1.strService3NameAdd, _
                 frmMainPage1.intService4IDAdd, frmMainPage1.strService4NameAdd, frmMainPage1.intService5IDAdd, _

@@ -20,7 +20,7 @@ Public Class frmScheduleExistingEstimateInvoice
     Private Sub frmScheduleExistingEstimateInvoice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Pressing Esc closes the form the same way as the Close button.
         Me.CancelButton = btnClose
-        OrderType = 5 '5=estimates; 10=invoices
+        OrderType = renveNix.Enums.OrderTypes.Estimate '5=estimates; 10=invoices
 
         PopulateCombos()
 
@@ -148,7 +148,7 @@ Public Class frmScheduleExistingEstimateInvoice
         Dim intW As Integer
         Dim objDetItems As New renveNix.DBGetSetItems(PublicConnectionString)
 
-        strSelect = "select * from OrdersItems where OrderID=" & RepairOrderID & " and ItemType=" & 10 & " Order by ID"
+        strSelect = "select * from OrdersItems where OrderID=" & RepairOrderID & " and ItemType=" & renveNix.Enums.ItemTypes.Labor & " Order by ID"
 
         intW = 1
 
@@ -197,7 +197,7 @@ Public Class frmScheduleExistingEstimateInvoice
         Dim strSelect As String
         Dim intCatID As Integer
 
-        strSelect = "select * from OrdersItems where ItemType=" & 10 & " and OrderID=" & intRepairOrderID
+        strSelect = "select * from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.Labor & " and OrderID=" & intRepairOrderID
 
         Try
             Dim res As DataSet
@@ -295,9 +295,9 @@ Public Class frmScheduleExistingEstimateInvoice
 
     Private Sub GetOrderType()
         If radEstimates.Checked = True Then
-            OrderType = 5
+            OrderType = renveNix.Enums.OrderTypes.Estimate
         Else
-            OrderType = 10
+            OrderType = renveNix.Enums.OrderTypes.Invoice
         End If
 
     End Sub
@@ -314,7 +314,7 @@ Public Class frmScheduleExistingEstimateInvoice
     ''' for the label to match.
     ''' </summary>
     Private Sub SetLabel()
-        If OrderType = 5 Then
+        If OrderType = renveNix.Enums.OrderTypes.Estimate Then
             lblUnscheduledOrders.Text = "Unscheduled Estimates"
         Else
             lblUnscheduledOrders.Text = "Unscheduled Invoices"

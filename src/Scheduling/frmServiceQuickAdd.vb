@@ -81,7 +81,7 @@ Public Class frmServiceQuickAdd
         Dim dbCommon As New DBGetSetCommon(PublicVars.PublicConnectionString)
         Dim dbItems As New DBGetSetItems(PublicVars.PublicConnectionString)
         'Tier 1
-        dbItems.WriteLaborItem(10, intItemID, txtItemCode.Text, String.Empty, String.Empty, txtItemName.Text, cmbDuration.Text, 0, False, False, Val(txtPrice.Text), 0, String.Empty)
+        dbItems.WriteLaborItem(Enums.ItemTypes.Labor, intItemID, txtItemCode.Text, String.Empty, String.Empty, txtItemName.Text, cmbDuration.Text, 0, False, False, Val(txtPrice.Text), 0, String.Empty)
     End Sub
 
     Private Sub txtPrice_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPrice.LostFocus

@@ -190,7 +190,7 @@ Public Class frmWaitingListStartService
             ' which MarkWaitingListServiced matches on.
             apptMain.UpdateApptRecord(False, CInt(intID), intUniqueID, CDate(Date.Now.ToShortDateString), cmbTime.Text, intCustomerID, _
                                       txtCustomer.Text, intEmployeeID, cmbEmployee.Text, CStr(objServiceCategory.Color), 15, _
-                                      True, 10, False, False, CInt(intServiceCategoryID), CInt(intService1ID), _
+                                      True, Enums.AppointmentTypes.WaitingList, False, False, CInt(intServiceCategoryID), CInt(intService1ID), _
                                       objItems.ItemName, 0, "", 0, "", _
                                       0, "", 0, "", False, _
                                       False, False, itNewEquipmentID, String.Empty, strName, False)
