@@ -36,7 +36,7 @@ Public Class DBGetSet
         Catch ex As Exception
             'Log the error
             Dim el As New ErrorLogging
-            el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         Finally
             If sdr IsNot Nothing Then sdr.Close()
             If sCon IsNot Nothing Then sCon.Close()
@@ -70,7 +70,7 @@ Public Class DBGetSet
         Catch ex As Exception
             'Log the error
             Dim el As New ErrorLogging
-            el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         Finally
             If sdr IsNot Nothing Then sdr.Close()
             If sCon IsNot Nothing Then sCon.Close()
@@ -110,7 +110,7 @@ Public Class DBGetSet
         SqlString = SqlString & "where ID=" & ApptID
 
         rs = New RunSql(PublicVars.PublicConnectionString)
-        rs.RunQuery(SqlString, MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod().Name.ToString)
+        rs.RunQuery(SqlString, MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & MethodBase.GetCurrentMethod().Name)
     End Sub
 
     ''' <summary>
@@ -141,7 +141,7 @@ Public Class DBGetSet
         Catch ex As Exception
             'Log the error
             Dim el As New ErrorLogging
-            el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         Finally
             If sdr IsNot Nothing Then sdr.Close()
             If sCon IsNot Nothing Then sCon.Close()
@@ -177,7 +177,7 @@ Public Class DBGetSet
         Catch ex As Exception
             'Log the error
             Dim el As New ErrorLogging
-            el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
     End Function
@@ -211,7 +211,7 @@ Public Class DBGetSet
         Catch ex As Exception
             'Log the error
             Dim el As New ErrorLogging
-            el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
     End Function
@@ -240,7 +240,7 @@ Public Class DBGetSet
         Catch ex As Exception
             'Log the error
             Dim el As New ErrorLogging
-            el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
     End Function
@@ -268,7 +268,7 @@ Public Class DBGetSet
         Catch ex As Exception
             'Log the error
             Dim el As New ErrorLogging
-            el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
     End Function
@@ -308,7 +308,7 @@ Public Class DBGetSet
         Catch ex As Exception
             'Log the error
             Dim el As New ErrorLogging
-            el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            el.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
     End Function

@@ -46,13 +46,13 @@ Public Class frmCategoryReference
             For Each dr As DataRow In ds.Tables(0).Rows
                 ' Concatenating with "" turns a null ItemName into an empty string, so CStr does
                 ' not throw.
-                ListBox1.Items.Add(New VDPair(dr("ID"), CStr("" & dr("ItemName"))))
+                ListBox1.Items.Add(New VDPair(dr("ID"), "" & dr("ItemName")))
             Next
         Catch ex As Exception
             Dim el As New ErrorLogging
             Dim strProcName As String = (System.Reflection.Assembly.GetExecutingAssembly().GetName().Name)
-            Dim frmName As String = (System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
-            el.LogError(strProcName, frmName, ex.Message.ToString)
+            Dim frmName As String = (System.Reflection.MethodBase.GetCurrentMethod().Name)
+            el.LogError(strProcName, frmName, ex.Message)
         End Try
     End Sub
 
@@ -73,13 +73,13 @@ Public Class frmCategoryReference
             For Each dr As DataRow In ds.Tables(0).Rows
                 ' Concatenating with "" turns a null CategoryName into an empty string, so CStr
                 ' does not throw.
-                cmbCategory.Items.Add(New VDPair(dr("ID"), CStr("" & dr("CategoryName"))))
+                cmbCategory.Items.Add(New VDPair(dr("ID"), "" & dr("CategoryName")))
             Next
         Catch ex As Exception
             Dim el As New ErrorLogging
             Dim strProcName As String = (System.Reflection.Assembly.GetExecutingAssembly().GetName().Name)
-            Dim frmName As String = (System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
-            el.LogError(strProcName, frmName, ex.Message.ToString)
+            Dim frmName As String = (System.Reflection.MethodBase.GetCurrentMethod().Name)
+            el.LogError(strProcName, frmName, ex.Message)
         End Try
     End Sub
 

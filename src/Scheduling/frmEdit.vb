@@ -170,7 +170,7 @@ Public Class frmEdit
             Dim strAppPath As String
             Dim elog As New renveNix.ErrorLogging
             strAppPath = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString(), ex.Message.ToString)
+            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
 
@@ -248,7 +248,7 @@ Public Class frmEdit
             Dim strAppPath As String
             Dim elog As New renveNix.ErrorLogging
             strAppPath = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString(), ex.Message.ToString)
+            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         Finally
             If dbConn IsNot Nothing Then dbConn.Close()
         End Try
@@ -295,7 +295,7 @@ Public Class frmEdit
             Dim strAppPath As String
             Dim elog As New renveNix.ErrorLogging
             strAppPath = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString(), ex.Message.ToString)
+            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
         'salon packages
@@ -324,7 +324,7 @@ Public Class frmEdit
                 Dim strAppPath As String
                 Dim elog As New renveNix.ErrorLogging
                 strAppPath = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString(), ex.Message.ToString)
+                elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
             End Try
         End If
     End Sub
@@ -389,13 +389,13 @@ Public Class frmEdit
             dbDataSet = dbRead.ReadData(strSql)
             Dim dRow As DataRow
             For Each dRow In dbDataSet.Tables(0).Rows
-                cmbCustomerName.Items.Add(New VDPair(dRow("ID"), CStr("" & dRow("FullName"))))
+                cmbCustomerName.Items.Add(New VDPair(dRow("ID"), "" & dRow("FullName")))
             Next
         Catch ex As Exception
             Dim strAppPath As String
             Dim elog As New renveNix.ErrorLogging
             strAppPath = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString(), ex.Message.ToString)
+            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
 
@@ -483,7 +483,7 @@ Public Class frmEdit
             Dim strAppPath As String
             Dim elog As New renveNix.ErrorLogging
             strAppPath = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString(), ex.Message.ToString)
+            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
     End Sub
@@ -570,7 +570,7 @@ Public Class frmEdit
             Dim strAppPath As String
             Dim elog As New renveNix.ErrorLogging
             strAppPath = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString(), ex.Message.ToString)
+            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
 
@@ -662,7 +662,7 @@ Public Class frmEdit
                 Dim strAppPath As String
                 Dim elog As New renveNix.ErrorLogging
                 strAppPath = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString(), ex.Message.ToString)
+                elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
             End Try
             Return sngDuration
         End If
@@ -742,7 +742,7 @@ Public Class frmEdit
             Dim strAppPath As String
             Dim elog As New renveNix.ErrorLogging
             strAppPath = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString(), ex.Message.ToString)
+            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
 
@@ -767,7 +767,7 @@ Public Class frmEdit
             Dim strAppPath As String
             Dim elog As New renveNix.ErrorLogging
             strAppPath = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString(), ex.Message.ToString)
+            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
 
@@ -971,7 +971,7 @@ Public Class frmEdit
             Dim strAppPath As String
             Dim elog As New renveNix.ErrorLogging
             strAppPath = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString(), ex.Message.ToString)
+            elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
 

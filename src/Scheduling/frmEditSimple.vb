@@ -99,8 +99,8 @@ Public Class frmEditSimple
             ' before the failure.
             Dim objErrLog As New renveNix.ErrorLogging
             Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrLog.LogError(strAppName, strMethodName, ex.Message.ToString)
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            objErrLog.LogError(strAppName, strMethodName, ex.Message)
 
         End Try
 

@@ -128,7 +128,7 @@ Public Class frmEmployeeQuickAdd
         strSQL &= "where ID=" & intEmployeeID
 
         Dim sql2 As New renveNix.RunSql(PublicConnectionString)
-        sql2.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        sql2.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
 
         Dim utils As New renveNix.Utils
         utils.PauseTime(1)

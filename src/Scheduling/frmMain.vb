@@ -11,7 +11,7 @@ Public Class frmMain
         'Initial Calls to all subroutines
         GetArguments()
         If PublicVars.PublicAppInitials = String.Empty Then
-            MsgBox(MethodBase.GetCurrentMethod().Name().ToString & ":" & "Invalid Application Identity.")
+            MsgBox(MethodBase.GetCurrentMethod().Name() & ":" & "Invalid Application Identity.")
             End
         End If
         Dim PublicApplicationIdentity As New ApplicationIdentity

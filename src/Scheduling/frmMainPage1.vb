@@ -115,7 +115,7 @@ Public Class frmMainPage1
             dbConn.Close()
         Catch ex As Exception
             Dim elog As New renveNix.ErrorLogging
-            elog.LogError(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString(), ex.Message.ToString)
+            elog.LogError(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
 

@@ -45,12 +45,12 @@ Public Class frmScheduleExistingEstimateInvoice
 
             For Each r As DataRow In res.Tables(0).Rows
                 If IsDBNull(r("Scheduled")) Then
-                    cmbUnscheduledRepairOrders.Items.Add(New VDPair(r("ID"), CStr("#" & r("OrderNumber") & "/" & r("CustomerName") & "/" & r("YearMakeModel"))))
+                    cmbUnscheduledRepairOrders.Items.Add(New VDPair(r("ID"), "#" & r("OrderNumber") & "/" & r("CustomerName") & "/" & r("YearMakeModel")))
                 End If
 
                 ' A null Scheduled is handled above and skipped here, so no row is added twice.
                 If Not IsDBNull(r("Scheduled")) AndAlso Not CBool(r("Scheduled")) Then
-                    cmbUnscheduledRepairOrders.Items.Add(New VDPair(r("ID"), CStr("#" & r("OrderNumber") & "/" & r("CustomerName") & "/" & r("YearMakeModel"))))
+                    cmbUnscheduledRepairOrders.Items.Add(New VDPair(r("ID"), "#" & r("OrderNumber") & "/" & r("CustomerName") & "/" & r("YearMakeModel")))
                 End If
             Next
         Catch ex As Exception
@@ -58,7 +58,7 @@ Public Class frmScheduleExistingEstimateInvoice
             Dim errlog As New renveNix.ErrorLogging
 
             strModule = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name  'get the dll assembly component name
-            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
 
@@ -138,7 +138,7 @@ Public Class frmScheduleExistingEstimateInvoice
             Dim errlog As New renveNix.ErrorLogging
 
             strModule = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name  'get the dll assembly component name
-            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
     End Sub
@@ -188,7 +188,7 @@ Public Class frmScheduleExistingEstimateInvoice
             Dim errlog As New renveNix.ErrorLogging
 
             strModule = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name  'get the dll assembly component name
-            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
     End Sub
@@ -219,7 +219,7 @@ Public Class frmScheduleExistingEstimateInvoice
             Dim errlog As New renveNix.ErrorLogging
 
             strModule = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name  'get the dll assembly component name
-            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
         Return intCatID
@@ -251,7 +251,7 @@ Public Class frmScheduleExistingEstimateInvoice
             Dim errlog As New renveNix.ErrorLogging
 
             strModule = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name  'get the dll assembly component name
-            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
         Return intCat

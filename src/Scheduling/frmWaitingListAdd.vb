@@ -65,8 +65,8 @@ Public Class frmWaitingListAdd
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(strAppName, strProcName, ex.Message.ToString)
+            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(strAppName, strProcName, ex.Message)
         End Try
 
         '-------- populate Items ------------------------------------------------------
@@ -83,8 +83,8 @@ Public Class frmWaitingListAdd
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(strAppName, strProcName, ex.Message.ToString)
+            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(strAppName, strProcName, ex.Message)
         End Try
 
         '-------- populate Employees ------------------------------------------------------
@@ -100,8 +100,8 @@ Public Class frmWaitingListAdd
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(strAppName, strProcName, ex.Message.ToString)
+            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(strAppName, strProcName, ex.Message)
         End Try
     End Sub
 
@@ -158,7 +158,7 @@ Public Class frmWaitingListAdd
         Dim Run As New renveNix.RunSql(PublicVars.PublicConnectionString)
         ' The second argument labels the query with type and method, here
         ' "frmWaitingListAdd:WriteData".
-        Run.RunQuery(strSQL, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        Run.RunQuery(strSQL, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
 
     End Sub
 
@@ -259,8 +259,8 @@ Public Class frmWaitingListAdd
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(strAppName, strProcName, ex.Message.ToString)
+            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(strAppName, strProcName, ex.Message)
         End Try
     End Sub
 

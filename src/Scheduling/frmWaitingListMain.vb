@@ -75,8 +75,8 @@ Public Class frmWaitingListMain
         Catch ex As Exception
             Dim ele As New renveNix.ErrorLogging
             Dim c As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim m As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString
-            ele.LogError(c, m, ex.Message.ToString)
+            Dim m As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            ele.LogError(c, m, ex.Message)
         End Try
 
     End Sub
@@ -110,8 +110,8 @@ Public Class frmWaitingListMain
         Catch ex As Exception
             Dim ele As New renveNix.ErrorLogging
             Dim c As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim m As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString
-            ele.LogError(c, m, ex.Message.ToString)
+            Dim m As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            ele.LogError(c, m, ex.Message)
         End Try
 
     End Sub
@@ -191,15 +191,15 @@ Public Class frmWaitingListMain
                                    dbG.GetEmployeeID("" & rowTemp("EmployeeName")), rowTemp("EmployeeName"), rowTemp("Service1ID"), rowTemp("Service1Name"), rowTemp("WaitingListID"))
                 Catch exRow As Exception
                     Dim eleRow As New renveNix.ErrorLogging
-                    eleRow.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString, exRow.Message.ToString)
+                    eleRow.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, exRow.Message)
                 End Try
             Next
 
         Catch ex As Exception
             Dim ele As New renveNix.ErrorLogging
             Dim c As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim m As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString
-            ele.LogError(c, m, ex.Message.ToString)
+            Dim m As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            ele.LogError(c, m, ex.Message)
         End Try
     End Sub
     Private Sub WriteWaitingForService(ByVal DateTimeEntered As DateTime, ByVal CustomerID As Integer, _
@@ -231,7 +231,7 @@ Public Class frmWaitingListMain
         strSQL += ")"
 
         Dim ey As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        ey.RunQuery(strSQL, Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod().Name.ToString)
+        ey.RunQuery(strSQL, Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod().Name)
     End Sub
     Private Sub WriteInService(ByVal DateTimeArrived As DateTime, ByVal DateTimeServiced As DateTime, ByVal ApptID As Integer, ByVal CustomerID As Integer, ByVal CustomerName As String, _
                                ByVal EmployeeID As Integer, ByVal EmployeeName As String, ByVal ServiceID As Integer, _
@@ -262,7 +262,7 @@ Public Class frmWaitingListMain
         strSQL += ")"
 
         Dim ey As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        ey.RunQuery(strSQL, Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod().Name.ToString)
+        ey.RunQuery(strSQL, Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod().Name)
     End Sub
     ''' <summary>
     ''' Builds the per-login in-service table. ID is an identity column, so its values restart with
@@ -336,7 +336,7 @@ Public Class frmWaitingListMain
             ' With no selection this deletes where ID=0.
             strSQL = "DELETE FROM WaitingListMain where ID=" & intWaitingListMainID
             Dim ey As New renveNix.RunSql(PublicVars.PublicConnectionString)
-            ey.RunQuery(strSQL, Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod().Name.ToString)
+            ey.RunQuery(strSQL, Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod().Name)
             intWaitingListMainID = 0
         Else    ' User chose No.
         End If
@@ -380,15 +380,15 @@ Public Class frmWaitingListMain
         Catch ex As Exception
             Dim ele As New renveNix.ErrorLogging
             Dim c As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim m As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString
-            ele.LogError(c, m, ex.Message.ToString)
+            Dim m As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            ele.LogError(c, m, ex.Message)
         End Try
 
         ' This is outside the Try, so it runs even when the read above failed. Setting Serviced
         ' back to False returns the entry to the waiting grid.
         strQuery = "Update WaitingListMain SET Serviced=False where ID=" & intWaitingListID
         Dim ey As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        ey.RunQuery(strQuery, Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod().Name.ToString)
+        ey.RunQuery(strQuery, Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod().Name)
 
         FillDataGrids()
 
@@ -401,7 +401,7 @@ Public Class frmWaitingListMain
         intWaitingListMainID = 0
 
         Try
-            Dim intCurrentRow As Integer = dgvWaitingForService.CurrentRow.Index.ToString
+            Dim intCurrentRow As Integer = dgvWaitingForService.CurrentRow.Index
             ' Column 0 is the WaitingListMain ID column.
             intWaitingListMainID = dgvWaitingForService.Item(0, intCurrentRow).Value
 
@@ -417,7 +417,7 @@ Public Class frmWaitingListMain
 
     Private Sub dgvInService_CellClick1(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvInService.CellClick
         Try
-            Dim intCurrentRow As Integer = dgvInService.CurrentRow.Index.ToString
+            Dim intCurrentRow As Integer = dgvInService.CurrentRow.Index
             ' Column 1 is the appointment ID; column 0 is the identity ID of tmpInService.
             intInServiceID = dgvInService.Item(1, intCurrentRow).Value
 

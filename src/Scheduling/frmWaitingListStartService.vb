@@ -57,8 +57,8 @@ Public Class frmWaitingListStartService
         Catch ex As Exception
             Dim tmpError As New ErrorLogging
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly.GetName().Name
-            Dim strModName As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            tmpError.LogError(strAppName, strModName, ex.Message.ToString)
+            Dim strModName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            tmpError.LogError(strAppName, strModName, ex.Message)
         End Try
 
 
@@ -104,8 +104,8 @@ Public Class frmWaitingListStartService
         Catch ex As Exception
             Dim tmpError As New ErrorLogging
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly.GetName().Name
-            Dim strModName As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            tmpError.LogError(strAppName, strModName, ex.Message.ToString)
+            Dim strModName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            tmpError.LogError(strAppName, strModName, ex.Message)
         End Try
 
 
@@ -184,13 +184,13 @@ Public Class frmWaitingListStartService
             itNewEquipmentID = objCust.GetCustomersLastEquipmentID(intCustomerID)
 
             Dim objServiceCategory As New DBGetSetServiceCategories(PublicConnectionString)
-            objServiceCategory.GetInfoByID(CInt(intServiceCategoryID))
+            objServiceCategory.GetInfoByID(intServiceCategoryID)
 
             ' The appointment is dated today at the chosen time text. Its RefID is intUniqueID,
             ' which MarkWaitingListServiced matches on.
             apptMain.UpdateApptRecord(False, CInt(intID), intUniqueID, CDate(Date.Now.ToShortDateString), cmbTime.Text, intCustomerID, _
                                       txtCustomer.Text, intEmployeeID, cmbEmployee.Text, CStr(objServiceCategory.Color), 15, _
-                                      True, Enums.AppointmentTypes.WaitingList, False, False, CInt(intServiceCategoryID), CInt(intService1ID), _
+                                      True, Enums.AppointmentTypes.WaitingList, False, False, intServiceCategoryID, intService1ID, _
                                       objItems.ItemName, 0, "", 0, "", _
                                       0, "", 0, "", False, _
                                       False, False, itNewEquipmentID, String.Empty, strName, False)
@@ -215,13 +215,13 @@ Public Class frmWaitingListStartService
         strSQL = "UPDATE WaitingListMain SET Serviced=true where ID=" & waitApptID.intWaitingListMainID
 
         Dim tmpSQL As New RunSql(PublicConnectionString)
-        tmpSQL.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        tmpSQL.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
         Dim strApptSQL As String = String.Empty
         strApptSQL = "Update AppointmentsMain SET "
         strApptSQL &= "CustomerInService=true "
         ' Single quotes are doubled so the ID can sit inside an SQL string literal.
         strApptSQL &= "where RefID='" & Replace(refID, "'", "''") & "'"
-        tmpSQL.RunQuery(strApptSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        tmpSQL.RunQuery(strApptSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
         ' The in-service list finds the entry to return to waiting through the appointment's
         ' WaitingListID.
         Dim dbConn As New Data.OleDb.OleDbConnection(PublicConnectionString)
