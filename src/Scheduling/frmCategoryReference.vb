@@ -50,9 +50,9 @@ Public Class frmCategoryReference
             Next
         Catch ex As Exception
             Dim el As New ErrorLogging
-            Dim strProcName As String = (System.Reflection.Assembly.GetExecutingAssembly().GetName().Name)
-            Dim frmName As String = (System.Reflection.MethodBase.GetCurrentMethod().Name)
-            el.LogError(strProcName, frmName, ex.Message)
+            Dim strAppName As String = (System.Reflection.Assembly.GetExecutingAssembly().GetName().Name)
+            Dim strMethodName As String = (System.Reflection.MethodBase.GetCurrentMethod().Name)
+            el.LogError(strAppName, strMethodName, ex.Message)
         End Try
     End Sub
 
@@ -77,9 +77,9 @@ Public Class frmCategoryReference
             Next
         Catch ex As Exception
             Dim el As New ErrorLogging
-            Dim strProcName As String = (System.Reflection.Assembly.GetExecutingAssembly().GetName().Name)
-            Dim frmName As String = (System.Reflection.MethodBase.GetCurrentMethod().Name)
-            el.LogError(strProcName, frmName, ex.Message)
+            Dim strAppName As String = (System.Reflection.Assembly.GetExecutingAssembly().GetName().Name)
+            Dim strMethodName As String = (System.Reflection.MethodBase.GetCurrentMethod().Name)
+            el.LogError(strAppName, strMethodName, ex.Message)
         End Try
     End Sub
 

@@ -413,8 +413,8 @@ Public Class frmEdit
             isValid = False
             MsgBox("Invalid Customer.", MsgBoxStyle.Information)
         Else
-            Dim custID As New renveNix.DBGetSetCustomers(PublicVars.PublicConnectionString)
-            If Not custID.IsACustomer(cmbCustomerName.Text) Then
+            Dim dbCustomer As New renveNix.DBGetSetCustomers(PublicVars.PublicConnectionString)
+            If Not dbCustomer.IsACustomer(cmbCustomerName.Text) Then
                 isValid = False
                 MsgBox("Invalid Customer.", MsgBoxStyle.Information)
             ElseIf Trim(cmbService1.Text) = "" Then
@@ -441,9 +441,9 @@ Public Class frmEdit
     ''' </summary>
     Private Sub cmbCustomerName_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCustomerName.LostFocus
         If Trim(cmbCustomerName.Text) = "" Then Exit Sub
-        Dim lenstring As Integer
-        lenstring = InStr(cmbCustomerName.Text, " ")
-        If lenstring = 0 Then
+        Dim intSpacePos As Integer
+        intSpacePos = InStr(cmbCustomerName.Text, " ")
+        If intSpacePos = 0 Then
             cmbCustomerName.Text = ""
             Exit Sub
         End If
@@ -641,7 +641,7 @@ Public Class frmEdit
         If ServiceName.Trim = "" Then
             Return 0
         Else
-            Dim sngDuration As Integer = 15
+            Dim intDuration As Integer = 15
             Try
                 Dim dbCmd As OleDbCommand
                 Dim dbRead As OleDbDataReader
@@ -653,7 +653,7 @@ Public Class frmEdit
                 dbCmd.Parameters.AddWithValue("@ItemName", ServiceName)
                 dbRead = dbCmd.ExecuteReader()
                 If dbRead.Read() Then
-                    sngDuration = Val("" & dbRead("EstimatedLaborHours"))
+                    intDuration = Val("" & dbRead("EstimatedLaborHours"))
 
                 End If
                 dbRead.Close()
@@ -664,7 +664,7 @@ Public Class frmEdit
                 strAppPath = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
                 elog.LogError(strAppPath, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
             End Try
-            Return sngDuration
+            Return intDuration
         End If
     End Function
 

@@ -340,13 +340,13 @@ Public Class frmEditSimple
             'Write to the notification file
             objCustomer.GetInfo(frmMainPage1.intCustomerIDAdd)
             Dim objDBGetSetCommon As New renveNix.DBGetSetCommon(PublicVars.PublicConnectionString)
-            Dim strNotesRecID As Object = objDBGetSetCommon.GetMainID("AppointmentsMain", "Notes", PublicVars.PublicLoginID)
+            Dim objNotesRecID As Object = objDBGetSetCommon.GetMainID("AppointmentsMain", "Notes", PublicVars.PublicLoginID)
 
 
             ' "s" gives the sortable date form yyyy-MM-ddTHH:mm:ss.
             objApptProc.UpdateApptRecord( _
                 False, _
-                strNotesRecID, _
+                objNotesRecID, _
                 frmMainPage1.strRefID, _
                 frmMainPage1.dtStartDate.ToString("s"), _
                 frmMainPage1.dtStartTime, _

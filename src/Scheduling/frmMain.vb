@@ -19,7 +19,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub GetMain(ByVal appInitials As Integer)
+    Private Sub GetMain(ByVal appID As Integer)
         frmMainPage1.ShowDialog()
         ' The appointment book is the module's window: closing it ends the program.
         Me.Close()

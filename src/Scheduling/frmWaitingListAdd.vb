@@ -244,9 +244,9 @@ Public Class frmWaitingListAdd
                 For Each row As DataRow In ds.Tables(0).Rows
                     ParseName()
                     Dim strMsg As String = Me.strFirstName & " " & Me.strLastName & " does not exist.  Add as a new customer?"
-                    Dim x As DialogResult
-                    x = MessageBox.Show(strMsg, "", MessageBoxButtons.YesNo)
-                    If x.Equals(DialogResult.Yes) Then
+                    Dim answer As DialogResult
+                    answer = MessageBox.Show(strMsg, "", MessageBoxButtons.YesNo)
+                    If answer.Equals(DialogResult.Yes) Then
                         CreateCustomer()
                     Else
                         booPassValidations = False

@@ -74,9 +74,9 @@ Public Class frmWaitingListMain
             u.PauseTime(0)
         Catch ex As Exception
             Dim ele As New renveNix.ErrorLogging
-            Dim c As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim m As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
-            ele.LogError(c, m, ex.Message)
+            Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+            Dim strMethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            ele.LogError(strAppName, strMethodName, ex.Message)
         End Try
 
     End Sub
@@ -109,9 +109,9 @@ Public Class frmWaitingListMain
             u.PauseTime(0)
         Catch ex As Exception
             Dim ele As New renveNix.ErrorLogging
-            Dim c As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim m As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
-            ele.LogError(c, m, ex.Message)
+            Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+            Dim strMethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            ele.LogError(strAppName, strMethodName, ex.Message)
         End Try
 
     End Sub
@@ -197,9 +197,9 @@ Public Class frmWaitingListMain
 
         Catch ex As Exception
             Dim ele As New renveNix.ErrorLogging
-            Dim c As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim m As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
-            ele.LogError(c, m, ex.Message)
+            Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+            Dim strMethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            ele.LogError(strAppName, strMethodName, ex.Message)
         End Try
     End Sub
     Private Sub WriteWaitingForService(ByVal DateTimeEntered As DateTime, ByVal CustomerID As Integer, _
@@ -379,9 +379,9 @@ Public Class frmWaitingListMain
 
         Catch ex As Exception
             Dim ele As New renveNix.ErrorLogging
-            Dim c As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim m As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
-            ele.LogError(c, m, ex.Message)
+            Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+            Dim strMethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            ele.LogError(strAppName, strMethodName, ex.Message)
         End Try
 
         ' This is outside the Try, so it runs even when the read above failed. Setting Serviced

@@ -161,7 +161,7 @@ Public Class frmWaitingListStartService
 #Region "Buttons"
     Private Sub btnStartService_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStartService.Click
         Dim objItems As DBGetSetItems
-        Dim intUniqueID As String
+        Dim strUniqueID As String
         Dim strName As String
         ' The item lookup below runs even when validation fails; nothing is written unless the
         ' flag is still True.
@@ -171,7 +171,7 @@ Public Class frmWaitingListStartService
         objItems = New DBGetSetItems(PublicConnectionString)
         objItems.GetInfoByID(intService1ID)
         If booPassValidations = True Then
-            intUniqueID = apptMain.CreateUniqueID(PublicLoginID)
+            strUniqueID = apptMain.CreateUniqueID(PublicLoginID)
             strName = cmbTime.Text & " " & txtCustomer.Text & " " & objItems.ItemName
 
             'get the next ID from AppointmentsMain
@@ -180,25 +180,25 @@ Public Class frmWaitingListStartService
             intID = objGetSetCommon.GetMainID("AppointmentsMain", "Notes", PublicLoginID)
 
             Dim objCust As New DBGetSetCustomers(PublicConnectionString)
-            Dim itNewEquipmentID As Integer
-            itNewEquipmentID = objCust.GetCustomersLastEquipmentID(intCustomerID)
+            Dim intNewEquipmentID As Integer
+            intNewEquipmentID = objCust.GetCustomersLastEquipmentID(intCustomerID)
 
             Dim objServiceCategory As New DBGetSetServiceCategories(PublicConnectionString)
             objServiceCategory.GetInfoByID(intServiceCategoryID)
 
-            ' The appointment is dated today at the chosen time text. Its RefID is intUniqueID,
+            ' The appointment is dated today at the chosen time text. Its RefID is strUniqueID,
             ' which MarkWaitingListServiced matches on.
-            apptMain.UpdateApptRecord(False, CInt(intID), intUniqueID, CDate(Date.Now.ToShortDateString), cmbTime.Text, intCustomerID, _
+            apptMain.UpdateApptRecord(False, CInt(intID), strUniqueID, CDate(Date.Now.ToShortDateString), cmbTime.Text, intCustomerID, _
                                       txtCustomer.Text, intEmployeeID, cmbEmployee.Text, CStr(objServiceCategory.Color), 15, _
                                       True, Enums.AppointmentTypes.WaitingList, False, False, intServiceCategoryID, intService1ID, _
                                       objItems.ItemName, 0, "", 0, "", _
                                       0, "", 0, "", False, _
-                                      False, False, itNewEquipmentID, String.Empty, strName, False)
+                                      False, False, intNewEquipmentID, String.Empty, strName, False)
 
 
             ' Must follow UpdateApptRecord, because the second update finds the appointment by its
             ' RefID.
-            MarkWaitingListServiced(intUniqueID)
+            MarkWaitingListServiced(strUniqueID)
 
 
             Dim waitAppts As New frmWaitingListMain
@@ -209,10 +209,10 @@ Public Class frmWaitingListStartService
         End If
     End Sub
     Private Sub MarkWaitingListServiced(ByVal refID As String)
-        Dim waitApptID As New frmWaitingListMain
+        Dim waitingListMain As New frmWaitingListMain
         ' The waiting-list entry and the appointment are updated as two separate queries, not in
         ' one transaction.
-        strSQL = "UPDATE WaitingListMain SET Serviced=true where ID=" & waitApptID.intWaitingListMainID
+        strSQL = "UPDATE WaitingListMain SET Serviced=true where ID=" & waitingListMain.intWaitingListMainID
 
         Dim tmpSQL As New RunSql(PublicConnectionString)
         tmpSQL.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
@@ -227,7 +227,7 @@ Public Class frmWaitingListStartService
         Dim dbConn As New Data.OleDb.OleDbConnection(PublicConnectionString)
         dbConn.Open()
         Dim dbCmd As New Data.OleDb.OleDbCommand("Update AppointmentsMain SET WaitingListID=? where RefID=?", dbConn)
-        dbCmd.Parameters.AddWithValue("@WaitingListID", waitApptID.intWaitingListMainID)
+        dbCmd.Parameters.AddWithValue("@WaitingListID", waitingListMain.intWaitingListMainID)
         dbCmd.Parameters.AddWithValue("@RefID", refID)
         dbCmd.ExecuteNonQuery()
         dbConn.Close()
