@@ -71,7 +71,7 @@ Public Class frmWaitingListAdd
 
         '-------- populate Items ------------------------------------------------------
         cmbService.Items.Clear()
-        ' Only items whose ItemType is Treatment are offered as services.
+        ' Only items whose ItemType is Labor are offered as services.
         strSQL = "SELECT ID, ItemName from ItemsMain where ItemType=" & renveNix.Enums.ItemTypes.Labor & " order by ItemName"
         Try
             Dim Data As New renveNix.GetData(PublicVars.PublicConnectionString)
