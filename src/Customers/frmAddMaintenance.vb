@@ -86,8 +86,8 @@ Public Class frmAddMaintenance
             Dim myerr As New renveNix.ErrorLogging
             Dim strSource As String
             strSource = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            myerr.LogError(strSource, strMethodName, ex.Message.ToString)
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            myerr.LogError(strSource, strMethodName, ex.Message)
 
         Finally
 
@@ -115,8 +115,8 @@ Public Class frmAddMaintenance
             Dim myerr As New renveNix.ErrorLogging
             Dim strSource As String
             strSource = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            myerr.LogError(strSource, strMethodName, ex.Message.ToString)
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            myerr.LogError(strSource, strMethodName, ex.Message)
 
         Finally
 
@@ -152,8 +152,8 @@ Public Class frmAddMaintenance
             Dim myerr As New renveNix.ErrorLogging
             Dim strSource As String
             strSource = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            myerr.LogError(strSource, strMethodName, ex.Message.ToString)
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            myerr.LogError(strSource, strMethodName, ex.Message)
 
         Finally
 
@@ -178,8 +178,8 @@ Public Class frmAddMaintenance
             Dim myerr As New renveNix.ErrorLogging
             Dim strSource As String
             strSource = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            myerr.LogError(strSource, strMethodName, ex.Message.ToString)
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            myerr.LogError(strSource, strMethodName, ex.Message)
 
         Finally
 
@@ -212,8 +212,8 @@ Public Class frmAddMaintenance
             Dim myerr As New renveNix.ErrorLogging
             Dim strSource As String
             strSource = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            myerr.LogError(strSource, strMethodName, ex.Message.ToString)
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            myerr.LogError(strSource, strMethodName, ex.Message)
 
         Finally
 

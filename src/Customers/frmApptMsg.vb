@@ -49,7 +49,7 @@ Public Class frmApptMsg
         strSql = strSql & "where ID=" & frmMain.intCustomerID
         Dim clsDB As New renveNix.RunSql(PublicConnectionString)
         ' The tag reads "frmApptMsg:WriteData".
-        clsDB.RunQuery(strSql, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        clsDB.RunQuery(strSql, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
 
     End Sub
 

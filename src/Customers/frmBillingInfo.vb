@@ -67,7 +67,7 @@ Public Class frmBillingInfo
             ' A failed read is logged and the form still opens, with whatever items were added
             ' before the error.
             Dim sysafenError As New renveNix.ErrorLogging
-            sysafenError.LogError(Assembly.GetExecutingAssembly.GetName.Name, MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            sysafenError.LogError(Assembly.GetExecutingAssembly.GetName.Name, MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
         cmbLaborRate.Items.Clear()
@@ -87,7 +87,7 @@ Public Class frmBillingInfo
             Next
         Catch ex As Exception
             Dim sysafenError As New renveNix.ErrorLogging
-            sysafenError.LogError(Assembly.GetExecutingAssembly.GetName.Name, MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            sysafenError.LogError(Assembly.GetExecutingAssembly.GetName.Name, MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
     End Sub
@@ -139,7 +139,7 @@ Public Class frmBillingInfo
             Next
         Catch ex As Exception
             Dim sysafenError As New renveNix.ErrorLogging
-            sysafenError.LogError(Assembly.GetExecutingAssembly.GetName.Name, MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            sysafenError.LogError(Assembly.GetExecutingAssembly.GetName.Name, MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
         Return returnValue
     End Function

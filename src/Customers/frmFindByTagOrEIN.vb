@@ -50,7 +50,7 @@ Public Class frmFindByTagOrEIN
         ' ID. Doubling apostrophes keeps a login ID containing a quote inside the SQL literal.
         strSQL = "DELETE FROM CustomersMain where FullName='*" & Replace(PublicLoginID, "'", "''") & "'"
         Dim runsql As New renveNix.RunSql(modPublicVars.PublicConnectionString)
-        runsql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        runsql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.Name)
         Dim utils As New renveNix.Utils
         utils.PauseTime(0)
     End Sub
@@ -80,8 +80,8 @@ Public Class frmFindByTagOrEIN
         Catch ex As Exception
             Dim EL As New renveNix.ErrorLogging
             Dim appname As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim sMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            EL.LogError(appname, sMethod, ex.Message.ToString)
+            Dim sMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            EL.LogError(appname, sMethod, ex.Message)
         End Try
     End Sub
     Private Sub SelectCustomer()
@@ -121,8 +121,8 @@ Public Class frmFindByTagOrEIN
             Catch ex As Exception
                 Dim EL As New renveNix.ErrorLogging
                 Dim appname As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim sMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-                EL.LogError(appname, sMethod, ex.Message.ToString)
+                Dim sMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+                EL.LogError(appname, sMethod, ex.Message)
             End Try
         Else
             strSQL = "select ID, TagNumber from EquipmentMain where TagNumber = '" & cmbFind.Text.Replace("'", "''") & "'"
@@ -138,8 +138,8 @@ Public Class frmFindByTagOrEIN
             Catch ex As Exception
                 Dim EL As New renveNix.ErrorLogging
                 Dim appname As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim sMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-                EL.LogError(appname, sMethod, ex.Message.ToString)
+                Dim sMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+                EL.LogError(appname, sMethod, ex.Message)
             End Try
         End If
     End Sub
@@ -170,8 +170,8 @@ Public Class frmFindByTagOrEIN
         Catch ex As Exception
             Dim EL As New renveNix.ErrorLogging
             Dim appname As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim sMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            EL.LogError(appname, sMethod, ex.Message.ToString)
+            Dim sMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            EL.LogError(appname, sMethod, ex.Message)
         End Try
         If CustID = 0 Then
             MsgBox("No Customer found using selected criteria '" & cmbFind.Text & "'")

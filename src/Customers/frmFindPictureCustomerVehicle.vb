@@ -116,7 +116,7 @@ Public Class frmFindPictureCustomerVehicle
         strSQL = strSQL & "ImageName='" & Replace(strImageName, "'", "''") & "' "
         strSQL = strSQL & "where ID=" & CStr(frmAddEditEquipment.EquipmentID)
         With New renveNix.RunSql(PublicConnectionString)
-            .RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+            .RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
         End With
     End Sub
 

@@ -63,7 +63,7 @@ Public Class frmInvoiceStatementChooseInvoice
             Dim strError As String
             Dim e As New renveNix.ErrorLogging
             strError = Assembly.GetExecutingAssembly.GetName.Name
-            e.LogError(strError, MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            e.LogError(strError, MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
         ' Runs even when the fill fails, so it formats whatever source the grid already holds.
         SetupGrid()
@@ -93,7 +93,7 @@ Public Class frmInvoiceStatementChooseInvoice
             Dim strError As String
             Dim e As New renveNix.ErrorLogging
             strError = Assembly.GetExecutingAssembly.GetName.Name
-            e.LogError(strError, MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            e.LogError(strError, MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
 
@@ -112,7 +112,7 @@ Public Class frmInvoiceStatementChooseInvoice
         strSQL = strSQL & ")"
 
         Dim s As New renveNix.RunSql(PublicConnectionString)
-        s.RunQuery(strSQL, MethodInfo.GetCurrentMethod.Name.ToString)
+        s.RunQuery(strSQL, MethodInfo.GetCurrentMethod.Name)
     End Sub
     Private Sub PopulateTable()
         If Me.radOutstandingInvoices.Checked = True Then
@@ -141,7 +141,7 @@ Public Class frmInvoiceStatementChooseInvoice
             Dim strError As String
             Dim e As New renveNix.ErrorLogging
             strError = Assembly.GetExecutingAssembly.GetName.Name
-            e.LogError(strError, MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            e.LogError(strError, MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
     Private Sub WriteTempTable(ByVal OrderID As Integer, ByVal InvoiceNo As Integer, ByVal InvoiceDate As Date, ByVal ReceivablesMainID As Integer)
@@ -159,7 +159,7 @@ Public Class frmInvoiceStatementChooseInvoice
         strWork = strWork & "" & CStr(ReceivablesMainID) & ""
         strWork = strWork & ")"
         Dim b As New renveNix.RunSql(PublicConnectionString)
-        b.RunQuery(strWork, MethodInfo.GetCurrentMethod.Name.ToString)
+        b.RunQuery(strWork, MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     Private Sub SetupGrid()
@@ -226,7 +226,7 @@ Public Class frmInvoiceStatementChooseInvoice
 
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         Try
-            intCurrentRowIndex = CInt(Me.DataGridView1.CurrentRow.Index.ToString)
+            intCurrentRowIndex = Me.DataGridView1.CurrentRow.Index
             intCurrentRowDBID = CInt(Me.DataGridView1(0, intCurrentRowIndex).Value)
             intOrderIDClicked = CInt(Me.DataGridView1(1, intCurrentRowIndex).Value)
         Catch ex As Exception
@@ -239,7 +239,7 @@ Public Class frmInvoiceStatementChooseInvoice
             booGridClicked = True
             ' CurrentRow can be Nothing, for example on a header click. The exception then sets
             ' the DB ID to 0, and the order ID keeps its last value.
-            intCurrentRowIndex = CInt(Me.DataGridView1.CurrentRow.Index.ToString)
+            intCurrentRowIndex = Me.DataGridView1.CurrentRow.Index
             intCurrentRowDBID = CInt(Me.DataGridView1(0, intCurrentRowIndex).Value)
             intOrderIDClicked = CInt(Me.DataGridView1(1, intCurrentRowIndex).Value)
         Catch ex As Exception

@@ -117,8 +117,8 @@ Public Class frmMain
         Try
             ' Column 0 is the hidden ID. Any failure, such as no current row or a null ID, sets
             ' intCustomerID to 0. Anything below 1 is treated as no selection.
-            intCustomerID = CInt(DataGridView1.Item(0, CInt _
-            (DataGridView1.CurrentRow.Index.ToString)).Value)
+            intCustomerID = CInt(DataGridView1.Item(0, _
+            DataGridView1.CurrentRow.Index).Value)
             btnEdit.Enabled = True
         Catch ex As Exception
             intCustomerID = 0
@@ -168,8 +168,8 @@ Public Class frmMain
             Dim strProgramName As String = System.Reflection. _
             Assembly.GetExecutingAssembly().GetName().Name
             Dim strProcedureName As String = System.Reflection _
-            .MethodBase.GetCurrentMethod().Name.ToString
-            objLogging.LogError(strProgramName, strProcedureName, ex.Message.ToString)
+            .MethodBase.GetCurrentMethod().Name
+            objLogging.LogError(strProgramName, strProcedureName, ex.Message)
         End Try
     End Sub
     Private Sub SetupGrid()
@@ -226,7 +226,7 @@ Public Class frmMain
         ' admin. Quotes are doubled so a login containing ' stays inside the SQL literal.
         strSQL = "DELETE FROM CustomersMain where FullName='*" & Replace(PublicLoginID, "'", "''") & "'"
         Dim objUpdate As New RunSql(PublicConnectionString)
-        objUpdate.RunQuery(strSQL, CStr(Reflection.MethodBase.GetCurrentMethod().Name))
+        objUpdate.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().Name)
         Dim objUtils As New Utils
         objUtils.PauseTime(0)
     End Sub
@@ -283,7 +283,7 @@ Public Class frmMain
     Private Sub DeleteCustomer()
         strSQL = "DELETE FROM CustomersMain where ID=" & CStr(intCustomerID)
         Dim objData As New RunSql(PublicConnectionString)
-        objData.RunQuery(strSQL, CStr(Reflection.MethodBase.GetCurrentMethod().Name))
+        objData.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().Name)
         Dim objUtils As New Utils
         objUtils.PauseTime(0)
         FillDataGrid(DataGridSQL)
@@ -297,12 +297,12 @@ Public Class frmMain
 
         strSQL = "DELETE FROM CustomersMain where ID=" & CStr(intCustomerID)
         Dim objData As New RunSql(PublicConnectionString)
-        objData.RunQuery(strSQL, CStr(Reflection.MethodBase.GetCurrentMethod().Name))
+        objData.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().Name)
 
         ' Runs after the customer row is gone. It relies on intCustomerID still holding the same
         ' value between the two statements.
         strSQL = "DELETE from EquipmentMain where CustomerID=" & intCustomerID
-        objData.RunQuery(strSQL, CStr(Reflection.MethodBase.GetCurrentMethod().Name))
+        objData.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().Name)
 
         Dim objUtils As New Utils
         objUtils.PauseTime(0)
@@ -325,16 +325,16 @@ Public Class frmMain
             For Each Row In dsVehicle.Tables(0).Rows
                 strSQL = "DELETE from EquipmentMaintenance where EquipmentID=" & Row.Item("ID")
                 Dim objData As New RunSql(PublicConnectionString)
-                objData.RunQuery(strSQL, CStr(Reflection.MethodBase.GetCurrentMethod().Name))
+                objData.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().Name)
             Next
         Catch ex As Exception
             Dim objLogging As New ErrorLogging
             Dim strProgramName As String = System.Reflection. _
             Assembly.GetExecutingAssembly().GetName().Name
             Dim strProcedureName As String = System.Reflection. _
-            MethodBase.GetCurrentMethod().Name.ToString
+            MethodBase.GetCurrentMethod().Name
             objLogging.LogError(strProgramName, strProcedureName,
-            ex.Message.ToString)
+            ex.Message)
         End Try
 
     End Sub
@@ -361,9 +361,9 @@ Public Class frmMain
             Dim strProgramName As String = System.Reflection. _
             Assembly.GetExecutingAssembly().GetName().Name
             Dim strProcedureName As String = System.Reflection. _
-            MethodBase.GetCurrentMethod().Name.ToString
+            MethodBase.GetCurrentMethod().Name
             objLogging.LogError(strProgramName, strProcedureName,
-            ex.Message.ToString)
+            ex.Message)
 
         End Try
 

@@ -67,7 +67,7 @@ Public Class frmMaintenanceDetailsDisplay
             ' On failure the error is only logged. Any text built before it is still shown below.
             With New renveNix.ErrorLogging
                 Dim ThisApp As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                .LogError(ThisApp, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+                .LogError(ThisApp, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End With
 
         End Try

@@ -98,8 +98,8 @@ Public Class frmMod
             Dim GetErrorInfo As New renveNix.ErrorLogging
             Dim strModule, strProcedure As String
             strModule = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strProcedure = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            GetErrorInfo.LogError(strModule, strProcedure, ex.Message.ToString)
+            strProcedure = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            GetErrorInfo.LogError(strModule, strProcedure, ex.Message)
         End Try
     End Sub
     Private Sub ReadData()
@@ -149,8 +149,8 @@ Public Class frmMod
             Dim GetErrorInfo As New renveNix.ErrorLogging
             Dim strModule, strProcedure As String
             strModule = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strProcedure = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            GetErrorInfo.LogError(strModule, strProcedure, ex.Message.ToString)
+            strProcedure = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            GetErrorInfo.LogError(strModule, strProcedure, ex.Message)
         End Try
         Return strName
     End Function

@@ -103,7 +103,7 @@ Public Class frmPictureAddEdit
         strQuery = strQuery & "MainImageName='" & Replace(ImageName, "'", "''") & "'"
 
         Dim RunSql As New renveNix.RunSql(modPublicVars.PublicConnectionString)
-        RunSql.RunQuery(strQuery, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        RunSql.RunQuery(strQuery, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
     ''' <summary>
@@ -118,7 +118,7 @@ Public Class frmPictureAddEdit
         strQuery = strQuery & "where ID=" & customerID
 
         Dim RunSql As New renveNix.RunSql(modPublicVars.PublicConnectionString)
-        RunSql.RunQuery(strQuery, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        RunSql.RunQuery(strQuery, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
     ''' <summary>

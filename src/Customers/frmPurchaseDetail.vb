@@ -79,7 +79,7 @@ Public Class frmPurchaseDetail
             Dim objErrorLogger As ErrorLogging
             objErrorLogger = New ErrorLogging
             strErrFunctionName = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            objErrorLogger.LogError(strErrFunctionName, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+            objErrorLogger.LogError(strErrFunctionName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -116,7 +116,7 @@ Public Class frmPurchaseDetail
 #Region "Form Events"
     Private Sub DataGridView1_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         Try
-            intCurrentRowIndex = CInt(DataGridView1.CurrentRow.Index.ToString)
+            intCurrentRowIndex = DataGridView1.CurrentRow.Index
             intCurrentRowDBID = CInt(DataGridView1.Item(0, intCurrentRowIndex).Value)
         Catch ex As Exception
             ' Zero marks that no row could be read, for example when the grid is empty.
@@ -196,7 +196,7 @@ Public Class frmPurchaseDetail
             Dim objErrorLogger As ErrorLogging
             objErrorLogger = New ErrorLogging
             strErrFunctionName = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            objErrorLogger.LogError(strErrFunctionName, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+            objErrorLogger.LogError(strErrFunctionName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
         End Try
     End Sub
 End Class

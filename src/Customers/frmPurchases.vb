@@ -58,8 +58,8 @@ Public Class frmPurchases
             ' On failure the error is logged and the grid keeps whatever it showed before.
             Dim EL As New renveNix.ErrorLogging
             EL.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name,
-                        System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString,
-                        ex.Message.ToString)
+                        System.Reflection.MethodInfo.GetCurrentMethod.Name,
+                        ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -81,7 +81,7 @@ Public Class frmPurchases
     End Sub
     Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         Try
-            intCurrentRowIndex = Me.DataGridView1.CurrentRow.Index.ToString
+            intCurrentRowIndex = Me.DataGridView1.CurrentRow.Index
             ' Reads the hidden ID column of the clicked row.
             intCurrentRowDBID = Me.DataGridView1.Item(0, intCurrentRowIndex).Value
             intSalesID = intCurrentRowDBID

@@ -62,8 +62,8 @@ Public Class frmReferralInfo
             ' On failure the list stays empty, but a name can still be typed.
             Dim EL As New renveNix.ErrorLogging
             EL.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name,
-                        System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString,
-                        ex.Message.ToString)
+                        System.Reflection.MethodInfo.GetCurrentMethod.Name,
+                        ex.Message)
         End Try
 
     End Sub
@@ -84,7 +84,7 @@ Public Class frmReferralInfo
 
         Dim RS As New renveNix.RunSql(PublicConnectionString)
         ' The second argument names the caller, here "frmReferralInfo:btnSaveAndClose_Click".
-        RS.RunQuery(SQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        RS.RunQuery(SQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
         Me.Close()
 

@@ -87,7 +87,7 @@ Public Class frmVehiclesPictures
         strSql = strSql & _
         "where ID=" & frmAddEditEquipment.EquipmentID
         Dim RunSql = New renveNix.RunSql(PublicConnectionString)
-        RunSql.RunQuery(strSql, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        RunSql.RunQuery(strSql, System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

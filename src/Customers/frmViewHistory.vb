@@ -61,13 +61,13 @@ Public Class frmViewHistory
                 strSQL2 += "'" & CDate(dr("ClosedDateTime")).ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
                 strSQL2 &= ")"
                 Dim RunQuery2 As New renveNix.RunSql(PublicConnectionString)
-                RunQuery2.RunQuery(strSQL2, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+                RunQuery2.RunQuery(strSQL2, System.Reflection.MethodBase.GetCurrentMethod().Name)
             Next
         Catch ex As Exception
             Dim ErrorLog As New renveNix.ErrorLogging
             Dim strAssemblyName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            ErrorLog.LogError(strAssemblyName, strMethodName, ex.Message.ToString())
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            ErrorLog.LogError(strAssemblyName, strMethodName, ex.Message)
         End Try
         Dim utils = New renveNix.Utils
         utils.PauseTime(0)
@@ -82,7 +82,7 @@ Public Class frmViewHistory
         strSQL &= "[Symptom] nvarchar(255))"
 
         Dim RunQuery As New renveNix.RunSql(PublicConnectionString)
-        RunQuery.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+        RunQuery.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
 
@@ -90,7 +90,7 @@ Public Class frmViewHistory
         strSQL = "DROP TABLE " & TableName
 
         Dim RunQuery As New renveNix.RunSql(PublicConnectionString)
-        RunQuery.RunQueryNoError(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+        RunQuery.RunQueryNoError(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
 
@@ -114,8 +114,8 @@ Public Class frmViewHistory
         Catch ex As Exception
             Dim ErrorLog As New renveNix.ErrorLogging
             Dim strAssemblyName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            ErrorLog.LogError(strAssemblyName, strMethodName, ex.Message.ToString())
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            ErrorLog.LogError(strAssemblyName, strMethodName, ex.Message)
         End Try
     End Sub
 
@@ -154,7 +154,7 @@ Public Class frmViewHistory
                 'first delete any open invoices that someone has clicked to view
                 Dim strSQL = "DELETE from OpenInvoicesMain where OrderID=" & intOrderID
                 Dim RunQuery = New renveNix.RunSql(PublicConnectionString)
-                RunQuery.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+                RunQuery.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
                 Dim LoadEstimateInvoice As Reports.LoadEstimateInvoice = New Reports.LoadEstimateInvoice(60, intOrderID, False, PublicConnectionString, PublicAppInitials)
             End If
         End If
@@ -182,8 +182,8 @@ Public Class frmViewHistory
         Catch ex As Exception
             Dim ErrorLog As New renveNix.ErrorLogging
             Dim strAssemblyName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            ErrorLog.LogError(strAssemblyName, strMethodName, ex.Message.ToString())
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            ErrorLog.LogError(strAssemblyName, strMethodName, ex.Message)
         End Try
     End Function
 

@@ -33,8 +33,8 @@ Public Class frmViewHistoryMove
             'handle the error
             Dim elog As New renveNix.ErrorLogging
             Dim sAppName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            elog.LogError(sAppName, sProcName, exErr.Message.ToString)
+            Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            elog.LogError(sAppName, sProcName, exErr.Message)
         End Try
         ' The customer list includes the source customer.
         strSql = "select ID, FullName from CustomersMain order by SortName"
@@ -50,8 +50,8 @@ Public Class frmViewHistoryMove
             'handle the error
             Dim elog As New renveNix.ErrorLogging
             Dim sAppName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            elog.LogError(sAppName, sProcName, exErr.Message.ToString)
+            Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            elog.LogError(sAppName, sProcName, exErr.Message)
         End Try
     End Sub
 
@@ -100,20 +100,20 @@ Public Class frmViewHistoryMove
             ' orders already updated keep the new customer.
             For Each DR As DataRow In dst.Tables(0).Rows
                 'update orders main
-                runSQL.RunQuery("Update OrdersMain SET CustomerID=" & intCustomerID & " where ID=" & DR("ID"), System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+                runSQL.RunQuery("Update OrdersMain SET CustomerID=" & intCustomerID & " where ID=" & DR("ID"), System.Reflection.MethodBase.GetCurrentMethod().Name)
                 'update orders items
-                runSQL.RunQuery("Update OrdersItems SET CustomerID=" & intCustomerID & " where OrderID=" & DR("ID"), System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+                runSQL.RunQuery("Update OrdersItems SET CustomerID=" & intCustomerID & " where OrderID=" & DR("ID"), System.Reflection.MethodBase.GetCurrentMethod().Name)
                 'update estimates main
-                runSQL.RunQuery("Update EstimatesMain SET CustomerID=" & intCustomerID & " where OrderID=" & DR("ID"), System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+                runSQL.RunQuery("Update EstimatesMain SET CustomerID=" & intCustomerID & " where OrderID=" & DR("ID"), System.Reflection.MethodBase.GetCurrentMethod().Name)
                 'update open invoices main
-                runSQL.RunQuery("Update OpenInvoicesMain SET CustomerID=" & intCustomerID & " where OrderID=" & DR("ID"), System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+                runSQL.RunQuery("Update OpenInvoicesMain SET CustomerID=" & intCustomerID & " where OrderID=" & DR("ID"), System.Reflection.MethodBase.GetCurrentMethod().Name)
             Next
         Catch exErr As Exception
             'handle the error
             Dim elog As New renveNix.ErrorLogging
             Dim sAppName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            elog.LogError(sAppName, sProcName, exErr.Message.ToString)
+            Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            elog.LogError(sAppName, sProcName, exErr.Message)
         End Try
     End Sub
 

@@ -77,12 +77,12 @@ Public Class frmVisits
                 SetupGrid()
                 Util.PauseTime(0)
             Catch ex As Exception
-                Dim strProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
+                Dim strProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
                 Dim strModuleName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
                 Dim eL As New renveNix.ErrorLogging()
                 ' On failure the error is logged, and the grid keeps its previous data
                 ' source.
-                eL.LogError(strModuleName, strProcedureName, ex.Message.ToString)
+                eL.LogError(strModuleName, strProcedureName, ex.Message)
                 connaccess.Close()
             End Try
 
@@ -109,7 +109,7 @@ Public Class frmVisits
         Try
             ' With no current row this throws. The catch then resets the stored ID to 0 and leaves
             ' the detail text unchanged.
-            intCurrentRowIndex = DataGridView1.CurrentRow.Index.ToString
+            intCurrentRowIndex = DataGridView1.CurrentRow.Index
             intCurrentRowDBID = DataGridView1.Item(0, intCurrentRowIndex).Value()
             Call GetDetail(intCurrentRowDBID)
 
@@ -162,10 +162,10 @@ Public Class frmVisits
             connaccess2.Close()
 
         Catch ex As Exception
-            Dim strProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
+            Dim strProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             Dim strModuleName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
             Dim eL As New renveNix.ErrorLogging()
-            eL.LogError(strModuleName, strProcedureName, ex.Message.ToString)
+            eL.LogError(strModuleName, strProcedureName, ex.Message)
             If eappt IsNot Nothing Then eappt.Close()
             If connaccess2 IsNot Nothing Then connaccess2.Close()
         End Try
