@@ -414,7 +414,7 @@ Public Class frmMod
     ''' </summary>
     Public booCompanyNameDefault As Boolean
     Private Sub btnNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNotes.Click
-        Dim frmNew As New Tools.frmNotes(PublicConnectionString, PublicAppInitials, 10, frmMain.intCustomerID)
+        Dim frmNew As New Tools.frmNotes(PublicConnectionString, PublicAppInitials, renveNix.Enums.NoteTypes.GeneralNotes, frmMain.intCustomerID)
         frmNew.ShowDialog()
     End Sub
 

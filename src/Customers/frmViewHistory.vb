@@ -155,7 +155,7 @@ Public Class frmViewHistory
                 Dim strSQL = "DELETE from OpenInvoicesMain where OrderID=" & intOrderID
                 Dim RunQuery = New renveNix.RunSql(PublicConnectionString)
                 RunQuery.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
-                Dim LoadEstimateInvoice As Reports.LoadEstimateInvoice = New Reports.LoadEstimateInvoice(60, intOrderID, False, PublicConnectionString, PublicAppInitials)
+                Dim LoadEstimateInvoice As Reports.LoadEstimateInvoice = New Reports.LoadEstimateInvoice(renveNix.Enums.ReportNames.Invoice, intOrderID, False, PublicConnectionString, PublicAppInitials)
             End If
         End If
         FillListBox()
