@@ -210,9 +210,9 @@ Public Class frmFindByTagOrEIN
 #Region "Populate Listbox"
     Private Sub FillCustomersMainListBox()
         ' The customer window that opened this one shows the found customer.
-        Dim showFullName As frmMain = Owner
+        Dim frmOwner As frmMain = Owner
         ' intFoundCustomerID is an Integer, so it is concatenated into the SQL without quoting.
-        showFullName.FillDataGrid("select ID, FullName, CompanyName, ContactPhone from CustomersMain where ID=" & intFoundCustomerID)
+        frmOwner.FillDataGrid("select ID, FullName, CompanyName, ContactPhone from CustomersMain where ID=" & intFoundCustomerID)
     End Sub
 #End Region
 End Class

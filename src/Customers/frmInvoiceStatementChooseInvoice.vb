@@ -60,10 +60,10 @@ Public Class frmInvoiceStatementChooseInvoice
             Dim u As New renveNix.Utils
             u.PauseTime(0)
         Catch ex As Exception
-            Dim strError As String
-            Dim e As New renveNix.ErrorLogging
-            strError = Assembly.GetExecutingAssembly.GetName.Name
-            e.LogError(strError, MethodBase.GetCurrentMethod.Name, ex.Message)
+            Dim strAppName As String
+            Dim errLog As New renveNix.ErrorLogging
+            strAppName = Assembly.GetExecutingAssembly.GetName.Name
+            errLog.LogError(strAppName, MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
         ' Runs even when the fill fails, so it formats whatever source the grid already holds.
         SetupGrid()
@@ -90,10 +90,10 @@ Public Class frmInvoiceStatementChooseInvoice
                 Me.cmbFind.Items.Add(New VDPair(dr.Item("ID"), "" & dr.Item("FullName")))
             Next
         Catch ex As Exception
-            Dim strError As String
-            Dim e As New renveNix.ErrorLogging
-            strError = Assembly.GetExecutingAssembly.GetName.Name
-            e.LogError(strError, MethodBase.GetCurrentMethod.Name, ex.Message)
+            Dim strAppName As String
+            Dim errLog As New renveNix.ErrorLogging
+            strAppName = Assembly.GetExecutingAssembly.GetName.Name
+            errLog.LogError(strAppName, MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
 
@@ -138,10 +138,10 @@ Public Class frmInvoiceStatementChooseInvoice
                       CInt(Val("" & dr.Item("OrderNumber"))), CDate(dr.Item("CreationDateTime")), 0)
             Next
         Catch ex As Exception
-            Dim strError As String
-            Dim e As New renveNix.ErrorLogging
-            strError = Assembly.GetExecutingAssembly.GetName.Name
-            e.LogError(strError, MethodBase.GetCurrentMethod.Name, ex.Message)
+            Dim strAppName As String
+            Dim errLog As New renveNix.ErrorLogging
+            strAppName = Assembly.GetExecutingAssembly.GetName.Name
+            errLog.LogError(strAppName, MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
     Private Sub WriteTempTable(ByVal OrderID As Integer, ByVal InvoiceNo As Integer, ByVal InvoiceDate As Date, ByVal ReceivablesMainID As Integer)
