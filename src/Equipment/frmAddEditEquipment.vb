@@ -112,8 +112,8 @@ Public Class frmAddEditEquipment
         Catch ex As Exception
             Dim setErrorLogging As New renveNix.ErrorLogging
             Dim currentAssembly As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim currentMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            setErrorLogging.LogError(currentAssembly, currentMethod, ex.Message.ToString)
+            Dim currentMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            setErrorLogging.LogError(currentAssembly, currentMethod, ex.Message)
         End Try
     End Sub
 
@@ -212,8 +212,8 @@ Public Class frmAddEditEquipment
         Catch ex As Exception
             Dim setErrorLogging As New renveNix.ErrorLogging
             Dim currentAssembly As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim currentMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            setErrorLogging.LogError(currentAssembly, currentMethod, ex.Message.ToString)
+            Dim currentMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            setErrorLogging.LogError(currentAssembly, currentMethod, ex.Message)
         End Try
     End Sub
 
@@ -235,8 +235,8 @@ Public Class frmAddEditEquipment
         Catch ex As Exception
             Dim setErrorLogging As New renveNix.ErrorLogging
             Dim currentAssembly As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim currentMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            setErrorLogging.LogError(currentAssembly, currentMethod, ex.Message.ToString)
+            Dim currentMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            setErrorLogging.LogError(currentAssembly, currentMethod, ex.Message)
         End Try
     End Sub
 
@@ -256,7 +256,7 @@ Public Class frmAddEditEquipment
 
         strSQL = "DELETE FROM EquipmentMain where ID=" & EquipmentID
         runSQL = New renveNix.RunSql(PublicVars.PublicConnectionString)
-        runSQL.RunQuery(strSQL, Me.Text.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        runSQL.RunQuery(strSQL, Me.Text & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
         Dim setUtils As New renveNix.Utils
         setUtils.PauseTime(0)
@@ -436,8 +436,8 @@ Public Class frmAddEditEquipment
         Catch ex As Exception
             Dim setErrorLogging As New renveNix.ErrorLogging
             Dim currentAssembly As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim currentMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            setErrorLogging.LogError(currentAssembly, currentMethod, ex.Message.ToString)
+            Dim currentMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            setErrorLogging.LogError(currentAssembly, currentMethod, ex.Message)
         End Try
         CreateEquipmentName()
     End Sub

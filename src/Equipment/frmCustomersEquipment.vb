@@ -73,8 +73,8 @@ Public Class frmCustomersEquipment
         Catch ex As Exception
             Dim errcls As New renveNix.ErrorLogging
             Dim tmpAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim tmpMethodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            errcls.LogError(tmpAssemblyName, tmpMethodName, ex.Message.ToString)
+            Dim tmpMethodName As String = Reflection.MethodBase.GetCurrentMethod().Name
+            errcls.LogError(tmpAssemblyName, tmpMethodName, ex.Message)
         End Try
     End Sub
     Private Sub cmbVehicle_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbVehicle.SelectedIndexChanged
@@ -153,7 +153,7 @@ Public Class frmCustomersEquipment
             ' any click.
             Dim strSQL As String = "DELETE from EquipmentMaintenance where ID=" & MaintenanceID
             Dim cls As New renveNix.RunSql(PublicVars.PublicConnectionString)
-            cls.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+            cls.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().Name)
             Dim clsU As New renveNix.Utils
             clsU.PauseTime(0)
         End If
@@ -196,8 +196,8 @@ Public Class frmCustomersEquipment
         Catch ex As Exception
             Dim errcls As New renveNix.ErrorLogging
             Dim tmpAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim tmpMethodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            errcls.LogError(tmpAssemblyName, tmpMethodName, ex.Message.ToString)
+            Dim tmpMethodName As String = Reflection.MethodBase.GetCurrentMethod().Name
+            errcls.LogError(tmpAssemblyName, tmpMethodName, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -242,8 +242,8 @@ Public Class frmCustomersEquipment
             Catch ex As Exception
                 Dim errcls As New renveNix.ErrorLogging
                 Dim tmpAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim tmpMethodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString
-                errcls.LogError(tmpAssemblyName, tmpMethodName, ex.Message.ToString)
+                Dim tmpMethodName As String = Reflection.MethodBase.GetCurrentMethod().Name
+                errcls.LogError(tmpAssemblyName, tmpMethodName, ex.Message)
             End Try
             SetupGrid()
             dgMaintenanceScheduling.SelectionMode = DataGridViewSelectionMode.FullRowSelect
@@ -320,7 +320,7 @@ Public Class frmCustomersEquipment
         strSQL = strSQL & "NextRunTimeIn numeric(18,2)"
         strSQL = strSQL & ")"
         Dim cls As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        cls.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        cls.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     Private Sub PopulateTableMaintenance()
         Dim strSQL As String = String.Empty
@@ -351,8 +351,8 @@ Public Class frmCustomersEquipment
         Catch ex As Exception
             Dim errcls As New renveNix.ErrorLogging
             Dim tmpAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim tmpMethodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            errcls.LogError(tmpAssemblyName, tmpMethodName, ex.Message.ToString)
+            Dim tmpMethodName As String = Reflection.MethodBase.GetCurrentMethod().Name
+            errcls.LogError(tmpAssemblyName, tmpMethodName, ex.Message)
         End Try
     End Sub
     Private Sub PopulateTableMaintenanceRunTime(ByVal ID As Integer, ByVal ItemName As String, ByVal RunTimeInterval As Integer, ByVal LastRunTimeIn As Double, ByVal NextRunTimeIn As Double)
@@ -371,7 +371,7 @@ Public Class frmCustomersEquipment
         strSQL = strSQL & "" & NextRunTimeIn & ""
         strSQL = strSQL & ")"
         Dim cls As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        cls.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        cls.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     Private Sub PopulateTableMaintenanceMonths(ByVal ID As Integer, ByVal ItemName As String, ByVal MonthsInterval As Integer, ByVal LastDate As Date, ByVal NextDate As Date)
         Dim clsDates As New renveNix.TranslateDates
@@ -389,7 +389,7 @@ Public Class frmCustomersEquipment
         strSQL = strSQL & "'" & clsDates.MakeUSDate(CStr(NextDate)) & "'"
         strSQL = strSQL & ")"
         Dim cls As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        cls.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        cls.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     ''' <summary>
     ''' Indexes follow the column order of the per-login table built in CreateTableMaintenance: 0
@@ -433,7 +433,7 @@ Public Class frmCustomersEquipment
         Try
             ' Column 0 is the hidden ID column. Any failure, such as no current row, sets
             ' MaintenanceID to 0.
-            MaintenanceID = CInt(dgMaintenanceScheduling.Item(0, CInt(dgMaintenanceScheduling.CurrentRow.Index.ToString)).Value)
+            MaintenanceID = CInt(dgMaintenanceScheduling.Item(0, dgMaintenanceScheduling.CurrentRow.Index).Value)
         Catch ex As Exception
             MaintenanceID = 0
         End Try

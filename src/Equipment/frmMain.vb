@@ -92,7 +92,7 @@ Public Class frmMain
         Dim query As String = "DELETE from EquipmentMain where EquipmentName='*" & Replace(PublicVars.PublicLoginID, "'", "''") & "'"
         Dim sqlRunner As New RunSql(PublicVars.PublicConnectionString)
         ' The second argument labels the query as "frmMain:DeleteBlankRecords".
-        sqlRunner.RunQuery(query, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sqlRunner.RunQuery(query, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
 
         Dim timeUtils As New Utils
         timeUtils.PauseTime(0)
@@ -158,8 +158,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim errorLogger As New ErrorLogging
             Dim appName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            errorLogger.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name
+            errorLogger.LogError(appName, methodName, ex.Message)
         End Try
 
     End Sub
@@ -217,7 +217,7 @@ Public Class frmMain
     Private Sub DeleteItem()
         Dim query As String = "DELETE FROM EquipmentMain where ID=" & EquipmentID
         Dim sqlRunner As New RunSql(PublicVars.PublicConnectionString)
-        sqlRunner.RunQuery(query, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sqlRunner.RunQuery(query, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
 
         Dim timeUtils As New Utils
         timeUtils.PauseTime(0)
@@ -247,8 +247,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim errorLogger As New ErrorLogging
             Dim appName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            errorLogger.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name
+            errorLogger.LogError(appName, methodName, ex.Message)
         End Try
 
     End Sub
@@ -299,8 +299,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim errorLogger As New ErrorLogging
             Dim appName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            errorLogger.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name
+            errorLogger.LogError(appName, methodName, ex.Message)
         End Try
 
         Return setting

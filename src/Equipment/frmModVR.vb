@@ -129,8 +129,8 @@ Public Class frmModVR
         Catch ex As Exception
             Dim dbE As New renveNix.ErrorLogging
             Dim strClass As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name()
-            Dim strMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            dbE.LogError(strClass, strMethod, ex.Message.ToString())
+            Dim strMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            dbE.LogError(strClass, strMethod, ex.Message)
 
         End Try
 
@@ -218,8 +218,8 @@ Public Class frmModVR
         Catch ex As Exception
             Dim dbE As New renveNix.ErrorLogging
             Dim strClass As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name()
-            Dim strMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            dbE.LogError(strClass, strMethod, ex.Message.ToString())
+            Dim strMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            dbE.LogError(strClass, strMethod, ex.Message)
         End Try
 
         ' This runs after the Try, so the vehicle name is rebuilt even when the model query fails.
