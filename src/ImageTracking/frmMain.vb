@@ -135,7 +135,7 @@ Public Class frmMain
         GridClicked = True
         Try
             ' Column 0 holds the record ID even though it is hidden.
-            ImageID = DataGridView1.Item(0, CInt(DataGridView1.CurrentRow.Index.ToString)).Value()
+            ImageID = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value()
             ReadData()
             btnEdit.Enabled = True
         Catch ex As Exception
@@ -168,8 +168,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim clsError As New ErrorLogging
             Dim sCurrentProject As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim sCurrentSub As String = MethodBase.GetCurrentMethod().Name.ToString
-            clsError.LogError(sCurrentProject, sCurrentSub, ex.Message.ToString)
+            Dim sCurrentSub As String = MethodBase.GetCurrentMethod().Name
+            clsError.LogError(sCurrentProject, sCurrentSub, ex.Message)
         End Try
 
     End Sub
@@ -220,7 +220,7 @@ Public Class frmMain
         " where ImageTitle='*" & Replace(PublicVars.PublicLoginID, "'", "''") & "'"
 
         Dim clsDR As New RunSql(PublicVars.PublicConnectionString)
-        clsDR.RunQuery(SQL, Me.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name)
+        clsDR.RunQuery(SQL, Me.Name & ":" & MethodBase.GetCurrentMethod.Name)
         Dim clsUtil As New Utils
         clsUtil.PauseTime(0)
     End Sub

@@ -101,8 +101,8 @@ Public Class frmTrackImages
         Catch ex As Exception
             Dim errLogging As New renveNix.ErrorLogging
             Dim strErrorSource As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strErrorMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            errLogging.LogError(strErrorSource, strErrorMethodName, ex.Message.ToString)
+            Dim strErrorMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            errLogging.LogError(strErrorSource, strErrorMethodName, ex.Message)
         End Try
 
     End Sub
@@ -169,7 +169,7 @@ Public Class frmTrackImages
         ' ID. Doubling apostrophes keeps an ID such as ab'c inside the SQL literal as ab''c.
         Dim strSQL As String = "DELETE FROM ImagesMain where ImageTitle='*" & Replace(PublicVars.PublicLoginID, "'", "''") & "'"
         Dim dbUpdateData As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        dbUpdateData.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        dbUpdateData.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.Name)
         Dim objUtils As New renveNix.Utils
         objUtils.PauseTime(0)
 
@@ -234,7 +234,7 @@ Public Class frmTrackImages
         Try
             ' Column 0 must hold ID. Any failure here, such as a header click or no current row,
             ' leaves ImageID at 0 and the edit fields hidden.
-            ImageID = DataGridView1.Item(0, CInt(DataGridView1.CurrentRow.Index.ToString)).Value
+            ImageID = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value
             ReadData()
         Catch ex As Exception
             ImageID = 0
