@@ -88,9 +88,9 @@ Public Class frmAddEditEquipment
         Dim setEnums As New renveNix.Enums
         Dim intEquipType As Integer = 0
         If PublicVars.PublicAppInitials = "sa" Then
-            intEquipType = 5
+            intEquipType = renveNix.Enums.EquipmentTypes.Vehicle
         ElseIf PublicVars.PublicAppInitials = "se" Then
-            intEquipType = 10
+            intEquipType = renveNix.Enums.EquipmentTypes.Equipment
         End If
 
         Return intEquipType
@@ -192,7 +192,7 @@ Public Class frmAddEditEquipment
         Dim setGetImages As New renveNix.DBGetSetImages(PublicVars.PublicConnectionString)
         ' The picture is looked up by this item's ID with image type 10, and its Location becomes
         ' the file path.
-        setGetImages.GetInfoByRefIDAndImageType(Me.EquipmentID, 10)
+        setGetImages.GetInfoByRefIDAndImageType(Me.EquipmentID, renveNix.Enums.ImageOwnerTypes.Vehicle)
         strImageName = setGetImages.Location
         LoadImage(Me.EquipmentID)
     End Sub
@@ -322,7 +322,7 @@ Public Class frmAddEditEquipment
             MsgBox("Choose an item.")
             Exit Sub
         End If
-        Dim setFrmImages As New ImageTracking.frmMain(PublicVars.PublicConnectionString, PublicVars.PublicAppInitials, PublicVars.PublicLoginID, 10, Me.EquipmentID)
+        Dim setFrmImages As New ImageTracking.frmMain(PublicVars.PublicConnectionString, PublicVars.PublicAppInitials, PublicVars.PublicLoginID, renveNix.Enums.ImageOwnerTypes.Vehicle, Me.EquipmentID)
         setFrmImages.ShowDialog()
     End Sub
 
@@ -394,7 +394,7 @@ Public Class frmAddEditEquipment
 
         WriteData()
         Dim setCheckAddEquipment As New renveNix.EquipmentProcs()
-        setCheckAddEquipment.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, 5, PublicVars.PublicConnectionString)
+        setCheckAddEquipment.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, renveNix.Enums.EquipmentTypes.Vehicle, PublicVars.PublicConnectionString)
         FillListBox()
     End Sub
 
@@ -402,7 +402,7 @@ Public Class frmAddEditEquipment
         strButtonClicked = "Update"
         If PassValidations() Then
             Dim setCheckAddEquipment As New renveNix.EquipmentProcs()
-            setCheckAddEquipment.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, 5, PublicVars.PublicConnectionString)
+            setCheckAddEquipment.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, renveNix.Enums.EquipmentTypes.Vehicle, PublicVars.PublicConnectionString)
             WriteData()
             FillListBox()
             MsgBox("Item Updated.")

@@ -185,7 +185,7 @@ Public Class frmCustomersEquipment
                 RunTime = Val("" & dRow.Item("RunTimeCurrent"))
 
                 Dim clsI As New renveNix.DBGetSetImages(PublicVars.PublicConnectionString)
-                clsI.GetInfoByRefIDAndImageType(EquipmentID, 10)
+                clsI.GetInfoByRefIDAndImageType(EquipmentID, renveNix.Enums.ImageOwnerTypes.Vehicle)
                 LoadImage(clsI.Location)
 
                 ' The flag is checked before the grid is filled. Both depend on EquipmentID and

@@ -54,9 +54,9 @@ Public Class frmModVR
 
         ' "sa" and "vr" map to 5 and "se" maps to 10. Any other initials give 0.
         If PublicVars.PublicAppInitials = "sa" Or PublicVars.PublicAppInitials = "vr" Then
-            intReturn = 5
+            intReturn = renveNix.Enums.EquipmentTypes.Vehicle
         ElseIf PublicVars.PublicAppInitials = "se" Then
-            intReturn = 10
+            intReturn = renveNix.Enums.EquipmentTypes.Equipment
         End If
 
         Return intReturn
@@ -109,7 +109,7 @@ Public Class frmModVR
         'get pic
         Dim dbI1 As New renveNix.DBGetSetImages(PublicVars.PublicConnectionString)
         ' This uses the same 10 that btnPictures_Click passes to the picture manager.
-        dbI1.GetMainImage(frmMain.EquipmentID, 10)
+        dbI1.GetMainImage(frmMain.EquipmentID, renveNix.Enums.ImageOwnerTypes.Vehicle)
         ImageName = dbI1.Location
         Me.LoadImage(ImageName)
 
@@ -118,7 +118,7 @@ Public Class frmModVR
     Private Sub PopulateCombos()
         cmbMake.Items.Clear()
         ' The 5 here is the value GetEquipmentType returns for "vr" and "sa".
-        strSQL = "select Distinct Make from EquipmentMakesModels where EquipType=" & 5 & " order by Make"
+        strSQL = "select Distinct Make from EquipmentMakesModels where EquipType=" & renveNix.Enums.EquipmentTypes.Vehicle & " order by Make"
         Try
             Dim dbI As New renveNix.GetData(PublicVars.PublicConnectionString)
             Dim dsMakes As New DataSet()
@@ -296,7 +296,7 @@ Public Class frmModVR
             Exit Sub
         End If
 
-        Dim frm1 As New ImageTracking.frmMain(PublicVars.PublicConnectionString, PublicVars.PublicAppInitials, PublicVars.PublicLoginID, 10, frmMain.EquipmentID)
+        Dim frm1 As New ImageTracking.frmMain(PublicVars.PublicConnectionString, PublicVars.PublicAppInitials, PublicVars.PublicLoginID, renveNix.Enums.ImageOwnerTypes.Vehicle, frmMain.EquipmentID)
         frm1.ShowDialog()
 
     End Sub
