@@ -97,8 +97,8 @@ Public Class frmCustomersEquipment
         End Try
     End Sub
     Private Sub btnAddEditVehicleEquipment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddEditVehicleEquipment.Click
-        Dim x As New frmAddEditEquipment(CustomerID, EquipType)
-        x.ShowDialog()
+        Dim frm As New frmAddEditEquipment(CustomerID, EquipType)
+        frm.ShowDialog()
         ' The list is reloaded so added or renamed items appear, and the reload clears the current
         ' selection.
         PopulateVehicles()
@@ -117,8 +117,8 @@ Public Class frmCustomersEquipment
 
         ' MaintServicesRequired is the text from the last CheckIfRequiresMaintenance call and is
         ' not recomputed here.
-        Dim x As New Tools.frmMaintenanceRequired("Customer: " & cls.FullName & vbCrLf & "Vehicle: " & clsE.EquipmentName & vbCrLf & vbCrLf & MaintServicesRequired, PublicVars.PublicAppInitials)
-        x.ShowDialog()
+        Dim frm As New Tools.frmMaintenanceRequired("Customer: " & cls.FullName & vbCrLf & "Vehicle: " & clsE.EquipmentName & vbCrLf & vbCrLf & MaintServicesRequired, PublicVars.PublicAppInitials)
+        frm.ShowDialog()
     End Sub
     Private Sub btnAddDefaultMaint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddDefaultMaint.Click
         If Trim(cmbVehicle.Text) = String.Empty Then
@@ -137,8 +137,8 @@ Public Class frmCustomersEquipment
         FillMaintenanceDataGrid()
     End Sub
     Private Sub btnAddMaintRecord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddMaintRecord.Click
-        Dim x As New Reminders.frmAddMaintenance(PublicVars.PublicConnectionString, CustomerID, EquipmentID, PublicVars.PublicAppInitials)
-        x.ShowDialog()
+        Dim frm As New Reminders.frmAddMaintenance(PublicVars.PublicConnectionString, CustomerID, EquipmentID, PublicVars.PublicAppInitials)
+        frm.ShowDialog()
         FillMaintenanceDataGrid()
     End Sub
     Private Sub btnDelMaintRecord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelMaintRecord.Click

@@ -128,9 +128,9 @@ Public Class frmModVR
             Next
         Catch ex As Exception
             Dim dbE As New renveNix.ErrorLogging
-            Dim strClass As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name()
+            Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name()
             Dim strMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-            dbE.LogError(strClass, strMethod, ex.Message)
+            dbE.LogError(strAppName, strMethod, ex.Message)
 
         End Try
 
@@ -217,9 +217,9 @@ Public Class frmModVR
 
         Catch ex As Exception
             Dim dbE As New renveNix.ErrorLogging
-            Dim strClass As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name()
+            Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name()
             Dim strMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-            dbE.LogError(strClass, strMethod, ex.Message)
+            dbE.LogError(strAppName, strMethod, ex.Message)
         End Try
 
         ' This runs after the Try, so the vehicle name is rebuilt even when the model query fails.
