@@ -468,13 +468,13 @@ Public Class frmMain
         ' Only IDs 5 and 10 relabel the button and set EquipType to the type their equipment is
         ' saved under (5 vehicles, 10 equipment). Any other ID keeps the designer text and leaves
         ' EquipType unchanged.
-        If applicationEnum = 5 Then
+        If applicationEnum = renveNix.Enums.ApplicationName.AutoShop Then
             btnFindByLicOrVIN.Text = "Find by Lic/VIN"
-            EquipType = 5
+            EquipType = renveNix.Enums.EquipmentTypes.Vehicle
 
-        ElseIf applicationEnum = 10 Then
+        ElseIf applicationEnum = renveNix.Enums.ApplicationName.EquipmentRepair Then
             btnFindByLicOrVIN.Text = "Find by Tag/EIN"
-            EquipType = 10
+            EquipType = renveNix.Enums.EquipmentTypes.Equipment
         End If
 
     End Sub
