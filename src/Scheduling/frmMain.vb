@@ -14,8 +14,8 @@ Public Class frmMain
             MsgBox(MethodBase.GetCurrentMethod().Name() & ":" & "Invalid Application Identity.")
             End
         End If
-        Dim PublicApplicationIdentity As New ApplicationIdentity
-        GetMain(PublicApplicationIdentity.AppInitialsToAppID(PublicVars.PublicAppInitials))
+        Dim appIdentity As New ApplicationIdentity
+        GetMain(appIdentity.AppInitialsToAppID(PublicVars.PublicAppInitials))
 
     End Sub
 
