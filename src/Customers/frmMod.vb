@@ -98,8 +98,8 @@ Public Class frmMod
             Dim GetErrorInfo As New renveNix.ErrorLogging
             Dim strModule, strProcedure As String
             strModule = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strProcedure = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            GetErrorInfo.LogError(strModule, strProcedure, ex.Message.ToString)
+            strProcedure = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            GetErrorInfo.LogError(strModule, strProcedure, ex.Message)
         End Try
     End Sub
     Private Sub ReadData()
@@ -149,8 +149,8 @@ Public Class frmMod
             Dim GetErrorInfo As New renveNix.ErrorLogging
             Dim strModule, strProcedure As String
             strModule = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strProcedure = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            GetErrorInfo.LogError(strModule, strProcedure, ex.Message.ToString)
+            strProcedure = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            GetErrorInfo.LogError(strModule, strProcedure, ex.Message)
         End Try
         Return strName
     End Function
@@ -414,7 +414,7 @@ Public Class frmMod
     ''' </summary>
     Public booCompanyNameDefault As Boolean
     Private Sub btnNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNotes.Click
-        Dim frmNew As New Tools.frmNotes(PublicConnectionString, PublicAppInitials, 10, frmMain.intCustomerID)
+        Dim frmNew As New Tools.frmNotes(PublicConnectionString, PublicAppInitials, renveNix.Enums.NoteTypes.GeneralNotes, frmMain.intCustomerID)
         frmNew.ShowDialog()
     End Sub
 

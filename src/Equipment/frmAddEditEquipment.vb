@@ -88,9 +88,9 @@ Public Class frmAddEditEquipment
         Dim setEnums As New renveNix.Enums
         Dim intEquipType As Integer = 0
         If PublicVars.PublicAppInitials = "sa" Then
-            intEquipType = 5
+            intEquipType = renveNix.Enums.EquipmentTypes.Vehicle
         ElseIf PublicVars.PublicAppInitials = "se" Then
-            intEquipType = 10
+            intEquipType = renveNix.Enums.EquipmentTypes.Equipment
         End If
 
         Return intEquipType
@@ -112,8 +112,8 @@ Public Class frmAddEditEquipment
         Catch ex As Exception
             Dim setErrorLogging As New renveNix.ErrorLogging
             Dim currentAssembly As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim currentMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            setErrorLogging.LogError(currentAssembly, currentMethod, ex.Message.ToString)
+            Dim currentMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            setErrorLogging.LogError(currentAssembly, currentMethod, ex.Message)
         End Try
     End Sub
 
@@ -192,7 +192,7 @@ Public Class frmAddEditEquipment
         Dim setGetImages As New renveNix.DBGetSetImages(PublicVars.PublicConnectionString)
         ' The picture is looked up by this item's ID with image type 10, and its Location becomes
         ' the file path.
-        setGetImages.GetInfoByRefIDAndImageType(Me.EquipmentID, 10)
+        setGetImages.GetInfoByRefIDAndImageType(Me.EquipmentID, renveNix.Enums.ImageOwnerTypes.Vehicle)
         strImageName = setGetImages.Location
         LoadImage(Me.EquipmentID)
     End Sub
@@ -212,8 +212,8 @@ Public Class frmAddEditEquipment
         Catch ex As Exception
             Dim setErrorLogging As New renveNix.ErrorLogging
             Dim currentAssembly As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim currentMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            setErrorLogging.LogError(currentAssembly, currentMethod, ex.Message.ToString)
+            Dim currentMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            setErrorLogging.LogError(currentAssembly, currentMethod, ex.Message)
         End Try
     End Sub
 
@@ -235,8 +235,8 @@ Public Class frmAddEditEquipment
         Catch ex As Exception
             Dim setErrorLogging As New renveNix.ErrorLogging
             Dim currentAssembly As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim currentMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            setErrorLogging.LogError(currentAssembly, currentMethod, ex.Message.ToString)
+            Dim currentMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            setErrorLogging.LogError(currentAssembly, currentMethod, ex.Message)
         End Try
     End Sub
 
@@ -256,7 +256,7 @@ Public Class frmAddEditEquipment
 
         strSQL = "DELETE FROM EquipmentMain where ID=" & EquipmentID
         runSQL = New renveNix.RunSql(PublicVars.PublicConnectionString)
-        runSQL.RunQuery(strSQL, Me.Text.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        runSQL.RunQuery(strSQL, Me.Text & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
         Dim setUtils As New renveNix.Utils
         setUtils.PauseTime(0)
@@ -322,7 +322,7 @@ Public Class frmAddEditEquipment
             MsgBox("Choose an item.")
             Exit Sub
         End If
-        Dim setFrmImages As New ImageTracking.frmMain(PublicVars.PublicConnectionString, PublicVars.PublicAppInitials, PublicVars.PublicLoginID, 10, Me.EquipmentID)
+        Dim setFrmImages As New ImageTracking.frmMain(PublicVars.PublicConnectionString, PublicVars.PublicAppInitials, PublicVars.PublicLoginID, renveNix.Enums.ImageOwnerTypes.Vehicle, Me.EquipmentID)
         setFrmImages.ShowDialog()
     End Sub
 
@@ -394,7 +394,7 @@ Public Class frmAddEditEquipment
 
         WriteData()
         Dim setCheckAddEquipment As New renveNix.EquipmentProcs()
-        setCheckAddEquipment.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, 5, PublicVars.PublicConnectionString)
+        setCheckAddEquipment.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, renveNix.Enums.EquipmentTypes.Vehicle, PublicVars.PublicConnectionString)
         FillListBox()
     End Sub
 
@@ -402,7 +402,7 @@ Public Class frmAddEditEquipment
         strButtonClicked = "Update"
         If PassValidations() Then
             Dim setCheckAddEquipment As New renveNix.EquipmentProcs()
-            setCheckAddEquipment.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, 5, PublicVars.PublicConnectionString)
+            setCheckAddEquipment.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, renveNix.Enums.EquipmentTypes.Vehicle, PublicVars.PublicConnectionString)
             WriteData()
             FillListBox()
             MsgBox("Item Updated.")
@@ -436,8 +436,8 @@ Public Class frmAddEditEquipment
         Catch ex As Exception
             Dim setErrorLogging As New renveNix.ErrorLogging
             Dim currentAssembly As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim currentMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            setErrorLogging.LogError(currentAssembly, currentMethod, ex.Message.ToString)
+            Dim currentMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            setErrorLogging.LogError(currentAssembly, currentMethod, ex.Message)
         End Try
         CreateEquipmentName()
     End Sub

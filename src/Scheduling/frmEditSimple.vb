@@ -99,8 +99,8 @@ Public Class frmEditSimple
             ' before the failure.
             Dim objErrLog As New renveNix.ErrorLogging
             Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrLog.LogError(strAppName, strMethodName, ex.Message.ToString)
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            objErrLog.LogError(strAppName, strMethodName, ex.Message)
 
         End Try
 
@@ -340,13 +340,13 @@ Public Class frmEditSimple
             'Write to the notification file
             objCustomer.GetInfo(frmMainPage1.intCustomerIDAdd)
             Dim objDBGetSetCommon As New renveNix.DBGetSetCommon(PublicVars.PublicConnectionString)
-            Dim strNotesRecID As Object = objDBGetSetCommon.GetMainID("AppointmentsMain", "Notes", PublicVars.PublicLoginID)
+            Dim objNotesRecID As Object = objDBGetSetCommon.GetMainID("AppointmentsMain", "Notes", PublicVars.PublicLoginID)
 
 
             ' "s" gives the sortable date form yyyy-MM-ddTHH:mm:ss.
             objApptProc.UpdateApptRecord( _
                 False, _
-                strNotesRecID, _
+                objNotesRecID, _
                 frmMainPage1.strRefID, _
                 frmMainPage1.dtStartDate.ToString("s"), _
                 frmMainPage1.dtStartTime, _
@@ -357,7 +357,7 @@ Public Class frmEditSimple
                 objDBGetSetServiceCategories.Color, _
                 frmMainPage1.intDurationAdd, _
                 False, _
-                5, _
+                renveNix.Enums.AppointmentTypes.Normal, _
                 False, _
                 False, _
                 frmMainPage1.intServiceCategory1ID, _

@@ -11,15 +11,15 @@ Public Class frmMain
         'Initial Calls to all subroutines
         GetArguments()
         If PublicVars.PublicAppInitials = String.Empty Then
-            MsgBox(MethodBase.GetCurrentMethod().Name().ToString & ":" & "Invalid Application Identity.")
+            MsgBox(MethodBase.GetCurrentMethod().Name() & ":" & "Invalid Application Identity.")
             End
         End If
-        Dim PublicApplicationIdentity As New ApplicationIdentity
-        GetMain(PublicApplicationIdentity.AppInitialsToAppID(PublicVars.PublicAppInitials))
+        Dim appIdentity As New ApplicationIdentity
+        GetMain(appIdentity.AppInitialsToAppID(PublicVars.PublicAppInitials))
 
     End Sub
 
-    Private Sub GetMain(ByVal appInitials As Integer)
+    Private Sub GetMain(ByVal appID As Integer)
         frmMainPage1.ShowDialog()
         ' The appointment book is the module's window: closing it ends the program.
         Me.Close()

@@ -20,7 +20,7 @@ Public Class frmScheduleExistingEstimateInvoice
     Private Sub frmScheduleExistingEstimateInvoice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Pressing Esc closes the form the same way as the Close button.
         Me.CancelButton = btnClose
-        OrderType = 5 '5=estimates; 10=invoices
+        OrderType = renveNix.Enums.OrderTypes.Estimate '5=estimates; 10=invoices
 
         PopulateCombos()
 
@@ -45,12 +45,12 @@ Public Class frmScheduleExistingEstimateInvoice
 
             For Each r As DataRow In res.Tables(0).Rows
                 If IsDBNull(r("Scheduled")) Then
-                    cmbUnscheduledRepairOrders.Items.Add(New VDPair(r("ID"), CStr("#" & r("OrderNumber") & "/" & r("CustomerName") & "/" & r("YearMakeModel"))))
+                    cmbUnscheduledRepairOrders.Items.Add(New VDPair(r("ID"), "#" & r("OrderNumber") & "/" & r("CustomerName") & "/" & r("YearMakeModel")))
                 End If
 
                 ' A null Scheduled is handled above and skipped here, so no row is added twice.
                 If Not IsDBNull(r("Scheduled")) AndAlso Not CBool(r("Scheduled")) Then
-                    cmbUnscheduledRepairOrders.Items.Add(New VDPair(r("ID"), CStr("#" & r("OrderNumber") & "/" & r("CustomerName") & "/" & r("YearMakeModel"))))
+                    cmbUnscheduledRepairOrders.Items.Add(New VDPair(r("ID"), "#" & r("OrderNumber") & "/" & r("CustomerName") & "/" & r("YearMakeModel")))
                 End If
             Next
         Catch ex As Exception
@@ -58,7 +58,7 @@ Public Class frmScheduleExistingEstimateInvoice
             Dim errlog As New renveNix.ErrorLogging
 
             strModule = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name  'get the dll assembly component name
-            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
 
@@ -138,7 +138,7 @@ Public Class frmScheduleExistingEstimateInvoice
             Dim errlog As New renveNix.ErrorLogging
 
             strModule = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name  'get the dll assembly component name
-            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
     End Sub
@@ -148,7 +148,7 @@ Public Class frmScheduleExistingEstimateInvoice
         Dim intW As Integer
         Dim objDetItems As New renveNix.DBGetSetItems(PublicConnectionString)
 
-        strSelect = "select * from OrdersItems where OrderID=" & RepairOrderID & " and ItemType=" & 10 & " Order by ID"
+        strSelect = "select * from OrdersItems where OrderID=" & RepairOrderID & " and ItemType=" & renveNix.Enums.ItemTypes.Labor & " Order by ID"
 
         intW = 1
 
@@ -188,7 +188,7 @@ Public Class frmScheduleExistingEstimateInvoice
             Dim errlog As New renveNix.ErrorLogging
 
             strModule = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name  'get the dll assembly component name
-            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
     End Sub
@@ -197,7 +197,7 @@ Public Class frmScheduleExistingEstimateInvoice
         Dim strSelect As String
         Dim intCatID As Integer
 
-        strSelect = "select * from OrdersItems where ItemType=" & 10 & " and OrderID=" & intRepairOrderID
+        strSelect = "select * from OrdersItems where ItemType=" & renveNix.Enums.ItemTypes.Labor & " and OrderID=" & intRepairOrderID
 
         Try
             Dim res As DataSet
@@ -219,7 +219,7 @@ Public Class frmScheduleExistingEstimateInvoice
             Dim errlog As New renveNix.ErrorLogging
 
             strModule = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name  'get the dll assembly component name
-            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
         Return intCatID
@@ -251,7 +251,7 @@ Public Class frmScheduleExistingEstimateInvoice
             Dim errlog As New renveNix.ErrorLogging
 
             strModule = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name  'get the dll assembly component name
-            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            errlog.LogError(strModule, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
 
         Return intCat
@@ -295,9 +295,9 @@ Public Class frmScheduleExistingEstimateInvoice
 
     Private Sub GetOrderType()
         If radEstimates.Checked = True Then
-            OrderType = 5
+            OrderType = renveNix.Enums.OrderTypes.Estimate
         Else
-            OrderType = 10
+            OrderType = renveNix.Enums.OrderTypes.Invoice
         End If
 
     End Sub
@@ -314,7 +314,7 @@ Public Class frmScheduleExistingEstimateInvoice
     ''' for the label to match.
     ''' </summary>
     Private Sub SetLabel()
-        If OrderType = 5 Then
+        If OrderType = renveNix.Enums.OrderTypes.Estimate Then
             lblUnscheduledOrders.Text = "Unscheduled Estimates"
         Else
             lblUnscheduledOrders.Text = "Unscheduled Invoices"

@@ -65,13 +65,13 @@ Public Class frmWaitingListAdd
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(strAppName, strProcName, ex.Message.ToString)
+            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(strAppName, strProcName, ex.Message)
         End Try
 
         '-------- populate Items ------------------------------------------------------
         cmbService.Items.Clear()
-        ' Only items whose ItemType is Treatment are offered as services.
+        ' Only items whose ItemType is Labor are offered as services.
         strSQL = "SELECT ID, ItemName from ItemsMain where ItemType=" & renveNix.Enums.ItemTypes.Labor & " order by ItemName"
         Try
             Dim Data As New renveNix.GetData(PublicVars.PublicConnectionString)
@@ -83,8 +83,8 @@ Public Class frmWaitingListAdd
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(strAppName, strProcName, ex.Message.ToString)
+            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(strAppName, strProcName, ex.Message)
         End Try
 
         '-------- populate Employees ------------------------------------------------------
@@ -100,8 +100,8 @@ Public Class frmWaitingListAdd
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(strAppName, strProcName, ex.Message.ToString)
+            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(strAppName, strProcName, ex.Message)
         End Try
     End Sub
 
@@ -158,7 +158,7 @@ Public Class frmWaitingListAdd
         Dim Run As New renveNix.RunSql(PublicVars.PublicConnectionString)
         ' The second argument labels the query with type and method, here
         ' "frmWaitingListAdd:WriteData".
-        Run.RunQuery(strSQL, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        Run.RunQuery(strSQL, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
 
     End Sub
 
@@ -244,9 +244,9 @@ Public Class frmWaitingListAdd
                 For Each row As DataRow In ds.Tables(0).Rows
                     ParseName()
                     Dim strMsg As String = Me.strFirstName & " " & Me.strLastName & " does not exist.  Add as a new customer?"
-                    Dim x As DialogResult
-                    x = MessageBox.Show(strMsg, "", MessageBoxButtons.YesNo)
-                    If x.Equals(DialogResult.Yes) Then
+                    Dim answer As DialogResult
+                    answer = MessageBox.Show(strMsg, "", MessageBoxButtons.YesNo)
+                    If answer.Equals(DialogResult.Yes) Then
                         CreateCustomer()
                     Else
                         booPassValidations = False
@@ -259,8 +259,8 @@ Public Class frmWaitingListAdd
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(strAppName, strProcName, ex.Message.ToString)
+            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(strAppName, strProcName, ex.Message)
         End Try
     End Sub
 
