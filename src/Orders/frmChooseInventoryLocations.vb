@@ -183,7 +183,7 @@ Public Class frmChooseInventoryLocations
 
         ' Doubling apostrophes keeps the item name inside the quoted SQL literal.
         strSQL = "select * from ItemsMain where ItemName='" & Replace(f.cmbDescription.Text, "'", "''") & _
-            "' and ItemType=" & 5 & ""
+            "' and ItemType=" & renveNix.Enums.ItemTypes.Parts & ""
 
         Try
             Dim objGetData As New GetData(PublicVars.PublicConnectionString)

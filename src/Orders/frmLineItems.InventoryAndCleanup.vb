@@ -19,7 +19,7 @@ Partial Public Class frmLineItems
         End If
 
         ' Only ItemType 5 rows change; quotes in ItemCode are doubled for the SQL literal.
-        sSql &= "where ItemType=" & 5 & " and ItemCode='" & Replace(ItemCode, "'", "''") & "'"
+        sSql &= "where ItemType=" & renveNix.Enums.ItemTypes.Parts & " and ItemCode='" & Replace(ItemCode, "'", "''") & "'"
         bRunSql = New renveNix.RunSql(PublicConnectionString)
         bRunSql.RunQuery(sSql, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
     End Sub

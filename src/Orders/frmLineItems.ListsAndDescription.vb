@@ -11,7 +11,7 @@ Partial Public Class frmLineItems
         cmbPartMarkup.Items.Clear()
         cmbPartMarkup.Text = ""
 
-        If frmMain.ItemType = 5 Then ' parts
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then ' parts
             ' The stored choice is shown as text, so it appears even if it is not one of the names
             ' added below.
             cmbPartMarkup.Text = strPartsMarkup
@@ -43,7 +43,7 @@ Partial Public Class frmLineItems
                 objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
             End Try
         End If
-        If frmMain.ItemType = 10 Then ' labor
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then ' labor
             cmbPartMarkup.Text = strLaborRate
 
             strSQL = "select LaborRate1Name, LaborRate2Name, LaborRate3Name, LaborRate4Name, LaborRate5Name from SettingsMain"
@@ -77,7 +77,7 @@ Partial Public Class frmLineItems
         Dim strSQL As String = String.Empty
 
         cmbCategory.Items.Clear()
-        If frmMain.ItemType = 20 Then
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.JobPacks Then
             strSQL = "SELECT ID, CategoryName from ServiceCategoriesMain order by CategoryName"
 
             Try
@@ -94,7 +94,7 @@ Partial Public Class frmLineItems
                 Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
                 objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
             End Try
-        ElseIf frmMain.ItemType = 10 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
             strSQL = "SELECT ID, CategoryName from ServiceCategoriesMain order by CategoryName"
             Try
                 Dim GetData As New renveNix.GetData(PublicVars.PublicConnectionString)
@@ -157,8 +157,8 @@ Partial Public Class frmLineItems
         ' For software type 15 the description list is left empty.
         If PublicVars.PublicSoftwareType = 15 Then Exit Sub ' if problem solving software
 
-        If frmMain.ItemType = 5 Then ' parts
-            strSQL = "select ItemName, Price from ItemsMain where ItemType=" & 5 & " order by ItemName"
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then ' parts
+            strSQL = "select ItemName, Price from ItemsMain where ItemType=" & renveNix.Enums.ItemTypes.Parts & " order by ItemName"
             Try
                 Dim GetData As New renveNix.GetData(PublicVars.PublicConnectionString)
                 Dim ds As New DataSet
@@ -171,7 +171,7 @@ Partial Public Class frmLineItems
                 Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
                 objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
             End Try
-        ElseIf frmMain.ItemType = 20 Then ' job packs
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.JobPacks Then ' job packs
             strSQL = "select JobPackName, Price from JobPacksMain order by JobPackName"
             Try
                 Dim GetData As New renveNix.GetData(PublicVars.PublicConnectionString)
@@ -219,16 +219,16 @@ Partial Public Class frmLineItems
         ' from the previous item stay.
         If cmbDescription.Text = "" Then Exit Sub
 
-        If frmMain.ItemType = 5 Then  ' parts
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then  ' parts
             DescriptionPullPartInfo()
             GetPartPrice()
             ' The picture is loaded only on selection, not when the box loses focus.
             LoadPicture()
-        ElseIf frmMain.ItemType = 10 Then  ' lbour
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then  ' lbour
             DescriptionPullLaborInfo()
-        ElseIf frmMain.ItemType = 15 Then  ' other
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Sublets Then  ' other
             DescriptionPullItemsInfo()
-        ElseIf frmMain.ItemType = 20 Then  ' job pak
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.JobPacks Then  ' job pak
             DescriptionPullItemsInfo()
         End If
     End Sub
@@ -243,12 +243,12 @@ Partial Public Class frmLineItems
         End If
         If cmbDescription.Text = "" Then Exit Sub
 
-        If frmMain.ItemType = 5 Then  ' parts
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then  ' parts
             DescriptionPullPartInfo()
             GetPartPrice()
-        ElseIf frmMain.ItemType = 10 Then  ' labour
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then  ' labour
             DescriptionPullLaborInfo()
-        ElseIf (frmMain.ItemType = 15) Or (frmMain.ItemType = 30) Or (frmMain.ItemType = 25) Then  ' other
+        ElseIf (frmMain.ItemType = renveNix.Enums.ItemTypes.Sublets) Or (frmMain.ItemType = renveNix.Enums.ItemTypes.FuelOil) Or (frmMain.ItemType = renveNix.Enums.ItemTypes.MiscItems) Then  ' other
             DescriptionPullItemsInfo()
         End If
 
@@ -274,9 +274,9 @@ Partial Public Class frmLineItems
         chkTax2.Checked = False
         booNonInventoriedPart = False
         If PublicVars.PublicSoftwareType = 10 Then
-            If frmMain.ItemType = 5 Then    ' parts
+            If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then    ' parts
                 strSQL = "select Tax1, Tax2, ItemCode, Markup1Price, Markup2Price, ImageName" & _
-                    " from ItemsMain where ItemType=" & 5 & " and ItemName='" & cmbDescription.Text.Replace("'", "''") & "'"
+                    " from ItemsMain where ItemType=" & renveNix.Enums.ItemTypes.Parts & " and ItemName='" & cmbDescription.Text.Replace("'", "''") & "'"
                 Try
                     Dim GetData As New renveNix.GetData(PublicVars.PublicConnectionString)
                     Dim ds As New DataSet
@@ -310,8 +310,8 @@ Partial Public Class frmLineItems
             End If
 
         Else ' if not inventory software
-            If frmMain.ItemType = 5 Then ' parts
-                strSQL = "select * from ItemsMain where ItemType=" & 5 & " and ItemName='" & cmbDescription.Text.Replace("'", "''") & "'"
+            If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then ' parts
+                strSQL = "select * from ItemsMain where ItemType=" & renveNix.Enums.ItemTypes.Parts & " and ItemName='" & cmbDescription.Text.Replace("'", "''") & "'"
                 Try
                     Dim GetData As New renveNix.GetData(PublicVars.PublicConnectionString)
                     Dim ds As New DataSet
@@ -353,13 +353,13 @@ Partial Public Class frmLineItems
                     Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
                     objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
                 End Try
-            ElseIf frmMain.ItemType = 10 Then
+            ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
                 ' These branches look up by the item code already in the box, not by the
                 ' description.
                 Call GetItemDescriptionAndPrice("ItemCode", txtItemCode.Text)
-            ElseIf frmMain.ItemType = 25 Then
+            ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.MiscItems Then
                 Call GetItemDescriptionAndPrice("ItemCode", txtItemCode.Text)
-            ElseIf frmMain.ItemType = 30 Then
+            ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.FuelOil Then
                 GetItemDescriptionAndPrice("ItemCode", txtItemCode.Text)
             End If
         End If

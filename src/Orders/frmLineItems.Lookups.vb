@@ -27,7 +27,7 @@ Partial Public Class frmLineItems
         If PublicSoftwareType = 10 Then
             strSQL = "select Tax1, Tax2, ItemCode, Price, EstimatedLaborHours" _
             & " from ItemsMain" _
-            & " where ItemType=" & 10 _
+            & " where ItemType=" & renveNix.Enums.ItemTypes.Labor _
             & " and ItemName='" & Me.cmbDescription.Text.Replace("'", "''") & "'"
             Try
                 Dim dG As New GetData(PublicConnectionString)
@@ -62,7 +62,7 @@ Partial Public Class frmLineItems
 
         strSQL = "select Cost, Tax1, Tax2, ItemCode, Price, EstimatedLaborHours" _
         & " from ItemsMain" _
-        & " where ItemType=" & 10 _
+        & " where ItemType=" & renveNix.Enums.ItemTypes.Labor _
         & " and ItemName='" & Me.cmbDescription.Text.Replace("'", "''") & "'"
         Try
             Dim dG As New GetData(PublicConnectionString)
@@ -107,7 +107,7 @@ Partial Public Class frmLineItems
         Dim strSQL As String
         ' ItemType 20 is looked up in JobPacksMain by JobPackName; every other type is looked up
         ' in ItemsMain under the current ItemType.
-        If frmMain.ItemType <> 20 Then
+        If frmMain.ItemType <> renveNix.Enums.ItemTypes.JobPacks Then
 
             strSQL = String.Empty
             strSQL = "select Cost, Tax1, Tax2, ItemCode, Price" _
@@ -173,19 +173,19 @@ Partial Public Class frmLineItems
 
         ' Types not listed here, including 20, do nothing when a code is entered.
         Select Case frmMain.ItemType
-            Case 5
+            Case renveNix.Enums.ItemTypes.Parts
                 ItemCodePullPartInfo()
                 ' These run after the lookup, which is where the markup prices, cost and
                 ' strImageName for this code are set.
                 GetPartPrice()
                 LoadPicture()
-            Case 10
+            Case renveNix.Enums.ItemTypes.Labor
                 ItemCodePullLaborInfo()
-            Case 15
+            Case renveNix.Enums.ItemTypes.Sublets
                 ItemCodePullItemsInfo()
-            Case 25
+            Case renveNix.Enums.ItemTypes.MiscItems
                 ItemCodePullItemsInfo()
-            Case 30
+            Case renveNix.Enums.ItemTypes.FuelOil
                 ItemCodePullItemsInfo()
         End Select
         Exit Sub
@@ -208,7 +208,7 @@ Partial Public Class frmLineItems
         If PublicSoftwareType = 10 Then
             strSQL = "select Tax1, Tax2, ItemName, Markup1Price, Markup2Price, ImageName" _
             & " from ItemsMain" _
-            & " where ItemType=" & 5 _
+            & " where ItemType=" & renveNix.Enums.ItemTypes.Parts _
             & " and ItemCode='" & txtItemCode.Text.Replace("'", "''") & "'" _
             & " or ItemCode2='" & txtItemCode.Text.Replace("'", "''") & "'"
             Try
@@ -245,12 +245,12 @@ Partial Public Class frmLineItems
             Exit Sub
         End If
 
-        If frmMain.ItemType = 5 Then
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then
             strSQL = "select ItemCode, Category, SubCategory, Price, Tax1, Tax2," _
             & " ImageName, ItemName, Markup1Price, Markup2Price, Markup3Price," _
             & " Markup4Price, Markup5Price" _
             & " from ItemsMain" _
-            & " where ItemType=" & 5 _
+            & " where ItemType=" & renveNix.Enums.ItemTypes.Parts _
             & " and ItemCode='" & txtItemCode.Text.Replace("'", "''") & "'" _
             & " or ItemCode2='" & txtItemCode.Text.Replace("'", "''") & "'"
 
@@ -296,11 +296,11 @@ Partial Public Class frmLineItems
                 Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
                 strError.LogError(stracassemblyName, straMethodName, ex.Message.ToString)
             End Try
-        ElseIf frmMain.ItemType = 10 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
             GetItemDescriptionAndPrice("ItemName", txtItemCode.Text)
-        ElseIf frmMain.ItemType = 25 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.MiscItems Then
             GetItemDescriptionAndPrice("ItemName", txtItemCode.Text)
-        ElseIf frmMain.ItemType = 30 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.FuelOil Then
             GetItemDescriptionAndPrice("ItemName", txtItemCode.Text)
         End If
 
@@ -318,7 +318,7 @@ Partial Public Class frmLineItems
         If PublicSoftwareType = 10 Then
             strSQL = "select Tax1, Tax2, Category, SubCategory, ItemName, Price, EstimatedLaborHours" _
             & " from ItemsMain" _
-            & " where ItemType=" & 10 _
+            & " where ItemType=" & renveNix.Enums.ItemTypes.Labor _
             & " and ItemCode='" & txtItemCode.Text.Replace("'", "''") & "'"
             Try
                 Dim dG As New GetData(PublicConnectionString)
@@ -347,7 +347,7 @@ Partial Public Class frmLineItems
         strSQL = "select Price, Tax1, Tax2, ItemName, Markup1Price," _
         & " Markup2Price, Markup3Price, Markup4Price, Markup5Price" _
         & " from ItemsMain" _
-        & " where ItemType=" & 10 _
+        & " where ItemType=" & renveNix.Enums.ItemTypes.Labor _
         & " and ItemCode='" & txtItemCode.Text.Replace("'", "''") & "'"
         Try
             Dim dG As New GetData(PublicConnectionString)

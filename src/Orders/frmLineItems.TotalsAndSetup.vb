@@ -29,27 +29,27 @@ Partial Public Class frmLineItems
         ' Each of the six item types set by the radio handlers re-reads the database sums. Any
         ' other ItemType keeps the subtotal from the query above but takes both taxes from the
         ' text typed on frmMod.
-        If frmMain.ItemType = 5 Then
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then
             dblSubTotal = GetTotals2()
             dblTTLTax1 = GetTotalsTax1()
             dblTTLTax2 = GetTotalsTax2()
-        ElseIf frmMain.ItemType = 10 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
             dblSubTotal = GetTotals2()
             dblTTLTax1 = GetTotalsTax1()
             dblTTLTax2 = GetTotalsTax2()
-        ElseIf frmMain.ItemType = 15 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Sublets Then
             dblSubTotal = GetTotals2()
             dblTTLTax1 = GetTotalsTax1()
             dblTTLTax2 = GetTotalsTax2()
-        ElseIf frmMain.ItemType = 30 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.FuelOil Then
             dblSubTotal = GetTotals2()
             dblTTLTax1 = GetTotalsTax1()
             dblTTLTax2 = GetTotalsTax2()
-        ElseIf frmMain.ItemType = 25 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.MiscItems Then
             dblSubTotal = GetTotals2()
             dblTTLTax1 = GetTotalsTax1()
             dblTTLTax2 = GetTotalsTax2()
-        ElseIf frmMain.ItemType = 20 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.JobPacks Then
             dblSubTotal = GetTotals2()
             dblTTLTax1 = GetTotalsTax1()
             dblTTLTax2 = GetTotalsTax2()
@@ -193,7 +193,7 @@ Partial Public Class frmLineItems
         If radParts.Checked = True Then
             ' The item type codes used throughout this form are 5 parts, 10 labor, 15 sublet
             ' labor, 20 job packs, 25 misc items and 30 fuel and oil.
-            frmMain.ItemType = 5
+            frmMain.ItemType = renveNix.Enums.ItemTypes.Parts
             If booPopulateCategories = True Then
                 PopulateCategoriesAndSubCategories()
             End If
@@ -214,7 +214,7 @@ Partial Public Class frmLineItems
     Private Sub radLabor_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles radLabor.CheckedChanged
         ClearFields()
         If radLabor.Checked Then
-            frmMain.ItemType = 10
+            frmMain.ItemType = renveNix.Enums.ItemTypes.Labor
             btnImportLaborGuide.Enabled = True
         Else
             btnImportLaborGuide.Enabled = False
@@ -231,7 +231,7 @@ Partial Public Class frmLineItems
     Private Sub radSublets_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles radSubletLabor.CheckedChanged
         ClearFields()
         If radSubletLabor.Checked = True Then
-            frmMain.ItemType = 15
+            frmMain.ItemType = renveNix.Enums.ItemTypes.Sublets
             If booPopulateCategories = True Then
                 PopulateCategoriesAndSubCategories()
             End If
@@ -244,7 +244,7 @@ Partial Public Class frmLineItems
     Private Sub radFuelAndOil_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles radFuelAndOil.CheckedChanged
         ClearFields()
         If radFuelAndOil.Checked = True Then
-            frmMain.ItemType = 30
+            frmMain.ItemType = renveNix.Enums.ItemTypes.FuelOil
             If booPopulateCategories = True Then
                 PopulateCategoriesAndSubCategories()
             End If
@@ -257,7 +257,7 @@ Partial Public Class frmLineItems
     Private Sub radMiscItems_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles radMiscItems.CheckedChanged
         ClearFields()
         If radMiscItems.Checked = True Then
-            frmMain.ItemType = 25
+            frmMain.ItemType = renveNix.Enums.ItemTypes.MiscItems
             If booPopulateCategories = True Then
                 PopulateCategoriesAndSubCategories()
             End If
@@ -270,7 +270,7 @@ Partial Public Class frmLineItems
     Private Sub radJobPacks_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles radJobPacks.CheckedChanged
         ClearFields()
         If radJobPacks.Checked = True Then
-            frmMain.ItemType = 20
+            frmMain.ItemType = renveNix.Enums.ItemTypes.JobPacks
             If booPopulateCategories = True Then
                 PopulateCategoriesAndSubCategories()
             End If
@@ -358,7 +358,7 @@ Partial Public Class frmLineItems
         txtPrice.Enabled = True
         lblCost.Visible = False
         txtCost.Visible = False
-        If frmMain.ItemType = 5 Then
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then
             lblItemCode.Text = "Item Code"
             lblPartMarkup.Text = "Part Markup"
             lblQty.Text = "Qty"
@@ -434,14 +434,14 @@ Partial Public Class frmLineItems
                     chkTax1.Checked = True
                 End If
             End If
-        ElseIf frmMain.ItemType = 10 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
             ' Labor price cannot be typed in. The override box shown here starts unchecked because
             ' of the reset above.
             txtPrice.Enabled = False
             chkPriceOverride.Visible = True
             lblItemCode.Text = "Item Code"
             txtQty.Visible = False
-            If frmMain.ItemType = 10 Then
+            If frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
                 lblQty.Visible = False
                 lblPrice.Visible = True
                 lblPartMarkup.Text = "Labor Rate"
@@ -492,7 +492,7 @@ Partial Public Class frmLineItems
                     chkTax2.Checked = True
                 End If
             End If
-        ElseIf frmMain.ItemType = 20 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.JobPacks Then
             lblLaborHrs.Visible = False
             lblPrice.Visible = True
             lblItemCode.Text = "Item Code"
@@ -532,7 +532,7 @@ Partial Public Class frmLineItems
             Else
                 PopulateDescription()
             End If
-        ElseIf frmMain.ItemType = 15 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Sublets Then
             ' Sublet labor has no quantity, markup or labor hours, only a price.
             btnGetQty.Visible = False
             txtQty.Visible = False
@@ -573,7 +573,7 @@ Partial Public Class frmLineItems
             btnUpdateItem.Visible = True
             btnDelete.Visible = True
             lblPrice.Visible = True
-        ElseIf frmMain.ItemType = 30 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.FuelOil Then
             btnGetQty.Visible = False
             lblItemCode.Text = "Item Code"
             cmbPartMarkup.Visible = False
@@ -618,7 +618,7 @@ Partial Public Class frmLineItems
             lblQty.Visible = True
             txtQty.Visible = True
             txtQty.Enabled = True
-        ElseIf frmMain.ItemType = 25 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.MiscItems Then
             btnGetQty.Visible = False
             lblItemCode.Text = "Item Code"
             cmbPartMarkup.Visible = False
@@ -676,7 +676,7 @@ Partial Public Class frmLineItems
     ''' </summary>
     Private Sub SetupGrid()
         With DataGridView1
-            If frmMain.ItemType = 5 Then
+            If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then
                 ' Columns 0 to 3 are hidden for every item type.
                 .Columns(0).Visible = False
                 .Columns(1).Visible = False
@@ -712,7 +712,7 @@ Partial Public Class frmLineItems
                 .Columns(23).Visible = False
                 .Columns(24).Visible = False
                 .Columns(25).Visible = False
-            ElseIf frmMain.ItemType = 10 Then
+            ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
                 .Columns(0).Visible = False
                 .Columns(1).Visible = False
                 .Columns(2).Visible = False
@@ -735,7 +735,7 @@ Partial Public Class frmLineItems
                 .Columns(10).Visible = False
                 .Columns(11).Visible = False
                 .Columns(12).Visible = False
-            ElseIf frmMain.ItemType = 15 Then
+            ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Sublets Then
                 .Columns(0).Visible = False
                 .Columns(1).Visible = False
                 .Columns(2).Visible = False
@@ -750,7 +750,7 @@ Partial Public Class frmLineItems
                 .Columns(8).Visible = False
                 .Columns(9).Visible = False
                 .Columns(10).Visible = False
-            ElseIf frmMain.ItemType = 30 Then
+            ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.FuelOil Then
                 .Columns(0).Visible = False
                 .Columns(1).Visible = False
                 .Columns(2).Visible = False
@@ -767,7 +767,7 @@ Partial Public Class frmLineItems
                 .Columns(9).Visible = False
                 .Columns(10).Visible = False
                 .Columns(11).Visible = False
-            ElseIf frmMain.ItemType = 25 Then
+            ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.MiscItems Then
                 .Columns(0).Visible = False
                 .Columns(1).Visible = False
                 .Columns(2).Visible = False
@@ -787,7 +787,7 @@ Partial Public Class frmLineItems
                 .Columns(9).Visible = False
                 .Columns(10).Visible = False
                 .Columns(11).Visible = False
-            ElseIf frmMain.ItemType = 20 Then
+            ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.JobPacks Then
                 .Columns(0).Visible = False
                 .Columns(1).Visible = False
                 .Columns(2).Visible = False

@@ -399,7 +399,7 @@ Partial Public Class frmLineItems
         cmbDescription.Text = "" & row.Cells("ItemName").Value
         txtItemCode.Text = strItemCodeClicked
         ClearEditLocPartQtyValues()
-        If frmMain.ItemType = 5 Then
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then
             booNonInventoriedPart = Val("" & row.Cells("NoninventoriedPart").Value) <> 0
             intLoc1PartQty = Val("" & row.Cells("Loc1PartQty").Value)
             intLoc2PartQty = Val("" & row.Cells("Loc2PartQty").Value)
@@ -423,15 +423,15 @@ Partial Public Class frmLineItems
             intLoc10PartQtyPrevious = intLoc10PartQty
             txtQty.Text = intLoc1PartQty + intLoc2PartQty + intLoc3PartQty + intLoc4PartQty + intLoc5PartQty +
                           intLoc6PartQty + intLoc7PartQty + intLoc8PartQty + intLoc9PartQty + intLoc10PartQty
-        ElseIf frmMain.ItemType = 10 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
             dblLaborRate = Val("" & row.Cells("SinglePrice").Value)
             cmbLaborHrs.Text = Val("" & row.Cells("LaborHours").Value)
             strTechComments = "" & row.Cells("Comments").Value
-        ElseIf frmMain.ItemType <> 20 Then
+        ElseIf frmMain.ItemType <> renveNix.Enums.ItemTypes.JobPacks Then
             txtQty.Text = Val("" & row.Cells("Qty").Value)
         End If
         ' Labor keeps its whole price in TotalPrice; the others their unit price in SinglePrice.
-        txtPrice.Text = FormattingProcs.FormatNumber2(Val("" & row.Cells(If(frmMain.ItemType = 10, "TotalPrice", "SinglePrice")).Value))
+        txtPrice.Text = FormattingProcs.FormatNumber2(Val("" & row.Cells(If(frmMain.ItemType = renveNix.Enums.ItemTypes.Labor, "TotalPrice", "SinglePrice")).Value))
         chkTax1.Checked = Val("" & row.Cells("Tax1").Value) <> 0
         chkTax2.Checked = Val("" & row.Cells("Tax2").Value) <> 0
         dblCost = Val("" & row.Cells("Cost").Value)
@@ -446,15 +446,15 @@ Partial Public Class frmLineItems
     ''' </summary>
     Private Sub btnAddItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAddItem.Click
         If PassValidations() = False Then Exit Sub
-        If frmMain.ItemType = 10 Then
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
             Dim frmComments As New frmTechComments
             frmComments.ShowDialog(Me)
         End If
         AddItemToGrid()
-        If frmMain.ItemType = 5 And booNonInventoriedPart = False Then
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts And booNonInventoriedPart = False Then
             RemoveLineItemFromInventory()
             If ThisItemHas0Inventory(txtItemCode.Text) Then MsgBox("This item now has 0 inventory.")
-        ElseIf frmMain.ItemType = 20 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.JobPacks Then
             Dim objInventory As New renveNix.InventoryProcs(PublicConnectionString)
             objInventory.RemoveLineItemFromInventoryJobPack1(txtItemCode.Text)
         End If
@@ -469,7 +469,7 @@ Partial Public Class frmLineItems
     ''' </summary>
     Private Sub btnUpdateItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnUpdateItem.Click
         If booEditLineItem = False OrElse PassValidations() = False Then Exit Sub
-        If frmMain.ItemType = 5 And booNonInventoriedPart = False Then
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts And booNonInventoriedPart = False Then
             AddRemoveInventoryOnUpdateJobPacks2(1, True, intLoc1PartQty, intLoc1PartQtyPrevious, txtItemCode.Text)
             AddRemoveInventoryOnUpdateJobPacks2(2, True, intLoc2PartQty, intLoc2PartQtyPrevious, txtItemCode.Text)
             AddRemoveInventoryOnUpdateJobPacks2(3, True, intLoc3PartQty, intLoc3PartQtyPrevious, txtItemCode.Text)
@@ -482,13 +482,13 @@ Partial Public Class frmLineItems
             AddRemoveInventoryOnUpdateJobPacks2(10, True, intLoc10PartQty, intLoc10PartQtyPrevious, txtItemCode.Text)
         End If
         ' As in AddItemToGrid, only parts, sublets and misc items carry a quantity.
-        Dim dblQty As Double = If(frmMain.ItemType = 5 Or frmMain.ItemType = 15 Or frmMain.ItemType = 25, Val(txtQty.Text), 1)
+        Dim dblQty As Double = If(frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Or frmMain.ItemType = renveNix.Enums.ItemTypes.Sublets Or frmMain.ItemType = renveNix.Enums.ItemTypes.MiscItems, Val(txtQty.Text), 1)
         Dim dblTotal As Double = Val(txtPrice.Text) * dblQty
         Dim dblTax1 As Double = If(chkTax1.Checked, TaxProcs.GetTax1(dblTotal), 0)
         Dim dblTax2 As Double = If(chkTax2.Checked, TaxProcs.GetTax2(dblTotal), 0)
-        Dim strCondition As String = If(frmMain.ItemType = 5, "" & DataGridView1.Rows(intCurrentRowIndex).Cells("PartCondition").Value, "")
+        Dim strCondition As String = If(frmMain.ItemType = renveNix.Enums.ItemTypes.Parts, "" & DataGridView1.Rows(intCurrentRowIndex).Cells("PartCondition").Value, "")
         OrderProcs.WriteItem(intLineItemDBID, frmMain.intOrderID, txtItemCode.Text, cmbDescription.Text, frmMain.ItemType, Val(cmbLaborHrs.Text),
-                             If(frmMain.ItemType = 10, dblLaborRate, Val(txtPrice.Text)), dblTotal, strTechComments, strCondition, dblTax1, dblTax2,
+                             If(frmMain.ItemType = renveNix.Enums.ItemTypes.Labor, dblLaborRate, Val(txtPrice.Text)), dblTotal, strTechComments, strCondition, dblTax1, dblTax2,
                              If(booNonInventoriedPart, 1, 0), dblQty, intLoc1PartQty, intLoc2PartQty, intLoc3PartQty, intLoc4PartQty, intLoc5PartQty,
                              intLoc6PartQty, intLoc7PartQty, intLoc8PartQty, intLoc9PartQty, intLoc10PartQty, False, dblCost, txtExtendedDescription.Text)
         ClearFields()
@@ -503,9 +503,9 @@ Partial Public Class frmLineItems
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDelete.Click
         If MessageBox.Show("Delete Item?", "", MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
         Dim objInventory As New renveNix.InventoryProcs(PublicConnectionString)
-        If frmMain.ItemType = 5 Then
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then
             objInventory.AddPartBackToInventory(strItemCodeClicked, intLineItemDBID, "Orders", 5)
-        ElseIf frmMain.ItemType = 20 Then
+        ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.JobPacks Then
             objInventory.AddPartBackToInventoryJobPacks1(strItemCodeClicked)
         End If
         frmMod.OrderData("delete from OrdersItems where ID=?", intLineItemDBID)
@@ -566,7 +566,7 @@ Partial Public Class frmLineItems
     ''' </summary>
     Private Sub cmbPartMarkup_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbPartMarkup.SelectedIndexChanged
         If cmbPartMarkup.SelectedIndex < 0 Then Exit Sub
-        If frmMain.ItemType = 10 Then
+        If frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
             Dim objSettings As New renveNix.DBGetSetSettings(PublicConnectionString)
             dblLaborRate = {objSettings.LaborRate1PerHourAmt, objSettings.LaborRate2PerHourAmt, objSettings.LaborRate3PerHourAmt,
                             objSettings.LaborRate4PerHourAmt, objSettings.LaborRate5PerHourAmt}(cmbPartMarkup.SelectedIndex)

@@ -712,7 +712,7 @@ Public Class frmPayInvoice
         strSQL = strSQL & "WHERE "
         strSQL = strSQL & "OrdersItems.OrderID=" & frmMain.intOrderID & " "
         strSQL = strSQL & "AND "
-        strSQL = strSQL & "OrdersItems.ItemType=" & 10 & ""
+        strSQL = strSQL & "OrdersItems.ItemType=" & renveNix.Enums.ItemTypes.Labor & ""
 
 
         Try
