@@ -66,10 +66,10 @@ Public Class frmMain
 
         objUtils.PauseTime()
 
-        If PublicOrderType = 5 Then
+        If PublicOrderType = Enums.OrderTypes.Estimate Then
             btnDelete.Visible = True
             VisibleInvisibleControls(False)
-        ElseIf PublicOrderType = 10 Then
+        ElseIf PublicOrderType = Enums.OrderTypes.Invoice Then
             btnDelete.Visible = True
             If radOpenInvoices.Checked Then
                 btnPrint.Enabled = True
@@ -124,10 +124,10 @@ Public Class frmMain
     End Sub
 
     Private Sub PopulateCombos()
-        If PublicOrderType = 5 Then
-            strSQL = "select OrderID from OrdersMain where OrderType=" & 5 & " and Removed=" & intViewRemoved & " order by OrderID"
-        ElseIf PublicOrderType = 10 Then
-            strSQL = "select OrderID from OrdersMain where OrderType=" & 10 & " and Removed=" & intViewRemoved & " order by OrderID"
+        If PublicOrderType = Enums.OrderTypes.Estimate Then
+            strSQL = "select OrderID from OrdersMain where OrderType=" & Enums.OrderTypes.Estimate & " and Removed=" & intViewRemoved & " order by OrderID"
+        ElseIf PublicOrderType = Enums.OrderTypes.Invoice Then
+            strSQL = "select OrderID from OrdersMain where OrderType=" & Enums.OrderTypes.Invoice & " and Removed=" & intViewRemoved & " order by OrderID"
         End If
 
         Try
@@ -174,13 +174,13 @@ Public Class frmMain
         Dim objUtils As New Utils
 
         objUtils.PauseTime()
-        If PublicOrderType = 5 Then
+        If PublicOrderType = Enums.OrderTypes.Estimate Then
             strSQL = "select o.ID, o.OrderNumber, o.CreationDateTime,"
             strSQL += "c.EquipmentName "
             strSQL += "from OrdersMain o "
             strSQL += "inner join EquipmentMain c "
             strSQL += "on o.EquipmentID=c.ID "
-            strSQL += "where o.OrderType=" & 5 & " and o.Removed=" & intViewRemoved
+            strSQL += "where o.OrderType=" & Enums.OrderTypes.Estimate & " and o.Removed=" & intViewRemoved
             strSQL += " order by o.OrderNumber"
         Else
             If radOpenInvoices.Checked = True Then
@@ -189,14 +189,14 @@ Public Class frmMain
                 strSQL += "from OrdersMain o "
                 strSQL += "inner join EquipmentMain c "
                 strSQL += "on o.EquipmentID=c.ID "
-                strSQL += "where o.OrderType=" & 10 & " and o.Closed=False order by o.OrderNumber"
+                strSQL += "where o.OrderType=" & Enums.OrderTypes.Invoice & " and o.Closed=False order by o.OrderNumber"
             Else
                 strSQL = "select o.ID, o.OrderNumber, o.CreationDateTime,"
                 strSQL += "c.EquipmentName "
                 strSQL += "from OrdersMain o "
                 strSQL += "inner join EquipmentMain c "
                 strSQL += "on o.EquipmentID=c.ID "
-                strSQL += "where o.OrderType=" & 10 & " and o.Closed=True order by o.OrderNumber"
+                strSQL += "where o.OrderType=" & Enums.OrderTypes.Invoice & " and o.Closed=True order by o.OrderNumber"
             End If
         End If
 
@@ -480,7 +480,7 @@ Public Class frmMain
 
         With New ModuleArguments(PublicConnectionString, PublicLoginID)
         End With
-        If PublicOrderType = 5 Then
+        If PublicOrderType = Enums.OrderTypes.Estimate Then
             objDBGetSetCommon.DeleteBlankRecords("EstimatesMain", "BusinessName", PublicLoginID)
 
             ' Keeps deleting until no EstimatesMain row for this order remains, pausing between
@@ -492,7 +492,7 @@ Public Class frmMain
             Loop
             objDBGetSetEstimatesInvoices.WriteEstimateOrInvoiceInfo("EstimatesMain", intOrderID, PublicLoginID)
             Dim objLoadEstimateInvoice As New Reports.LoadEstimateInvoice(70, intOrderID, booOpenInvoice, PublicConnectionString, PublicAppInitials)
-        ElseIf PublicOrderType = 10 Then
+        ElseIf PublicOrderType = Enums.OrderTypes.Invoice Then
             If booOpenInvoice Then
                 Dim strSQL As String = "DELETE from OpenInvoicesMain where OrderID=" & intOrderID
                 Dim objRunSQL As New RunSql(PublicConnectionString)
@@ -515,9 +515,9 @@ Public Class frmMain
         Dim objSecurity As New Security(PublicConnectionString)
         Dim boo As Boolean
 
-        If PublicOrderType = 5 And objSecurity.AllowModify("Estimates", PublicLoginID) Then
+        If PublicOrderType = Enums.OrderTypes.Estimate And objSecurity.AllowModify("Estimates", PublicLoginID) Then
             boo = True
-        ElseIf PublicOrderType = 10 And objSecurity.AllowModify("Invoices", PublicLoginID) Then
+        ElseIf PublicOrderType = Enums.OrderTypes.Invoice And objSecurity.AllowModify("Invoices", PublicLoginID) Then
             boo = True
         Else
             boo = False
@@ -639,7 +639,7 @@ Public Class frmMain
         PublicAppInitials = "sa"
         PublicConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=C:\SYSAFENApps\db\" & PublicAppInitials & "\SYSAFENApps.accdb;Persist Security Info=False;"
         PublicLoginID = "melraVio"
-        PublicOrderType = 10
+        PublicOrderType = Enums.OrderTypes.Invoice
         PublicSoftwareType = 5
 
         With New ModuleArguments(PublicConnectionString, PublicLoginID)

@@ -48,9 +48,9 @@ Public Class frmNotes
 
         ' Order type 5 is checked against Estimates rights and 10 against Invoices rights; any
         ' other type disables saving.
-        If PublicOrderType = 5 And mysec.AllowModify("Estimates", PublicLoginID) Then
+        If PublicOrderType = renveNix.Enums.OrderTypes.Estimate And mysec.AllowModify("Estimates", PublicLoginID) Then
             Me.btnSaveAndClose.Enabled = True
-        ElseIf PublicOrderType = 10 And mysec.AllowModify("Invoices", PublicLoginID) Then
+        ElseIf PublicOrderType = renveNix.Enums.OrderTypes.Invoice And mysec.AllowModify("Invoices", PublicLoginID) Then
             Me.btnSaveAndClose.Enabled = True
         Else
             Me.btnSaveAndClose.Enabled = False
