@@ -491,16 +491,16 @@ Public Class frmMain
                 objUtils.PauseTime()
             Loop
             objDBGetSetEstimatesInvoices.WriteEstimateOrInvoiceInfo("EstimatesMain", intOrderID, PublicLoginID)
-            Dim objLoadEstimateInvoice As New Reports.LoadEstimateInvoice(70, intOrderID, booOpenInvoice, PublicConnectionString, PublicAppInitials)
+            Dim objLoadEstimateInvoice As New Reports.LoadEstimateInvoice(Enums.ReportNames.Estimate, intOrderID, booOpenInvoice, PublicConnectionString, PublicAppInitials)
         ElseIf PublicOrderType = Enums.OrderTypes.Invoice Then
             If booOpenInvoice Then
                 Dim strSQL As String = "DELETE from OpenInvoicesMain where OrderID=" & intOrderID
                 Dim objRunSQL As New RunSql(PublicConnectionString)
                 objRunSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
                 objDBGetSetEstimatesInvoices.WriteEstimateOrInvoiceInfo("OpenInvoicesMain", intOrderID, PublicLoginID)
-                Dim objLoadEstimateInvoice As New Reports.LoadEstimateInvoice(60, intOrderID, booOpenInvoice, PublicConnectionString, PublicAppInitials)
+                Dim objLoadEstimateInvoice As New Reports.LoadEstimateInvoice(Enums.ReportNames.Invoice, intOrderID, booOpenInvoice, PublicConnectionString, PublicAppInitials)
             Else
-                Dim objLoadEstimateInvoice As New Reports.LoadEstimateInvoice(60, intOrderID, booOpenInvoice, PublicConnectionString, PublicAppInitials)
+                Dim objLoadEstimateInvoice As New Reports.LoadEstimateInvoice(Enums.ReportNames.Invoice, intOrderID, booOpenInvoice, PublicConnectionString, PublicAppInitials)
             End If
         End If
 

@@ -162,7 +162,7 @@ Public Class frmPayInvoice
         ' modally, before the invoice question below.
         If booAllowPartialPayment = True Then
             WritePartialPaymentInfoToReceivablesMain()
-            DBGetSetSettings.GetOrderNumberAndIncrement(15)
+            DBGetSetSettings.GetOrderNumberAndIncrement(renveNix.Enums.OrderReportTypes.PartialPayment)
             Dim frm As New Reports.PartialPaymentReceipt(PublicVars.PublicConnectionString, PublicVars.PublicAppInitials, ReceivablesPaymentsID)
             frm.ShowDialog()
         End If
@@ -180,11 +180,11 @@ Public Class frmPayInvoice
             strMessage = "Print Invoice?"
             Result = MessageBox.Show(strMessage, "", MessageBoxButtons.YesNo)
             If Result.Equals(DialogResult.Yes) Then
-                Dim frm As New Reports.LoadEstimateInvoice(60, frmMain.intOrderID, frmMain.booOpenInvoice, PublicVars.PublicConnectionString, PublicVars.PublicAppInitials)
+                Dim frm As New Reports.LoadEstimateInvoice(renveNix.Enums.ReportNames.Invoice, frmMain.intOrderID, frmMain.booOpenInvoice, PublicVars.PublicConnectionString, PublicVars.PublicAppInitials)
             End If
         Else
             '----------------------------------------------loads and prints invoice--------------------------------------------------------
-            Dim frm As New Reports.LoadEstimateInvoice(60, frmMain.intOrderID, frmMain.booOpenInvoice, PublicVars.PublicConnectionString, PublicVars.PublicAppInitials)
+            Dim frm As New Reports.LoadEstimateInvoice(renveNix.Enums.ReportNames.Invoice, frmMain.intOrderID, frmMain.booOpenInvoice, PublicVars.PublicConnectionString, PublicVars.PublicAppInitials)
         End If
         ' Close raises FormClosing, which runs ClosedOrderEnableDisable.
         ClearFields()
