@@ -439,7 +439,7 @@ Public Class frmPayInvoice
                 dblCheckAmount = If(strPaymentType = "Check", dblAmountTendered - Val(txtChangeDue.Text), 0)
                 dblCreditCardAmount = If(strPaymentType = "Credit", dblAmountTendered - Val(txtChangeDue.Text), 0)
 
-                DBGetSetSales.WriteSalesMain(dRow("CustomerID"), dRow("ID"), 5, intEmployeeID1, 0, dRow("EquipmentID"), GetTotalLaborHours(frmMain.intOrderID), _
+                DBGetSetSales.WriteSalesMain(dRow("CustomerID"), dRow("ID"), renveNix.Enums.TransactionTypes.Order, intEmployeeID1, 0, dRow("EquipmentID"), GetTotalLaborHours(frmMain.intOrderID), _
                                              Val("" & dRow("TotalCost")), strPaymentType, Val("" & dRow("TotalTax1")), Val("" & dRow("TotalTax2")), dblTotalFees, dblTotalTax, strCreditCardType, _
                                          dblCreditCardAmount, dblCashAmount, dblCheckAmount, dblBeforeTax, dblSaleAmount, txtComments.Text, 0, 0, intSalesID)
 
@@ -447,7 +447,7 @@ Public Class frmPayInvoice
 
                 '----------------------------------------------------Write To TransactionsMain Table-------------------------------------
                 DBGetSetTransactions = New renveNix.DBGetSetTransactions(PublicVars.PublicConnectionString)
-                DBGetSetTransactions.ProcessTransaction(Date.Now, frmMain.intOrderID, 5, dblTotalFees, Val("" & dRow("TotalTax1")), Val("" & dRow("TotalTax2")), PublicVars.PublicLoginID)
+                DBGetSetTransactions.ProcessTransaction(Date.Now, frmMain.intOrderID, renveNix.Enums.TransactionTypes.Order, dblTotalFees, Val("" & dRow("TotalTax1")), Val("" & dRow("TotalTax2")), PublicVars.PublicLoginID)
 
 
                 '----------------------------------------------------Write to EstimatesInvoices main Tables----------------------------
