@@ -75,7 +75,7 @@ Public Class DBGetSet
             ' Each item is returned on its own. A failure partway through leaves the earlier items
             ' already back in inventory.
             For Each r In ds.Tables(0).Rows
-                ti.AddPartBackToInventory("" & r("ItemCode"), Val("" & r("ID")), "SalesTickets", 5)
+                ti.AddPartBackToInventory("" & r("ItemCode"), Val("" & r("ID")), "SalesTickets", renveNix.Enums.ItemTypes.Parts)
             Next r
         Catch ex As Exception
             Dim l As New renveNix.ErrorLogging
