@@ -275,7 +275,6 @@ Public Class frmMain
     ''' </summary>
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
         Dim objRunSql As New RunSql(PublicConnectionString)
-        Dim objEnums As New Enums
         Dim objDBGetSetTransactions As New DBGetSetTransactions(PublicConnectionString)
         If intCurrentRowDBID = Nothing Then
             Exit Sub

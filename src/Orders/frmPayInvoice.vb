@@ -139,7 +139,6 @@ Public Class frmPayInvoice
     ''' which the receivables rows below are keyed on.
     ''' </summary>
     Private Sub btnProcessPayment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProcessPayment.Click
-        Dim Enums As New renveNix.Enums
         Dim DBGetSetSettings As New renveNix.DBGetSetSettings(PublicVars.PublicConnectionString)
         Dim Utils As New renveNix.Utils
 
