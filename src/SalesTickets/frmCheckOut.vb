@@ -256,7 +256,6 @@ Public Class frmCheckOut
 
         Dim DBIO As New renveNix.DBGetSetCommon(PublicVars.PublicConnectionString)
         Dim DBCust As renveNix.DBGetSetCustomers
-        Dim foo As New renveNix.Enums
 
         strSQL = "select * from OrdersMain where ID=" & frmMain.intOrderID
 
