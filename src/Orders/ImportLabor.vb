@@ -250,8 +250,8 @@ Public Class ImportLabor
         strSQL = strSQL & ")"
 
         rs = New RunSql(PublicVars.PublicConnectionString)
-        rs.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & _
-            Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        rs.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & _
+            Reflection.MethodBase.GetCurrentMethod.Name)
 
         intImportCount = intImportCount + 1
 
@@ -285,9 +285,9 @@ Public Class ImportLabor
             'error logging sub routine
             Dim el As New renveNix.ErrorLogging
             Dim mName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim sName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
+            Dim sName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
 
-            el.LogError(mName, sName, ex.Message.ToString)
+            el.LogError(mName, sName, ex.Message)
 
         End Try
 

@@ -106,9 +106,9 @@ Public Class frmAddEditEquipmentVehicle
         Catch ex As Exception
             Dim myErrorLogging As New renveNix.ErrorLogging
             Dim strPathFileName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            myErrorLogging.LogError(strPathFileName, strMethod, ex.Message.ToString)
+            myErrorLogging.LogError(strPathFileName, strMethod, ex.Message)
         End Try
     End Sub
     Private Sub WriteData()
@@ -199,9 +199,9 @@ Public Class frmAddEditEquipmentVehicle
         Catch ex As Exception
             Dim myErrorLogging As New renveNix.ErrorLogging
             Dim strPathFileName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            myErrorLogging.LogError(strPathFileName, strMethod, ex.Message.ToString)
+            myErrorLogging.LogError(strPathFileName, strMethod, ex.Message)
         End Try
 
     End Sub
@@ -227,9 +227,9 @@ Public Class frmAddEditEquipmentVehicle
         Catch ex As Exception
             Dim myErrorLogging As New renveNix.ErrorLogging
             Dim strPathFileName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            myErrorLogging.LogError(strPathFileName, strMethod, ex.Message.ToString)
+            myErrorLogging.LogError(strPathFileName, strMethod, ex.Message)
         End Try
 
     End Sub
@@ -384,9 +384,9 @@ Public Class frmAddEditEquipmentVehicle
         Catch ex As Exception
             Dim myErrorLogging As New renveNix.ErrorLogging
             Dim strPathFileName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            myErrorLogging.LogError(strPathFileName, strMethod, ex.Message.ToString)
+            myErrorLogging.LogError(strPathFileName, strMethod, ex.Message)
         End Try
 
         CreateEquipmentName()

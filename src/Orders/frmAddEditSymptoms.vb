@@ -55,7 +55,7 @@ Public Class frmAddEditSymptoms
     Public Sub DeleteBlankRecords()
         strSQL = "DELETE from SymptomsMain where SymptomName='*'"
         Dim sql As New renveNix.RunSql(PublicConnectionString)
-        sql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString())
+        sql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
         Dim oUtils As New renveNix.Utils
         oUtils.PauseTime(0)
@@ -72,7 +72,7 @@ Public Class frmAddEditSymptoms
         strWorking = strWorking & "SymptomName='" & Replace(txtSymptomName.Text, "'", "''") & "', Detail='" & Replace(txtSymptomDetail.Text, "'", "''") & "' where ID =" & intSymptomID
         'Run the Query
         Dim sql As New renveNix.RunSql(PublicConnectionString)
-        sql.RunQuery(strWorking, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString())
+        sql.RunQuery(strWorking, System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 #End Region
 
@@ -111,7 +111,7 @@ Public Class frmAddEditSymptoms
         If result.Equals(Windows.Forms.DialogResult.Yes) Then
             strSQL = "DELETE FROM SymptomsMain where ID=" & intSymptomID
             Dim sql As New renveNix.RunSql(PublicConnectionString)
-            sql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString())
+            sql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
             Dim oUtils As New renveNix.Utils
             oUtils.PauseTime(0)
@@ -138,8 +138,8 @@ Public Class frmAddEditSymptoms
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim assemblyName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(assemblyName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(assemblyName, MethodName, ex.Message)
         End Try
     End Sub
 #End Region
@@ -183,8 +183,8 @@ Public Class frmAddEditSymptoms
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
                 Dim assemblyName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim MethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-                objError.LogError(assemblyName, MethodName, ex.Message.ToString)
+                Dim MethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name
+                objError.LogError(assemblyName, MethodName, ex.Message)
             End Try
 
         End If
@@ -202,7 +202,7 @@ Public Class frmAddEditSymptoms
     Private Sub GetMainID()
         strSQL = "Insert into SymptomsMain (SymptomName ) Values ( '*')"
         Dim sql As New renveNix.RunSql(PublicConnectionString)
-        sql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString())
+        sql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
         Dim oUtils As New renveNix.Utils
         oUtils.PauseTime(0)
@@ -221,8 +221,8 @@ Public Class frmAddEditSymptoms
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim assemblyName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(assemblyName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(assemblyName, MethodName, ex.Message)
         End Try
     End Sub
 #End Region
@@ -273,8 +273,8 @@ Public Class frmAddEditSymptoms
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim assemblyName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(assemblyName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(assemblyName, MethodName, ex.Message)
         End Try
     End Sub
 #End Region

@@ -55,8 +55,8 @@ Public Class frmAuthorizations
             Dim strError As String
             Dim oLogError As New renveNix.ErrorLogging
             strAppName = [Assembly].GetExecutingAssembly.GetName.Name
-            strProcName = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            strError = ex.Message.ToString
+            strProcName = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            strError = ex.Message
             oLogError.LogError(strAppName, strProcName, strError)
         End Try
     End Sub
@@ -94,8 +94,8 @@ Public Class frmAuthorizations
             Dim strError As String
             Dim oLogError As New renveNix.ErrorLogging
             strAppName = [Assembly].GetExecutingAssembly.GetName.Name
-            strProcName = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            strError = ex.Message.ToString
+            strProcName = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            strError = ex.Message
             oLogError.LogError(strAppName, strProcName, strError)
         End Try
 
@@ -115,8 +115,8 @@ Public Class frmAuthorizations
             Dim strError As String
             Dim oLogError As New renveNix.ErrorLogging
             strAppName = [Assembly].GetExecutingAssembly.GetName.Name
-            strProcName = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            strError = ex.Message.ToString
+            strProcName = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            strError = ex.Message
             oLogError.LogError(strAppName, strProcName, strError)
         End Try
     End Sub
@@ -215,8 +215,8 @@ Public Class frmAuthorizations
                 Dim strError As String
                 Dim oLogError As New renveNix.ErrorLogging
                 strAppName = [Assembly].GetExecutingAssembly.GetName.Name
-                strProcName = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-                strError = ex.Message.ToString
+                strProcName = System.Reflection.MethodInfo.GetCurrentMethod.Name
+                strError = ex.Message
                 oLogError.LogError(strAppName, strProcName, strError)
             End Try
         End If
@@ -247,7 +247,7 @@ Public Class frmAuthorizations
             ' selected or last written.
             strSQLdelete = "DELETE FROM Authorizations where ID=" & intAuthorizationID
             Dim oRunSql As New renveNix.RunSql(PublicVars.PublicConnectionString)
-            oRunSql.RunQuery(strSQLdelete, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+            oRunSql.RunQuery(strSQLdelete, System.Reflection.MethodInfo.GetCurrentMethod.Name)
             Dim oPause As New renveNix.Utils
             oPause.PauseTime(0)
             FillListBox()
@@ -292,8 +292,8 @@ Public Class frmAuthorizations
             Dim strError As String
             Dim oLogError As New renveNix.ErrorLogging
             strAppName = [Assembly].GetExecutingAssembly.GetName.Name
-            strProcName = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            strError = ex.Message.ToString
+            strProcName = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            strError = ex.Message
             oLogError.LogError(strAppName, strProcName, strError)
         End Try
 
@@ -321,8 +321,8 @@ Public Class frmAuthorizations
             Dim strError As String
             Dim oLogError As New renveNix.ErrorLogging
             strAppName = [Assembly].GetExecutingAssembly.GetName.Name
-            strProcName = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            strError = ex.Message.ToString
+            strProcName = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            strError = ex.Message
             oLogError.LogError(strAppName, strProcName, strError)
         End Try
     End Sub

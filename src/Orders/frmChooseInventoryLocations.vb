@@ -139,8 +139,8 @@ Public Class frmChooseInventoryLocations
             ' before the failure.
             Dim el As New ErrorLogging
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(strAppName, strMethod, ex.Message.ToString)
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(strAppName, strMethod, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -207,8 +207,8 @@ Public Class frmChooseInventoryLocations
         Catch ex As Exception
             Dim el As New ErrorLogging
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(strAppName, strMethod, ex.Message.ToString)
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(strAppName, strMethod, ex.Message)
         End Try
     End Sub
 

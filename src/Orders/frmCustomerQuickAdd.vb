@@ -99,7 +99,7 @@ Public Class frmCustomerQuickAdd
         strSql = strSql & "'" & Replace(Me.txtFirstName.Text, "'", "''") & " " & Replace(Me.txtLastName.Text, "'", "''") & "')"
 
         RunSql = New RunSql(PublicConnectionString)
-        RunSql.RunQuery(strSql, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        RunSql.RunQuery(strSql, System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
     End Sub
 

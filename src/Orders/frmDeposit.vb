@@ -86,8 +86,8 @@ Public Class frmDeposit
         Catch ex As Exception
             With New renveNix.ErrorLogging
                 Dim strModuleName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-                .LogError(strModuleName, strProcName, ex.Message.ToString)
+                Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+                .LogError(strModuleName, strProcName, ex.Message)
             End With
         End Try
         ' This runs even if the query failed, in which case it shows 0.
@@ -206,8 +206,8 @@ Public Class frmDeposit
         Catch ex As Exception
             With New renveNix.ErrorLogging
                 Dim strModuleName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-                .LogError(strModuleName, strProcName, ex.Message.ToString)
+                Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+                .LogError(strModuleName, strProcName, ex.Message)
             End With
         End Try
     End Sub

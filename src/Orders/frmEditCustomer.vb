@@ -83,8 +83,8 @@ Public Class frmEditCustomer
             Dim strMethod As String
             Dim objErr As New renveNix.ErrorLogging
             strAssembly = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            strMethod = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objErr.LogError(strAssembly, strMethod, ex.Message.ToString)
+            strMethod = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objErr.LogError(strAssembly, strMethod, ex.Message)
         End Try
 
     End Sub
@@ -148,8 +148,8 @@ Public Class frmEditCustomer
             Dim strMethod As String
             Dim objErr As New renveNix.ErrorLogging
             strAssembly = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            strMethod = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objErr.LogError(strAssembly, strMethod, ex.Message.ToString)
+            strMethod = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objErr.LogError(strAssembly, strMethod, ex.Message)
         End Try
         ' Empty when no employee matches or the query fails. Failures are logged, not raised.
         Return strName

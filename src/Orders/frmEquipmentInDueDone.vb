@@ -97,8 +97,8 @@ Public Class frmEquipmentInDueDone
             Dim strAppName As String
             Dim strMethodName As String
             strAppName = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strMethodName = MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLogging.LogError(strAppName, strMethodName, ex.Message.ToString)
+            strMethodName = MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(strAppName, strMethodName, ex.Message)
         End Try
     End Sub
 #End Region
@@ -117,7 +117,7 @@ Public Class frmEquipmentInDueDone
         strSQL = strSQL & "where ID=" & frmMain.intOrderID
 
         Dim objRunQuery As New RunSql(PublicConnectionString)
-        objRunQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.Name.ToString)
+        objRunQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.Name)
     End Sub
     Private Sub btnSaveAndClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAndClose.Click
         WriteData()

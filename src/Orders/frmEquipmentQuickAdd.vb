@@ -76,8 +76,8 @@ Public Class frmEquipmentQuickAdd
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(strAppName, strMethodName, ex.Message.ToString)
+            Dim strMethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(strAppName, strMethodName, ex.Message)
         End Try
     End Sub
 
@@ -99,8 +99,8 @@ Public Class frmEquipmentQuickAdd
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(strAppName, strMethodName, ex.Message.ToString)
+            Dim strMethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(strAppName, strMethodName, ex.Message)
         End Try
     End Sub
 
@@ -155,8 +155,8 @@ Public Class frmEquipmentQuickAdd
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
                 Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim strMethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-                objError.LogError(strAppName, strMethodName, ex.Message.ToString)
+                Dim strMethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+                objError.LogError(strAppName, strMethodName, ex.Message)
             End Try
         End If
     End Sub
@@ -188,8 +188,8 @@ Public Class frmEquipmentQuickAdd
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(strAppName, strMethodName, ex.Message.ToString)
+            Dim strMethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(strAppName, strMethodName, ex.Message)
         End Try
     End Sub
 

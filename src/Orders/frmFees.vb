@@ -75,7 +75,7 @@ Public Class frmFees
 
             Dim RunSql As New renveNix.RunSql(PublicVars.PublicConnectionString)
 
-            RunSql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString)
+            RunSql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod().Name)
 
             Dim Utils As New renveNix.Utils
             Utils.PauseTime(0)
@@ -138,8 +138,8 @@ Public Class frmFees
         Catch ex As Exception
             Dim ErrorLogging As New renveNix.ErrorLogging
             Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString
-            ErrorLogging.LogError(strAppName, strProcName, ex.Message.ToString)
+            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            ErrorLogging.LogError(strAppName, strProcName, ex.Message)
         Finally
             If dbCon IsNot Nothing Then
                 dbCon.Dispose()
@@ -222,7 +222,7 @@ Public Class frmFees
         strSQL = strSQL & ")"
 
         Dim RunSql As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        RunSql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString)
+        RunSql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod().Name)
 
         Dim Utils As New renveNix.Utils
         Utils.PauseTime(0)
@@ -252,8 +252,8 @@ Public Class frmFees
         Catch ex As Exception
             Dim ErrorLogging As New renveNix.ErrorLogging
             Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString
-            ErrorLogging.LogError(strAppName, strProcName, ex.Message.ToString)
+            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            ErrorLogging.LogError(strAppName, strProcName, ex.Message)
         End Try
 
         ' If the query fails, the label still shows a total of 0.

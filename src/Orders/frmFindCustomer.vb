@@ -161,8 +161,8 @@ Public Class frmFindCustomer
                 booReturnValue = False
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
             'Matching Company
         ElseIf radFindByCompany.Checked = True Then
@@ -185,8 +185,8 @@ Public Class frmFindCustomer
                 booReturnValue = False
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
             'Matching VIN
         ElseIf radFindByVIN.Checked = True Then
@@ -212,8 +212,8 @@ Public Class frmFindCustomer
                 booReturnValue = False
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
         Else
             ' The plate search is the only choice left here, since one of the four radios is
@@ -237,8 +237,8 @@ Public Class frmFindCustomer
                 booReturnValue = False
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
         End If
 
@@ -253,7 +253,7 @@ Public Class frmFindCustomer
         'Deletes blank records.
         Dim strYTempSQL As String = "DELETE FROM CustomersMain where FullName='*" & Replace(PublicVars.PublicLoginID, "'", "''") & "'"
         Dim objRunSQL As New RunSql(PublicVars.PublicConnectionString)
-        objRunSQL.RunQuery(strYTempSQL, GetCurrentMethod.Name.ToString())
+        objRunSQL.RunQuery(strYTempSQL, GetCurrentMethod.Name)
 
         Dim objUtils As New Utils()
         objUtils.PauseTime(0)
@@ -313,8 +313,8 @@ Public Class frmFindCustomer
             Catch ex As Exception
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
             '=== If finding by company name, display all customers with company names
         ElseIf radFindByCompany.Checked = True Then
@@ -334,8 +334,8 @@ Public Class frmFindCustomer
             Catch ex As Exception
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
             '=== If finding by VIN, display all vehicles
         ElseIf radFindByVIN.Checked = True Then
@@ -350,8 +350,8 @@ Public Class frmFindCustomer
             Catch ex As Exception
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
             '=== If finding by license plate, display all license plates
         ElseIf radFindByLicensePlate.Checked = True Then
@@ -366,8 +366,8 @@ Public Class frmFindCustomer
             Catch ex As Exception
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
         End If
     End Sub
@@ -476,7 +476,7 @@ Public Class frmFindCustomer
 
 
         Dim objRunSQL As New RunSql(PublicVars.PublicConnectionString)
-        objRunSQL.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+        objRunSQL.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         ' SelectCustomer reads this flag to decide whether to open frmEquipmentQuickAdd.
         booCreatedCustomer = True
@@ -524,8 +524,8 @@ Public Class frmFindCustomer
             blnReturn = True
             Dim objErrlog As New ErrorLogging
             Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-            objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+            Dim Subroutine As String = GetCurrentMethod.Name
+            objErrlog.LogError(proc, Subroutine, ex.Message)
         End Try
         Return blnReturn
     End Function
@@ -580,8 +580,8 @@ Public Class frmFindCustomer
             Catch ex As Exception
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
 
         End If
@@ -624,16 +624,16 @@ Public Class frmFindCustomer
                     Catch ex As Exception
                         Dim objErrlog As New ErrorLogging
                         Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                        Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                        objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                        Dim Subroutine As String = GetCurrentMethod.Name
+                        objErrlog.LogError(proc, Subroutine, ex.Message)
                     End Try
 
                 Next
             Catch ex As Exception
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
         End If
 
@@ -673,15 +673,15 @@ Public Class frmFindCustomer
                     Catch ex As Exception
                         Dim objErrlog As New ErrorLogging
                         Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                        Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                        objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                        Dim Subroutine As String = GetCurrentMethod.Name
+                        objErrlog.LogError(proc, Subroutine, ex.Message)
                     End Try
                 Next
             Catch ex As Exception
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
         End If
         ' This is "" when no row matched, which clears earlier details from the box.

@@ -29,7 +29,7 @@ Partial Public Class frmLineItems
                     strUpdateSql = strUpdateSql & "Loc1QtyOnHand=" & MyInventoryProcs.GetLocationPartQty(txtItemCode.Text, 1) - Val(txtQty.Text) & " "
                     strUpdateSql = strUpdateSql & "where ItemType=" & renveNix.Enums.ItemTypes.Parts & " and ItemCode='" & Replace(txtItemCode.Text, "'", "''") & "'"
                     Dim MyRunSql As New renveNix.RunSql(PublicVars.PublicConnectionString)
-                    MyRunSql.RunQuery(strUpdateSql, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+                    MyRunSql.RunQuery(strUpdateSql, System.Reflection.MethodInfo.GetCurrentMethod.Name)
                 Else
                     strUpdateSql = "Update ItemsMain SET "
                     ' Each location's new on-hand figure is the current stored figure minus the
@@ -47,7 +47,7 @@ Partial Public Class frmLineItems
                     strUpdateSql = strUpdateSql & "Loc10QtyOnHand=" & MyInventoryProcs.GetLocationPartQty(dr("ItemCode"), 10) - intLoc10PartQty & " "
                     strUpdateSql = strUpdateSql & "where ItemType=" & renveNix.Enums.ItemTypes.Parts & " and ItemCode='" & Replace(txtItemCode.Text, "'", "''") & "'"
                     Dim MyRunSql As New renveNix.RunSql(PublicVars.PublicConnectionString)
-                    MyRunSql.RunQuery(strUpdateSql, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+                    MyRunSql.RunQuery(strUpdateSql, System.Reflection.MethodInfo.GetCurrentMethod.Name)
                 End If
             Next
 
@@ -55,9 +55,9 @@ Partial Public Class frmLineItems
 
             Dim MyErrorLogging As New renveNix.ErrorLogging
             Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
             ' Errors are only logged, so the caller cannot tell whether any stock was taken out.
-            MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message.ToString)
+            MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message)
         End Try
     End Sub
 
@@ -87,8 +87,8 @@ Partial Public Class frmLineItems
         Catch ex As Exception
             Dim MyErrorLogging As New renveNix.ErrorLogging
             Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message.ToString)
+            Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message)
         End Try
         Return blnHasInventory
     End Function
@@ -330,9 +330,9 @@ Partial Public Class frmLineItems
         Catch ex As Exception
             Dim MyErrorLogging As New renveNix.ErrorLogging
             Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message.ToString)
-            MsgBox("The line item could not be added." & vbCrLf & ex.Message.ToString)
+            Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message)
+            MsgBox("The line item could not be added." & vbCrLf & ex.Message)
         End Try
         cn.Close()
         'Re-start the items qty field in case of mult adds
@@ -439,8 +439,8 @@ Partial Public Class frmLineItems
         Catch ex As Exception
             Dim MyErrorLogging As New renveNix.ErrorLogging
             Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message.ToString)
+            Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message)
         End Try
 
        ' The grid is set up and the totals worked even when the read failed, so both work on

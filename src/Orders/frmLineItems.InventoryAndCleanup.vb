@@ -21,13 +21,13 @@ Partial Public Class frmLineItems
         ' Only ItemType 5 rows change; quotes in ItemCode are doubled for the SQL literal.
         sSql &= "where ItemType=" & renveNix.Enums.ItemTypes.Parts & " and ItemCode='" & Replace(ItemCode, "'", "''") & "'"
         bRunSql = New renveNix.RunSql(PublicConnectionString)
-        bRunSql.RunQuery(sSql, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+        bRunSql.RunQuery(sSql, System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     Private Sub Cleanup()
         ' Session rows are marked by an ItemName of "*" followed by the login ID.
         Dim sSql As String = "Delete from ItemsMain where ItemName='*" & Replace(PublicLoginID, "'", "''") & "'"
         Dim bRunSql As New renveNix.RunSql(PublicConnectionString)
-        bRunSql.RunQuery(sSql, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+        bRunSql.RunQuery(sSql, System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
 

@@ -40,7 +40,7 @@ Partial Public Class frmLineItems
                 ' so the list keeps whatever was added before the failure.
                 Dim objError As New renveNix.ErrorLogging
                 Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End Try
         End If
         If frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then ' labor
@@ -64,7 +64,7 @@ Partial Public Class frmLineItems
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
                 Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End Try
         End If
     End Sub
@@ -92,7 +92,7 @@ Partial Public Class frmLineItems
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
                 Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End Try
         ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
             strSQL = "SELECT ID, CategoryName from ServiceCategoriesMain order by CategoryName"
@@ -106,7 +106,7 @@ Partial Public Class frmLineItems
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
                 Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End Try
         Else
             strSQL = "SELECT DISTINCT Category from ItemsMain where ItemType=" & frmMain.ItemType & " order by Category"
@@ -120,7 +120,7 @@ Partial Public Class frmLineItems
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
                 Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End Try
         End If
 
@@ -142,7 +142,7 @@ Partial Public Class frmLineItems
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+            objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
         End Try
     End Sub
 
@@ -169,7 +169,7 @@ Partial Public Class frmLineItems
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
                 Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End Try
         ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.JobPacks Then ' job packs
             strSQL = "select JobPackName, Price from JobPacksMain order by JobPackName"
@@ -183,7 +183,7 @@ Partial Public Class frmLineItems
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
                 Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End Try
         Else
             strSQL = "select ItemName from ItemsMain where ItemType=" & frmMain.ItemType & " order by ItemName"
@@ -197,7 +197,7 @@ Partial Public Class frmLineItems
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
                 Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End Try
         End If
     End Sub
@@ -305,7 +305,7 @@ Partial Public Class frmLineItems
                 Catch ex As Exception
                     Dim objError As New renveNix.ErrorLogging
                     Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                    objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+                    objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
                 End Try
             End If
 
@@ -351,7 +351,7 @@ Partial Public Class frmLineItems
                 Catch ex As Exception
                     Dim objError As New renveNix.ErrorLogging
                     Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                    objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+                    objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
                 End Try
             ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
                 ' These branches look up by the item code already in the box, not by the

@@ -129,8 +129,8 @@ Partial Public Class frmLineItems
             ' the error is only logged.
             Dim therror As New ErrorLogging()
             Dim strMod = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strProc = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            therror.LogError(strMod, strProc, ex.Message.ToString)
+            Dim strProc = Reflection.MethodBase.GetCurrentMethod.Name
+            therror.LogError(strMod, strProc, ex.Message)
         End Try
     End Sub
 

@@ -54,8 +54,8 @@ Partial Public Class frmLineItems
                 ' set before the failure.
                 Dim strError As New renveNix.ErrorLogging()
                 Dim stracassemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-                strError.LogError(stracassemblyName, straMethodName, ex.Message.ToString)
+                Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                strError.LogError(stracassemblyName, straMethodName, ex.Message)
             End Try
             Exit Sub
         End If
@@ -91,8 +91,8 @@ Partial Public Class frmLineItems
         Catch ex As Exception
             Dim strError As New renveNix.ErrorLogging()
             Dim stracassemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            strError.LogError(stracassemblyName, straMethodName, ex.Message.ToString)
+            Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            strError.LogError(stracassemblyName, straMethodName, ex.Message)
         End Try
 
     End Sub
@@ -131,8 +131,8 @@ Partial Public Class frmLineItems
             Catch ex As Exception
                 Dim strError As New renveNix.ErrorLogging()
                 Dim stracassemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-                strError.LogError(stracassemblyName, straMethodName, ex.Message.ToString)
+                Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                strError.LogError(stracassemblyName, straMethodName, ex.Message)
             End Try
             Exit Sub
         End If
@@ -158,8 +158,8 @@ Partial Public Class frmLineItems
         Catch ex As Exception
             Dim strError As New renveNix.ErrorLogging()
             Dim stracassemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            strError.LogError(stracassemblyName, straMethodName, ex.Message.ToString)
+            Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            strError.LogError(stracassemblyName, straMethodName, ex.Message)
         End Try
 
     End Sub
@@ -239,8 +239,8 @@ Partial Public Class frmLineItems
             Catch ex As Exception
                 Dim strError As New renveNix.ErrorLogging()
                 Dim stracassemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-                strError.LogError(stracassemblyName, straMethodName, ex.Message.ToString)
+                Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                strError.LogError(stracassemblyName, straMethodName, ex.Message)
             End Try
             Exit Sub
         End If
@@ -293,8 +293,8 @@ Partial Public Class frmLineItems
             Catch ex As Exception
                 Dim strError As New renveNix.ErrorLogging()
                 Dim stracassemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-                strError.LogError(stracassemblyName, straMethodName, ex.Message.ToString)
+                Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                strError.LogError(stracassemblyName, straMethodName, ex.Message)
             End Try
         ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
             GetItemDescriptionAndPrice("ItemName", txtItemCode.Text)
@@ -338,8 +338,8 @@ Partial Public Class frmLineItems
             Catch ex As Exception
                 Dim strError As New renveNix.ErrorLogging()
                 Dim stracassemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-                strError.LogError(stracassemblyName, straMethodName, ex.Message.ToString)
+                Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                strError.LogError(stracassemblyName, straMethodName, ex.Message)
             End Try
             Exit Sub
         End If
@@ -378,8 +378,8 @@ Partial Public Class frmLineItems
         Catch ex As Exception
             Dim strError As New renveNix.ErrorLogging()
             Dim stracassemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            strError.LogError(stracassemblyName, straMethodName, ex.Message.ToString)
+            Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            strError.LogError(stracassemblyName, straMethodName, ex.Message)
         End Try
 
     End Sub

@@ -93,8 +93,8 @@ Partial Public Class frmLineItems
             ' row had already been read.
             Dim objErrorLog As New renveNix.ErrorLogging
             Dim strAssembly As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            objErrorLog.LogError(strAssembly, strMethod, ex.Message.ToString)
+            Dim strMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strAssembly, strMethod, ex.Message)
         End Try
 
 
@@ -122,8 +122,8 @@ Partial Public Class frmLineItems
         Catch ex As Exception
             Dim objErrorLog As New renveNix.ErrorLogging
             Dim strAssembly As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            objErrorLog.LogError(strAssembly, strMethod, ex.Message.ToString)
+            Dim strMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strAssembly, strMethod, ex.Message)
         End Try
 
 
@@ -151,8 +151,8 @@ Partial Public Class frmLineItems
         Catch ex As Exception
             Dim objErrorLog As New renveNix.ErrorLogging
             Dim strAssembly As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            objErrorLog.LogError(strAssembly, strMethod, ex.Message.ToString)
+            Dim strMethod As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strAssembly, strMethod, ex.Message)
         End Try
 
 

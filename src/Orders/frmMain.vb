@@ -141,8 +141,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objErrorLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLogging.LogError(appName, strMessage, ex.Message.ToString)
+            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(appName, strMessage, ex.Message)
         End Try
     End Sub
 
@@ -214,8 +214,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objErrorLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLogging.LogError(appName, strMessage, ex.Message.ToString)
+            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(appName, strMessage, ex.Message)
         End Try
     End Sub
 
@@ -227,7 +227,7 @@ Public Class frmMain
         strSQL = "DELETE from OrdersMain where Notes='*" & Replace(PublicLoginID, "'", "''") & "'"
 
         Dim objRunSQL As New RunSql(PublicConnectionString)
-        objRunSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        objRunSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
         Dim objUtils As New Utils
         objUtils.PauseTime()
     End Sub
@@ -288,18 +288,18 @@ Public Class frmMain
             UpdateInventory(intOrderID)
 
             strSQL = "DELETE FROM OrdersItems where OrderID=" & intOrderID
-            objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+            objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
 
             strSQL = "DELETE FROM OrdersMain where ID=" & intCurrentRowDBID
-            objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+            objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
 
             ' The SalesMain lookup must run before the SalesMain delete below, or it finds no row
             ' and returns 0.
             strSQL = "DELETE FROM SalesItems where SalesID=" & GetSalesIDFromOrderID(intCurrentRowDBID)
-            objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+            objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
 
             strSQL = "DELETE FROM SalesMain where OrderID=" & intCurrentRowDBID
-            objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+            objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
 
             objDBGetSetTransactions.DeleteTransaction(intCurrentRowDBID, Enums.TransactionTypes.Order)
         End If
@@ -326,8 +326,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objErrorLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLogging.LogError(appName, strMessage, ex.Message.ToString)
+            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(appName, strMessage, ex.Message)
         End Try
 
         Return intSalesID
@@ -406,8 +406,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objErrorLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLogging.LogError(appName, strMessage, ex.Message.ToString)
+            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(appName, strMessage, ex.Message)
         End Try
 
     End Sub
@@ -456,7 +456,7 @@ Public Class frmMain
         If response = DialogResult.Yes Then
             strSQL = "Update OrdersMain set Closed=0 where ID=" & intCurrentRowDBID
             Dim objRunSQL As New RunSql(PublicConnectionString)
-            objRunSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+            objRunSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
             MsgBox("Invoice reopened.")
             FillDataGrid()
         End If
@@ -495,7 +495,7 @@ Public Class frmMain
             If booOpenInvoice Then
                 Dim strSQL As String = "DELETE from OpenInvoicesMain where OrderID=" & intOrderID
                 Dim objRunSQL As New RunSql(PublicConnectionString)
-                objRunSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+                objRunSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
                 objDBGetSetEstimatesInvoices.WriteEstimateOrInvoiceInfo("OpenInvoicesMain", intOrderID, PublicLoginID)
                 Dim objLoadEstimateInvoice As New Reports.LoadEstimateInvoice(Enums.ReportNames.Invoice, intOrderID, booOpenInvoice, PublicConnectionString, PublicAppInitials)
             Else
@@ -597,8 +597,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objErrorLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLogging.LogError(appName, strMessage, ex.Message.ToString)
+            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(appName, strMessage, ex.Message)
         End Try
     End Sub
     Private Sub FreeVersionDisable()

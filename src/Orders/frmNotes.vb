@@ -94,7 +94,7 @@ Public Class frmNotes
         strSQL = strSQL & "where ID=" & frmMain.intOrderID
 
         Dim sysafen As New renveNix.RunSql(PublicConnectionString)
-        sysafen.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        sysafen.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 
@@ -123,8 +123,8 @@ Public Class frmNotes
             Dim myAsm, MyType As String
             Dim sysafenEL As New renveNix.ErrorLogging
             myAsm = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            MyType = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            sysafenEL.LogError(myAsm, MyType, ex.Message.ToString)
+            MyType = Reflection.MethodBase.GetCurrentMethod.Name
+            sysafenEL.LogError(myAsm, MyType, ex.Message)
         End Try
 
     End Sub

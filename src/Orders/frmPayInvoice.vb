@@ -320,7 +320,7 @@ Public Class frmPayInvoice
             Dim strAppName As String
             Dim ErrorLogging As New renveNix.ErrorLogging()
             strAppName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            ErrorLogging.LogError(strAppName, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            ErrorLogging.LogError(strAppName, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
         End Try
 
         Return dblAmtDue
@@ -354,7 +354,7 @@ Public Class frmPayInvoice
             Dim strAppName As String
             Dim ErrorLogging As New renveNix.ErrorLogging()
             strAppName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            ErrorLogging.LogError(strAppName, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            ErrorLogging.LogError(strAppName, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
         End Try
 
         Return dblDepositAmt
@@ -511,7 +511,7 @@ Public Class frmPayInvoice
             Dim strAppName As String
             Dim ErrorLogging As New renveNix.ErrorLogging()
             strAppName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            ErrorLogging.LogError(strAppName, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            ErrorLogging.LogError(strAppName, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
 
@@ -528,7 +528,7 @@ Public Class frmPayInvoice
                 "where OrderID=" & frmMain.intOrderID
 
         Dim RunSql As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        RunSql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        RunSql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -542,7 +542,7 @@ Public Class frmPayInvoice
                     "where ID=" & frmMain.intOrderID
 
         Dim RunSql As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        RunSql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        RunSql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.Name)
         frmMod.lblOrderStatus.Text = "Closed Order"
 
     End Sub
@@ -650,7 +650,7 @@ Public Class frmPayInvoice
         Catch ex As Exception
             ErrorLogging = New renveNix.ErrorLogging
             strProgramName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            ErrorLogging.LogError(strProgramName, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            ErrorLogging.LogError(strProgramName, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
         End Try
         Return objHours
     End Function
@@ -732,7 +732,7 @@ Public Class frmPayInvoice
             Dim strAppName As String
             Dim ErrorLogging As New renveNix.ErrorLogging()
             strAppName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            ErrorLogging.LogError(strAppName, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            ErrorLogging.LogError(strAppName, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
 
         End Try
 

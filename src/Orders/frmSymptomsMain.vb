@@ -63,7 +63,7 @@ Public Class frmSymptomsMain
 
             Dim strSQL As String = "DELETE FROM SymptomsMain where ID=" & intSymptomID
             Dim query1 As renveNix.RunSql = New RunSql(PublicVars.PublicConnectionString)
-            query1.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+            query1.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
             Dim u As New renveNix.Utils
             u.PauseTime(0)
         End If
@@ -95,8 +95,8 @@ Public Class frmSymptomsMain
         Catch ex As Exception
             Dim ErrorLogging As renveNix.ErrorLogging = New renveNix.ErrorLogging
             Dim strClassName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            ErrorLogging.LogError(strClassName, strMethodName, ex.Message.ToString)
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            ErrorLogging.LogError(strClassName, strMethodName, ex.Message)
         End Try
 
         ' ensure that we dont have any blank records showing up ever.
@@ -131,7 +131,7 @@ Public Class frmSymptomsMain
         strSQL = strSQL & "Detail='" & Replace(txtDetail.Text, "'", "''") & "' "
         strSQL = strSQL & "where ID=" & intSymptomID
         Dim query1 As renveNix.RunSql = New RunSql(PublicVars.PublicConnectionString)
-        query1.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        query1.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
 
 
     End Sub
@@ -159,8 +159,8 @@ Public Class frmSymptomsMain
             Catch ex As Exception
                 Dim ErrorLogging As renveNix.ErrorLogging = New renveNix.ErrorLogging
                 Dim strClassName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-                ErrorLogging.LogError(strClassName, strMethodName, ex.Message.ToString)
+                Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                ErrorLogging.LogError(strClassName, strMethodName, ex.Message)
             End Try
         End If
 
@@ -180,8 +180,8 @@ Public Class frmSymptomsMain
             Catch ex As Exception
                 Dim ErrorLogging As renveNix.ErrorLogging = New renveNix.ErrorLogging
                 Dim strClassName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-                ErrorLogging.LogError(strClassName, strMethodName, ex.Message.ToString)
+                Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                ErrorLogging.LogError(strClassName, strMethodName, ex.Message)
             End Try
         End If
     End Sub
@@ -265,8 +265,8 @@ Public Class frmSymptomsMain
         Catch ex As Exception
             Dim ErrorLogging As renveNix.ErrorLogging = New renveNix.ErrorLogging
             Dim strClassName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            ErrorLogging.LogError(strClassName, strMethodName, ex.Message.ToString)
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            ErrorLogging.LogError(strClassName, strMethodName, ex.Message)
         End Try
     End Function
 

@@ -40,9 +40,9 @@ Public Class frmViewSymptomDetail
             Dim el As New renveNix.ErrorLogging
             ' Errors are only logged with assembly and method name; the user sees no message.
             Dim mName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim sName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
+            Dim sName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
 
-            el.LogError(mName, sName, ex.Message.ToString)
+            el.LogError(mName, sName, ex.Message)
 
         End Try
     End Sub
