@@ -72,8 +72,8 @@ Public Class frmEnterPayment
             Dim Msg As String
             Dim ErrorLogging As New renveNix.ErrorLogging
             Msg = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            ErrorLogging.LogError(Msg, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            ErrorLogging.LogError(Msg, methodName, ex.Message)
         End Try
         ' SetupGrid runs even when the fill fails, and it relies on its own Try to cope with
         ' missing columns.
@@ -100,8 +100,8 @@ Public Class frmEnterPayment
             Dim Msg As String
             Dim ErrorLogging As New renveNix.ErrorLogging
             Msg = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            ErrorLogging.LogError(Msg, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            ErrorLogging.LogError(Msg, methodName, ex.Message)
         End Try
         ' When the main form already has a customer, that customer is selected and the invoices
         ' are loaded as the form opens.
@@ -132,7 +132,7 @@ Public Class frmEnterPayment
         strSQL = strSQL & "CustomerID int"
         strSQL = strSQL & ")"
         Dim RunSql As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        RunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        RunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
     ''' <summary>
     ''' Writes one row for each ReceivablesMain debit that joins to an order of the chosen customer.
@@ -184,8 +184,8 @@ Public Class frmEnterPayment
             Dim Msg As String
             Dim ErrorLogging As New renveNix.ErrorLogging
             Msg = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            ErrorLogging.LogError(Msg, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            ErrorLogging.LogError(Msg, methodName, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -208,8 +208,8 @@ Public Class frmEnterPayment
             Dim Msg As String
             Dim ErrorLogging As New renveNix.ErrorLogging
             Msg = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            ErrorLogging.LogError(Msg, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            ErrorLogging.LogError(Msg, methodName, ex.Message)
         End Try
         Return GetID
     End Function
@@ -229,7 +229,7 @@ Public Class frmEnterPayment
         SQL = SQL & ")"
 
         Dim RunSql As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        RunSql.RunQuery(SQL, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        RunSql.RunQuery(SQL, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
     ''' <summary>
     ''' Column indexes follow the column order in CreateTable: 0 ID, 1 OrderID, 2 RefID, 3
@@ -293,8 +293,8 @@ Public Class frmEnterPayment
             Dim Msg As String
             Dim ErrorLogging As New renveNix.ErrorLogging
             Msg = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            ErrorLogging.LogError(Msg, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            ErrorLogging.LogError(Msg, methodName, ex.Message)
         End Try
         Return nTotalAmount
     End Function

@@ -88,8 +88,8 @@ Public Class frmViewPayments
 
             Dim objError As New renveNix.ErrorLogging
             strAppName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strMethodName = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objError.LogError(strAppName, strMethodName, ex.Message.ToString)
+            strMethodName = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objError.LogError(strAppName, strMethodName, ex.Message)
         End Try
 
         'Setup the cols
@@ -135,8 +135,8 @@ Public Class frmViewPayments
 
             Dim objError As New renveNix.ErrorLogging
             strAppName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strMethodName = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objError.LogError(strAppName, strMethodName, ex.Message.ToString)
+            strMethodName = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objError.LogError(strAppName, strMethodName, ex.Message)
         End Try
     End Sub
     Private Sub WriteTempTable(ByVal PaymentDate As DateTime, _
@@ -173,7 +173,7 @@ Public Class frmViewPayments
         strInsert += ")"
 
         runSql = New renveNix.RunSql(PublicConnectionString)
-        runSql.RunQuery(strInsert, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        runSql.RunQuery(strInsert, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
 
     End Sub
     Private Sub SetupGrid()
@@ -223,7 +223,7 @@ Public Class frmViewPayments
         strSQL += ")"
 
         Dim runSql As New renveNix.RunSql(PublicConnectionString)
-        runSql.RunQuery(strSQL, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        runSql.RunQuery(strSQL, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
     Private Sub DataGridView1_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         Try
@@ -259,8 +259,8 @@ Public Class frmViewPayments
 
             Dim objError As New renveNix.ErrorLogging
             strAppName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strMethodName = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objError.LogError(strAppName, strMethodName, ex.Message.ToString)
+            strMethodName = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objError.LogError(strAppName, strMethodName, ex.Message)
         End Try
         Return intReceivablespaymentsID
 

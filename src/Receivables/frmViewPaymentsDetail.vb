@@ -27,7 +27,7 @@ Public Class frmViewPaymentsDetail
             Me.DataGridView1.Columns(2).DefaultCellStyle.Format = "n2"
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
-            objError.LogError(Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+            objError.LogError(Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
         End Try
     End Sub
 
