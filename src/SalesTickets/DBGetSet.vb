@@ -53,8 +53,8 @@ Public Class DBGetSet
             Dim method As String
 
             app = Assembly.GetExecutingAssembly().GetName.Name
-            method = MethodBase.GetCurrentMethod().Name.ToString()
-            l.LogError(app, method, ex.Message.ToString)
+            method = MethodBase.GetCurrentMethod().Name
+            l.LogError(app, method, ex.Message)
         End Try
 
     End Sub
@@ -83,8 +83,8 @@ Public Class DBGetSet
             Dim method As String
 
             app = Assembly.GetExecutingAssembly().GetName.Name
-            method = MethodBase.GetCurrentMethod().Name.ToString()
-            l.LogError(app, method, ex.Message.ToString)
+            method = MethodBase.GetCurrentMethod().Name
+            l.LogError(app, method, ex.Message)
         End Try
     End Sub
 
@@ -112,8 +112,8 @@ Public Class DBGetSet
             Dim method As String
 
             app = Assembly.GetExecutingAssembly().GetName.Name
-            method = MethodBase.GetCurrentMethod().Name.ToString()
-            l.LogError(app, method, ex.Message.ToString)
+            method = MethodBase.GetCurrentMethod().Name
+            l.LogError(app, method, ex.Message)
             Throw
         End Try
     End Sub
@@ -153,7 +153,7 @@ Public Class DBGetSet
 
         Dim a As New renveNix.RunSql(ConnectionString)
         ' The second argument tags the query with "DBGetSet:" plus the method name.
-        a.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString() & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        a.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
     ''' <summary>
@@ -164,7 +164,7 @@ Public Class DBGetSet
         Dim D As New renveNix.TranslateDates
         sql = "Update OrdersMain SET Closed=True, ClosedDateTime='" & D.MakeUSDateLongDate(CStr(Date.Now)) & "' where ID=" & orderID
         Dim a As New renveNix.RunSql(ConnectionString)
-        a.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString() & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        a.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
     Public Sub GetNumberAndIDBySalesID(ByVal orderID As Integer)
@@ -188,8 +188,8 @@ Public Class DBGetSet
             Dim method As String
 
             app = Assembly.GetExecutingAssembly().GetName.Name
-            method = MethodBase.GetCurrentMethod().Name.ToString()
-            l.LogError(app, method, ex.Message.ToString)
+            method = MethodBase.GetCurrentMethod().Name
+            l.LogError(app, method, ex.Message)
         End Try
     End Sub
 
@@ -225,7 +225,7 @@ Public Class DBGetSet
         sql += "where ID=" & estimatesInvoicesID
 
         Dim a As New renveNix.RunSql(ConnectionString)
-        a.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString() & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        a.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
 End Class

@@ -318,8 +318,8 @@ Public Class frmCheckOut
             booPassValidations = False
             Dim objErr As New renveNix.ErrorLogging
             Dim AssyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim mthName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objErr.LogError(AssyName, mthName, ex.Message.ToString())
+            Dim mthName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objErr.LogError(AssyName, mthName, ex.Message)
         End Try
 
     End Sub
@@ -358,7 +358,7 @@ Public Class frmCheckOut
         strSQL = strSQL & "Employee2Commission=" & employee2Commission & " "
         strSQL = strSQL & "where ID=" & salesID
         objWriteSql = New renveNix.RunSql(PublicVars.PublicConnectionString)
-        objWriteSql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        objWriteSql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     Private Sub GetCompanyInfo()
 
@@ -535,7 +535,7 @@ Public Class frmCheckOut
         strSQL = strSQL & ")"
 
         SQL1 = New renveNix.RunSql(PublicVars.PublicConnectionString)
-        SQL1.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        SQL1.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         'if employees are split for this transaction, and Employee2 exists, write a separate tips record for Employee 2
 
@@ -558,7 +558,7 @@ Public Class frmCheckOut
             strSQL = strSQL & "" & dblTip2.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
             strSQL = strSQL & ")"
 
-            SQL1.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+            SQL1.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         End If
 

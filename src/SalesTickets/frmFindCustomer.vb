@@ -77,8 +77,8 @@ Public Class frmFindCustomer
 
             Dim LogIT As New renveNix.ErrorLogging
             Dim pName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim pmName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString()
-            Dim ErrMsg As String = ex.Message.ToString
+            Dim pmName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            Dim ErrMsg As String = ex.Message
 
             LogIT.LogError(pName, pmName, ErrMsg)
 
@@ -254,8 +254,8 @@ Public Class frmFindCustomer
 
             Dim LogIT As New renveNix.ErrorLogging
             Dim pName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim pmName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString()
-            Dim ErrMsg As String = ex.Message.ToString
+            Dim pmName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            Dim ErrMsg As String = ex.Message
 
             LogIT.LogError(pName, pmName, ErrMsg)
 
@@ -318,8 +318,8 @@ Public Class frmFindCustomer
 
                 Dim LogIT As New renveNix.ErrorLogging
                 Dim pName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim pmName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString()
-                Dim ErrMsg As String = ex.Message.ToString
+                Dim pmName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+                Dim ErrMsg As String = ex.Message
 
                 LogIT.LogError(pName, pmName, ErrMsg)
 
@@ -411,8 +411,8 @@ Public Class frmFindCustomer
 
             Dim LogIT As New renveNix.ErrorLogging
             Dim pName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim pmName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString()
-            Dim ErrMsg As String = ex.Message.ToString
+            Dim pmName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            Dim ErrMsg As String = ex.Message
 
             LogIT.LogError(pName, pmName, ErrMsg)
 
@@ -427,7 +427,7 @@ Public Class frmFindCustomer
         strSQL = "DELETE FROM CustomersMain where FullName='*" & Replace(PublicLoginID, "'", "''") & "'"
 
         Dim runIT As New renveNix.RunSql(PublicConnectionString)
-        runIT.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString)
+        runIT.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod().Name)
 
         Dim utils As New renveNix.Utils
         utils.PauseTime(0)

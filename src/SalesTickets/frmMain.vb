@@ -86,8 +86,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim el As New renveNix.ErrorLogging()
             Dim ProjectName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            el.LogError(ProjectName, ProcedureName, ex.Message.ToString)
+            Dim ProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(ProjectName, ProcedureName, ex.Message)
         End Try
     End Sub
 
@@ -148,8 +148,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim el As New renveNix.ErrorLogging()
             Dim ProjectName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            el.LogError(ProjectName, ProcedureName, ex.Message.ToString)
+            Dim ProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(ProjectName, ProcedureName, ex.Message)
         End Try
     End Sub
 
@@ -158,7 +158,7 @@ Public Class frmMain
         ' quotes in the login are doubled so it stays one SQL string literal.
         strSQL = "DELETE from OrdersMain where RepairStatus='*" & Replace(PublicVars.PublicLoginID, "'", "''") & "'"
         Dim runsql As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        runsql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        runsql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         Dim pauseUtils As New renveNix.Utils
         pauseUtils.PauseTime(0)
@@ -208,10 +208,10 @@ Public Class frmMain
             db.UpdateInventory(SalesTickets.frmMain.intOrderID)
 
             strSQL = "DELETE FROM OrdersItems where OrderID=" & intOrderID
-            runsql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+            runsql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
 
             strSQL = "DELETE from OrdersMain where ID=" & intCurrentRowDBID
-            runsql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+            runsql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
             ' The transaction is deleted by the same ID as the OrdersMain row, typed as a sales
             ' ticket.
             transaction.DeleteTransaction(intCurrentRowDBID, renveNix.Enums.TransactionTypes.SalesTicket)
@@ -298,8 +298,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim el As New renveNix.ErrorLogging()
             Dim ProjectName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            el.LogError(ProjectName, ProcedureName, ex.Message.ToString)
+            Dim ProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(ProjectName, ProcedureName, ex.Message)
         End Try
     End Sub
 
