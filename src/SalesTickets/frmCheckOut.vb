@@ -292,7 +292,7 @@ Public Class frmCheckOut
                 Dim saleDB As New renveNix.DBGetSetSales(PublicVars.PublicConnectionString)
                 ' The order's stored totals are written, not the typed tender. Only the cash,
                 ' check and card split comes from this form.
-                saleDB.WriteSalesMain(frmMain.intCustomerID, frmMain.intOrderID, renveNix.Enums.TransactionTypes.SalesTicket, intEmployee1ID, intEmployee2ID, 0, 0, CDbl(Val("" & dr.Item("TotalCost"))), strPaymentType, Val("" & dr.Item("TotalTax1")), Val("" & dr.Item("TotalTax2")), dblTotalLaborAndParts, dblGrandTotal, strCreditCardType, dblCreditCardAmount, dblCashAmount, dblCheckAmount, dblTotalCostOfSalesItems, 0, "", 0, 0, intSalesID)
+                saleDB.WriteSalesMain(frmMain.intCustomerID, frmMain.intOrderID, renveNix.Enums.TransactionTypes.SalesTicket, intEmployee1ID, intEmployee2ID, 0, 0, Val("" & dr.Item("TotalCost")), strPaymentType, Val("" & dr.Item("TotalTax1")), Val("" & dr.Item("TotalTax2")), dblTotalLaborAndParts, dblGrandTotal, strCreditCardType, dblCreditCardAmount, dblCashAmount, dblCheckAmount, dblTotalCostOfSalesItems, 0, "", 0, 0, intSalesID)
 
                 'PURCHASED ITEMS For Order
                 DBa.WriteSalesItems(frmMain.intOrderID, intSalesID)
@@ -303,13 +303,13 @@ Public Class frmCheckOut
                 ' The invoice takes the customer name from this order row's CustomerID, but street
                 ' and city come from GetCustomerInfo, which uses frmMain.intCustomerID.
                 DBCust.GetInfo(CInt(Val("" & dr.Item("CustomerID"))))
-                DBa.WriteInvoiceMain(intEstimatesInvoicesID, CInt(dr.Item("ID")), CInt(Val("" & dr.Item("OrderNumber"))), renveNix.Enums.OrderTypes.SalesTicket, CInt(Val("" & dr.Item("CustomerID"))), DBCust.FullName, strCustomerStreet, strCustomerCityStatePostalCode, strYearMakeModel, strVIN, strLicense, strTax1Name, strTax2Name, strBusinessName, strBusinessStreet, strBusinessCityStatePostalCode, strBusinessPhoneFax, strBusinessEmailAddress, strBusinessWebsite, CDbl(Val("" & dr.Item("TotalLabor"))), CDbl(Val("" & dr.Item("TotalParts"))), CDbl(Val("" & dr.Item("TotalTax1"))), CDbl(Val("" & dr.Item("TotalTax2"))), CDbl(dblGrandTotal))
+                DBa.WriteInvoiceMain(intEstimatesInvoicesID, CInt(dr.Item("ID")), CInt(Val("" & dr.Item("OrderNumber"))), renveNix.Enums.OrderTypes.SalesTicket, CInt(Val("" & dr.Item("CustomerID"))), DBCust.FullName, strCustomerStreet, strCustomerCityStatePostalCode, strYearMakeModel, strVIN, strLicense, strTax1Name, strTax2Name, strBusinessName, strBusinessStreet, strBusinessCityStatePostalCode, strBusinessPhoneFax, strBusinessEmailAddress, strBusinessWebsite, Val("" & dr.Item("TotalLabor")), Val("" & dr.Item("TotalParts")), Val("" & dr.Item("TotalTax1")), Val("" & dr.Item("TotalTax2")), dblGrandTotal)
 
 
                 Dim DBTrans As New renveNix.DBGetSetTransactions(PublicVars.PublicConnectionString)
                 ' Posted with the current time, the order ID and the pre-tax labor-and-parts
                 ' amount, with the taxes passed separately.
-                DBTrans.ProcessTransaction(Date.Now, frmMain.intOrderID, renveNix.Enums.TransactionTypes.SalesTicket, dblTotalLaborAndParts, CDbl(Val("" & dr.Item("TotalTax1"))), CDbl(Val("" & dr.Item("TotalTax2"))), PublicVars.PublicLoginID)
+                DBTrans.ProcessTransaction(Date.Now, frmMain.intOrderID, renveNix.Enums.TransactionTypes.SalesTicket, dblTotalLaborAndParts, Val("" & dr.Item("TotalTax1")), Val("" & dr.Item("TotalTax2")), PublicVars.PublicLoginID)
 
             Next
         Catch ex As Exception
