@@ -126,11 +126,11 @@ Public Class frmDeposit
         Try
             ' Column 0 holds the deposit's database ID, and SetupGrid hides it. If there is no
             ' current row, the ID falls back to 0.
-            index = DataGridView1.CurrentRow.Index().ToString
+            index = DataGridView1.CurrentRow.Index()
 
             intCurrentRowDBID = CInt(DataGridView1.Item(0, index).Value)
         Catch ex As Exception
-            intCurrentRowDBID = CInt(0)
+            intCurrentRowDBID = 0
         End Try
     End Sub
 

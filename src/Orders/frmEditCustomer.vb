@@ -234,7 +234,7 @@ Public Class frmEditCustomer
 
     Private Sub ValidateSecurity()
         ' When login validation is off, Save stays enabled for every user.
-        If CBool(PublicVars.PublicValidateLogin) = False Then
+        If PublicVars.PublicValidateLogin = False Then
             Exit Sub
         End If
         Dim objSecurity As New renveNix.Security(PublicVars.PublicConnectionString)

@@ -363,7 +363,7 @@ Public Class frmMain
     ''' </summary>
     Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         Try
-            intCurrentRowDBID = CInt(DataGridView1(0, CInt(DataGridView1.CurrentRow.Index.ToString)).Value)
+            intCurrentRowDBID = CInt(DataGridView1(0, DataGridView1.CurrentRow.Index).Value)
             intOrderID = intCurrentRowDBID
         Catch ex As Exception
             intCurrentRowDBID = 0
