@@ -364,13 +364,13 @@ Public Class frmCheckOut
 
         strTax1Name = DBGetSetSettings.Tax1Name
         strTax2Name = DBGetSetSettings.Tax2Name
-        strBusinessName = CStr(DBGetSetSettings.BusinessName)
-        strBusinessStreet = CStr(DBGetSetSettings.Street)
+        strBusinessName = DBGetSetSettings.BusinessName
+        strBusinessStreet = DBGetSetSettings.Street
         ' Phone and fax are joined with one space, so an empty fax leaves a trailing space.
-        strBusinessPhoneFax = CStr(DBGetSetSettings.Phone & " " & DBGetSetSettings.Fax)
+        strBusinessPhoneFax = DBGetSetSettings.Phone & " " & DBGetSetSettings.Fax
         ' Produces "City, State PostalCode", and the commas and spaces remain even when the parts
         ' are empty.
-        strBusinessCityStatePostalCode = CStr(DBGetSetSettings.City & ", " & DBGetSetSettings.State & " " & DBGetSetSettings.PostalCode)
+        strBusinessCityStatePostalCode = DBGetSetSettings.City & ", " & DBGetSetSettings.State & " " & DBGetSetSettings.PostalCode
 
     End Sub
     Private Sub GetCustomerInfo()
@@ -378,8 +378,8 @@ Public Class frmCheckOut
 
         DB.GetInfo(frmMain.intCustomerID)
 
-        strCustomerStreet = CStr(DB.Street)
-        strCustomerCityStatePostalCode = CStr(DB.City & ", " & DB.State & " " & DB.PostalCode)
+        strCustomerStreet = DB.Street
+        strCustomerCityStatePostalCode = DB.City & ", " & DB.State & " " & DB.PostalCode
 
     End Sub
     Private Sub UpdateDeposits()
