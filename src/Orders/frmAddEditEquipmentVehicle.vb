@@ -105,10 +105,10 @@ Public Class frmAddEditEquipmentVehicle
 
         Catch ex As Exception
             Dim myErrorLogging As New renveNix.ErrorLogging
-            Dim strPathFileName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
+            Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
             Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            myErrorLogging.LogError(strPathFileName, strMethod, ex.Message)
+            myErrorLogging.LogError(strAssemblyName, strMethod, ex.Message)
         End Try
     End Sub
     Private Sub WriteData()
@@ -198,10 +198,10 @@ Public Class frmAddEditEquipmentVehicle
 
         Catch ex As Exception
             Dim myErrorLogging As New renveNix.ErrorLogging
-            Dim strPathFileName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
+            Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
             Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            myErrorLogging.LogError(strPathFileName, strMethod, ex.Message)
+            myErrorLogging.LogError(strAssemblyName, strMethod, ex.Message)
         End Try
 
     End Sub
@@ -226,10 +226,10 @@ Public Class frmAddEditEquipmentVehicle
 
         Catch ex As Exception
             Dim myErrorLogging As New renveNix.ErrorLogging
-            Dim strPathFileName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
+            Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
             Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            myErrorLogging.LogError(strPathFileName, strMethod, ex.Message)
+            myErrorLogging.LogError(strAssemblyName, strMethod, ex.Message)
         End Try
 
     End Sub
@@ -383,10 +383,10 @@ Public Class frmAddEditEquipmentVehicle
 
         Catch ex As Exception
             Dim myErrorLogging As New renveNix.ErrorLogging
-            Dim strPathFileName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
+            Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
             Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            myErrorLogging.LogError(strPathFileName, strMethod, ex.Message)
+            myErrorLogging.LogError(strAssemblyName, strMethod, ex.Message)
         End Try
 
         CreateEquipmentName()

@@ -39,8 +39,8 @@ Partial Public Class frmLineItems
                 ' The error is logged with assembly name, method name and message, then swallowed,
                 ' so the list keeps whatever was added before the failure.
                 Dim objError As New renveNix.ErrorLogging
-                Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
+                Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                objError.LogError(strAssemblyName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End Try
         End If
         If frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then ' labor
@@ -63,8 +63,8 @@ Partial Public Class frmLineItems
                 Next
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
-                Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
+                Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                objError.LogError(strAssemblyName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End Try
         End If
     End Sub
@@ -91,8 +91,8 @@ Partial Public Class frmLineItems
                 Next
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
-                Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
+                Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                objError.LogError(strAssemblyName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End Try
         ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
             strSQL = "SELECT ID, CategoryName from ServiceCategoriesMain order by CategoryName"
@@ -105,8 +105,8 @@ Partial Public Class frmLineItems
                 Next
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
-                Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
+                Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                objError.LogError(strAssemblyName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End Try
         Else
             strSQL = "SELECT DISTINCT Category from ItemsMain where ItemType=" & frmMain.ItemType & " order by Category"
@@ -119,8 +119,8 @@ Partial Public Class frmLineItems
                 Next
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
-                Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
+                Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                objError.LogError(strAssemblyName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End Try
         End If
 
@@ -141,8 +141,8 @@ Partial Public Class frmLineItems
             Next
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
-            Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
+            Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+            objError.LogError(strAssemblyName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
         End Try
     End Sub
 
@@ -168,8 +168,8 @@ Partial Public Class frmLineItems
                 Next
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
-                Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
+                Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                objError.LogError(strAssemblyName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End Try
         ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.JobPacks Then ' job packs
             strSQL = "select JobPackName, Price from JobPacksMain order by JobPackName"
@@ -182,8 +182,8 @@ Partial Public Class frmLineItems
                 Next
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
-                Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
+                Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                objError.LogError(strAssemblyName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End Try
         Else
             strSQL = "select ItemName from ItemsMain where ItemType=" & frmMain.ItemType & " order by ItemName"
@@ -196,8 +196,8 @@ Partial Public Class frmLineItems
                 Next
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
-                Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
+                Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                objError.LogError(strAssemblyName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
             End Try
         End If
     End Sub
@@ -304,8 +304,8 @@ Partial Public Class frmLineItems
                     Next
                 Catch ex As Exception
                     Dim objError As New renveNix.ErrorLogging
-                    Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                    objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
+                    Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                    objError.LogError(strAssemblyName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
                 End Try
             End If
 
@@ -350,8 +350,8 @@ Partial Public Class frmLineItems
                     Next
                 Catch ex As Exception
                     Dim objError As New renveNix.ErrorLogging
-                    Dim strError As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                    objError.LogError(strError, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
+                    Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                    objError.LogError(strAssemblyName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
                 End Try
             ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
                 ' These branches look up by the item code already in the box, not by the

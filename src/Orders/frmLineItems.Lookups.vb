@@ -52,10 +52,10 @@ Partial Public Class frmLineItems
             Catch ex As Exception
                 ' Errors are only logged, with no message shown, so the screen keeps every value
                 ' set before the failure.
-                Dim strError As New renveNix.ErrorLogging()
-                Dim stracassemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-                strError.LogError(stracassemblyName, straMethodName, ex.Message)
+                Dim objErrorLogging As New renveNix.ErrorLogging()
+                Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                objErrorLogging.LogError(strAssemblyName, strMethodName, ex.Message)
             End Try
             Exit Sub
         End If
@@ -89,10 +89,10 @@ Partial Public Class frmLineItems
             Next
 
         Catch ex As Exception
-            Dim strError As New renveNix.ErrorLogging()
-            Dim stracassemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-            strError.LogError(stracassemblyName, straMethodName, ex.Message)
+            Dim objErrorLogging As New renveNix.ErrorLogging()
+            Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objErrorLogging.LogError(strAssemblyName, strMethodName, ex.Message)
         End Try
 
     End Sub
@@ -129,10 +129,10 @@ Partial Public Class frmLineItems
                 Next
 
             Catch ex As Exception
-                Dim strError As New renveNix.ErrorLogging()
-                Dim stracassemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-                strError.LogError(stracassemblyName, straMethodName, ex.Message)
+                Dim objErrorLogging As New renveNix.ErrorLogging()
+                Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                objErrorLogging.LogError(strAssemblyName, strMethodName, ex.Message)
             End Try
             Exit Sub
         End If
@@ -156,10 +156,10 @@ Partial Public Class frmLineItems
             Next
 
         Catch ex As Exception
-            Dim strError As New renveNix.ErrorLogging()
-            Dim stracassemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-            strError.LogError(stracassemblyName, straMethodName, ex.Message)
+            Dim objErrorLogging As New renveNix.ErrorLogging()
+            Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objErrorLogging.LogError(strAssemblyName, strMethodName, ex.Message)
         End Try
 
     End Sub
@@ -237,10 +237,10 @@ Partial Public Class frmLineItems
                 Next
 
             Catch ex As Exception
-                Dim strError As New renveNix.ErrorLogging()
-                Dim stracassemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-                strError.LogError(stracassemblyName, straMethodName, ex.Message)
+                Dim objErrorLogging As New renveNix.ErrorLogging()
+                Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                objErrorLogging.LogError(strAssemblyName, strMethodName, ex.Message)
             End Try
             Exit Sub
         End If
@@ -291,10 +291,10 @@ Partial Public Class frmLineItems
                 Next
 
             Catch ex As Exception
-                Dim strError As New renveNix.ErrorLogging()
-                Dim stracassemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-                strError.LogError(stracassemblyName, straMethodName, ex.Message)
+                Dim objErrorLogging As New renveNix.ErrorLogging()
+                Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                objErrorLogging.LogError(strAssemblyName, strMethodName, ex.Message)
             End Try
         ElseIf frmMain.ItemType = renveNix.Enums.ItemTypes.Labor Then
             GetItemDescriptionAndPrice("ItemName", txtItemCode.Text)
@@ -336,10 +336,10 @@ Partial Public Class frmLineItems
                 Next
 
             Catch ex As Exception
-                Dim strError As New renveNix.ErrorLogging()
-                Dim stracassemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-                strError.LogError(stracassemblyName, straMethodName, ex.Message)
+                Dim objErrorLogging As New renveNix.ErrorLogging()
+                Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                objErrorLogging.LogError(strAssemblyName, strMethodName, ex.Message)
             End Try
             Exit Sub
         End If
@@ -376,10 +376,10 @@ Partial Public Class frmLineItems
             Next
 
         Catch ex As Exception
-            Dim strError As New renveNix.ErrorLogging()
-            Dim stracassemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim straMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-            strError.LogError(stracassemblyName, straMethodName, ex.Message)
+            Dim objErrorLogging As New renveNix.ErrorLogging()
+            Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objErrorLogging.LogError(strAssemblyName, strMethodName, ex.Message)
         End Try
 
     End Sub

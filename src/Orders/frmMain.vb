@@ -141,8 +141,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objErrorLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name
-            objErrorLogging.LogError(appName, strMessage, ex.Message)
+            Dim strMethodName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(appName, strMethodName, ex.Message)
         End Try
     End Sub
 
@@ -214,8 +214,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objErrorLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name
-            objErrorLogging.LogError(appName, strMessage, ex.Message)
+            Dim strMethodName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(appName, strMethodName, ex.Message)
         End Try
     End Sub
 
@@ -326,8 +326,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objErrorLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name
-            objErrorLogging.LogError(appName, strMessage, ex.Message)
+            Dim strMethodName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(appName, strMethodName, ex.Message)
         End Try
 
         Return intSalesID
@@ -406,8 +406,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objErrorLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name
-            objErrorLogging.LogError(appName, strMessage, ex.Message)
+            Dim strMethodName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(appName, strMethodName, ex.Message)
         End Try
 
     End Sub
@@ -597,8 +597,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objErrorLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name
-            objErrorLogging.LogError(appName, strMessage, ex.Message)
+            Dim strMethodName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(appName, strMethodName, ex.Message)
         End Try
     End Sub
     Private Sub FreeVersionDisable()

@@ -94,9 +94,9 @@ Public Class frmSymptomsMain
 
         Catch ex As Exception
             Dim ErrorLogging As renveNix.ErrorLogging = New renveNix.ErrorLogging
-            Dim strClassName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+            Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
             Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-            ErrorLogging.LogError(strClassName, strMethodName, ex.Message)
+            ErrorLogging.LogError(strAssemblyName, strMethodName, ex.Message)
         End Try
 
         ' ensure that we dont have any blank records showing up ever.
@@ -158,9 +158,9 @@ Public Class frmSymptomsMain
                 End Using
             Catch ex As Exception
                 Dim ErrorLogging As renveNix.ErrorLogging = New renveNix.ErrorLogging
-                Dim strClassName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
                 Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-                ErrorLogging.LogError(strClassName, strMethodName, ex.Message)
+                ErrorLogging.LogError(strAssemblyName, strMethodName, ex.Message)
             End Try
         End If
 
@@ -179,9 +179,9 @@ Public Class frmSymptomsMain
                 End If
             Catch ex As Exception
                 Dim ErrorLogging As renveNix.ErrorLogging = New renveNix.ErrorLogging
-                Dim strClassName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+                Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
                 Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-                ErrorLogging.LogError(strClassName, strMethodName, ex.Message)
+                ErrorLogging.LogError(strAssemblyName, strMethodName, ex.Message)
             End Try
         End If
     End Sub
@@ -264,9 +264,9 @@ Public Class frmSymptomsMain
 
         Catch ex As Exception
             Dim ErrorLogging As renveNix.ErrorLogging = New renveNix.ErrorLogging
-            Dim strClassName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+            Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
             Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-            ErrorLogging.LogError(strClassName, strMethodName, ex.Message)
+            ErrorLogging.LogError(strAssemblyName, strMethodName, ex.Message)
         End Try
     End Function
 
