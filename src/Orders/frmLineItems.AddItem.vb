@@ -62,8 +62,8 @@ Partial Public Class frmLineItems
     End Sub
 
      Private Function ThisItemHas0Inventory(ByVal ItemCode As String) As Boolean
-        Dim blnHasInventory As Boolean = False
-        Dim dblCurrentCount As Integer = 0
+        Dim blnHasNoInventory As Boolean = False
+        Dim intCurrentCount As Integer = 0
         Dim strSql As String = String.Empty
         strSql = "select ID, Loc1QtyOnHand,Loc2QtyOnHand,Loc3QtyOnHand,Loc4QtyOnHand,Loc5QtyOnHand,Loc6QtyOnHand,Loc7QtyOnHand,Loc8QtyOnHand,Loc9QtyOnHand,Loc10QtyOnHand from ItemsMain where ItemCode='" & Replace(ItemCode, "'", "''") & "'"
 
@@ -75,12 +75,12 @@ Partial Public Class frmLineItems
             ' Any returned row whose ten location quantities add up to less than 1 makes the
             ' result True; no rows, or an error, leaves it False.
             For Each dr As DataRow In ds.Tables(0).Rows
-                dblCurrentCount = Val(dr("Loc1QtyOnHand")) + Val(dr("Loc2QtyOnHand")) + _
+                intCurrentCount = Val(dr("Loc1QtyOnHand")) + Val(dr("Loc2QtyOnHand")) + _
                 Val(dr("Loc3QtyOnHand")) + Val(dr("Loc4QtyOnHand")) + Val(dr("Loc5QtyOnHand")) + _
                 Val(dr("Loc6QtyOnHand")) + Val(dr("Loc7QtyOnHand")) + Val(dr("Loc8QtyOnHand")) + _
                 Val(dr("Loc9QtyOnHand")) + Val(dr("Loc10QtyOnHand"))
-                If dblCurrentCount < 1 Then
-                    blnHasInventory = True
+                If intCurrentCount < 1 Then
+                    blnHasNoInventory = True
                 End If
             Next
 
@@ -90,22 +90,22 @@ Partial Public Class frmLineItems
             Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
             MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message)
         End Try
-        Return blnHasInventory
+        Return blnHasNoInventory
     End Function
 
     Private Sub AddItemToGrid()
-        Dim strCondtion As String = ""
+        Dim strCondition As String = ""
         ' Part condition only applies to parts; for every other type, or when no condition button
         ' is checked, an empty string is stored.
         If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then
             If radNewNonOEM.Checked = True Then
-                strCondtion = "New Non OEM"
+                strCondition = "New Non OEM"
             ElseIf radNewOEM.Checked = True Then
-                strCondtion = "New OEM"
+                strCondition = "New OEM"
             ElseIf radUsed.Checked = True Then
-                strCondtion = "Used"
+                strCondition = "Used"
             ElseIf radReconditioned.Checked = True Then
-                strCondtion = "Reconditioned"
+                strCondition = "Reconditioned"
             End If
         End If
 
@@ -217,7 +217,7 @@ Partial Public Class frmLineItems
                 drow(4) = cmbDescription.Text
                 drow(5) = dblPrice
                 drow(6) = dblPrice * Val(txtQty.Text)
-                drow(7) = strCondtion
+                drow(7) = strCondition
                 drow(8) = dblTax1
                 drow(9) = dblTax2
                 drow(10) = booNonInventoriedPart
