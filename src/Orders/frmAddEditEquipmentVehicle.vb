@@ -341,7 +341,6 @@ Public Class frmAddEditEquipmentVehicle
 
         If PassValidations() Then
 
-            Dim myEnums As New renveNix.Enums
             Dim myEquipmentProcs As New renveNix.EquipmentProcs
             myEquipmentProcs.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, GetEquipmentType(), PublicVars.PublicConnectionString)
 
