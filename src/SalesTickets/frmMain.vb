@@ -193,7 +193,6 @@ Public Class frmMain
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Dim runsql As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        Dim enums As New renveNix.Enums
         Dim transaction As New renveNix.DBGetSetTransactions(PublicVars.PublicConnectionString)
 
         If intCurrentRowDBID = Nothing Then Exit Sub
