@@ -142,7 +142,6 @@ Public Class frmEnterPayment
         Dim DBGetSetCommon As renveNix.DBGetSetCommon
         Dim nAmtOutstanding As Double
         Dim DBGetSetReceivablesMain As renveNix.DBGetSetReceivablesMain
-        Dim Enums As New renveNix.Enums
         DBGetSetCommon = New renveNix.DBGetSetCommon(PublicVars.PublicConnectionString)
         Dim RefID As Integer
         Dim SQL As String = "select ReceivablesMain.DebitAmount, ReceivablesMain.ID as ReceivablesMainID, "
