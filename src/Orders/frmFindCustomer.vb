@@ -420,10 +420,10 @@ Public Class frmFindCustomer
         End If
     End Sub
     Private Sub CreateCustomer2()
-        Dim DbSpecial3 As New DBGetSetCommon(PublicVars.PublicConnectionString)
+        Dim objDBGetSetCommon As New DBGetSetCommon(PublicVars.PublicConnectionString)
         ' The UPDATE below writes every column of the row with this ID. FullName is the column
         ' passed, and the login ID is the value looked up.
-        frmMain.CustomerID = CInt(DbSpecial3.GetMainID("CustomersMain", "FullName", PublicVars.PublicLoginID))
+        frmMain.CustomerID = CInt(objDBGetSetCommon.GetMainID("CustomersMain", "FullName", PublicVars.PublicLoginID))
 
         strSQL = "Update CustomersMain SET "
         If radFindByCompany.Checked = False Then
@@ -608,12 +608,12 @@ Public Class frmFindCustomer
 
                     '===	this code pieces together name/address/city/st/zip and puts in displayed txt box
                     '===	grabs an address on this vehicle from parent main vehicle table					
-                    Dim strYCustomerAddress As String
-                    strYCustomerAddress = "select * from CustomersMain where ID=" & CStr(frmMain.CustomerID)
+                    Dim strCustomerSQL As String
+                    strCustomerSQL = "select * from CustomersMain where ID=" & CStr(frmMain.CustomerID)
                     Try
                         Dim GetData1 As New GetData(PublicVars.PublicConnectionString)
                         Dim dsFromData1 As New DataSet
-                        dsFromData1 = GetData1.ReadData(strYCustomerAddress)
+                        dsFromData1 = GetData1.ReadData(strCustomerSQL)
 
                         For Each dr1 As DataRow In dsFromData1.Tables(0).Rows
                             strYCustomerInfo = dr1("FullName") & vbNewLine
@@ -657,12 +657,12 @@ Public Class frmFindCustomer
                     '===	this code pieces together name/address/city/st/zip and 
                     '===	puts in displayed txt box grabs an address on this vehicle 
                     '===	from parent main vehicle table
-                    Dim strYCustomerAddress As String
-                    strYCustomerAddress = "select * from CustomersMain where ID=" & CStr(frmMain.CustomerID)
+                    Dim strCustomerSQL As String
+                    strCustomerSQL = "select * from CustomersMain where ID=" & CStr(frmMain.CustomerID)
                     Try
                         Dim GetData1 As New GetData(PublicVars.PublicConnectionString)
                         Dim dsFromData1 As New DataSet
-                        dsFromData1 = GetData1.ReadData(strYCustomerAddress)
+                        dsFromData1 = GetData1.ReadData(strCustomerSQL)
 
                         For Each dr1 As DataRow In dsFromData1.Tables(0).Rows
                             strYCustomerInfo = dr1("FullName") & vbNewLine
