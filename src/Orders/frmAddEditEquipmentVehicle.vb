@@ -105,10 +105,10 @@ Public Class frmAddEditEquipmentVehicle
 
         Catch ex As Exception
             Dim myErrorLogging As New renveNix.ErrorLogging
-            Dim strPathFileName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            myErrorLogging.LogError(strPathFileName, strMethod, ex.Message.ToString)
+            myErrorLogging.LogError(strAssemblyName, strMethod, ex.Message)
         End Try
     End Sub
     Private Sub WriteData()
@@ -198,10 +198,10 @@ Public Class frmAddEditEquipmentVehicle
 
         Catch ex As Exception
             Dim myErrorLogging As New renveNix.ErrorLogging
-            Dim strPathFileName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            myErrorLogging.LogError(strPathFileName, strMethod, ex.Message.ToString)
+            myErrorLogging.LogError(strAssemblyName, strMethod, ex.Message)
         End Try
 
     End Sub
@@ -226,10 +226,10 @@ Public Class frmAddEditEquipmentVehicle
 
         Catch ex As Exception
             Dim myErrorLogging As New renveNix.ErrorLogging
-            Dim strPathFileName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            myErrorLogging.LogError(strPathFileName, strMethod, ex.Message.ToString)
+            myErrorLogging.LogError(strAssemblyName, strMethod, ex.Message)
         End Try
 
     End Sub
@@ -341,7 +341,6 @@ Public Class frmAddEditEquipmentVehicle
 
         If PassValidations() Then
 
-            Dim myEnums As New renveNix.Enums
             Dim myEquipmentProcs As New renveNix.EquipmentProcs
             myEquipmentProcs.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, GetEquipmentType(), PublicVars.PublicConnectionString)
 
@@ -383,10 +382,10 @@ Public Class frmAddEditEquipmentVehicle
 
         Catch ex As Exception
             Dim myErrorLogging As New renveNix.ErrorLogging
-            Dim strPathFileName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            myErrorLogging.LogError(strPathFileName, strMethod, ex.Message.ToString)
+            myErrorLogging.LogError(strAssemblyName, strMethod, ex.Message)
         End Try
 
         CreateEquipmentName()

@@ -86,8 +86,8 @@ Public Class frmDeposit
         Catch ex As Exception
             With New renveNix.ErrorLogging
                 Dim strModuleName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-                .LogError(strModuleName, strProcName, ex.Message.ToString)
+                Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+                .LogError(strModuleName, strProcName, ex.Message)
             End With
         End Try
         ' This runs even if the query failed, in which case it shows 0.
@@ -126,11 +126,11 @@ Public Class frmDeposit
         Try
             ' Column 0 holds the deposit's database ID, and SetupGrid hides it. If there is no
             ' current row, the ID falls back to 0.
-            index = DataGridView1.CurrentRow.Index().ToString
+            index = DataGridView1.CurrentRow.Index()
 
             intCurrentRowDBID = CInt(DataGridView1.Item(0, index).Value)
         Catch ex As Exception
-            intCurrentRowDBID = CInt(0)
+            intCurrentRowDBID = 0
         End Try
     End Sub
 
@@ -206,8 +206,8 @@ Public Class frmDeposit
         Catch ex As Exception
             With New renveNix.ErrorLogging
                 Dim strModuleName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-                .LogError(strModuleName, strProcName, ex.Message.ToString)
+                Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+                .LogError(strModuleName, strProcName, ex.Message)
             End With
         End Try
     End Sub

@@ -161,8 +161,8 @@ Public Class frmFindCustomer
                 booReturnValue = False
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
             'Matching Company
         ElseIf radFindByCompany.Checked = True Then
@@ -185,8 +185,8 @@ Public Class frmFindCustomer
                 booReturnValue = False
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
             'Matching VIN
         ElseIf radFindByVIN.Checked = True Then
@@ -212,8 +212,8 @@ Public Class frmFindCustomer
                 booReturnValue = False
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
         Else
             ' The plate search is the only choice left here, since one of the four radios is
@@ -237,8 +237,8 @@ Public Class frmFindCustomer
                 booReturnValue = False
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
         End If
 
@@ -253,7 +253,7 @@ Public Class frmFindCustomer
         'Deletes blank records.
         Dim strYTempSQL As String = "DELETE FROM CustomersMain where FullName='*" & Replace(PublicVars.PublicLoginID, "'", "''") & "'"
         Dim objRunSQL As New RunSql(PublicVars.PublicConnectionString)
-        objRunSQL.RunQuery(strYTempSQL, GetCurrentMethod.Name.ToString())
+        objRunSQL.RunQuery(strYTempSQL, GetCurrentMethod.Name)
 
         Dim objUtils As New Utils()
         objUtils.PauseTime(0)
@@ -313,8 +313,8 @@ Public Class frmFindCustomer
             Catch ex As Exception
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
             '=== If finding by company name, display all customers with company names
         ElseIf radFindByCompany.Checked = True Then
@@ -334,8 +334,8 @@ Public Class frmFindCustomer
             Catch ex As Exception
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
             '=== If finding by VIN, display all vehicles
         ElseIf radFindByVIN.Checked = True Then
@@ -350,8 +350,8 @@ Public Class frmFindCustomer
             Catch ex As Exception
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
             '=== If finding by license plate, display all license plates
         ElseIf radFindByLicensePlate.Checked = True Then
@@ -366,8 +366,8 @@ Public Class frmFindCustomer
             Catch ex As Exception
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
         End If
     End Sub
@@ -420,10 +420,10 @@ Public Class frmFindCustomer
         End If
     End Sub
     Private Sub CreateCustomer2()
-        Dim DbSpecial3 As New DBGetSetCommon(PublicVars.PublicConnectionString)
+        Dim objDBGetSetCommon As New DBGetSetCommon(PublicVars.PublicConnectionString)
         ' The UPDATE below writes every column of the row with this ID. FullName is the column
         ' passed, and the login ID is the value looked up.
-        frmMain.CustomerID = CInt(DbSpecial3.GetMainID("CustomersMain", "FullName", PublicVars.PublicLoginID))
+        frmMain.CustomerID = CInt(objDBGetSetCommon.GetMainID("CustomersMain", "FullName", PublicVars.PublicLoginID))
 
         strSQL = "Update CustomersMain SET "
         If radFindByCompany.Checked = False Then
@@ -476,7 +476,7 @@ Public Class frmFindCustomer
 
 
         Dim objRunSQL As New RunSql(PublicVars.PublicConnectionString)
-        objRunSQL.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+        objRunSQL.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         ' SelectCustomer reads this flag to decide whether to open frmEquipmentQuickAdd.
         booCreatedCustomer = True
@@ -524,8 +524,8 @@ Public Class frmFindCustomer
             blnReturn = True
             Dim objErrlog As New ErrorLogging
             Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-            objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+            Dim Subroutine As String = GetCurrentMethod.Name
+            objErrlog.LogError(proc, Subroutine, ex.Message)
         End Try
         Return blnReturn
     End Function
@@ -580,8 +580,8 @@ Public Class frmFindCustomer
             Catch ex As Exception
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
 
         End If
@@ -608,12 +608,12 @@ Public Class frmFindCustomer
 
                     '===	this code pieces together name/address/city/st/zip and puts in displayed txt box
                     '===	grabs an address on this vehicle from parent main vehicle table					
-                    Dim strYCustomerAddress As String
-                    strYCustomerAddress = "select * from CustomersMain where ID=" & CStr(frmMain.CustomerID)
+                    Dim strCustomerSQL As String
+                    strCustomerSQL = "select * from CustomersMain where ID=" & CStr(frmMain.CustomerID)
                     Try
                         Dim GetData1 As New GetData(PublicVars.PublicConnectionString)
                         Dim dsFromData1 As New DataSet
-                        dsFromData1 = GetData1.ReadData(strYCustomerAddress)
+                        dsFromData1 = GetData1.ReadData(strCustomerSQL)
 
                         For Each dr1 As DataRow In dsFromData1.Tables(0).Rows
                             strYCustomerInfo = dr1("FullName") & vbNewLine
@@ -624,16 +624,16 @@ Public Class frmFindCustomer
                     Catch ex As Exception
                         Dim objErrlog As New ErrorLogging
                         Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                        Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                        objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                        Dim Subroutine As String = GetCurrentMethod.Name
+                        objErrlog.LogError(proc, Subroutine, ex.Message)
                     End Try
 
                 Next
             Catch ex As Exception
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
         End If
 
@@ -657,12 +657,12 @@ Public Class frmFindCustomer
                     '===	this code pieces together name/address/city/st/zip and 
                     '===	puts in displayed txt box grabs an address on this vehicle 
                     '===	from parent main vehicle table
-                    Dim strYCustomerAddress As String
-                    strYCustomerAddress = "select * from CustomersMain where ID=" & CStr(frmMain.CustomerID)
+                    Dim strCustomerSQL As String
+                    strCustomerSQL = "select * from CustomersMain where ID=" & CStr(frmMain.CustomerID)
                     Try
                         Dim GetData1 As New GetData(PublicVars.PublicConnectionString)
                         Dim dsFromData1 As New DataSet
-                        dsFromData1 = GetData1.ReadData(strYCustomerAddress)
+                        dsFromData1 = GetData1.ReadData(strCustomerSQL)
 
                         For Each dr1 As DataRow In dsFromData1.Tables(0).Rows
                             strYCustomerInfo = dr1("FullName") & vbNewLine
@@ -673,15 +673,15 @@ Public Class frmFindCustomer
                     Catch ex As Exception
                         Dim objErrlog As New ErrorLogging
                         Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                        Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                        objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                        Dim Subroutine As String = GetCurrentMethod.Name
+                        objErrlog.LogError(proc, Subroutine, ex.Message)
                     End Try
                 Next
             Catch ex As Exception
                 Dim objErrlog As New ErrorLogging
                 Dim proc = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim Subroutine As String = GetCurrentMethod.Name.ToString()
-                objErrlog.LogError(proc, Subroutine, ex.Message.ToString())
+                Dim Subroutine As String = GetCurrentMethod.Name
+                objErrlog.LogError(proc, Subroutine, ex.Message)
             End Try
         End If
         ' This is "" when no row matched, which clears earlier details from the box.

@@ -66,10 +66,10 @@ Public Class frmMain
 
         objUtils.PauseTime()
 
-        If PublicOrderType = 5 Then
+        If PublicOrderType = Enums.OrderTypes.Estimate Then
             btnDelete.Visible = True
             VisibleInvisibleControls(False)
-        ElseIf PublicOrderType = 10 Then
+        ElseIf PublicOrderType = Enums.OrderTypes.Invoice Then
             btnDelete.Visible = True
             If radOpenInvoices.Checked Then
                 btnPrint.Enabled = True
@@ -124,10 +124,10 @@ Public Class frmMain
     End Sub
 
     Private Sub PopulateCombos()
-        If PublicOrderType = 5 Then
-            strSQL = "select OrderID from OrdersMain where OrderType=" & 5 & " and Removed=" & intViewRemoved & " order by OrderID"
-        ElseIf PublicOrderType = 10 Then
-            strSQL = "select OrderID from OrdersMain where OrderType=" & 10 & " and Removed=" & intViewRemoved & " order by OrderID"
+        If PublicOrderType = Enums.OrderTypes.Estimate Then
+            strSQL = "select OrderID from OrdersMain where OrderType=" & Enums.OrderTypes.Estimate & " and Removed=" & intViewRemoved & " order by OrderID"
+        ElseIf PublicOrderType = Enums.OrderTypes.Invoice Then
+            strSQL = "select OrderID from OrdersMain where OrderType=" & Enums.OrderTypes.Invoice & " and Removed=" & intViewRemoved & " order by OrderID"
         End If
 
         Try
@@ -141,8 +141,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objErrorLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLogging.LogError(appName, strMessage, ex.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(appName, strMethodName, ex.Message)
         End Try
     End Sub
 
@@ -174,13 +174,13 @@ Public Class frmMain
         Dim objUtils As New Utils
 
         objUtils.PauseTime()
-        If PublicOrderType = 5 Then
+        If PublicOrderType = Enums.OrderTypes.Estimate Then
             strSQL = "select o.ID, o.OrderNumber, o.CreationDateTime,"
             strSQL += "c.EquipmentName "
             strSQL += "from OrdersMain o "
             strSQL += "inner join EquipmentMain c "
             strSQL += "on o.EquipmentID=c.ID "
-            strSQL += "where o.OrderType=" & 5 & " and o.Removed=" & intViewRemoved
+            strSQL += "where o.OrderType=" & Enums.OrderTypes.Estimate & " and o.Removed=" & intViewRemoved
             strSQL += " order by o.OrderNumber"
         Else
             If radOpenInvoices.Checked = True Then
@@ -189,14 +189,14 @@ Public Class frmMain
                 strSQL += "from OrdersMain o "
                 strSQL += "inner join EquipmentMain c "
                 strSQL += "on o.EquipmentID=c.ID "
-                strSQL += "where o.OrderType=" & 10 & " and o.Closed=False order by o.OrderNumber"
+                strSQL += "where o.OrderType=" & Enums.OrderTypes.Invoice & " and o.Closed=False order by o.OrderNumber"
             Else
                 strSQL = "select o.ID, o.OrderNumber, o.CreationDateTime,"
                 strSQL += "c.EquipmentName "
                 strSQL += "from OrdersMain o "
                 strSQL += "inner join EquipmentMain c "
                 strSQL += "on o.EquipmentID=c.ID "
-                strSQL += "where o.OrderType=" & 10 & " and o.Closed=True order by o.OrderNumber"
+                strSQL += "where o.OrderType=" & Enums.OrderTypes.Invoice & " and o.Closed=True order by o.OrderNumber"
             End If
         End If
 
@@ -214,8 +214,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objErrorLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLogging.LogError(appName, strMessage, ex.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(appName, strMethodName, ex.Message)
         End Try
     End Sub
 
@@ -227,7 +227,7 @@ Public Class frmMain
         strSQL = "DELETE from OrdersMain where Notes='*" & Replace(PublicLoginID, "'", "''") & "'"
 
         Dim objRunSQL As New RunSql(PublicConnectionString)
-        objRunSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        objRunSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
         Dim objUtils As New Utils
         objUtils.PauseTime()
     End Sub
@@ -275,7 +275,6 @@ Public Class frmMain
     ''' </summary>
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
         Dim objRunSql As New RunSql(PublicConnectionString)
-        Dim objEnums As New Enums
         Dim objDBGetSetTransactions As New DBGetSetTransactions(PublicConnectionString)
         If intCurrentRowDBID = Nothing Then
             Exit Sub
@@ -289,18 +288,18 @@ Public Class frmMain
             UpdateInventory(intOrderID)
 
             strSQL = "DELETE FROM OrdersItems where OrderID=" & intOrderID
-            objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+            objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
 
             strSQL = "DELETE FROM OrdersMain where ID=" & intCurrentRowDBID
-            objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+            objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
 
             ' The SalesMain lookup must run before the SalesMain delete below, or it finds no row
             ' and returns 0.
             strSQL = "DELETE FROM SalesItems where SalesID=" & GetSalesIDFromOrderID(intCurrentRowDBID)
-            objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+            objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
 
             strSQL = "DELETE FROM SalesMain where OrderID=" & intCurrentRowDBID
-            objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+            objRunSql.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
 
             objDBGetSetTransactions.DeleteTransaction(intCurrentRowDBID, Enums.TransactionTypes.Order)
         End If
@@ -327,8 +326,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objErrorLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLogging.LogError(appName, strMessage, ex.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(appName, strMethodName, ex.Message)
         End Try
 
         Return intSalesID
@@ -364,7 +363,7 @@ Public Class frmMain
     ''' </summary>
     Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         Try
-            intCurrentRowDBID = CInt(DataGridView1(0, CInt(DataGridView1.CurrentRow.Index.ToString)).Value)
+            intCurrentRowDBID = CInt(DataGridView1(0, DataGridView1.CurrentRow.Index).Value)
             intOrderID = intCurrentRowDBID
         Catch ex As Exception
             intCurrentRowDBID = 0
@@ -407,8 +406,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objErrorLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLogging.LogError(appName, strMessage, ex.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(appName, strMethodName, ex.Message)
         End Try
 
     End Sub
@@ -457,7 +456,7 @@ Public Class frmMain
         If response = DialogResult.Yes Then
             strSQL = "Update OrdersMain set Closed=0 where ID=" & intCurrentRowDBID
             Dim objRunSQL As New RunSql(PublicConnectionString)
-            objRunSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+            objRunSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
             MsgBox("Invoice reopened.")
             FillDataGrid()
         End If
@@ -480,7 +479,7 @@ Public Class frmMain
 
         With New ModuleArguments(PublicConnectionString, PublicLoginID)
         End With
-        If PublicOrderType = 5 Then
+        If PublicOrderType = Enums.OrderTypes.Estimate Then
             objDBGetSetCommon.DeleteBlankRecords("EstimatesMain", "BusinessName", PublicLoginID)
 
             ' Keeps deleting until no EstimatesMain row for this order remains, pausing between
@@ -491,16 +490,16 @@ Public Class frmMain
                 objUtils.PauseTime()
             Loop
             objDBGetSetEstimatesInvoices.WriteEstimateOrInvoiceInfo("EstimatesMain", intOrderID, PublicLoginID)
-            Dim objLoadEstimateInvoice As New Reports.LoadEstimateInvoice(70, intOrderID, booOpenInvoice, PublicConnectionString, PublicAppInitials)
-        ElseIf PublicOrderType = 10 Then
+            Dim objLoadEstimateInvoice As New Reports.LoadEstimateInvoice(Enums.ReportNames.Estimate, intOrderID, booOpenInvoice, PublicConnectionString, PublicAppInitials)
+        ElseIf PublicOrderType = Enums.OrderTypes.Invoice Then
             If booOpenInvoice Then
                 Dim strSQL As String = "DELETE from OpenInvoicesMain where OrderID=" & intOrderID
                 Dim objRunSQL As New RunSql(PublicConnectionString)
-                objRunSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+                objRunSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
                 objDBGetSetEstimatesInvoices.WriteEstimateOrInvoiceInfo("OpenInvoicesMain", intOrderID, PublicLoginID)
-                Dim objLoadEstimateInvoice As New Reports.LoadEstimateInvoice(60, intOrderID, booOpenInvoice, PublicConnectionString, PublicAppInitials)
+                Dim objLoadEstimateInvoice As New Reports.LoadEstimateInvoice(Enums.ReportNames.Invoice, intOrderID, booOpenInvoice, PublicConnectionString, PublicAppInitials)
             Else
-                Dim objLoadEstimateInvoice As New Reports.LoadEstimateInvoice(60, intOrderID, booOpenInvoice, PublicConnectionString, PublicAppInitials)
+                Dim objLoadEstimateInvoice As New Reports.LoadEstimateInvoice(Enums.ReportNames.Invoice, intOrderID, booOpenInvoice, PublicConnectionString, PublicAppInitials)
             End If
         End If
 
@@ -515,9 +514,9 @@ Public Class frmMain
         Dim objSecurity As New Security(PublicConnectionString)
         Dim boo As Boolean
 
-        If PublicOrderType = 5 And objSecurity.AllowModify("Estimates", PublicLoginID) Then
+        If PublicOrderType = Enums.OrderTypes.Estimate And objSecurity.AllowModify("Estimates", PublicLoginID) Then
             boo = True
-        ElseIf PublicOrderType = 10 And objSecurity.AllowModify("Invoices", PublicLoginID) Then
+        ElseIf PublicOrderType = Enums.OrderTypes.Invoice And objSecurity.AllowModify("Invoices", PublicLoginID) Then
             boo = True
         Else
             boo = False
@@ -598,8 +597,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objErrorLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMessage As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLogging.LogError(appName, strMessage, ex.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(appName, strMethodName, ex.Message)
         End Try
     End Sub
     Private Sub FreeVersionDisable()
@@ -639,7 +638,7 @@ Public Class frmMain
         PublicAppInitials = "sa"
         PublicConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=C:\SYSAFENApps\db\" & PublicAppInitials & "\SYSAFENApps.accdb;Persist Security Info=False;"
         PublicLoginID = "melraVio"
-        PublicOrderType = 10
+        PublicOrderType = Enums.OrderTypes.Invoice
         PublicSoftwareType = 5
 
         With New ModuleArguments(PublicConnectionString, PublicLoginID)

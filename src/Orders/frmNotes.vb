@@ -48,9 +48,9 @@ Public Class frmNotes
 
         ' Order type 5 is checked against Estimates rights and 10 against Invoices rights; any
         ' other type disables saving.
-        If PublicOrderType = 5 And mysec.AllowModify("Estimates", PublicLoginID) Then
+        If PublicOrderType = renveNix.Enums.OrderTypes.Estimate And mysec.AllowModify("Estimates", PublicLoginID) Then
             Me.btnSaveAndClose.Enabled = True
-        ElseIf PublicOrderType = 10 And mysec.AllowModify("Invoices", PublicLoginID) Then
+        ElseIf PublicOrderType = renveNix.Enums.OrderTypes.Invoice And mysec.AllowModify("Invoices", PublicLoginID) Then
             Me.btnSaveAndClose.Enabled = True
         Else
             Me.btnSaveAndClose.Enabled = False
@@ -94,7 +94,7 @@ Public Class frmNotes
         strSQL = strSQL & "where ID=" & frmMain.intOrderID
 
         Dim sysafen As New renveNix.RunSql(PublicConnectionString)
-        sysafen.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        sysafen.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 
@@ -123,8 +123,8 @@ Public Class frmNotes
             Dim myAsm, MyType As String
             Dim sysafenEL As New renveNix.ErrorLogging
             myAsm = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            MyType = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            sysafenEL.LogError(myAsm, MyType, ex.Message.ToString)
+            MyType = Reflection.MethodBase.GetCurrentMethod.Name
+            sysafenEL.LogError(myAsm, MyType, ex.Message)
         End Try
 
     End Sub

@@ -139,7 +139,6 @@ Public Class frmPayInvoice
     ''' which the receivables rows below are keyed on.
     ''' </summary>
     Private Sub btnProcessPayment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProcessPayment.Click
-        Dim Enums As New renveNix.Enums
         Dim DBGetSetSettings As New renveNix.DBGetSetSettings(PublicVars.PublicConnectionString)
         Dim Utils As New renveNix.Utils
 
@@ -162,7 +161,7 @@ Public Class frmPayInvoice
         ' modally, before the invoice question below.
         If booAllowPartialPayment = True Then
             WritePartialPaymentInfoToReceivablesMain()
-            DBGetSetSettings.GetOrderNumberAndIncrement(15)
+            DBGetSetSettings.GetOrderNumberAndIncrement(renveNix.Enums.OrderReportTypes.PartialPayment)
             Dim frm As New Reports.PartialPaymentReceipt(PublicVars.PublicConnectionString, PublicVars.PublicAppInitials, ReceivablesPaymentsID)
             frm.ShowDialog()
         End If
@@ -180,11 +179,11 @@ Public Class frmPayInvoice
             strMessage = "Print Invoice?"
             Result = MessageBox.Show(strMessage, "", MessageBoxButtons.YesNo)
             If Result.Equals(DialogResult.Yes) Then
-                Dim frm As New Reports.LoadEstimateInvoice(60, frmMain.intOrderID, frmMain.booOpenInvoice, PublicVars.PublicConnectionString, PublicVars.PublicAppInitials)
+                Dim frm As New Reports.LoadEstimateInvoice(renveNix.Enums.ReportNames.Invoice, frmMain.intOrderID, frmMain.booOpenInvoice, PublicVars.PublicConnectionString, PublicVars.PublicAppInitials)
             End If
         Else
             '----------------------------------------------loads and prints invoice--------------------------------------------------------
-            Dim frm As New Reports.LoadEstimateInvoice(60, frmMain.intOrderID, frmMain.booOpenInvoice, PublicVars.PublicConnectionString, PublicVars.PublicAppInitials)
+            Dim frm As New Reports.LoadEstimateInvoice(renveNix.Enums.ReportNames.Invoice, frmMain.intOrderID, frmMain.booOpenInvoice, PublicVars.PublicConnectionString, PublicVars.PublicAppInitials)
         End If
         ' Close raises FormClosing, which runs ClosedOrderEnableDisable.
         ClearFields()
@@ -321,7 +320,7 @@ Public Class frmPayInvoice
             Dim strAppName As String
             Dim ErrorLogging As New renveNix.ErrorLogging()
             strAppName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            ErrorLogging.LogError(strAppName, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            ErrorLogging.LogError(strAppName, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
         End Try
 
         Return dblAmtDue
@@ -355,7 +354,7 @@ Public Class frmPayInvoice
             Dim strAppName As String
             Dim ErrorLogging As New renveNix.ErrorLogging()
             strAppName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            ErrorLogging.LogError(strAppName, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            ErrorLogging.LogError(strAppName, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
         End Try
 
         Return dblDepositAmt
@@ -439,7 +438,7 @@ Public Class frmPayInvoice
                 dblCheckAmount = If(strPaymentType = "Check", dblAmountTendered - Val(txtChangeDue.Text), 0)
                 dblCreditCardAmount = If(strPaymentType = "Credit", dblAmountTendered - Val(txtChangeDue.Text), 0)
 
-                DBGetSetSales.WriteSalesMain(dRow("CustomerID"), dRow("ID"), 5, intEmployeeID1, 0, dRow("EquipmentID"), GetTotalLaborHours(frmMain.intOrderID), _
+                DBGetSetSales.WriteSalesMain(dRow("CustomerID"), dRow("ID"), renveNix.Enums.TransactionTypes.Order, intEmployeeID1, 0, dRow("EquipmentID"), GetTotalLaborHours(frmMain.intOrderID), _
                                              Val("" & dRow("TotalCost")), strPaymentType, Val("" & dRow("TotalTax1")), Val("" & dRow("TotalTax2")), dblTotalFees, dblTotalTax, strCreditCardType, _
                                          dblCreditCardAmount, dblCashAmount, dblCheckAmount, dblBeforeTax, dblSaleAmount, txtComments.Text, 0, 0, intSalesID)
 
@@ -447,7 +446,7 @@ Public Class frmPayInvoice
 
                 '----------------------------------------------------Write To TransactionsMain Table-------------------------------------
                 DBGetSetTransactions = New renveNix.DBGetSetTransactions(PublicVars.PublicConnectionString)
-                DBGetSetTransactions.ProcessTransaction(Date.Now, frmMain.intOrderID, 5, dblTotalFees, Val("" & dRow("TotalTax1")), Val("" & dRow("TotalTax2")), PublicVars.PublicLoginID)
+                DBGetSetTransactions.ProcessTransaction(Date.Now, frmMain.intOrderID, renveNix.Enums.TransactionTypes.Order, dblTotalFees, Val("" & dRow("TotalTax1")), Val("" & dRow("TotalTax2")), PublicVars.PublicLoginID)
 
 
                 '----------------------------------------------------Write to EstimatesInvoices main Tables----------------------------
@@ -512,7 +511,7 @@ Public Class frmPayInvoice
             Dim strAppName As String
             Dim ErrorLogging As New renveNix.ErrorLogging()
             strAppName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            ErrorLogging.LogError(strAppName, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            ErrorLogging.LogError(strAppName, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
 
@@ -529,7 +528,7 @@ Public Class frmPayInvoice
                 "where OrderID=" & frmMain.intOrderID
 
         Dim RunSql As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        RunSql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        RunSql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -543,7 +542,7 @@ Public Class frmPayInvoice
                     "where ID=" & frmMain.intOrderID
 
         Dim RunSql As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        RunSql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        RunSql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.Name)
         frmMod.lblOrderStatus.Text = "Closed Order"
 
     End Sub
@@ -651,7 +650,7 @@ Public Class frmPayInvoice
         Catch ex As Exception
             ErrorLogging = New renveNix.ErrorLogging
             strProgramName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            ErrorLogging.LogError(strProgramName, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            ErrorLogging.LogError(strProgramName, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
         End Try
         Return objHours
     End Function
@@ -712,7 +711,7 @@ Public Class frmPayInvoice
         strSQL = strSQL & "WHERE "
         strSQL = strSQL & "OrdersItems.OrderID=" & frmMain.intOrderID & " "
         strSQL = strSQL & "AND "
-        strSQL = strSQL & "OrdersItems.ItemType=" & 10 & ""
+        strSQL = strSQL & "OrdersItems.ItemType=" & renveNix.Enums.ItemTypes.Labor & ""
 
 
         Try
@@ -733,7 +732,7 @@ Public Class frmPayInvoice
             Dim strAppName As String
             Dim ErrorLogging As New renveNix.ErrorLogging()
             strAppName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            ErrorLogging.LogError(strAppName, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            ErrorLogging.LogError(strAppName, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
 
         End Try
 

@@ -256,7 +256,6 @@ Public Class frmCheckOut
 
         Dim DBIO As New renveNix.DBGetSetCommon(PublicVars.PublicConnectionString)
         Dim DBCust As renveNix.DBGetSetCustomers
-        Dim foo As New renveNix.Enums
 
         strSQL = "select * from OrdersMain where ID=" & frmMain.intOrderID
 
@@ -288,12 +287,12 @@ Public Class frmCheckOut
                 DBIO.DeleteBlankRecords("SalesMain", "PaymentType", PublicVars.PublicLoginID)
                 intSalesID = CInt(DBIO.GetMainID("SalesMain", "Comments", PublicVars.PublicLoginID))
 
-                frmMain.intReportNumber = DBGetSetSettings.GetOrderNumberAndIncrement(25)
+                frmMain.intReportNumber = DBGetSetSettings.GetOrderNumberAndIncrement(renveNix.Enums.OrderReportTypes.SalesTicket)
                 'write a sales record
                 Dim saleDB As New renveNix.DBGetSetSales(PublicVars.PublicConnectionString)
                 ' The order's stored totals are written, not the typed tender. Only the cash,
                 ' check and card split comes from this form.
-                saleDB.WriteSalesMain(frmMain.intCustomerID, frmMain.intOrderID, 10, intEmployee1ID, intEmployee2ID, 0, 0, CDbl(Val("" & dr.Item("TotalCost"))), strPaymentType, Val("" & dr.Item("TotalTax1")), Val("" & dr.Item("TotalTax2")), dblTotalLaborAndParts, dblGrandTotal, strCreditCardType, dblCreditCardAmount, dblCashAmount, dblCheckAmount, dblTotalCostOfSalesItems, 0, "", 0, 0, intSalesID)
+                saleDB.WriteSalesMain(frmMain.intCustomerID, frmMain.intOrderID, renveNix.Enums.TransactionTypes.SalesTicket, intEmployee1ID, intEmployee2ID, 0, 0, Val("" & dr.Item("TotalCost")), strPaymentType, Val("" & dr.Item("TotalTax1")), Val("" & dr.Item("TotalTax2")), dblTotalLaborAndParts, dblGrandTotal, strCreditCardType, dblCreditCardAmount, dblCashAmount, dblCheckAmount, dblTotalCostOfSalesItems, 0, "", 0, 0, intSalesID)
 
                 'PURCHASED ITEMS For Order
                 DBa.WriteSalesItems(frmMain.intOrderID, intSalesID)
@@ -304,13 +303,13 @@ Public Class frmCheckOut
                 ' The invoice takes the customer name from this order row's CustomerID, but street
                 ' and city come from GetCustomerInfo, which uses frmMain.intCustomerID.
                 DBCust.GetInfo(CInt(Val("" & dr.Item("CustomerID"))))
-                DBa.WriteInvoiceMain(intEstimatesInvoicesID, CInt(dr.Item("ID")), CInt(Val("" & dr.Item("OrderNumber"))), 15, CInt(Val("" & dr.Item("CustomerID"))), DBCust.FullName, strCustomerStreet, strCustomerCityStatePostalCode, strYearMakeModel, strVIN, strLicense, strTax1Name, strTax2Name, strBusinessName, strBusinessStreet, strBusinessCityStatePostalCode, strBusinessPhoneFax, strBusinessEmailAddress, strBusinessWebsite, CDbl(Val("" & dr.Item("TotalLabor"))), CDbl(Val("" & dr.Item("TotalParts"))), CDbl(Val("" & dr.Item("TotalTax1"))), CDbl(Val("" & dr.Item("TotalTax2"))), CDbl(dblGrandTotal))
+                DBa.WriteInvoiceMain(intEstimatesInvoicesID, CInt(dr.Item("ID")), CInt(Val("" & dr.Item("OrderNumber"))), renveNix.Enums.OrderTypes.SalesTicket, CInt(Val("" & dr.Item("CustomerID"))), DBCust.FullName, strCustomerStreet, strCustomerCityStatePostalCode, strYearMakeModel, strVIN, strLicense, strTax1Name, strTax2Name, strBusinessName, strBusinessStreet, strBusinessCityStatePostalCode, strBusinessPhoneFax, strBusinessEmailAddress, strBusinessWebsite, Val("" & dr.Item("TotalLabor")), Val("" & dr.Item("TotalParts")), Val("" & dr.Item("TotalTax1")), Val("" & dr.Item("TotalTax2")), dblGrandTotal)
 
 
                 Dim DBTrans As New renveNix.DBGetSetTransactions(PublicVars.PublicConnectionString)
                 ' Posted with the current time, the order ID and the pre-tax labor-and-parts
                 ' amount, with the taxes passed separately.
-                DBTrans.ProcessTransaction(Date.Now, frmMain.intOrderID, 10, dblTotalLaborAndParts, CDbl(Val("" & dr.Item("TotalTax1"))), CDbl(Val("" & dr.Item("TotalTax2"))), PublicVars.PublicLoginID)
+                DBTrans.ProcessTransaction(Date.Now, frmMain.intOrderID, renveNix.Enums.TransactionTypes.SalesTicket, dblTotalLaborAndParts, Val("" & dr.Item("TotalTax1")), Val("" & dr.Item("TotalTax2")), PublicVars.PublicLoginID)
 
             Next
         Catch ex As Exception
@@ -319,8 +318,8 @@ Public Class frmCheckOut
             booPassValidations = False
             Dim objErr As New renveNix.ErrorLogging
             Dim AssyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim mthName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objErr.LogError(AssyName, mthName, ex.Message.ToString())
+            Dim mthName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objErr.LogError(AssyName, mthName, ex.Message)
         End Try
 
     End Sub
@@ -359,19 +358,19 @@ Public Class frmCheckOut
         strSQL = strSQL & "Employee2Commission=" & employee2Commission & " "
         strSQL = strSQL & "where ID=" & salesID
         objWriteSql = New renveNix.RunSql(PublicVars.PublicConnectionString)
-        objWriteSql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        objWriteSql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     Private Sub GetCompanyInfo()
 
         strTax1Name = DBGetSetSettings.Tax1Name
         strTax2Name = DBGetSetSettings.Tax2Name
-        strBusinessName = CStr(DBGetSetSettings.BusinessName)
-        strBusinessStreet = CStr(DBGetSetSettings.Street)
+        strBusinessName = DBGetSetSettings.BusinessName
+        strBusinessStreet = DBGetSetSettings.Street
         ' Phone and fax are joined with one space, so an empty fax leaves a trailing space.
-        strBusinessPhoneFax = CStr(DBGetSetSettings.Phone & " " & DBGetSetSettings.Fax)
+        strBusinessPhoneFax = DBGetSetSettings.Phone & " " & DBGetSetSettings.Fax
         ' Produces "City, State PostalCode", and the commas and spaces remain even when the parts
         ' are empty.
-        strBusinessCityStatePostalCode = CStr(DBGetSetSettings.City & ", " & DBGetSetSettings.State & " " & DBGetSetSettings.PostalCode)
+        strBusinessCityStatePostalCode = DBGetSetSettings.City & ", " & DBGetSetSettings.State & " " & DBGetSetSettings.PostalCode
 
     End Sub
     Private Sub GetCustomerInfo()
@@ -379,8 +378,8 @@ Public Class frmCheckOut
 
         DB.GetInfo(frmMain.intCustomerID)
 
-        strCustomerStreet = CStr(DB.Street)
-        strCustomerCityStatePostalCode = CStr(DB.City & ", " & DB.State & " " & DB.PostalCode)
+        strCustomerStreet = DB.Street
+        strCustomerCityStatePostalCode = DB.City & ", " & DB.State & " " & DB.PostalCode
 
     End Sub
     Private Sub UpdateDeposits()
@@ -536,7 +535,7 @@ Public Class frmCheckOut
         strSQL = strSQL & ")"
 
         SQL1 = New renveNix.RunSql(PublicVars.PublicConnectionString)
-        SQL1.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        SQL1.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         'if employees are split for this transaction, and Employee2 exists, write a separate tips record for Employee 2
 
@@ -559,7 +558,7 @@ Public Class frmCheckOut
             strSQL = strSQL & "" & dblTip2.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
             strSQL = strSQL & ")"
 
-            SQL1.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+            SQL1.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         End If
 

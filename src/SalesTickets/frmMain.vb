@@ -86,8 +86,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim el As New renveNix.ErrorLogging()
             Dim ProjectName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            el.LogError(ProjectName, ProcedureName, ex.Message.ToString)
+            Dim ProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(ProjectName, ProcedureName, ex.Message)
         End Try
     End Sub
 
@@ -148,8 +148,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim el As New renveNix.ErrorLogging()
             Dim ProjectName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            el.LogError(ProjectName, ProcedureName, ex.Message.ToString)
+            Dim ProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(ProjectName, ProcedureName, ex.Message)
         End Try
     End Sub
 
@@ -158,7 +158,7 @@ Public Class frmMain
         ' quotes in the login are doubled so it stays one SQL string literal.
         strSQL = "DELETE from OrdersMain where RepairStatus='*" & Replace(PublicVars.PublicLoginID, "'", "''") & "'"
         Dim runsql As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        runsql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        runsql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         Dim pauseUtils As New renveNix.Utils
         pauseUtils.PauseTime(0)
@@ -193,7 +193,6 @@ Public Class frmMain
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Dim runsql As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        Dim enums As New renveNix.Enums
         Dim transaction As New renveNix.DBGetSetTransactions(PublicVars.PublicConnectionString)
 
         If intCurrentRowDBID = Nothing Then Exit Sub
@@ -208,10 +207,10 @@ Public Class frmMain
             db.UpdateInventory(SalesTickets.frmMain.intOrderID)
 
             strSQL = "DELETE FROM OrdersItems where OrderID=" & intOrderID
-            runsql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+            runsql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
 
             strSQL = "DELETE from OrdersMain where ID=" & intCurrentRowDBID
-            runsql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+            runsql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
             ' The transaction is deleted by the same ID as the OrdersMain row, typed as a sales
             ' ticket.
             transaction.DeleteTransaction(intCurrentRowDBID, renveNix.Enums.TransactionTypes.SalesTicket)
@@ -298,8 +297,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim el As New renveNix.ErrorLogging()
             Dim ProjectName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            el.LogError(ProjectName, ProcedureName, ex.Message.ToString)
+            Dim ProcedureName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(ProjectName, ProcedureName, ex.Message)
         End Try
     End Sub
 

@@ -29,7 +29,7 @@ Partial Public Class frmLineItems
                     strUpdateSql = strUpdateSql & "Loc1QtyOnHand=" & MyInventoryProcs.GetLocationPartQty(txtItemCode.Text, 1) - Val(txtQty.Text) & " "
                     strUpdateSql = strUpdateSql & "where ItemType=" & renveNix.Enums.ItemTypes.Parts & " and ItemCode='" & Replace(txtItemCode.Text, "'", "''") & "'"
                     Dim MyRunSql As New renveNix.RunSql(PublicVars.PublicConnectionString)
-                    MyRunSql.RunQuery(strUpdateSql, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+                    MyRunSql.RunQuery(strUpdateSql, System.Reflection.MethodInfo.GetCurrentMethod.Name)
                 Else
                     strUpdateSql = "Update ItemsMain SET "
                     ' Each location's new on-hand figure is the current stored figure minus the
@@ -47,7 +47,7 @@ Partial Public Class frmLineItems
                     strUpdateSql = strUpdateSql & "Loc10QtyOnHand=" & MyInventoryProcs.GetLocationPartQty(dr("ItemCode"), 10) - intLoc10PartQty & " "
                     strUpdateSql = strUpdateSql & "where ItemType=" & renveNix.Enums.ItemTypes.Parts & " and ItemCode='" & Replace(txtItemCode.Text, "'", "''") & "'"
                     Dim MyRunSql As New renveNix.RunSql(PublicVars.PublicConnectionString)
-                    MyRunSql.RunQuery(strUpdateSql, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+                    MyRunSql.RunQuery(strUpdateSql, System.Reflection.MethodInfo.GetCurrentMethod.Name)
                 End If
             Next
 
@@ -55,15 +55,15 @@ Partial Public Class frmLineItems
 
             Dim MyErrorLogging As New renveNix.ErrorLogging
             Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
             ' Errors are only logged, so the caller cannot tell whether any stock was taken out.
-            MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message.ToString)
+            MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message)
         End Try
     End Sub
 
      Private Function ThisItemHas0Inventory(ByVal ItemCode As String) As Boolean
-        Dim blnHasInventory As Boolean = False
-        Dim dblCurrentCount As Integer = 0
+        Dim blnHasNoInventory As Boolean = False
+        Dim intCurrentCount As Integer = 0
         Dim strSql As String = String.Empty
         strSql = "select ID, Loc1QtyOnHand,Loc2QtyOnHand,Loc3QtyOnHand,Loc4QtyOnHand,Loc5QtyOnHand,Loc6QtyOnHand,Loc7QtyOnHand,Loc8QtyOnHand,Loc9QtyOnHand,Loc10QtyOnHand from ItemsMain where ItemCode='" & Replace(ItemCode, "'", "''") & "'"
 
@@ -75,37 +75,37 @@ Partial Public Class frmLineItems
             ' Any returned row whose ten location quantities add up to less than 1 makes the
             ' result True; no rows, or an error, leaves it False.
             For Each dr As DataRow In ds.Tables(0).Rows
-                dblCurrentCount = Val(dr("Loc1QtyOnHand")) + Val(dr("Loc2QtyOnHand")) + _
+                intCurrentCount = Val(dr("Loc1QtyOnHand")) + Val(dr("Loc2QtyOnHand")) + _
                 Val(dr("Loc3QtyOnHand")) + Val(dr("Loc4QtyOnHand")) + Val(dr("Loc5QtyOnHand")) + _
                 Val(dr("Loc6QtyOnHand")) + Val(dr("Loc7QtyOnHand")) + Val(dr("Loc8QtyOnHand")) + _
                 Val(dr("Loc9QtyOnHand")) + Val(dr("Loc10QtyOnHand"))
-                If dblCurrentCount < 1 Then
-                    blnHasInventory = True
+                If intCurrentCount < 1 Then
+                    blnHasNoInventory = True
                 End If
             Next
 
         Catch ex As Exception
             Dim MyErrorLogging As New renveNix.ErrorLogging
             Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message.ToString)
+            Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message)
         End Try
-        Return blnHasInventory
+        Return blnHasNoInventory
     End Function
 
     Private Sub AddItemToGrid()
-        Dim strCondtion As String = ""
+        Dim strCondition As String = ""
         ' Part condition only applies to parts; for every other type, or when no condition button
         ' is checked, an empty string is stored.
         If frmMain.ItemType = renveNix.Enums.ItemTypes.Parts Then
             If radNewNonOEM.Checked = True Then
-                strCondtion = "New Non OEM"
+                strCondition = "New Non OEM"
             ElseIf radNewOEM.Checked = True Then
-                strCondtion = "New OEM"
+                strCondition = "New OEM"
             ElseIf radUsed.Checked = True Then
-                strCondtion = "Used"
+                strCondition = "Used"
             ElseIf radReconditioned.Checked = True Then
-                strCondtion = "Reconditioned"
+                strCondition = "Reconditioned"
             End If
         End If
 
@@ -217,7 +217,7 @@ Partial Public Class frmLineItems
                 drow(4) = cmbDescription.Text
                 drow(5) = dblPrice
                 drow(6) = dblPrice * Val(txtQty.Text)
-                drow(7) = strCondtion
+                drow(7) = strCondition
                 drow(8) = dblTax1
                 drow(9) = dblTax2
                 drow(10) = booNonInventoriedPart
@@ -330,9 +330,9 @@ Partial Public Class frmLineItems
         Catch ex As Exception
             Dim MyErrorLogging As New renveNix.ErrorLogging
             Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message.ToString)
-            MsgBox("The line item could not be added." & vbCrLf & ex.Message.ToString)
+            Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message)
+            MsgBox("The line item could not be added." & vbCrLf & ex.Message)
         End Try
         cn.Close()
         'Re-start the items qty field in case of mult adds
@@ -439,8 +439,8 @@ Partial Public Class frmLineItems
         Catch ex As Exception
             Dim MyErrorLogging As New renveNix.ErrorLogging
             Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message.ToString)
+            Dim strModuleName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            MyErrorLogging.LogError(strAssemblyName, strModuleName, ex.Message)
         End Try
 
        ' The grid is set up and the totals worked even when the read failed, so both work on
