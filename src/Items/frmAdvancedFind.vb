@@ -44,7 +44,7 @@ Public Class frmAdvancedFind
         lblMsg.Text = strMsg
     End Sub
 
-    Private Sub radFindByVIN_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radFindByCategory.CheckedChanged
+    Private Sub radFindByCategory_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radFindByCategory.CheckedChanged
         strSearchType = "Category"
         lblMsg.Text = strMsg
     End Sub

@@ -3,7 +3,7 @@ Public Class frmItemPartsAppliesTo
     Dim strSQL, strDataGridSQL, strButtonClicked As String
     Dim booGridClicked As Boolean
 
-    Private Sub frmItemPartAppliesTo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmItemPartsAppliesTo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Setting CancelButton lets Esc close the form through btnClose.
         Me.CancelButton = btnClose
         Call PopulateCombos()

@@ -329,7 +329,7 @@ Public Class frmMain
         Dim f As New Suppliers.frmMain(PublicVars.PublicConnectionString, PublicVars.PublicAppInitials, PublicVars.PublicLoginID)
         f.ShowDialog()
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdvancedFind.Click
+    Private Sub btnAdvancedFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdvancedFind.Click
         Dim frm As New frmAdvancedFind
         frm.ShowDialog(Me)
     End Sub

@@ -321,14 +321,14 @@ Partial Public Class frmPartsMod
     Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
-    Private Sub Label27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblQtyBackOrdered.Click
+    Private Sub lblQtyBackOrdered_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblQtyBackOrdered.Click
 
     End Sub
     Private Sub btnAppliesTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAppliesTo.Click
-        Dim freq As New frmItemPartsAppliesTo
+        Dim appliesTo As New frmItemPartsAppliesTo
         ' A new applies-to dialog is created on every click. It gets no arguments here, so it must
         ' find the current item by other means.
-        freq.ShowDialog()
+        appliesTo.ShowDialog()
     End Sub
     Private Sub ValidateSecurity()
         ' When login validation is off, the buttons keep whatever enabled state they already have.
