@@ -143,7 +143,7 @@ Public Class frmDepartmentsMain
             Dim strDeleteMessage As String = "Delete" & ListBox1.Text & "?" & vbCrLf
             Dim answer As DialogResult = MessageBox.Show(strDeleteMessage, "", MessageBoxButtons.YesNo)
             If answer.Equals(DialogResult.Yes) Then
-                Call DeleteEmployee()
+                Call DeleteDepartment()
             End If
             ' The list is refreshed whether the user answered Yes or No. Refreshing clears the
             ' selection, so the flags are reset to match.
@@ -152,7 +152,7 @@ Public Class frmDepartmentsMain
             btnEdit.Enabled = False
         End If
     End Sub
-    Private Sub DeleteEmployee()
+    Private Sub DeleteDepartment()
         ' intDepartmentID is an Integer, so joining it into the SQL needs no quoting.
         strSQL = "DELETE FROM DepartmentsMain where ID=" & intDepartmentID
         Dim objrunsql As New renveNix.RunSql(PublicConnectionString)

@@ -112,8 +112,8 @@ Public Class frmDepartmentsMod
             WriteData()
             ' This must follow WriteData, which still needs intDepartmentID; afterwards it is 0.
             ClearFields()
-            Dim frmMain As New frmDepartmentsMain
-            frmMain.FillListBox()
+            Dim frmParent As New frmDepartmentsMain
+            frmParent.FillListBox()
             Me.Close()
         End If
     End Sub

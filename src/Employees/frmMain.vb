@@ -32,8 +32,8 @@ Public Class frmMain
         btnEdit.Enabled = False
 
         DeleteBlankRecords()
-        Dim utiltities As New renveNix.Utils
-        utiltities.PauseTime(0)
+        Dim utilities As New renveNix.Utils
+        utilities.PauseTime(0)
 
         FillDataGrid(DataGridSQL)
         PopulateCombos()
@@ -104,8 +104,8 @@ Public Class frmMain
             DataGridView1.DataSource = ds.Tables(0)
 
             SetupGrid()
-            Dim utiltities As New renveNix.Utils
-            utiltities.PauseTime(0)
+            Dim utilities As New renveNix.Utils
+            utilities.PauseTime(0)
 
         Catch exp As Exception
             Dim strApplication As String

@@ -30,7 +30,7 @@ Public Class frmMod
     End Sub
 
     Private Sub frmMod_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
-        Dim objClinic As New renveNix.DBGetSetEmployees(modPublicVars.PublicConnectionString)
+        Dim objEmployees As New renveNix.DBGetSetEmployees(modPublicVars.PublicConnectionString)
 
         CancelButton = btnClose
         frmMain.DeleteBlankRecords()
@@ -216,12 +216,12 @@ Public Class frmMod
     End Sub
 
     Private Sub WriteData()
-        Dim strIncludeInApptNotebook As Boolean = True
+        Dim booIncludeInApptNotebook As Boolean = True
         If Me.chkIncludeInApptNotebook.Checked = False Then
-            strIncludeInApptNotebook = False
+            booIncludeInApptNotebook = False
         End If
         Dim DBSetEmployees As New renveNix.DBGetSetEmployees(modPublicVars.PublicConnectionString)
-        DBSetEmployees.WriteData(EmployeeID, txtFirstName.Text, txtLastName.Text, txtStreet.Text, txtCity.Text, txtState.Text, txtPostalCode.Text, txtHomePhone.Text, txtCellPhone.Text, txtEmail.Text, strIncludeInApptNotebook, txtPassword.Text, txtLoginID.Text, Val(txtServiceCommission.Text), Val(txtProductCommission.Text))
+        DBSetEmployees.WriteData(EmployeeID, txtFirstName.Text, txtLastName.Text, txtStreet.Text, txtCity.Text, txtState.Text, txtPostalCode.Text, txtHomePhone.Text, txtCellPhone.Text, txtEmail.Text, booIncludeInApptNotebook, txtPassword.Text, txtLoginID.Text, Val(txtServiceCommission.Text), Val(txtProductCommission.Text))
 
     End Sub
 
@@ -265,8 +265,8 @@ Public Class frmMod
         If booPassValidations = True Then
             WriteData()
             ClearFields()
-            Dim z As New frmMain(modPublicVars.PublicConnectionString, modPublicVars.PublicAppInitials, modPublicVars.PublicLoginID)
-            z.FillDataGrid(frmMain.DataGridSQL)
+            Dim mainForm As New frmMain(modPublicVars.PublicConnectionString, modPublicVars.PublicAppInitials, modPublicVars.PublicLoginID)
+            mainForm.FillDataGrid(frmMain.DataGridSQL)
             Me.Close()
         End If
     End Sub

@@ -19,11 +19,11 @@ Public Class frmModPC
             ReadData()
         Else
             Me.Text = "Add Employee"
-            Dim M4 As renveNix.DBGetSetCommon
-            M4 = New renveNix.DBGetSetCommon(PublicConnectionString)
+            Dim objCommon As renveNix.DBGetSetCommon
+            objCommon = New renveNix.DBGetSetCommon(PublicConnectionString)
             ' In add mode the form asks for an ID before anything is saved, so WriteData always
             ' has an ID to pass on.
-            EmployeeID = CInt(M4.GetMainID("EmployeesMain", "FullName", PublicLoginID))
+            EmployeeID = CInt(objCommon.GetMainID("EmployeesMain", "FullName", PublicLoginID))
         End If
     End Sub
     Private Sub PopulateCombos()
@@ -129,15 +129,15 @@ Public Class frmModPC
         Return myReturn
     End Function
     Private Sub WriteDepartment(ByVal DepartmentName As String)
-        Dim myString As String = "Insert into DepartmentsMain ("
-        myString = myString & "DepartmentName"
-        myString = myString & ") Values ( "
+        Dim mySql As String = "Insert into DepartmentsMain ("
+        mySql = mySql & "DepartmentName"
+        mySql = mySql & ") Values ( "
 
-        myString = myString & "'" & cmbDepartment.Text.Replace("'", "''") & "'"
+        mySql = mySql & "'" & cmbDepartment.Text.Replace("'", "''") & "'"
 
-        myString = myString & ")"
+        mySql = mySql & ")"
         Dim myRunSql As New renveNix.RunSql(PublicConnectionString)
-        myRunSql.RunQuery(myString, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        myRunSql.RunQuery(mySql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
     End Sub
     Private Sub WriteData()
         Dim myDBGetSetEmployees As New renveNix.DBGetSetEmployees(PublicConnectionString)
