@@ -234,7 +234,7 @@ Public Class frmEquipmentMakesModels
 
     Private Sub btnUpdateMakesModels_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdateMakesModels.Click
 
-        Dim intEquipmentMakesModelsFile As New renveNix.CreateEquipment(ConnectionString)
+        Dim objCreateEquipment As New renveNix.CreateEquipment(ConnectionString)
         Dim iResponse As Windows.Forms.DialogResult
         Dim strScreen As String
 
@@ -249,7 +249,7 @@ Public Class frmEquipmentMakesModels
             Me.btnUpdateMakesModels.Cursor = Cursors.WaitCursor
             myEnums = New renveNix.Enums()
             ' Always passes the Salon app type, whatever AppInitials holds.
-            intEquipmentMakesModelsFile.CreateEquipmentMakesAndModels(myEnums.ApplicationName.Salon)
+            objCreateEquipment.CreateEquipmentMakesAndModels(myEnums.ApplicationName.Salon)
             Me.btnUpdateMakesModels.Cursor = Cursors.Default
             MsgBox("Update is complete.")
             FillDataGrid()

@@ -146,17 +146,17 @@ Public Class frmSecurityModuleAccess
     ''' row wins.
     ''' </summary>
     Private Sub ReadData()
-        Dim m_SqlSelect As String = String.Empty
+        Dim sqlSelect As String = String.Empty
         Dim readData As renveNix.GetData
         Dim ds As DataSet
         Dim dr As DataRow
         ' Single quotes in the login are doubled so the value stays inside the SQL string literal.
         ' For example, ab'c becomes 'ab''c'.
-        m_SqlSelect = "select * from SecuritySettings where LoginID='" & Replace(cmbLoginID.Text, "'", "''") & "'"
+        sqlSelect = "select * from SecuritySettings where LoginID='" & Replace(cmbLoginID.Text, "'", "''") & "'"
         Try
             readData = New renveNix.GetData(ConnectionString)
             ds = New DataSet
-            ds = readData.ReadData(m_SqlSelect)
+            ds = readData.ReadData(sqlSelect)
             ' Each column follows the same rule. A NULL, which "" & turns into an empty string,
             ' leaves the box unticked. Otherwise the box is ticked only when the value equals
             ' True.
@@ -549,16 +549,16 @@ Public Class frmSecurityModuleAccess
     ''' runs one lookup per employee, plus one insert for each employee that has no row yet.
     ''' </summary>
     Private Sub PopulateSecuritySettingsTable()
-        Dim checkField As String = String.Empty
+        Dim sqlSelect As String = String.Empty
         Dim readData As renveNix.GetData
         Dim ds As DataSet
         Dim dr As DataRow
-        checkField = "Select ID, LoginID from EmployeesMain"
+        sqlSelect = "Select ID, LoginID from EmployeesMain"
 
         Try
             readData = New renveNix.GetData(ConnectionString)
             ds = New DataSet
-            ds = readData.ReadData(checkField)
+            ds = readData.ReadData(sqlSelect)
             For Each dr In ds.Tables(0).Rows
                 If Not IsDBNull("LoginID") Then
                     ' Prefixing "" turns a NULL LoginID into an empty string, so both NULL and
@@ -581,28 +581,28 @@ Public Class frmSecurityModuleAccess
     ''' ID, and the existence check uses that ID, not the LoginID.
     ''' </summary>
     Private Sub InsertEmployeeInfo(ByVal LoginID As String, ByVal TechnicianID As Integer)
-        Dim doesIDExist As String = String.Empty
-        doesIDExist = "select ID, LoginID from SecuritySettings where TechnicianID = " & TechnicianID
+        Dim sqlText As String = String.Empty
+        sqlText = "select ID, LoginID from SecuritySettings where TechnicianID = " & TechnicianID
         ' A failure for one employee is logged here and does not stop
         ' PopulateSecuritySettingsTable from processing the remaining employees.
         Try
             Dim readData As New renveNix.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = readData.ReadData(doesIDExist)
+            ds = readData.ReadData(sqlText)
             ' An existing row is left untouched here. A LoginID later changed in EmployeesMain is
             ' therefore not copied into SecuritySettings by this method.
             If ds.Tables(0).Rows.Count < 1 Then
                 ' The new row sets only TechnicianID and LoginID. The permission columns get
                 ' whatever the table gives them, and ReadData shows a NULL column as unticked.
-                doesIDExist = "Insert into SecuritySettings ("
-                doesIDExist = doesIDExist & "TechnicianID, "
-                doesIDExist = doesIDExist & "LoginID "
-                doesIDExist = doesIDExist & ") Values ( "
-                doesIDExist = doesIDExist & "'" & TechnicianID & "',"
-                doesIDExist = doesIDExist & "'" & Replace(LoginID, "'", "''") & "'"
-                doesIDExist = doesIDExist & ")"
+                sqlText = "Insert into SecuritySettings ("
+                sqlText = sqlText & "TechnicianID, "
+                sqlText = sqlText & "LoginID "
+                sqlText = sqlText & ") Values ( "
+                sqlText = sqlText & "'" & TechnicianID & "',"
+                sqlText = sqlText & "'" & Replace(LoginID, "'", "''") & "'"
+                sqlText = sqlText & ")"
                 Dim runSql As New renveNix.RunSql(ConnectionString)
-                runSql.RunQuery(doesIDExist, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+                runSql.RunQuery(sqlText, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
             End If
         Catch ex As Exception
             Dim errorLogging As New renveNix.ErrorLogging
@@ -617,15 +617,15 @@ Public Class frmSecurityModuleAccess
     ''' empty; with several matches, the last FullName wins.
     ''' </summary>
     Private Sub GetLoginName()
-        Dim m_SqlSelect As String = String.Empty
+        Dim sqlSelect As String = String.Empty
         Dim readData As renveNix.GetData
         Dim ds As DataSet
         Dim dr As DataRow
-        m_SqlSelect = "select ID, FullName from EmployeesMain where LoginID='" & Replace(cmbLoginID.Text, "'", "''") & "'"
+        sqlSelect = "select ID, FullName from EmployeesMain where LoginID='" & Replace(cmbLoginID.Text, "'", "''") & "'"
         Try
             readData = New renveNix.GetData(ConnectionString)
             ds = New DataSet
-            ds = readData.ReadData(m_SqlSelect)
+            ds = readData.ReadData(sqlSelect)
             txtLoginName.Text = ""
             For Each dr In ds.Tables(0).Rows
                 txtLoginName.Text = dr.Item("FullName")
