@@ -254,7 +254,7 @@ Public Class frmContents
         End Try
     End Sub
 
-    Private Sub cmbLaborName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbItemName.SelectedIndexChanged
+    Private Sub cmbItemName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbItemName.SelectedIndexChanged
         Try
             ' The same Nothing case as the list box applies here: intItemID keeps its previous
             ' value.
