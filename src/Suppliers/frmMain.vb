@@ -3,7 +3,7 @@ Public Class frmMain
     ''' Shared so these values can be read without holding a reference to this form instance.
     ''' </summary>
     Public Shared intSupplierID As Integer
-    Public Shared strTechnicianName As String
+    Public Shared strSupplierName As String
     Public Shared strButtonClicked As String
     Public Shared strSQL As String
     Public Shared strCaption As String
@@ -27,7 +27,7 @@ Public Class frmMain
         SetFormProperties()
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.CancelButton = btnClose
         Dim objSecurity As New renveNix.Security(PublicVars.PublicConnectionString)
 
@@ -107,7 +107,7 @@ Public Class frmMain
             ' Nothing selected or a non-VDPair item lands in the Catch, leaving intSupplierID and
             ' the Edit button as they were.
             intSupplierID = (CType(ListBox1.SelectedItem, VDPair)).Value
-            strTechnicianName = ListBox1.Text
+            strSupplierName = ListBox1.Text
             ' Only a positive ID marks a row as chosen, which Edit and Delete both depend on.
             If intSupplierID > 0 Then
                 booGridClicked = True
