@@ -148,7 +148,7 @@ Public Class frmMod
         Utils2.PauseTime(0)
 
         ' The category is written first, then related appointments get the same colour value.
-        Dim VerifyCategory As renveNix.DBGetSetItems = New renveNix.DBGetSetItems(PublicConnectionString)
-        VerifyCategory.UpdateAppointmentColors(intCategoryID, intColor, PublicConnectionString)
+        Dim GetSetItems As renveNix.DBGetSetItems = New renveNix.DBGetSetItems(PublicConnectionString)
+        GetSetItems.UpdateAppointmentColors(intCategoryID, intColor, PublicConnectionString)
     End Sub
 End Class
