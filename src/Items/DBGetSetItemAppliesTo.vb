@@ -34,9 +34,9 @@ Public Class DBGetSetItemAppliesTo
         Catch ex
             objErrorProcessing = New renveNix.ErrorLogging
             strCoreModuleName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strCurrentMethodInfo = Reflection.MethodBase.GetCurrentMethod.Name.ToString
+            strCurrentMethodInfo = Reflection.MethodBase.GetCurrentMethod.Name
             ' Errors are only logged here and never reach the caller.
-            objErrorProcessing.LogError(strCoreModuleName, strCurrentMethodInfo, ex.Message.ToString)
+            objErrorProcessing.LogError(strCoreModuleName, strCurrentMethodInfo, ex.Message)
         End Try
     End Sub
 
@@ -50,6 +50,6 @@ Public Class DBGetSetItemAppliesTo
         strSql &= "Model='" & Replace(model, "'", "''") & "' "
         strSql &= "where ID=" & Convert.ToString(iD)
         Dim objData As New renveNix.RunSql(ConnectionString)
-        objData.RunQuery(strSql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        objData.RunQuery(strSql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 End Class

@@ -74,8 +74,8 @@ Public Class frmAdvancedFind
         Catch ex
             objErrorProcessing = New renveNix.ErrorLogging
             strCoreModuleName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strCurrentMethodInfo = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorProcessing.LogError(strCoreModuleName, strCurrentMethodInfo, ex.Message.ToString)
+            strCurrentMethodInfo = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorProcessing.LogError(strCoreModuleName, strCurrentMethodInfo, ex.Message)
         End Try
     End Sub
 
@@ -103,7 +103,7 @@ Public Class frmAdvancedFind
         Try
             ' When there is no current row or the cell is empty, the catch sets the ID to 0, and
             ' SelectPart treats 0 as no selection.
-            intCurrentRowIndex = Me.DataGridView1.CurrentRow.Index.ToString
+            intCurrentRowIndex = Me.DataGridView1.CurrentRow.Index
             intCurrentRowDBID = Me.DataGridView1.Item(0, intCurrentRowIndex).Value
         Catch ex As Exception
             intCurrentRowDBID = 0

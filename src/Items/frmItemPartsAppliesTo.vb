@@ -45,8 +45,8 @@ Public Class frmItemPartsAppliesTo
         Catch ex As Exception
             Dim elog As New renveNix.ErrorLogging
             Dim asm As String = Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim meth As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            elog.LogError(asm, meth, ex.Message.ToString)
+            Dim meth As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            elog.LogError(asm, meth, ex.Message)
         End Try
     End Sub
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -100,7 +100,7 @@ Public Class frmItemPartsAppliesTo
             ' whatever ID was last set, including 0.
             Dim strSQL As String = ("delete from PartsAppliesTo where ID=" & intPartsAppliesToID)
             Dim results As New renveNix.RunSql(PublicVars.PublicConnectionString)
-            results.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+            results.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
         End If
         ' Runs whether or not the user confirmed, so the fields are cleared and the grid reloaded
         ' either way.
@@ -133,8 +133,8 @@ Public Class frmItemPartsAppliesTo
         Catch ex As Exception
             Dim elog As New renveNix.ErrorLogging
             Dim asm As String = Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim meth As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            elog.LogError(asm, meth, ex.Message.ToString)
+            Dim meth As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            elog.LogError(asm, meth, ex.Message)
         End Try
     End Sub
 
@@ -142,7 +142,7 @@ Public Class frmItemPartsAppliesTo
         booGridClicked = True
         Try
             ' Column 0 holds the ID. It is hidden in SetupGrid but still readable here.
-            intPartsAppliesToID = CInt(Me.DataGridView1(0, CInt(DataGridView1.CurrentRow.Index.ToString)).Value)
+            intPartsAppliesToID = CInt(Me.DataGridView1(0, DataGridView1.CurrentRow.Index).Value)
             Call ReadData()
         Catch ex As Exception
             ' Reset so a failed click does not leave an earlier row's ID in place.
@@ -168,8 +168,8 @@ Public Class frmItemPartsAppliesTo
         Catch ex As Exception
             Dim elog As New renveNix.ErrorLogging
             Dim asm As String = Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim meth As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            elog.LogError(asm, meth, ex.Message.ToString)
+            Dim meth As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            elog.LogError(asm, meth, ex.Message)
         End Try
     End Sub
     Private Sub SetupGrid()
@@ -210,8 +210,8 @@ Public Class frmItemPartsAppliesTo
         Catch ex As Exception
             Dim elog As New renveNix.ErrorLogging
             Dim asm As String = Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim meth As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            elog.LogError(asm, meth, ex.Message.ToString)
+            Dim meth As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            elog.LogError(asm, meth, ex.Message)
         End Try
     End Sub
 

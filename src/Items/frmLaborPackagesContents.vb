@@ -99,7 +99,7 @@ Public Class frmLaborPackagesContents
 
             strSQL = "DELETE from ServicePackagesContents where ID=" & intServiceID
             Dim clsMaint As New renveNix.RunSql(PublicVars.PublicConnectionString)
-            clsMaint.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+            clsMaint.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
             Dim clsTime As New renveNix.Utils()
             clsTime.PauseTime(0)      'pause to wait for sql to execute
@@ -133,8 +133,8 @@ Public Class frmLaborPackagesContents
         Catch excpt As Exception
             Dim objLogFile As New renveNix.ErrorLogging
             Dim strApp As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objLogFile.LogError(strApp, strClsFunct, excpt.Message.ToString)
+            Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objLogFile.LogError(strApp, strClsFunct, excpt.Message)
 
         End Try
     End Sub
@@ -162,8 +162,8 @@ Public Class frmLaborPackagesContents
         Catch excpt As Exception
             Dim objLogFile As New renveNix.ErrorLogging
             Dim strApp As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objLogFile.LogError(strApp, strClsFunct, excpt.Message.ToString)
+            Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objLogFile.LogError(strApp, strClsFunct, excpt.Message)
 
 
         End Try
@@ -181,7 +181,7 @@ Public Class frmLaborPackagesContents
         strSQL = strSQL & "" & intMainItemID & ","
         strSQL = strSQL & "'" & intServiceID & "')"
         Dim clsMaint As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        clsMaint.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        clsMaint.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
     ''' <summary>
@@ -219,8 +219,8 @@ Public Class frmLaborPackagesContents
         Catch excpt As Exception
             Dim objLogFile As New renveNix.ErrorLogging
             Dim strApp As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objLogFile.LogError(strApp, strClsFunct, excpt.Message.ToString)
+            Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objLogFile.LogError(strApp, strClsFunct, excpt.Message)
 
         End Try
 
@@ -246,8 +246,8 @@ Public Class frmLaborPackagesContents
         Catch excpt As Exception
             Dim objLogFile As New renveNix.ErrorLogging
             Dim strApp As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objLogFile.LogError(strApp, strClsFunct, excpt.Message.ToString)
+            Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objLogFile.LogError(strApp, strClsFunct, excpt.Message)
 
         End Try
 
@@ -299,8 +299,8 @@ Public Class frmLaborPackagesContents
                 Catch excpt As Exception
                     Dim objLogFile As New renveNix.ErrorLogging
                     Dim strApp As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                    Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-                    objLogFile.LogError(strApp, strClsFunct, excpt.Message.ToString)
+                    Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                    objLogFile.LogError(strApp, strClsFunct, excpt.Message)
 
                 End Try 'get all items
             End If
@@ -313,8 +313,8 @@ Public Class frmLaborPackagesContents
         Catch excpt As Exception
             Dim objLogFile As New renveNix.ErrorLogging
             Dim strApp As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objLogFile.LogError(strApp, strClsFunct, excpt.Message.ToString)
+            Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objLogFile.LogError(strApp, strClsFunct, excpt.Message)
 
         End Try
 
@@ -342,8 +342,8 @@ Public Class frmLaborPackagesContents
             Catch excpt As Exception
                 Dim objLogFile As New renveNix.ErrorLogging
                 Dim strApp As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-                objLogFile.LogError(strApp, strClsFunct, excpt.Message.ToString)
+                Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                objLogFile.LogError(strApp, strClsFunct, excpt.Message)
 
             End Try
         Else 'if a category was selected then fill the services list for that category
@@ -367,8 +367,8 @@ Public Class frmLaborPackagesContents
             Catch excpt As Exception
                 Dim objLogFile As New renveNix.ErrorLogging
                 Dim strApp As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-                objLogFile.LogError(strApp, strClsFunct, excpt.Message.ToString)
+                Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                objLogFile.LogError(strApp, strClsFunct, excpt.Message)
 
             End Try
         End If
@@ -407,7 +407,7 @@ Public Class frmLaborPackagesContents
         strSQL = strSQL & "ItemID int,"
         strSQL = strSQL & "ItemName nvarchar(50))"
         Dim clsMaint As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        clsMaint.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        clsMaint.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
 
@@ -456,10 +456,10 @@ Public Class frmLaborPackagesContents
                 Catch excpt As Exception
                     Dim objLogFile As New renveNix.ErrorLogging
                     Dim strApp As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                    Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
+                    Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name
                     ' A failed insert is logged and the loop moves on, so that service is left out
                     ' of the list rather than ending the rebuild.
-                    objLogFile.LogError(strApp, strClsFunct, excpt.Message.ToString)
+                    objLogFile.LogError(strApp, strClsFunct, excpt.Message)
 
                 End Try
             End While
@@ -468,8 +468,8 @@ Public Class frmLaborPackagesContents
         Catch excpt As Exception
             Dim objLogFile As New renveNix.ErrorLogging
             Dim strApp As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objLogFile.LogError(strApp, strClsFunct, excpt.Message.ToString)
+            Dim strClsFunct As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objLogFile.LogError(strApp, strClsFunct, excpt.Message)
 
         End Try
 
@@ -488,7 +488,7 @@ Public Class frmLaborPackagesContents
             ' list.
             strSQL = "DELETE from ServicePackagesContents where ServicePackageID=" & frmLaborPackagesMod.intItemID & " and ServiceID = " & intServiceID
             Dim clsMaint As New renveNix.RunSql(PublicVars.PublicConnectionString)
-            clsMaint.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+            clsMaint.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
             Dim clsTime As New renveNix.Utils()
             clsTime.PauseTime(0)      'pause to wait for sql to execute

@@ -189,8 +189,8 @@ Public Class frmLaborPackagesMod
             MsgBox("Unable to read item information.")
             Dim LogError As New renveNix.ErrorLogging
             Dim strClassName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            LogError.LogError(strClassName, strMethod, ex.Message.ToString)
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(strClassName, strMethod, ex.Message)
         End Try
     End Sub
     Private Sub Validations()
@@ -235,8 +235,8 @@ Public Class frmLaborPackagesMod
             Catch ex As Exception
                 Dim LogError As New renveNix.ErrorLogging
                 Dim strClassName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-                LogError.LogError(strClassName, strMethod, ex.Message.ToString)
+                Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+                LogError.LogError(strClassName, strMethod, ex.Message)
             End Try
         Else
             ' Without categories, both category texts are blanked so that empty values are saved.
@@ -359,8 +359,8 @@ Public Class frmLaborPackagesMod
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim strClassName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            LogError.LogError(strClassName, strMethod, ex.Message.ToString)
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(strClassName, strMethod, ex.Message)
         End Try
     End Sub
     Private Sub PopulateSubCategory()
@@ -380,8 +380,8 @@ Public Class frmLaborPackagesMod
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim strClassName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            LogError.LogError(strClassName, strMethod, ex.Message.ToString)
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(strClassName, strMethod, ex.Message)
         End Try
     End Sub
     Private Sub PopulateLaborHours()
@@ -482,8 +482,8 @@ Public Class frmLaborPackagesMod
         Catch ex As Exception
             Dim LogError As New renveNix.ErrorLogging
             Dim strClassName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            LogError.LogError(strClassName, strMethod, ex.Message.ToString)
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            LogError.LogError(strClassName, strMethod, ex.Message)
         End Try
 
         ' The contents editor opens modally even after the message above is shown.

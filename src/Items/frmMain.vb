@@ -173,8 +173,8 @@ Public Class frmMain
             Dim eMessageString As String
             Dim elogerror As New renveNix.ErrorLogging
             Dim ProjectName As String = [Assembly].GetExecutingAssembly.GetName.Name
-            eMessageString = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            elogerror.LogError(ProjectName, eMessageString, ex.Message.ToString)
+            eMessageString = Reflection.MethodBase.GetCurrentMethod.Name
+            elogerror.LogError(ProjectName, eMessageString, ex.Message)
         End Try
     End Sub
     Private Sub SetupGrid()
@@ -212,7 +212,7 @@ Public Class frmMain
         ' are doubled to keep the literal intact.
         strSQL = "DELETE FROM ItemsMain where ItemName='*" & Replace(PublicVars.PublicLoginID, "'", "''") & "'"
         Dim cRun As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        cRun.RunQuery(strSQL, Me.Name.ToString & ":" & CStr(System.Reflection.MethodInfo.GetCurrentMethod.Name))
+        cRun.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
         Utils.PauseTime(0)
     End Sub
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
@@ -251,7 +251,7 @@ Public Class frmMain
     Private Sub DeleteItem()
         strSQL = "DELETE FROM ItemsMain where ID=" & intItemID
         Dim cRun As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        cRun.RunQuery(strSQL, Me.Name.ToString & ":" & CStr(System.Reflection.MethodInfo.GetCurrentMethod.Name))
+        cRun.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
         Utils.PauseTime(0)
     End Sub
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -277,8 +277,8 @@ Public Class frmMain
             Dim eMessageString As String
             Dim elogerror As New renveNix.ErrorLogging
             Dim ProjectName As String = [Assembly].GetExecutingAssembly.GetName.Name
-            eMessageString = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            elogerror.LogError(ProjectName, eMessageString, ex.Message.ToString)
+            eMessageString = Reflection.MethodBase.GetCurrentMethod.Name
+            elogerror.LogError(ProjectName, eMessageString, ex.Message)
         End Try
 
     End Sub

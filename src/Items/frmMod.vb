@@ -152,8 +152,8 @@ Public Class frmMod
             ' were already filled.
             Dim ErrorLogging As New renveNix.ErrorLogging
             Dim strModuleName = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            ErrorLogging.LogError(strModuleName, strProcName, ex.Message.ToString)
+            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            ErrorLogging.LogError(strModuleName, strProcName, ex.Message)
         End Try
     End Sub
 
@@ -197,8 +197,8 @@ Public Class frmMod
             Catch ex As Exception
                 Dim ErrorLogging As New renveNix.ErrorLogging
                 Dim strModuleName = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-                ErrorLogging.LogError(strModuleName, strProcName, ex.Message.ToString)
+                Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+                ErrorLogging.LogError(strModuleName, strProcName, ex.Message)
             End Try
         Else
             ' With categories off the texts are blanked so none are saved, while intCategoryID is
@@ -297,8 +297,8 @@ Public Class frmMod
         Catch ex As Exception
             Dim ErrorLogging As New renveNix.ErrorLogging
             Dim strModuleName = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            ErrorLogging.LogError(strModuleName, strProcName, ex.Message.ToString)
+            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            ErrorLogging.LogError(strModuleName, strProcName, ex.Message)
         End Try
     End Sub
 
@@ -318,8 +318,8 @@ Public Class frmMod
         Catch ex As Exception
             Dim ErrorLogging As New renveNix.ErrorLogging
             Dim strModuleName = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            ErrorLogging.LogError(strModuleName, strProcName, ex.Message.ToString)
+            Dim strProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            ErrorLogging.LogError(strModuleName, strProcName, ex.Message)
         End Try
     End Sub
 

@@ -436,7 +436,7 @@ Partial Public Class frmPartsMod
             Next
         Catch ex As Exception
             Dim ErrorLogging As New renveNix.ErrorLogging
-            ErrorLogging.LogError(Reflection.Assembly.GetExecutingAssembly().GetName().Name, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            ErrorLogging.LogError(Reflection.Assembly.GetExecutingAssembly().GetName().Name, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
     Private Sub LoadPicture(ByVal itemID As Integer)
@@ -514,7 +514,7 @@ Partial Public Class frmPartsMod
             Next
         Catch ex As Exception
             Dim ErrorLogging As New renveNix.ErrorLogging
-            ErrorLogging.LogError(Reflection.Assembly.GetExecutingAssembly().GetName().Name, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            ErrorLogging.LogError(Reflection.Assembly.GetExecutingAssembly().GetName().Name, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
     Private Sub WriteData()
