@@ -64,7 +64,7 @@ Public Class frmEquipmentMakesModels
         ' ID. Quotes in the login ID are doubled so it stays inside the SQL literal.
         strSQL = "DELETE FROM EquipmentMakesModels where Make='*" + Replace(PublicVars.PublicLoginID, "'", "''") + "'"
         Dim objRunSql As New renveNix.RunSql(ConnectionString)
-        objRunSql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        objRunSql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         Dim objUtils As New renveNix.Utils()
         objUtils.PauseTime(0)
@@ -99,7 +99,7 @@ Public Class frmEquipmentMakesModels
         Catch ex As Exception
             Dim objErr As New renveNix.ErrorLogging
             ' On failure the grid keeps its previous data and the error is only logged.
-            objErr.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+            objErr.LogError(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
 
         End Try
 
@@ -179,7 +179,7 @@ Public Class frmEquipmentMakesModels
             ' The ID is an Integer, so only digits are added to the statement.
             strSQL = "DELETE FROM EquipmentMakesModels where ID=" & intCurrentRowDBID
             Dim objRunSql As New renveNix.RunSql(ConnectionString)
-            objRunSql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+            objRunSql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().Name)
             FillDataGrid()
         End If
 
@@ -191,7 +191,7 @@ Public Class frmEquipmentMakesModels
         Try
             ' Any failure here (no current row, or an ID that will not convert) leaves zero, which
             ' btnDelete_Click treats as no selection.
-            intCurrentRow = DataGridView1.CurrentRow.Index.ToString
+            intCurrentRow = DataGridView1.CurrentRow.Index
             intCurrentRowDBID = DataGridView1.Item(0, intCurrentRow).Value
         Catch ex As Exception
             intCurrentRowDBID = 0
@@ -207,7 +207,7 @@ Public Class frmEquipmentMakesModels
 
         Dim intCurrentRow As Integer
         Try
-            intCurrentRow = DataGridView1.CurrentRow.Index.ToString
+            intCurrentRow = DataGridView1.CurrentRow.Index
             intCurrentRowDBID = DataGridView1.Item(0, intCurrentRow).Value
         Catch ex As Exception
             intCurrentRowDBID = 0

@@ -137,7 +137,7 @@ Public Class frmImport
         sql &= "Markup5Percentage=0 "
         sql &= "where ID=" & ID
         Dim RunSql As New RunSql(ConnectionString)
-        RunSql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        RunSql.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
     Private Sub ImportPartsNumber2(ByVal FieldName As String, ByVal Data As Double, ByVal ID As Integer)
@@ -200,7 +200,7 @@ Public Class frmImport
         sql &= "Markup5Percentage=0 "
         sql &= "where ID=" & ID
         Dim RunSql As New RunSql(ConnectionString)
-        RunSql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        RunSql.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
     Private Sub ImportParts(ByVal ItemCode As String, ByVal ItemName As String, ByVal Price As Double, ByVal Cost As Double, ByVal QtyOnHand As Integer, ByVal QtyBackOrdered As Integer)
@@ -270,7 +270,7 @@ Public Class frmImport
         sql &= "Markup5Percentage=0 "
         sql += "where ID=" & DBGetSetCommon.GetMainID("ItemsMain", "ItemName", LoginID)
         RunSql = New RunSql(ConnectionString)
-        RunSql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        RunSql.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
         intImportCount = intImportCount + 1
 
     End Sub
@@ -297,7 +297,7 @@ Public Class frmImport
         sql &= "Notes='' "
         sql += "where ID=" & DBGetSetCommon.GetMainID("ItemsMain", "ItemName", LoginID)
         RunSql = New RunSql(ConnectionString)
-        RunSql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        RunSql.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
         intImportCount = intImportCount + 1
 
     End Sub
@@ -541,7 +541,7 @@ Public Class frmImport
         sql &= "LID='', "
         sql += "where ID=" & DBGetSetCommon.GetMainID("CustomersMain", "FullName", LoginID)
         RunSql = New RunSql(ConnectionString)
-        RunSql.RunQueryNoError(sql, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        RunSql.RunQueryNoError(sql, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
         intImportCount = intImportCount + 1
 
     End Sub
@@ -577,7 +577,7 @@ Public Class frmImport
         sql &= "LID='' "
         sql &= "where ID=" & ID
         Dim RunSql As New RunSql(ConnectionString)
-        RunSql.RunQueryNoError(sql, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        RunSql.RunQueryNoError(sql, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 End Class

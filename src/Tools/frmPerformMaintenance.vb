@@ -101,8 +101,8 @@ Public Class frmPerformMaintenance
             Dim objErr As New renveNix.ErrorLogging 'Point to error class.            
             Dim applicationName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
             ' Records "CustomerExists" as the failing method.
-            Dim callingFunctionName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            Dim errorDescription As String = ex.Message.ToString()
+            Dim callingFunctionName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            Dim errorDescription As String = ex.Message
             objErr.LogError(applicationName, callingFunctionName, errorDescription)
 
         End Try

@@ -97,7 +97,7 @@ Public Class frmSecurityModuleAccess
         Dim runSql As New renveNix.RunSql(ConnectionString)
         ' The second argument names the caller; here it evaluates to
         ' "frmSecurityModuleAccess:btnSave_Click".
-        runSql.RunQuery(strSql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        runSql.RunQuery(strSql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
         MsgBox("Security Settings Saved.")
     End Sub
 
@@ -135,8 +135,8 @@ Public Class frmSecurityModuleAccess
         Catch ex As Exception
             Dim errorLogging As New renveNix.ErrorLogging
             Dim componentName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim thisMethod As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            errorLogging.LogError(componentName, thisMethod, ex.Message.ToString)
+            Dim thisMethod As String = Reflection.MethodBase.GetCurrentMethod.Name
+            errorLogging.LogError(componentName, thisMethod, ex.Message)
         End Try
     End Sub
 
@@ -538,8 +538,8 @@ Public Class frmSecurityModuleAccess
         Catch ex As Exception
             Dim errorLogging As New renveNix.ErrorLogging
             Dim componentName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim thisMethod As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            errorLogging.LogError(componentName, thisMethod, ex.Message.ToString)
+            Dim thisMethod As String = Reflection.MethodBase.GetCurrentMethod.Name
+            errorLogging.LogError(componentName, thisMethod, ex.Message)
             ClearFields()
         End Try
     End Sub
@@ -571,8 +571,8 @@ Public Class frmSecurityModuleAccess
         Catch ex As Exception
             Dim errorLogging As New renveNix.ErrorLogging
             Dim componentName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim thisMethod As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            errorLogging.LogError(componentName, thisMethod, ex.Message.ToString)
+            Dim thisMethod As String = Reflection.MethodBase.GetCurrentMethod.Name
+            errorLogging.LogError(componentName, thisMethod, ex.Message)
         End Try
     End Sub
 
@@ -602,13 +602,13 @@ Public Class frmSecurityModuleAccess
                 sqlText = sqlText & "'" & Replace(LoginID, "'", "''") & "'"
                 sqlText = sqlText & ")"
                 Dim runSql As New renveNix.RunSql(ConnectionString)
-                runSql.RunQuery(sqlText, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+                runSql.RunQuery(sqlText, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
             End If
         Catch ex As Exception
             Dim errorLogging As New renveNix.ErrorLogging
             Dim componentName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim thisMethod As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            errorLogging.LogError(componentName, thisMethod, ex.Message.ToString)
+            Dim thisMethod As String = Reflection.MethodBase.GetCurrentMethod.Name
+            errorLogging.LogError(componentName, thisMethod, ex.Message)
         End Try
     End Sub
 
@@ -633,8 +633,8 @@ Public Class frmSecurityModuleAccess
         Catch ex As Exception
             Dim errorLogging As New renveNix.ErrorLogging
             Dim componentName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim thisMethod As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            errorLogging.LogError(componentName, thisMethod, ex.Message.ToString)
+            Dim thisMethod As String = Reflection.MethodBase.GetCurrentMethod.Name
+            errorLogging.LogError(componentName, thisMethod, ex.Message)
         End Try
     End Sub
 

@@ -123,7 +123,7 @@ Public Class frmSecuritySettings
         End If
 
         Dim UpdateSettingsMain As New renveNix.RunSql(ConnectionString)
-        UpdateSettingsMain.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        UpdateSettingsMain.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
     Private Sub ClearFields()
         txtAdminPassword.Text = ""
