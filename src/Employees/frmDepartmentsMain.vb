@@ -66,8 +66,8 @@ Public Class frmDepartmentsMain
         Catch ex As Exception
             Dim objLogging As New renveNix.ErrorLogging()
             Dim strProjectName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString
-            Call objLogging.LogError(strProjectName, strMethod, ex.Message.ToString)
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            Call objLogging.LogError(strProjectName, strMethod, ex.Message)
         End Try
     End Sub
     Private Sub ListBox1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.DoubleClick
@@ -112,7 +112,7 @@ Public Class frmDepartmentsMain
         ' apostrophe stays inside the SQL literal.
         strSQL = "DELETE from DepartmentsMain where DepartmentName='*" & Replace(PublicLoginID, "'", "''") & "'"
         Dim objrunsql As New renveNix.RunSql(PublicConnectionString)
-        objrunsql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name.ToString + ":" + System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString)
+        objrunsql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name + ":" + System.Reflection.MethodInfo.GetCurrentMethod().Name)
         Dim objUtils As New renveNix.Utils
         objUtils.PauseTime(0)
 
@@ -156,7 +156,7 @@ Public Class frmDepartmentsMain
         ' intDepartmentID is an Integer, so joining it into the SQL needs no quoting.
         strSQL = "DELETE FROM DepartmentsMain where ID=" & intDepartmentID
         Dim objrunsql As New renveNix.RunSql(PublicConnectionString)
-        objrunsql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name.ToString + ":" + System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString)
+        objrunsql.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name + ":" + System.Reflection.MethodInfo.GetCurrentMethod().Name)
         Dim objUtils As New renveNix.Utils
         objUtils.PauseTime(0)
         Call FillListBox()
@@ -182,8 +182,8 @@ Public Class frmDepartmentsMain
         Catch ex As Exception
             Dim objLogging As New renveNix.ErrorLogging()
             Dim strProjectName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString
-            Call objLogging.LogError(strProjectName, strMethod, ex.Message.ToString)
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            Call objLogging.LogError(strProjectName, strMethod, ex.Message)
         End Try
 
     End Sub
@@ -212,8 +212,8 @@ Public Class frmDepartmentsMain
         Catch ex As Exception
             Dim objLogging As New renveNix.ErrorLogging()
             Dim strProjectName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString
-            Call objLogging.LogError(strProjectName, strMethod, ex.Message.ToString)
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            Call objLogging.LogError(strProjectName, strMethod, ex.Message)
         End Try
 
     End Sub

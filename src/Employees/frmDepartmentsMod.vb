@@ -72,8 +72,8 @@ Public Class frmDepartmentsMod
         Catch ex As Exception
             Dim errmsg As New renveNix.ErrorLogging
             Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strContext As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            errmsg.LogError(strAppName, strContext, ex.Message.ToString)
+            Dim strContext As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            errmsg.LogError(strAppName, strContext, ex.Message)
         End Try
     End Sub
 
@@ -94,7 +94,7 @@ Public Class frmDepartmentsMod
 
         strSQL += "where ID=" & intDepartmentID
         Dim runSql As New renveNix.RunSql(PublicConnectionString)
-        runSql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString() & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        runSql.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
     Private Sub ClearFields()

@@ -66,7 +66,7 @@ Public Class frmMain
         Try
             ' Column 0 holds the ID, hidden in SetupGrid. Without a current row this throws and
             ' sets the ID to 0, which the double-click handler treats as no selection.
-            intEmployeeID = CInt(DataGridView1(0, CInt(DataGridView1.CurrentRow.Index.ToString)).Value)
+            intEmployeeID = CInt(DataGridView1(0, DataGridView1.CurrentRow.Index).Value)
             btnEdit.Enabled = True
         Catch ex As Exception
             intEmployeeID = 0
@@ -112,8 +112,8 @@ Public Class frmMain
             Dim strProcedure As String
             Dim objLogger As New renveNix.ErrorLogging
             strApplication = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strProcedure = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objLogger.LogError(strApplication, strProcedure, exp.Message.ToString)
+            strProcedure = System.Reflection.MethodBase.GetCurrentMethod.Name
+            objLogger.LogError(strApplication, strProcedure, exp.Message)
 
 
         End Try
@@ -172,7 +172,7 @@ Public Class frmMain
         ' string literal.
         strSQL = "DELETE from EmployeesMain where FullName='*" + Replace(PublicLoginID, "'", "''") + "'"
         Dim runQuery As New renveNix.RunSql(PublicConnectionString)
-        runQuery.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString() + ":" + System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        runQuery.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name + ":" + System.Reflection.MethodInfo.GetCurrentMethod.Name)
         Dim ut As New renveNix.Utils
         ut.PauseTime(0)
 
@@ -236,7 +236,7 @@ Public Class frmMain
 
         Dim runQuery As New renveNix.RunSql(modPublicVars.PublicConnectionString)
 
-        runQuery.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString() + ":" + System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        runQuery.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name + ":" + System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
         Dim ut As New renveNix.Utils
         ut.PauseTime(0)
@@ -268,8 +268,8 @@ Public Class frmMain
             Dim strProcedure As String
             Dim objLogger As New renveNix.ErrorLogging
             strApplication = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strProcedure = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objLogger.LogError(strApplication, strProcedure, exp.Message.ToString)
+            strProcedure = System.Reflection.MethodBase.GetCurrentMethod.Name
+            objLogger.LogError(strApplication, strProcedure, exp.Message)
 
 
         End Try

@@ -186,8 +186,8 @@ Public Class frmMod
         Catch ex As Exception
             Dim objLogError As New renveNix.ErrorLogging()
             Dim strApplicationName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objLogError.LogError(strApplicationName, strMethodName, ex.Message.ToString())
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objLogError.LogError(strApplicationName, strMethodName, ex.Message)
         End Try
     End Sub
 

@@ -45,8 +45,8 @@ Public Class frmModPC
         Catch ex As Exception
             Dim eL As New renveNix.ErrorLogging()
             Dim CN As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim MN As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            eL.LogError(CN, MN, ex.Message.ToString)
+            Dim MN As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            eL.LogError(CN, MN, ex.Message)
         End Try
     End Sub
     Private Sub ReadData()
@@ -121,8 +121,8 @@ Public Class frmModPC
             Catch ex As Exception
                 Dim eL As New renveNix.ErrorLogging()
                 Dim CN As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim MN As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-                eL.LogError(CN, MN, ex.Message.ToString)
+                Dim MN As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                eL.LogError(CN, MN, ex.Message)
                 myReturn = False
             End Try
         End If
@@ -137,7 +137,7 @@ Public Class frmModPC
 
         mySql = mySql & ")"
         Dim myRunSql As New renveNix.RunSql(PublicConnectionString)
-        myRunSql.RunQuery(mySql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        myRunSql.RunQuery(mySql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     Private Sub WriteData()
         Dim myDBGetSetEmployees As New renveNix.DBGetSetEmployees(PublicConnectionString)

@@ -115,7 +115,7 @@ Public Class frmServiceExclusions
 
             Dim objErrLog As New renveNix.ErrorLogging
 
-            objErrLog.LogError(Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            objErrLog.LogError(Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
 
         End Try
 
@@ -138,7 +138,7 @@ Public Class frmServiceExclusions
 
         Dim objSQL As New RunSql(PublicConnectionString)
 
-        objSQL.RunQuery(strSql, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        objSQL.RunQuery(strSql, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
 
     End Sub
 
@@ -166,7 +166,7 @@ Public Class frmServiceExclusions
 
             Dim objErrLog As New renveNix.ErrorLogging
 
-            objErrLog.LogError(Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            objErrLog.LogError(Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
 
         End Try
 
@@ -196,7 +196,7 @@ Public Class frmServiceExclusions
         strSql &= ")"
 
         objSQL = New RunSql(PublicConnectionString)
-        objSQL.RunQuery(strSql, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        objSQL.RunQuery(strSql, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
 
     End Sub
 
@@ -249,7 +249,7 @@ Public Class frmServiceExclusions
                  "and ServiceID=" & GetTempTableServiceID(intServiceExclusionID)
 
         objSQL = New RunSql(PublicConnectionString)
-        objSQL.RunQuery(strSql, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        objSQL.RunQuery(strSql, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
 
         'update list
         Dim objUtils As New renveNix.Utils
@@ -285,7 +285,7 @@ Public Class frmServiceExclusions
 
             Dim objErrLog As New renveNix.ErrorLogging
 
-            objErrLog.LogError(Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            objErrLog.LogError(Assembly.GetExecutingAssembly.GetName.Name, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
 
         End Try
 

@@ -62,8 +62,8 @@ Public Class frmServiceExclusionsAdd
         Catch ex As Exception
             Dim el As New renveNix.ErrorLogging
             el.LogError(Reflection.Assembly.GetExecutingAssembly.GetName.Name, _
-                        System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, _
-                        ex.Message.ToString)
+                        System.Reflection.MethodInfo.GetCurrentMethod.Name, _
+                        ex.Message)
 
         End Try
         strSQL = ("select ID, ItemName from ItemsMain where ItemType=" & renveNix.Enums.ItemTypes.LaborPackages & " order by ItemName")
@@ -78,8 +78,8 @@ Public Class frmServiceExclusionsAdd
         Catch ex As Exception
             Dim el As New renveNix.ErrorLogging
             el.LogError(Reflection.Assembly.GetExecutingAssembly.GetName.Name, _
-                        System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, _
-                        ex.Message.ToString)
+                        System.Reflection.MethodInfo.GetCurrentMethod.Name, _
+                        ex.Message)
 
         End Try
 
@@ -110,7 +110,7 @@ Public Class frmServiceExclusionsAdd
 
         Dim sqlWrite As New renveNix.RunSql(PublicConnectionString)
 
-        sqlWrite.RunQuery(strSQL, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sqlWrite.RunQuery(strSQL, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
 
     End Sub
 
