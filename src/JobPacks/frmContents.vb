@@ -116,8 +116,8 @@ Public Class frmContents
         Catch exError As Exception
             Dim objErrorLog As New ErrorLogging
             strErrorLoggingFile = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message.ToString)
+            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message)
         End Try
     End Sub
 
@@ -137,7 +137,7 @@ Public Class frmContents
         ' intItemID is the last item chosen in cmbItemName. ClearFields does not reset it.
         strSQL = strSQL & "" & intItemID & ")"
         cmd = New RunSql(PublicConnectionString)
-        cmd.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        cmd.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 
@@ -164,7 +164,7 @@ Public Class frmContents
         ' Item names longer than 50 characters do not fit this column.
         strSQL = strSQL & "JobPackName nvarchar(50))"
         cmd = New RunSql(PublicConnectionString)
-        cmd.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        cmd.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 
@@ -191,13 +191,13 @@ Public Class frmContents
                 ' Quotes are doubled so the name stays inside the SQL string literal.
                 strTempSQL = strTempSQL & "'" & GetItemNameFromID(dRow("ItemID")).Replace("'", "''") & "')"
                 Dim cmd As New RunSql(PublicConnectionString)
-                cmd.RunQuery(strTempSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+                cmd.RunQuery(strTempSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
             Next
         Catch exError As Exception
             Dim objErrorLog As New ErrorLogging
             strErrorLoggingFile = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message.ToString)
+            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message)
         End Try
     End Sub
     ''' <summary>
@@ -218,8 +218,8 @@ Public Class frmContents
         Catch exError As Exception
             Dim objErrorLog As New ErrorLogging
             Dim strErrorLoggingFile As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strErrorLoggingMessage As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message.ToString)
+            Dim strErrorLoggingMessage As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message)
         End Try
         Return strItemName
     End Function
@@ -234,7 +234,7 @@ Public Class frmContents
             ' still holds the removed row's ID.
             strSQL = "DELETE from JobPacksContents where ID=" & intJobPackContentsID
             Dim cmd As New RunSql(PublicConnectionString)
-            cmd.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+            cmd.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
             Dim myutils As New Utils
             myutils.PauseTime(0)
             PopulateGrid()
@@ -341,8 +341,8 @@ Public Class frmContents
         Catch exError As Exception
             Dim objErrorLog As New ErrorLogging
             strErrorLoggingFile = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message.ToString)
+            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message)
         End Try
 
     End Sub
@@ -369,8 +369,8 @@ Public Class frmContents
         Catch exError As Exception
             Dim objErrorLog As New ErrorLogging
             strErrorLoggingFile = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message.ToString)
+            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message)
         End Try
 
     End Sub
@@ -438,8 +438,8 @@ Public Class frmContents
         Catch exError As Exception
             Dim objErrorLog As New ErrorLogging
             strErrorLoggingFile = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message.ToString)
+            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message)
         End Try
 
     End Sub
@@ -512,8 +512,8 @@ Public Class frmContents
         Catch exError As Exception
             Dim objErrorLog As New ErrorLogging
             strErrorLoggingFile = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message.ToString)
+            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message)
         End Try
     End Sub
 

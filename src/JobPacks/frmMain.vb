@@ -96,8 +96,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objLogging.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objLogging.LogError(appName, methodName, ex.Message)
         Finally
 
         End Try
@@ -153,8 +153,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objLogging.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objLogging.LogError(appName, methodName, ex.Message)
         Finally
 
         End Try
@@ -200,7 +200,7 @@ Public Class frmMain
         strSQL = "DELETE FROM JobPacksMain where JobPackName='*" & Replace(PublicLoginID, "'", "''") & "'"
 
         Dim RS As New renveNix.RunSql(PublicConnectionString)
-        RS.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        RS.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
         Utils.PauseTime(0)
 
     End Sub
@@ -244,7 +244,7 @@ Public Class frmMain
     Private Sub DeleteItem()
         strSQL = "DELETE FROM JobPacksMain where ID=" & intJobPackID
         Dim RS As New renveNix.RunSql(PublicConnectionString)
-        RS.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        RS.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
         Utils.PauseTime(0)
 
         FillDataGrid(strDataGridSQL)
@@ -275,8 +275,8 @@ Public Class frmMain
         Catch ex As Exception
             Dim objLogging As New ErrorLogging()
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objLogging.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objLogging.LogError(appName, methodName, ex.Message)
         Finally
 
         End Try
