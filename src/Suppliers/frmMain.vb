@@ -87,7 +87,7 @@ Public Class frmMain
 
 
         Catch ex As Exception
-            modLogFile.LogError(Me.Name.ToString() + ": " + System.Reflection.MethodBase.GetCurrentMethod().Name + ": " + ex.Message + " ")
+            modLogFile.LogError(Me.Name + ": " + System.Reflection.MethodBase.GetCurrentMethod().Name + ": " + ex.Message + " ")
         End Try
     End Sub
 
@@ -143,7 +143,7 @@ Public Class frmMain
         ' removed.
         strSQL = "DELETE from SuppliersMain where CompanyName='*" & Replace(PublicVars.PublicLoginID, "'", "''") & "'"
         Dim objRunQuery As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        objRunQuery.RunQuery(strSQL, Me.Name.ToString() + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name)
+        objRunQuery.RunQuery(strSQL, Me.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name)
         Dim objUtils As New renveNix.Utils
         objUtils.PauseTime(0)
         FillListBox()
@@ -184,7 +184,7 @@ Public Class frmMain
             ' intSupplierID is an Integer, so only digits are appended to the statement.
             strSQL = "DELETE from SuppliersMain where ID=" & intSupplierID
             Dim objRunQuery As New renveNix.RunSql(PublicVars.PublicConnectionString)
-            objRunQuery.RunQuery(strSQL, Me.Text.ToString() + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name)
+            objRunQuery.RunQuery(strSQL, Me.Text + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name)
             Utils.PauseTime(0)
             FillListBox()
 
@@ -215,7 +215,7 @@ Public Class frmMain
 
 
         Catch ex As Exception
-            modLogFile.LogError(Me.Name.ToString() + ": " + System.Reflection.MethodBase.GetCurrentMethod().Name + ": " + ex.Message + " ")
+            modLogFile.LogError(Me.Name + ": " + System.Reflection.MethodBase.GetCurrentMethod().Name + ": " + ex.Message + " ")
         End Try
 
     End Sub
