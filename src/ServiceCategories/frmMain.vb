@@ -54,7 +54,7 @@ Public Class frmMain
         ' Blank rows are named '*' followed by the login ID, as DBGetSetCommon.GetMainID makes them.
         Dim strDeleteSQL As String = "DELETE from ServiceCategoriesMain where CategoryName='*" & Replace(PublicVars.PublicLoginID, "'", "''") & "'"
         Dim objRunQuery As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        objRunQuery.RunQuery(strDeleteSQL, Me.Name.ToString() + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name)
+        objRunQuery.RunQuery(strDeleteSQL, Me.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name)
         Dim objUtils As New renveNix.Utils
         objUtils.PauseTime(0)
     End Sub

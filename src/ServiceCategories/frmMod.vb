@@ -88,8 +88,8 @@ Public Class frmMod
         Catch ex As Exception
             Dim logerror As New ErrorLogging
             Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            logerror.LogError(strAssemblyName, strMethod, ex.Message.ToString)
+            Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            logerror.LogError(strAssemblyName, strMethod, ex.Message)
         End Try
     End Sub
     Private Sub btnChooseNewColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChooseNewColor.Click
@@ -136,8 +136,8 @@ Public Class frmMod
             Catch ex As Exception
                 Dim logerror As New ErrorLogging
                 Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-                logerror.LogError(strAssemblyName, strMethod, ex.Message.ToString)
+                Dim strMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+                logerror.LogError(strAssemblyName, strMethod, ex.Message)
             End Try
         End If
     End Sub
