@@ -150,7 +150,7 @@ Public Class frmMod
 
     Private Sub ValidateSecurity()
         ' When PublicValidateLogin is false, Save is left enabled for every user.
-        If Not CBool(PublicValidateLogin) Then
+        If Not PublicValidateLogin Then
             Exit Sub
         End If
         Dim LoginObj As New renveNix.Security(PublicConnectionString)
