@@ -554,7 +554,7 @@ Public Class frmContents
     Private Sub ValidateSecurity()
         ' When login validation is off, no permission check runs and the buttons keep their
         ' designer state.
-        If Not CBool(PublicValidateLogin) Then Exit Sub
+        If Not PublicValidateLogin Then Exit Sub
         Dim mySec As New Security(PublicConnectionString)
         If mySec.AllowModify("JobPacks", PublicLoginID) = True Then
             btnAdd.Enabled = True
