@@ -59,7 +59,7 @@ Public Class frmItemPartsAppliesTo
         If PassValidations() = False Then Exit Sub
         Call WriteData()
         Dim eqproc As New renveNix.EquipmentProcs
-        eqproc.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, 5, PublicVars.PublicConnectionString)
+        eqproc.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, renveNix.Enums.EquipmentTypes.Vehicle, PublicVars.PublicConnectionString)
 
     End Sub
 
@@ -67,7 +67,7 @@ Public Class frmItemPartsAppliesTo
         strButtonClicked = "Update"
         If PassValidations() = True Then
             Dim eqproc As New renveNix.EquipmentProcs
-            eqproc.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, 5, PublicVars.PublicConnectionString)
+            eqproc.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, renveNix.Enums.EquipmentTypes.Vehicle, PublicVars.PublicConnectionString)
             Call WriteData()
             ClearFields()
         End If

@@ -56,7 +56,7 @@ Public Class frmMain
         booGridClicked = False
         Dim ID As New renveNix.ApplicationIdentity
 
-        If PublicVars.PublicItemType = 10 Then
+        If PublicVars.PublicItemType = ItemType.Labor Then
             If ID.IsASalonTypeApplication(PublicVars.PublicAppInitials) Then
                 Me.Text = "Services"
             Else
@@ -69,7 +69,7 @@ Public Class frmMain
                 Me.btnServiceCategories.Enabled = False
             End If
             Me.btnSuppliers.Visible = False
-        ElseIf PublicVars.PublicItemType = 5 Then
+        ElseIf PublicVars.PublicItemType = ItemType.Parts Then
             If ID.IsASalonTypeApplication(PublicVars.PublicAppInitials) Then
                 Me.Text = "Products"
             Else
@@ -77,7 +77,7 @@ Public Class frmMain
             End If
             Me.btnServiceCategories.Visible = False
             Me.btnSuppliers.Visible = True
-        ElseIf PublicVars.PublicItemType = 45 Then
+        ElseIf PublicVars.PublicItemType = ItemType.ServicePackages Then
             Me.Text = "Packages"
         End If
         DeleteBlankRecords()
@@ -122,7 +122,7 @@ Public Class frmMain
     Public Sub GetData()
 
         ' Parts (type 5) show quantity on hand in place of Notes.
-        If PublicVars.PublicItemType <> 5 Then
+        If PublicVars.PublicItemType <> ItemType.Parts Then
             strDataGridSQL = "select ID, ItemName, ItemCode, Notes from ItemsMain where ItemType=" & PublicVars.PublicItemType & " order by ItemName"
         Else
             strDataGridSQL = "select ID, ItemName, ItemCode, Loc1QtyOnHand from ItemsMain where ItemType=" & PublicVars.PublicItemType & " order by ItemName"
@@ -297,16 +297,16 @@ Public Class frmMain
     Private Sub ValidateSecurity()
         Dim strFormName As String = ""
         Dim Security As renveNix.Security
-        If PublicVars.PublicItemType = 5 Then
+        If PublicVars.PublicItemType = ItemType.Parts Then
             strFormName = "Parts"
-        ElseIf PublicVars.PublicItemType = 10 Then
+        ElseIf PublicVars.PublicItemType = ItemType.Labor Then
             strFormName = "Labor"
-        ElseIf PublicVars.PublicItemType = 25 Then
+        ElseIf PublicVars.PublicItemType = ItemType.MiscItems Then
             strFormName = "MiscItems"
 
-        ElseIf PublicVars.PublicItemType = 15 Then
+        ElseIf PublicVars.PublicItemType = ItemType.Sublets Then
             strFormName = "Sublets"
-        ElseIf PublicVars.PublicItemType = 30 Then
+        ElseIf PublicVars.PublicItemType = ItemType.FuelOil Then
             strFormName = "FuelOil"
         End If
 
@@ -354,23 +354,23 @@ Public Class frmMain
     ''' </summary>
     Public Shared Function GetItemType(ByVal publicitemtypeEnumIndex As Integer) As String
         Dim response As String = String.Empty
-        If publicitemtypeEnumIndex = 5 Then
+        If publicitemtypeEnumIndex = ItemType.Parts Then
             response = "Parts"
-        ElseIf publicitemtypeEnumIndex = 10 Then
+        ElseIf publicitemtypeEnumIndex = ItemType.Labor Then
             response = "Labor"
-        ElseIf publicitemtypeEnumIndex = 15 Then
+        ElseIf publicitemtypeEnumIndex = ItemType.Sublets Then
             response = "Sublets"
-        ElseIf publicitemtypeEnumIndex = 20 Then
+        ElseIf publicitemtypeEnumIndex = ItemType.JobPacks Then
             response = "JobPacks"
-        ElseIf publicitemtypeEnumIndex = 25 Then
+        ElseIf publicitemtypeEnumIndex = ItemType.MiscItems Then
             response = "MiscItems"
-        ElseIf publicitemtypeEnumIndex = 30 Then
+        ElseIf publicitemtypeEnumIndex = ItemType.FuelOil Then
             response = "FuelOil"
-        ElseIf publicitemtypeEnumIndex = 35 Then
+        ElseIf publicitemtypeEnumIndex = ItemType.ShopMats Then
             response = "ShopMats"
-        ElseIf publicitemtypeEnumIndex = 40 Then
+        ElseIf publicitemtypeEnumIndex = ItemType.Fees Then
             response = "Fees"
-        ElseIf publicitemtypeEnumIndex = 45 Then
+        ElseIf publicitemtypeEnumIndex = ItemType.ServicePackages Then
             response = "ServicePackages"
 
         End If
@@ -385,7 +385,7 @@ Public Class frmMain
     ''' </summary>
     Private Sub LoadMod()
         If PublicVars.PublicAppInitials = "sa" Or PublicVars.PublicAppInitials = "se" Or PublicVars.PublicAppInitials = "vr" Then
-            If PublicVars.PublicItemType = 5 Then
+            If PublicVars.PublicItemType = ItemType.Parts Then
                 Dim f As New frmPartsMod
                 f.ShowDialog()
             Else
@@ -393,10 +393,10 @@ Public Class frmMain
                 f.ShowDialog()
             End If
         ElseIf PublicVars.PublicAppInitials = "ss" Or PublicVars.PublicAppInitials = "fo" Or PublicVars.PublicAppInitials = "ba" Then
-            If PublicVars.PublicItemType = 5 Then
+            If PublicVars.PublicItemType = ItemType.Parts Then
                 Dim f As New frmPartsMod
                 f.ShowDialog()
-            ElseIf PublicVars.PublicItemType = 45 Then
+            ElseIf PublicVars.PublicItemType = ItemType.ServicePackages Then
                 Dim f As New frmLaborPackagesMod
                 f.ShowDialog()
             Else
