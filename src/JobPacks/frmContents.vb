@@ -277,7 +277,7 @@ Public Class frmContents
 
         ' Type codes are Labor 10, Parts 5, Sublets 15, MiscItems 25 and FuelOil 30. They are
         ' stored in JobPacksContents.ItemType and filter ItemsMain.ItemType.
-        ItemType = 10
+        ItemType = Enums.ItemTypes.Labor
         ' Labor quantity is always 1 and read-only.
         txtQty.Text = 1  'default to 1
         txtQty.ReadOnly = True
@@ -293,7 +293,7 @@ Public Class frmContents
         If radParts.Checked = False Then
             Exit Sub
         End If
-        ItemType = 5
+        ItemType = Enums.ItemTypes.Parts
         ClearFieldsForNewItem()
         If frmMain.booUseCategories Then
             PopulateCategory()
@@ -314,7 +314,7 @@ Public Class frmContents
         ' Labor categories are VDPairs from ServiceCategoriesMain, carrying the ID that
         ' cmbCategory_SelectedIndexChanged reads. Other types add plain category strings, which
         ' are later matched by text.
-        If ItemType = 10 Then
+        If ItemType = Enums.ItemTypes.Labor Then
             strSQL = "select ID, CategoryName from ServiceCategoriesMain order by CategoryName"
         Else
             strSQL = "select DISTINCT Category from ItemsMain where ItemType=" & ItemType
@@ -328,7 +328,7 @@ Public Class frmContents
             For Each dRow In ds.Tables(0).Rows
 
 
-                If ItemType = 10 Then
+                If ItemType = Enums.ItemTypes.Labor Then
                     strCategory = "" & dRow("CategoryName")
                     If strCategory <> "Unknown" Then
                         cmbCategory.Items.Add(New VDPair(dRow("ID"), dRow("CategoryName")))
@@ -392,7 +392,7 @@ Public Class frmContents
     Private Sub cmbCategory_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCategory.SelectedIndexChanged
         ' Only labor categories are VDPairs. For other types, SelectedItem is a string and the
         ' cast would fail.
-        If ItemType = 10 Then
+        If ItemType = Enums.ItemTypes.Labor Then
             Try
                 intCategoryID = CType((Me.cmbCategory.SelectedItem), VDPair).Value
                 If intCategoryID > 0 Then
@@ -448,7 +448,7 @@ Public Class frmContents
         If radSublets.Checked = False Then
             Exit Sub
         End If
-        ItemType = 15
+        ItemType = Enums.ItemTypes.Sublets
         ClearFieldsForNewItem()
         If frmMain.booUseCategories Then
             PopulateCategory()
@@ -461,7 +461,7 @@ Public Class frmContents
         If radMiscItems.Checked = False Then
             Exit Sub
         End If
-        ItemType = 25
+        ItemType = Enums.ItemTypes.MiscItems
         ClearFieldsForNewItem()
         If frmMain.booUseCategories Then
             PopulateCategory()
@@ -474,7 +474,7 @@ Public Class frmContents
         If radFuelOil.Checked = False Then
             Exit Sub
         End If
-        ItemType = 30
+        ItemType = Enums.ItemTypes.FuelOil
         ClearFieldsForNewItem()
         If frmMain.booUseCategories Then
             PopulateCategory()
@@ -494,7 +494,7 @@ Public Class frmContents
         cmbItemName.Items.Clear()
 
         ' populate
-        If ItemType = 10 Then
+        If ItemType = Enums.ItemTypes.Labor Then
             ' Labor items are filtered by CategoryID from the selected VDPair. Other types are
             ' filtered by the category text.
             strSQL = "select ID, ItemName from ItemsMain where ItemType=" & ItemType & " AND CategoryID=" & intCategoryID & " AND SubCategory='" & cmbSubCategory.Text.Replace("'", "''") & "' order by ItemName"

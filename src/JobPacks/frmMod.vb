@@ -52,7 +52,7 @@ Public Class frmMod
             dblPrice += dblPriceQty
             If dr("Tax1") = True Then dblTax1 += dblPriceQty
             If dr("Tax2") = True Then dblTax2 += dblPriceQty
-            If Val("" & dr("ItemType")) = 10 Then
+            If Val("" & dr("ItemType")) = Enums.ItemTypes.Labor Then
                 dblLaborHours += Val("" & dr("EstimatedLaborHours")) / 60 * dblQty 'stored in minutes
                 dblCostOfLabor += Val("" & dr("Cost")) * dblQty
             Else
