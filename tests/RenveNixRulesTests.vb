@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' Rules of 002_renveNix that the jobs rest on.
+''' Rules of 002 renveNix that the jobs rest on.
 ''' </summary>
 Public Class RenveNixRulesTests
 

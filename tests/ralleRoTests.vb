@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 
 ''' <summary>
-''' 023_ralleRo, the help program, started as 024's Help menu starts it: the topic in the login's ModuleArguments
+''' 023 ralleRo, the help program, started as 024's Help menu starts it: the topic in the login's ModuleArguments
 ''' row, then ralleRo.exe with the connection string and the login. Mono's --trace shows the file it hands to
 ''' Process.Start and the message it shows.
 ''' </summary>
