@@ -3,7 +3,7 @@ Public Class frmItemPartsAppliesTo
     Dim strSQL, strDataGridSQL, strButtonClicked As String
     Dim booGridClicked As Boolean
 
-    Private Sub frmItemPartAppliesTo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmItemPartsAppliesTo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Setting CancelButton lets Esc close the form through btnClose.
         Me.CancelButton = btnClose
         Call PopulateCombos()
@@ -45,8 +45,8 @@ Public Class frmItemPartsAppliesTo
         Catch ex As Exception
             Dim elog As New renveNix.ErrorLogging
             Dim asm As String = Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim meth As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            elog.LogError(asm, meth, ex.Message.ToString)
+            Dim meth As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            elog.LogError(asm, meth, ex.Message)
         End Try
     End Sub
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -59,7 +59,7 @@ Public Class frmItemPartsAppliesTo
         If PassValidations() = False Then Exit Sub
         Call WriteData()
         Dim eqproc As New renveNix.EquipmentProcs
-        eqproc.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, 5, PublicVars.PublicConnectionString)
+        eqproc.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, renveNix.Enums.EquipmentTypes.Vehicle, PublicVars.PublicConnectionString)
 
     End Sub
 
@@ -67,7 +67,7 @@ Public Class frmItemPartsAppliesTo
         strButtonClicked = "Update"
         If PassValidations() = True Then
             Dim eqproc As New renveNix.EquipmentProcs
-            eqproc.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, 5, PublicVars.PublicConnectionString)
+            eqproc.CheckAddToEquipmentDB(cmbMake.Text, cmbModel.Text, renveNix.Enums.EquipmentTypes.Vehicle, PublicVars.PublicConnectionString)
             Call WriteData()
             ClearFields()
         End If
@@ -100,7 +100,7 @@ Public Class frmItemPartsAppliesTo
             ' whatever ID was last set, including 0.
             Dim strSQL As String = ("delete from PartsAppliesTo where ID=" & intPartsAppliesToID)
             Dim results As New renveNix.RunSql(PublicVars.PublicConnectionString)
-            results.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+            results.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
         End If
         ' Runs whether or not the user confirmed, so the fields are cleared and the grid reloaded
         ' either way.
@@ -133,8 +133,8 @@ Public Class frmItemPartsAppliesTo
         Catch ex As Exception
             Dim elog As New renveNix.ErrorLogging
             Dim asm As String = Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim meth As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            elog.LogError(asm, meth, ex.Message.ToString)
+            Dim meth As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            elog.LogError(asm, meth, ex.Message)
         End Try
     End Sub
 
@@ -142,7 +142,7 @@ Public Class frmItemPartsAppliesTo
         booGridClicked = True
         Try
             ' Column 0 holds the ID. It is hidden in SetupGrid but still readable here.
-            intPartsAppliesToID = CInt(Me.DataGridView1(0, CInt(DataGridView1.CurrentRow.Index.ToString)).Value)
+            intPartsAppliesToID = CInt(Me.DataGridView1(0, DataGridView1.CurrentRow.Index).Value)
             Call ReadData()
         Catch ex As Exception
             ' Reset so a failed click does not leave an earlier row's ID in place.
@@ -168,8 +168,8 @@ Public Class frmItemPartsAppliesTo
         Catch ex As Exception
             Dim elog As New renveNix.ErrorLogging
             Dim asm As String = Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim meth As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            elog.LogError(asm, meth, ex.Message.ToString)
+            Dim meth As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            elog.LogError(asm, meth, ex.Message)
         End Try
     End Sub
     Private Sub SetupGrid()
@@ -210,8 +210,8 @@ Public Class frmItemPartsAppliesTo
         Catch ex As Exception
             Dim elog As New renveNix.ErrorLogging
             Dim asm As String = Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim meth As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            elog.LogError(asm, meth, ex.Message.ToString)
+            Dim meth As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            elog.LogError(asm, meth, ex.Message)
         End Try
     End Sub
 

@@ -116,8 +116,8 @@ Public Class frmContents
         Catch exError As Exception
             Dim objErrorLog As New ErrorLogging
             strErrorLoggingFile = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message.ToString)
+            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message)
         End Try
     End Sub
 
@@ -137,7 +137,7 @@ Public Class frmContents
         ' intItemID is the last item chosen in cmbItemName. ClearFields does not reset it.
         strSQL = strSQL & "" & intItemID & ")"
         cmd = New RunSql(PublicConnectionString)
-        cmd.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        cmd.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 
@@ -164,7 +164,7 @@ Public Class frmContents
         ' Item names longer than 50 characters do not fit this column.
         strSQL = strSQL & "JobPackName nvarchar(50))"
         cmd = New RunSql(PublicConnectionString)
-        cmd.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        cmd.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 
@@ -191,13 +191,13 @@ Public Class frmContents
                 ' Quotes are doubled so the name stays inside the SQL string literal.
                 strTempSQL = strTempSQL & "'" & GetItemNameFromID(dRow("ItemID")).Replace("'", "''") & "')"
                 Dim cmd As New RunSql(PublicConnectionString)
-                cmd.RunQuery(strTempSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+                cmd.RunQuery(strTempSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
             Next
         Catch exError As Exception
             Dim objErrorLog As New ErrorLogging
             strErrorLoggingFile = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message.ToString)
+            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message)
         End Try
     End Sub
     ''' <summary>
@@ -218,8 +218,8 @@ Public Class frmContents
         Catch exError As Exception
             Dim objErrorLog As New ErrorLogging
             Dim strErrorLoggingFile As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strErrorLoggingMessage As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message.ToString)
+            Dim strErrorLoggingMessage As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message)
         End Try
         Return strItemName
     End Function
@@ -234,7 +234,7 @@ Public Class frmContents
             ' still holds the removed row's ID.
             strSQL = "DELETE from JobPacksContents where ID=" & intJobPackContentsID
             Dim cmd As New RunSql(PublicConnectionString)
-            cmd.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+            cmd.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
             Dim myutils As New Utils
             myutils.PauseTime(0)
             PopulateGrid()
@@ -254,7 +254,7 @@ Public Class frmContents
         End Try
     End Sub
 
-    Private Sub cmbLaborName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbItemName.SelectedIndexChanged
+    Private Sub cmbItemName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbItemName.SelectedIndexChanged
         Try
             ' The same Nothing case as the list box applies here: intItemID keeps its previous
             ' value.
@@ -277,7 +277,7 @@ Public Class frmContents
 
         ' Type codes are Labor 10, Parts 5, Sublets 15, MiscItems 25 and FuelOil 30. They are
         ' stored in JobPacksContents.ItemType and filter ItemsMain.ItemType.
-        ItemType = 10
+        ItemType = Enums.ItemTypes.Labor
         ' Labor quantity is always 1 and read-only.
         txtQty.Text = 1  'default to 1
         txtQty.ReadOnly = True
@@ -293,7 +293,7 @@ Public Class frmContents
         If radParts.Checked = False Then
             Exit Sub
         End If
-        ItemType = 5
+        ItemType = Enums.ItemTypes.Parts
         ClearFieldsForNewItem()
         If frmMain.booUseCategories Then
             PopulateCategory()
@@ -314,7 +314,7 @@ Public Class frmContents
         ' Labor categories are VDPairs from ServiceCategoriesMain, carrying the ID that
         ' cmbCategory_SelectedIndexChanged reads. Other types add plain category strings, which
         ' are later matched by text.
-        If ItemType = 10 Then
+        If ItemType = Enums.ItemTypes.Labor Then
             strSQL = "select ID, CategoryName from ServiceCategoriesMain order by CategoryName"
         Else
             strSQL = "select DISTINCT Category from ItemsMain where ItemType=" & ItemType
@@ -328,7 +328,7 @@ Public Class frmContents
             For Each dRow In ds.Tables(0).Rows
 
 
-                If ItemType = 10 Then
+                If ItemType = Enums.ItemTypes.Labor Then
                     strCategory = "" & dRow("CategoryName")
                     If strCategory <> "Unknown" Then
                         cmbCategory.Items.Add(New VDPair(dRow("ID"), dRow("CategoryName")))
@@ -341,8 +341,8 @@ Public Class frmContents
         Catch exError As Exception
             Dim objErrorLog As New ErrorLogging
             strErrorLoggingFile = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message.ToString)
+            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message)
         End Try
 
     End Sub
@@ -369,8 +369,8 @@ Public Class frmContents
         Catch exError As Exception
             Dim objErrorLog As New ErrorLogging
             strErrorLoggingFile = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message.ToString)
+            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message)
         End Try
 
     End Sub
@@ -392,7 +392,7 @@ Public Class frmContents
     Private Sub cmbCategory_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCategory.SelectedIndexChanged
         ' Only labor categories are VDPairs. For other types, SelectedItem is a string and the
         ' cast would fail.
-        If ItemType = 10 Then
+        If ItemType = Enums.ItemTypes.Labor Then
             Try
                 intCategoryID = CType((Me.cmbCategory.SelectedItem), VDPair).Value
                 If intCategoryID > 0 Then
@@ -438,8 +438,8 @@ Public Class frmContents
         Catch exError As Exception
             Dim objErrorLog As New ErrorLogging
             strErrorLoggingFile = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message.ToString)
+            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message)
         End Try
 
     End Sub
@@ -448,7 +448,7 @@ Public Class frmContents
         If radSublets.Checked = False Then
             Exit Sub
         End If
-        ItemType = 15
+        ItemType = Enums.ItemTypes.Sublets
         ClearFieldsForNewItem()
         If frmMain.booUseCategories Then
             PopulateCategory()
@@ -461,7 +461,7 @@ Public Class frmContents
         If radMiscItems.Checked = False Then
             Exit Sub
         End If
-        ItemType = 25
+        ItemType = Enums.ItemTypes.MiscItems
         ClearFieldsForNewItem()
         If frmMain.booUseCategories Then
             PopulateCategory()
@@ -474,7 +474,7 @@ Public Class frmContents
         If radFuelOil.Checked = False Then
             Exit Sub
         End If
-        ItemType = 30
+        ItemType = Enums.ItemTypes.FuelOil
         ClearFieldsForNewItem()
         If frmMain.booUseCategories Then
             PopulateCategory()
@@ -494,7 +494,7 @@ Public Class frmContents
         cmbItemName.Items.Clear()
 
         ' populate
-        If ItemType = 10 Then
+        If ItemType = Enums.ItemTypes.Labor Then
             ' Labor items are filtered by CategoryID from the selected VDPair. Other types are
             ' filtered by the category text.
             strSQL = "select ID, ItemName from ItemsMain where ItemType=" & ItemType & " AND CategoryID=" & intCategoryID & " AND SubCategory='" & cmbSubCategory.Text.Replace("'", "''") & "' order by ItemName"
@@ -512,8 +512,8 @@ Public Class frmContents
         Catch exError As Exception
             Dim objErrorLog As New ErrorLogging
             strErrorLoggingFile = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message.ToString)
+            strErrorLoggingMessage = Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLog.LogError(strErrorLoggingFile, strErrorLoggingMessage, exError.Message)
         End Try
     End Sub
 
@@ -554,7 +554,7 @@ Public Class frmContents
     Private Sub ValidateSecurity()
         ' When login validation is off, no permission check runs and the buttons keep their
         ' designer state.
-        If Not CBool(PublicValidateLogin) Then Exit Sub
+        If Not PublicValidateLogin Then Exit Sub
         Dim mySec As New Security(PublicConnectionString)
         If mySec.AllowModify("JobPacks", PublicLoginID) = True Then
             btnAdd.Enabled = True

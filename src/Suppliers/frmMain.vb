@@ -3,7 +3,7 @@ Public Class frmMain
     ''' Shared so these values can be read without holding a reference to this form instance.
     ''' </summary>
     Public Shared intSupplierID As Integer
-    Public Shared strTechnicianName As String
+    Public Shared strSupplierName As String
     Public Shared strButtonClicked As String
     Public Shared strSQL As String
     Public Shared strCaption As String
@@ -27,7 +27,7 @@ Public Class frmMain
         SetFormProperties()
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.CancelButton = btnClose
         Dim objSecurity As New renveNix.Security(PublicVars.PublicConnectionString)
 
@@ -87,7 +87,7 @@ Public Class frmMain
 
 
         Catch ex As Exception
-            modLogFile.LogError(Me.Name.ToString() + ": " + System.Reflection.MethodBase.GetCurrentMethod().Name + ": " + ex.Message + " ")
+            modLogFile.LogError(Me.Name + ": " + System.Reflection.MethodBase.GetCurrentMethod().Name + ": " + ex.Message + " ")
         End Try
     End Sub
 
@@ -107,7 +107,7 @@ Public Class frmMain
             ' Nothing selected or a non-VDPair item lands in the Catch, leaving intSupplierID and
             ' the Edit button as they were.
             intSupplierID = (CType(ListBox1.SelectedItem, VDPair)).Value
-            strTechnicianName = ListBox1.Text
+            strSupplierName = ListBox1.Text
             ' Only a positive ID marks a row as chosen, which Edit and Delete both depend on.
             If intSupplierID > 0 Then
                 booGridClicked = True
@@ -143,7 +143,7 @@ Public Class frmMain
         ' removed.
         strSQL = "DELETE from SuppliersMain where CompanyName='*" & Replace(PublicVars.PublicLoginID, "'", "''") & "'"
         Dim objRunQuery As New renveNix.RunSql(PublicVars.PublicConnectionString)
-        objRunQuery.RunQuery(strSQL, Me.Name.ToString() + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name)
+        objRunQuery.RunQuery(strSQL, Me.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name)
         Dim objUtils As New renveNix.Utils
         objUtils.PauseTime(0)
         FillListBox()
@@ -184,7 +184,7 @@ Public Class frmMain
             ' intSupplierID is an Integer, so only digits are appended to the statement.
             strSQL = "DELETE from SuppliersMain where ID=" & intSupplierID
             Dim objRunQuery As New renveNix.RunSql(PublicVars.PublicConnectionString)
-            objRunQuery.RunQuery(strSQL, Me.Text.ToString() + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name)
+            objRunQuery.RunQuery(strSQL, Me.Text + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name)
             Utils.PauseTime(0)
             FillListBox()
 
@@ -215,7 +215,7 @@ Public Class frmMain
 
 
         Catch ex As Exception
-            modLogFile.LogError(Me.Name.ToString() + ": " + System.Reflection.MethodBase.GetCurrentMethod().Name + ": " + ex.Message + " ")
+            modLogFile.LogError(Me.Name + ": " + System.Reflection.MethodBase.GetCurrentMethod().Name + ": " + ex.Message + " ")
         End Try
 
     End Sub

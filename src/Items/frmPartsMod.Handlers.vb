@@ -321,14 +321,14 @@ Partial Public Class frmPartsMod
     Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
-    Private Sub Label27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblQtyBackOrdered.Click
+    Private Sub lblQtyBackOrdered_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblQtyBackOrdered.Click
 
     End Sub
     Private Sub btnAppliesTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAppliesTo.Click
-        Dim freq As New frmItemPartsAppliesTo
+        Dim appliesTo As New frmItemPartsAppliesTo
         ' A new applies-to dialog is created on every click. It gets no arguments here, so it must
         ' find the current item by other means.
-        freq.ShowDialog()
+        appliesTo.ShowDialog()
     End Sub
     Private Sub ValidateSecurity()
         ' When login validation is off, the buttons keep whatever enabled state they already have.
@@ -436,7 +436,7 @@ Partial Public Class frmPartsMod
             Next
         Catch ex As Exception
             Dim ErrorLogging As New renveNix.ErrorLogging
-            ErrorLogging.LogError(Reflection.Assembly.GetExecutingAssembly().GetName().Name, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            ErrorLogging.LogError(Reflection.Assembly.GetExecutingAssembly().GetName().Name, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
     Private Sub LoadPicture(ByVal itemID As Integer)
@@ -514,7 +514,7 @@ Partial Public Class frmPartsMod
             Next
         Catch ex As Exception
             Dim ErrorLogging As New renveNix.ErrorLogging
-            ErrorLogging.LogError(Reflection.Assembly.GetExecutingAssembly().GetName().Name, System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            ErrorLogging.LogError(Reflection.Assembly.GetExecutingAssembly().GetName().Name, System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
     Private Sub WriteData()
