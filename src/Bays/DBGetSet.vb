@@ -33,8 +33,8 @@ Public Class DBGetSet
             ' Errors are logged and not rethrown, so callers see no failure.
             Dim myLogging As New renveNix.ErrorLogging
             Dim assemblyName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim mymethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            myLogging.LogError(assemblyName, mymethod, ex.Message.ToString)
+            Dim mymethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            myLogging.LogError(assemblyName, mymethod, ex.Message)
         End Try
     End Sub
 
@@ -48,7 +48,7 @@ Public Class DBGetSet
         mySQL += " where ID=" + Convert.ToString(ID)
 
         ' The label passed here reads "DBGetSet:WriteData".
-        myRunSQl.RunQuery(mySQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        myRunSQl.RunQuery(mySQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
 
@@ -71,7 +71,7 @@ Public Class DBGetSet
             mySQL += "where ID=" & id
 
             Dim myRunSQl As New renveNix.RunSql(PublicConnectionString)
-            myRunSQl.RunQuery(mySQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+            myRunSQl.RunQuery(mySQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         Else
 
@@ -109,8 +109,8 @@ Public Class DBGetSet
             Catch ex As Exception
                 Dim myLogging As New renveNix.ErrorLogging
                 Dim assemblyName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim mymethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-                myLogging.LogError(assemblyName, mymethod, ex.Message.ToString)
+                Dim mymethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+                myLogging.LogError(assemblyName, mymethod, ex.Message)
             End Try
 
 
@@ -148,7 +148,7 @@ Public Class DBGetSet
             Dim dr As DataRow
             For Each dr In myds.Tables(0).Rows
                 updateSql = "Update BaysMain SET " & "NotebookSortOrder =" & sortorder & " where ID=" & dr("ID")
-                myRunSQl.RunQuery(updateSql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+                myRunSQl.RunQuery(updateSql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name)
                 sortorder = sortorder + 1
 
             Next
@@ -157,8 +157,8 @@ Public Class DBGetSet
         Catch ex As Exception
             Dim myLogging As New renveNix.ErrorLogging
             Dim assemblyName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim mymethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            myLogging.LogError(assemblyName, mymethod, ex.Message.ToString)
+            Dim mymethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            myLogging.LogError(assemblyName, mymethod, ex.Message)
 
         End Try
 

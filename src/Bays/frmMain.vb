@@ -66,7 +66,7 @@ Public Class frmMain
             booGridClicked = True
             ' BayID comes from hidden column 0. If anything fails it is set to 0, which the edit
             ' paths treat as no selection.
-            BayID = DataGridView1(0, CInt(DataGridView1.CurrentRow.Index.ToString())).Value
+            BayID = DataGridView1(0, DataGridView1.CurrentRow.Index).Value
             btnEdit.Enabled = True
         Catch ex As Exception
             BayID = 0
@@ -102,7 +102,7 @@ Public Class frmMain
             Dim myProject As String
             Dim err As New renveNix.ErrorLogging
             myProject = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            err.LogError(myProject, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            err.LogError(myProject, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
     Private Sub SetupGrid()
@@ -192,7 +192,7 @@ Public Class frmMain
         ' BayID is an Integer, so only digits go into this statement.
         Dim strSQL As String = "DELETE FROM BaysMain where ID=" & BayID
         Dim runsql As New renveNix.RunSql(PublicConnectionString)
-        runsql.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        runsql.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
         Dim util As New renveNix.Utils
         util.PauseTime(0)
         FillDataGrid(DataGridSQL)
@@ -217,7 +217,7 @@ Public Class frmMain
             Dim myProject As String
             Dim err As New renveNix.ErrorLogging
             myProject = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            err.LogError(myProject, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            err.LogError(myProject, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         End Try
     End Sub
 

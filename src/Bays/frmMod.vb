@@ -91,9 +91,9 @@ Public Class frmMod
                     Next
                 Catch ex As Exception
                     Dim ErrorLogging As New renveNix.ErrorLogging()
-                    Dim strError As String = ex.Message.ToString
+                    Dim strError As String = ex.Message
                     Dim strName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                    Dim strMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
+                    Dim strMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name
                     ErrorLogging.LogError(strName, strMethod, strError)
                 End Try
             End If
