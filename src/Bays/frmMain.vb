@@ -1,7 +1,7 @@
 Public Class frmMain
     Public strAppName, strPublicLogFileLocation As String
     Public booPublicSecurityAllowModify As Boolean
-    Public Shared booValidateLogin As String
+    Public Shared strValidateLogin As String
     Dim booGridClicked As Boolean
     Public Shared BayID As Integer
     Public Shared DataGridSQL As String
@@ -20,7 +20,7 @@ Public Class frmMain
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CancelButton = btnClose
         GetArguments()
-        booValidateLogin = New renveNix.Security(PublicConnectionString).GetValidateLogin()
+        strValidateLogin = New renveNix.Security(PublicConnectionString).GetValidateLogin()
         GetIcon()
         booGridClicked = False
         btnEdit.Enabled = False

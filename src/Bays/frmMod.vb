@@ -119,7 +119,7 @@ Public Class frmMod
     Private Sub ValidateSecurity()
         Dim SecurityProcs As New renveNix.Security(PublicConnectionString)
         ' When login validation is off, Save keeps its designer state, which is enabled.
-        If Not CBool(frmMain.booValidateLogin) Then Exit Sub
+        If Not CBool(frmMain.strValidateLogin) Then Exit Sub
         If SecurityProcs.AllowModify("Bays", PublicLoginID) = True Then
             btnSaveAndClose.Enabled = True
         Else
