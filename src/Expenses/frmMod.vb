@@ -72,8 +72,8 @@ Public Class frmMod
         Catch ex As Exception
             Dim ErrorLogging As New renveNix.ErrorLogging
             Dim AssemblyName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            ErrorLogging.LogError(AssemblyName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            ErrorLogging.LogError(AssemblyName, MethodName, ex.Message)
         End Try
     End Sub
 
