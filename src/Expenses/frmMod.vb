@@ -110,7 +110,7 @@ Public Class frmMod
         ' Val reads only the leading number, so "12abc" is stored as 12 and blank text as 0.
         dblTransactionAmount = Val(txtAmountPaid.Text)
         ' The transaction is stamped with the current time, not the Date Paid picked on the form.
-        MyTransactionGetterSetter.ProcessTransaction(Date.Now, ExpenseID, 15, dblTransactionAmount, 0, 0, LoginID)
+        MyTransactionGetterSetter.ProcessTransaction(Date.Now, ExpenseID, renveNix.Enums.TransactionTypes.Expenses, dblTransactionAmount, 0, 0, LoginID)
     End Sub
 
     Private Sub btnClose_Click_1(sender As Object, e As EventArgs) Handles btnClose.Click
