@@ -89,8 +89,8 @@ Public Class frmAddMaintenance
         Catch ex As Exception
             Dim my As ErrorLogging = New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name()
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name().ToString
-            my.LogError(AppName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name()
+            my.LogError(AppName, MethodName, ex.Message)
         End Try
 
         Return Temp
@@ -111,8 +111,8 @@ Public Class frmAddMaintenance
         Catch ex As Exception
             Dim my As ErrorLogging = New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name()
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name().ToString
-            my.LogError(AppName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name()
+            my.LogError(AppName, MethodName, ex.Message)
         End Try
 
         Return Temp
@@ -138,8 +138,8 @@ Public Class frmAddMaintenance
         Catch ex As Exception
             Dim my As ErrorLogging = New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name()
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name().ToString
-            my.LogError(AppName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name()
+            my.LogError(AppName, MethodName, ex.Message)
         End Try
 
         'Vehicles
@@ -156,8 +156,8 @@ Public Class frmAddMaintenance
         Catch ex As Exception
             Dim my As ErrorLogging = New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name()
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name().ToString
-            my.LogError(AppName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name()
+            my.LogError(AppName, MethodName, ex.Message)
         End Try
 
         'Intervals
@@ -182,8 +182,8 @@ Public Class frmAddMaintenance
         Catch ex As Exception
             Dim my As ErrorLogging = New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name()
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name().ToString
-            my.LogError(AppName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name()
+            my.LogError(AppName, MethodName, ex.Message)
         End Try
 
         Return Temp

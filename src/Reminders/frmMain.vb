@@ -71,9 +71,9 @@ Public Class frmMain
             ut.PauseTime(0)
         Catch ex As Exception
             Dim strName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim s As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
+            Dim s As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             Dim ErrLog As New renveNix.ErrorLogging
-            ErrLog.LogError(strName, s, ex.Message.ToString)
+            ErrLog.LogError(strName, s, ex.Message)
         End Try
     End Sub
     Private Sub SetupGrid()
@@ -107,9 +107,9 @@ Public Class frmMain
 
         Catch ex As Exception
             Dim strName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim s As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
+            Dim s As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             Dim ErrLog As New renveNix.ErrorLogging
-            ErrLog.LogError(strName, s, ex.Message.ToString)
+            ErrLog.LogError(strName, s, ex.Message)
         End Try
     End Sub
     Private Sub LoadMod(ByVal edit As Boolean)
@@ -132,7 +132,7 @@ Public Class frmMain
             GridClicked = True
             ' Takes the ID from hidden column 0 of the current row; with no current row this
             ' throws.
-            ReminderID = CInt(DataGridView1.Item(0, CInt(DataGridView1.CurrentRow.Index.ToString)).Value)
+            ReminderID = CInt(DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value)
             Me.btnEdit.Enabled = True
         Catch ex As Exception
             ' Nothing for an Integer is 0.
@@ -170,7 +170,7 @@ Public Class frmMain
     Private Sub DeleteItem()
         Dim strSQL As String = "DELETE FROM RemindersMain where ID=" + CStr(Me.ReminderID)
         Dim rs1 As New renveNix.RunSql(Me.ConnectionString)
-        rs1.RunQuery(strSQL, Me.Name.ToString + ":" + MethodInfo.GetCurrentMethod().Name)
+        rs1.RunQuery(strSQL, Me.Name + ":" + MethodInfo.GetCurrentMethod().Name)
         Dim ut As New renveNix.Utils
         ut.PauseTime(0)
         FillDataGrid(Me.DataGridSQL)
