@@ -59,13 +59,13 @@ Public Class frmAddMaintenance
         Dim dbSet As MaintenanceScheduling = New MaintenanceScheduling(ConnectionString)
         Dim IntervalType As Integer
         If optMileageMaintenance.Checked Then
-            IntervalType = 10
+            IntervalType = Enums.MaintenanceType.RunTime
         Else
-            IntervalType = 5
+            IntervalType = Enums.MaintenanceType.Months
         End If
         Dim CurrentMileage As Double = GetCurrentMileage(EquipmentID)
         ' Next due is the current mileage plus the interval, or today plus the months.
-        If IntervalType = 10 Then
+        If IntervalType = Enums.MaintenanceType.RunTime Then
             dbSet.WriteRunTimeMaintenanceRecord(MaintSchedServiceID, Val(txtMileageInterval.Text), CurrentMileage, CurrentMileage + Val(txtMileageInterval.Text), EquipmentID, IntervalType)
         Else
             dbSet.WriteMonthsMaintenanceRecord(MaintSchedServiceID, CInt(Val(cmbMonthsInterval.Text)), Date.Today, Date.Today.AddMonths(CInt(Val(cmbMonthsInterval.Text))), EquipmentID, IntervalType)
@@ -122,7 +122,7 @@ Public Class frmAddMaintenance
     Private Sub PopulateCombos()
         'Services
         cmbService.Items.Clear()
-        strSQL = "select ID, ItemName from ItemsMain where ItemType=" & 10 & " order by ItemName"
+        strSQL = "select ID, ItemName from ItemsMain where ItemType=" & Enums.ItemTypes.Services & " order by ItemName"
         Try
             Dim myData As GetData = New GetData(ConnectionString)
             Dim ds As DataSet = New DataSet

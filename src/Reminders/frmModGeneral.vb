@@ -82,9 +82,9 @@ Public Class frmModGeneral
             Dim dateTimeToRemindString As DateTime = CDate(dateString & timeString & dateTimeString.ToShortTimeString)
             Dim dbSet As New renveNix.DBGetSetReminders(ConnectionString)
             dbSet.WriteData(ReminderID, _
-                            15, _
-                            5, _
-                            0, _
+                            renveNix.Enums.ReminderTypes.General, _
+                            renveNix.Enums.ReminderDisplayType.Popup, _
+                            renveNix.Enums.ReminderRecurrence.OneTime, _
                             0, _
                             0, _
                             dateTimeToRemindString, _
