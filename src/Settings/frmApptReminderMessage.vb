@@ -94,7 +94,7 @@ Public Class frmApptReminderMessage
         Sql += "AppointmentReminderMessageSubject='" & txtSubject.Text.Replace("'", "''") & "', "
         Sql += "AppointmentReminderMessageBody='" & txtBody.Text.Replace("'", "''") & "' "
         cRunSQL = New renveNix.RunSql(ConnectionString)
-        cRunSQL.RunQuery(Sql, Me.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
+        cRunSQL.RunQuery(Sql, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
     End Sub
 #End Region

@@ -82,8 +82,8 @@ Partial Public Class frmEmailSettings
 
         clsRunSql = New renveNix.RunSql(ConnectionString)
         ' The second argument works out to "frmEmailSettings:WriteData".
-        clsRunSql.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & _
-                           System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        clsRunSql.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & _
+                           System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
 

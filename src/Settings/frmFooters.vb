@@ -113,8 +113,8 @@ Public Class frmFooters
             btnSaveAndClose.Enabled = False
             Dim ErrFile As New ErrorLogging
             Dim AppName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcName As String = MethodBase.GetCurrentMethod.Name.ToString
-            ErrFile.LogError(AppName, ProcName, ex.Message.ToString)
+            Dim ProcName As String = MethodBase.GetCurrentMethod.Name
+            ErrFile.LogError(AppName, ProcName, ex.Message)
         End Try
     End Sub
 
@@ -145,7 +145,7 @@ Public Class frmFooters
         Dim runSqlC As New RunSql(ConnectionString)
         ' The second argument is a "frmFooters:btnSaveAndClose_Click" label passed along with the
         ' query.
-        runSqlC.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        runSqlC.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
         Me.Close()
     End Sub
 End Class

@@ -69,7 +69,7 @@ Public Class frmInvoice
         ' The value is numeric, so it goes into the statement unquoted.
         strSql &= "InvoiceType=" & selectedInvoiceType
         Dim runSqlC As New RunSql(ConnectionString)
-        runSqlC.RunQuery(strSql, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        runSqlC.RunQuery(strSql, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click

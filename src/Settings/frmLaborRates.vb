@@ -142,7 +142,7 @@ Public Class frmLaborRates
         runSqlClass = New RunSql(Me.ConnectionString)
         ' The caller tag comes out as "frmLaborRates:WriteData".
         runSqlClass.RunQuery(sqlString,
-                             System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString() & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+                             System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         ' Runs after the settings update and compares against the names captured at load, not
         ' against the database.
@@ -160,7 +160,7 @@ Public Class frmLaborRates
 
         runSqlClass = New RunSql(Me.ConnectionString)
         runSqlClass.RunQuery(sqlString,
-                             System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString() & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+                             System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
 

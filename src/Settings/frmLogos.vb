@@ -115,7 +115,7 @@ Public Class frmLogos
         Dim runSQL As New renveNix.RunSql(ConnectionString)
         ' The second argument tags the query with form and method name, e.g.
         ' "frmSettingsLogos:RemoveLogo".
-        runSQL.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        runSQL.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
         ReadData()
     End Sub
 End Class

@@ -141,14 +141,14 @@ Public Class frmMain1
         strSQL = strSQL & "MainImageName='" & SqlText(strMainImageName) & "',"
         strSQL = strSQL & "AutoBackupLocation='" & SqlText(txtAutoBackupLocation.Text) & "'"
         Dim clsDataIn As New renveNix.RunSql(ConnectionString)
-        clsDataIn.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        clsDataIn.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         strSQL = "Update SettingsMain SET "
         ' The integer is the ARGB value from Color.ToArgb. For example, opaque red is &HFFFF0000,
         ' which is -65536.
         strSQL = strSQL & "TimeOffColor=" & intTimeOffColor & ""
 
-        clsDataIn.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        clsDataIn.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         strSQL = "Update SettingsMain SET "
         If chkColorDayOff.Checked = True Then
@@ -157,12 +157,12 @@ Public Class frmMain1
             strSQL = strSQL & "ColorDayOff=True"
         End If
 
-        clsDataIn.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        clsDataIn.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
         ' Only appointments whose CustomerName is exactly 'Time Off' get the new colour. The
         ' update is skipped when the colour is unchanged.
         If intOriginalTimeOffColor <> intTimeOffColor Then
-            clsDataIn.RunQuery("Update AppointmentsMain SET CellColor=" & intTimeOffColor & " where CustomerName='Time Off'", Me.Name.ToString & ":WriteData")
+            clsDataIn.RunQuery("Update AppointmentsMain SET CellColor=" & intTimeOffColor & " where CustomerName='Time Off'", Me.Name & ":WriteData")
         End If
 
     End Sub
@@ -194,7 +194,7 @@ Public Class frmMain1
         strSQL = "Update CustomersMain SET LaborRate='" & SqlText(NewLaborRateName) & "' where LaborRate='" & SqlText(OldLaborRateName) & "'"
 
         Dim clsDataIn As New renveNix.RunSql(ConnectionString)
-        clsDataIn.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        clsDataIn.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
 
@@ -204,7 +204,7 @@ Public Class frmMain1
         strSQL = "Update CustomersMain SET PartMarkup='" & SqlText(NewPartMarkupName) & "' where PartMarkup='" & SqlText(OldPartMarkupName) & "'"
 
         Dim clsDataIn As New renveNix.RunSql(ConnectionString)
-        clsDataIn.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        clsDataIn.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
 

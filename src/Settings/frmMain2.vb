@@ -277,7 +277,7 @@ Public Class frmMain2
 
         ' The same RunSql instance is reused for the second UPDATE further down.
         runsqlGS = New renveNix.RunSql(ConnectionString)
-        runsqlGS.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        runsqlGS.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
         ' ValidateLogin is written back as ReadData read it; SchedulingProvider is stored empty.
         strTemp = strReadValidateLogin
@@ -325,7 +325,7 @@ Public Class frmMain2
         strSQL = strSQL & "AutoAddNonInventoriedItems=" & intAutoAddNonInventoriedItems & ","
         strSQL = strSQL & "CompanyNameDefault=" & intCompanyOrLastOrder
 
-        runsqlGS.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        runsqlGS.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
         ' A checked box converts to True and an unchecked one to False. Save() must follow, or the
         ' change is lost when the application exits.
@@ -367,7 +367,7 @@ Public Class frmMain2
         Dim myRunSql As New renveNix.RunSql(Me.ConnectionString)
         ' The tag passed here is built from the form caption (Me.Text), while WriteData builds its
         ' tag from Me.Name.
-        myRunSql.RunQuery(strSQL, Me.Text.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        myRunSql.RunQuery(strSQL, Me.Text & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 

@@ -115,7 +115,7 @@ Public Class frmMaintenanceScheduling
         sql = sql & ")"
 
         thisRunSql = New renveNix.RunSql(ConnectionString)
-        thisRunSql.RunQueryNoError(sql, Me.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name) ' update the SQL database.
+        thisRunSql.RunQueryNoError(sql, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name) ' update the SQL database.
 
     End Sub
 
@@ -173,7 +173,7 @@ Public Class frmMaintenanceScheduling
         sql = sql & ")"
 
         thisRunSql = New renveNix.RunSql(ConnectionString)
-        thisRunSql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name) ' update the SQL database.
+        thisRunSql.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name) ' update the SQL database.
 
     End Sub
 
@@ -397,7 +397,7 @@ Public Class frmMaintenanceScheduling
         sql = sql & ")"
 
         thisRunSql = New renveNix.RunSql(ConnectionString)
-        thisRunSql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name) ' update the SQL database.
+        thisRunSql.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name) ' update the SQL database.
 
         ' Only -1 triggers the prompt; -1 is the Integer value of True in VB.
         If booAutoAddDefaultMaintenance = -1 Then
@@ -448,10 +448,10 @@ Public Class frmMaintenanceScheduling
             sql = "DELETE FROM SettingsEquipmentMaintSched where ServiceID=" & intClickedMaintSchedServiceID
             Dim thisRunSql As New renveNix.RunSql(ConnectionString)
 
-            thisRunSql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
+            thisRunSql.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
             sql = "DELETE FROM EquipmentMaintenance where ServiceID=" & intClickedMaintSchedServiceID
-            thisRunSql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
+            thisRunSql.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
         End If
 

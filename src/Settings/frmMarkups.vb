@@ -143,7 +143,7 @@ Public Class frmMarkups
         strSql = strSql & "MarkupType=" & intMarkupType
 
         clsRunSql = New renveNix.RunSql(Me.ConnectionString)
-        clsRunSql.RunQuery(strSql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        clsRunSql.RunQuery(strSql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
 
         ' This runs only after the settings update, using the names read at load.
@@ -156,7 +156,7 @@ Public Class frmMarkups
         Dim strSql As String = "Update CustomersMain SET PartsMarkup='" & Replace(newMarkupName, "'", "''") & "' where PartsMarkup='" & Replace(oldMarkupName, "'", "''") & "'"
 
         clsRunSql = New renveNix.RunSql(Me.ConnectionString)
-        clsRunSql.RunQuery(strSql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        clsRunSql.RunQuery(strSql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 

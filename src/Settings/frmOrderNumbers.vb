@@ -74,7 +74,7 @@ Public Class frmOrderNumbers
 
         classRunSQL = New RunSql(ConnectionString)
         ' The second argument names the caller, e.g. "frmOrderNumbers:WriteData".
-        classRunSQL.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString() & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString())
+        classRunSQL.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
     Private Sub ChangeCustomerDefaultMarkups(ByVal oldMarkupName As String, ByVal newMarkupName As String)
@@ -86,7 +86,7 @@ Public Class frmOrderNumbers
 
 
         classRunSQL = New RunSql(ConnectionString)
-        classRunSQL.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString() & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString())
+        classRunSQL.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
     Private Function PassValidations() As Boolean

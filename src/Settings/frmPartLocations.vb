@@ -137,7 +137,7 @@ Public Class frmPartLocations
 
         Dim [RS] As New renveNix.RunSql(Me.ConnectionString)
         ' The second argument identifies the caller as "frmPartLocations:WriteData".
-        RS.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        RS.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
 

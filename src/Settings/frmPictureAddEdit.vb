@@ -146,7 +146,7 @@ Public Class frmPictureAddEdit
         sql = "Update SettingsMain SET " & whichLogo & " = '" & Replace(ImageName, "'", "''") & "'"
 
         Dim RunSql As New renveNix.RunSql(ConnectionString)
-        RunSql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
+        RunSql.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
     End Sub
     Private Sub WriteMainImage()
@@ -157,7 +157,7 @@ Public Class frmPictureAddEdit
         sql = sql & "MainImageName='" & Replace(ImageName, "'", "''") & "'"
 
         Dim RunSql As New renveNix.RunSql(ConnectionString)
-        RunSql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
+        RunSql.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
     End Sub
     Private Sub btnRemove_Click( _

@@ -225,7 +225,7 @@ Public Class frmScheduling
         objSql = New RunSql(ConnectionString)
         ' The second argument tags the query with this form's name and the method's name, such as
         ' "frmScheduling:WriteData".
-        objSql.RunQuery(strSql, Me.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
+        objSql.RunQuery(strSql, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
         chkRoundedCorners.Checked = False
         chkGradientBackground.Checked = False

@@ -68,8 +68,8 @@ Public Class frmSchedulingOptions
         Catch ex As Exception
             Dim objErr As New renveNix.ErrorLogging
             Dim strClsNm As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim strMethNm As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objErr.LogError(strClsNm, strMethNm, "" & ex.Message.ToString)
+            Dim strMethNm As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objErr.LogError(strClsNm, strMethNm, "" & ex.Message)
         End Try
     End Sub
 
@@ -95,7 +95,7 @@ Public Class frmSchedulingOptions
         ' intDefaultApptInterval, which only SelectedIndexChanged sets, not from the typed text.
         strSQL = strSQL & "DefaultApptInterval=" & Me.intDefaultApptInterval & " "
         Dim runSql As New renveNix.RunSql(Me.ConnectionString)
-        runSql.RunQuery(strSQL, "" & MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod().Name.ToString)
+        runSql.RunQuery(strSQL, "" & MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & MethodBase.GetCurrentMethod().Name)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

@@ -235,7 +235,7 @@ Public Class frmShopMaterials
 
         objRunsql = New RunSql(ConnectionString)
         ' The second argument reads "frmShopMaterials:WriteData".
-        objRunsql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        objRunsql.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
 

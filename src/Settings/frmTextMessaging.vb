@@ -257,8 +257,8 @@ Public Class frmTextMessaging
         Catch Ex As Exception
             Dim objErrorLogging As ErrorLogging = New ErrorLogging
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objErrorLogging.LogError(strAppName, strMethodName, Ex.Message.ToString)
+            Dim strMethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objErrorLogging.LogError(strAppName, strMethodName, Ex.Message)
         Finally
             If myReader IsNot Nothing Then myReader.Close()
             If objConnection IsNot Nothing Then objConnection.Close()
@@ -287,7 +287,7 @@ Public Class frmTextMessaging
 
         Dim objRunSQL As RunSql = New RunSql(ConnectionString)
         ' The second argument passes "frmTextMessaging:WriteData" as the caller name.
-        objRunSQL.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        objRunSQL.RunQuery(strSQL, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
         Return
     End Sub

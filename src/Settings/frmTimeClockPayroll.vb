@@ -192,7 +192,7 @@ Public Class frmTimeClockPayroll
         oInsert = New renveNix.RunSql(ConnectionString)
         ' The second argument is "frmTimeClockPayroll:WriteData", the form name and this method's
         ' name.
-        oInsert.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        oInsert.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
         'Check to see if requiring Employee Login and not all employees have PIN, then display count of Employees w/o PIN 
         EmployeePINMessage()
     End Sub

@@ -104,7 +104,7 @@ Public Class frmWarrantyInfo
 
         Dim _RunSql As New RunSql(Me.ConnectionString)
         ' The label passed here is "formname:method", e.g. "frmWarrantyInfo:WriteData".
-        _RunSql.RunQuery(strSql, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        _RunSql.RunQuery(strSql, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 
