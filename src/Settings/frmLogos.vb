@@ -89,13 +89,13 @@ Public Class frmLogos
 
     Private Sub btnFindLogo1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindLogo1.Click
         ' ShowDialog blocks until the picker closes; only then are both settings read again.
-        Dim pictureAddEdit As New frmPictureAddEdit("frmLogos", 30, AppInitials, ConnectionString)
+        Dim pictureAddEdit As New frmPictureAddEdit("frmLogos", renveNix.Enums.ImageOwnerTypes.Logo1, AppInitials, ConnectionString)
         pictureAddEdit.ShowDialog()
         ReadData()
     End Sub
 
     Private Sub btnFindLogo2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindLogo2.Click
-        Dim pictureAddEdit As New frmPictureAddEdit("frmLogos", 35, AppInitials, ConnectionString)
+        Dim pictureAddEdit As New frmPictureAddEdit("frmLogos", renveNix.Enums.ImageOwnerTypes.Logo2, AppInitials, ConnectionString)
         pictureAddEdit.ShowDialog()
         ReadData()
     End Sub

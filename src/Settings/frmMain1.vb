@@ -302,7 +302,7 @@ Public Class frmMain1
     End Sub
 
     Private Sub btnFooterPayReceipt_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFooterPayReceipt.Click
-        Dim frm1 As New frmFooters(5, ConnectionString, AppInitials)
+        Dim frm1 As New frmFooters(renveNix.Enums.FooterTypes.PayReceipt, ConnectionString, AppInitials)
         frm1.ShowDialog()
     End Sub
 
@@ -353,7 +353,7 @@ Public Class frmMain1
     End Sub
 
     Private Sub btnReturnFooter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReturnFooter.Click
-        Dim frm1 As New frmFooters(10, ConnectionString, AppInitials)
+        Dim frm1 As New frmFooters(renveNix.Enums.FooterTypes.ReturnFooter, ConnectionString, AppInitials)
         frm1.ShowDialog()
     End Sub
 

@@ -102,7 +102,7 @@ Public Class frmMain2
         End If
         ' An AppEnumID of 10 hides the labor-import button entirely. SetSoftwareTypeDisables only
         ' disables it, so both rules can apply to the same button.
-        If Me.AppEnumID = 10 Then
+        If Me.AppEnumID = renveNix.Enums.ApplicationName.EquipmentRepair Then
             btnSetupLaborImport.Visible = False
         End If
         SetFormProperties()
@@ -378,28 +378,28 @@ Public Class frmMain2
     End Sub
 
     Private Sub btnFooterEstimate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim classFooters As New frmFooters(15, Me.ConnectionString, Me.AppInitials)
+        Dim classFooters As New frmFooters(renveNix.Enums.FooterTypes.Estimate, Me.ConnectionString, Me.AppInitials)
         classFooters.ShowDialog()
     End Sub
 
     Private Sub btnFooterRepairOrder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim classFooters As New frmFooters(20, Me.ConnectionString, Me.AppInitials)
+        Dim classFooters As New frmFooters(renveNix.Enums.FooterTypes.RepairOrder, Me.ConnectionString, Me.AppInitials)
         classFooters.ShowDialog()
     End Sub
 
     Private Sub btnFooterRepairOrder2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim classFooters As New frmFooters(25, Me.ConnectionString, Me.AppInitials)
+        Dim classFooters As New frmFooters(renveNix.Enums.FooterTypes.RepairOrder2, Me.ConnectionString, Me.AppInitials)
         classFooters.ShowDialog()
     End Sub
 
     Private Sub btnFooterInvoice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFooterInvoice.Click
-        Dim classFooters As New frmFooters(30, Me.ConnectionString, Me.AppInitials)
+        Dim classFooters As New frmFooters(renveNix.Enums.FooterTypes.Invoice, Me.ConnectionString, Me.AppInitials)
         classFooters.ShowDialog()
 
     End Sub
 
     Private Sub btnFooterPayReceipt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim classFooter As New frmFooters(5, Me.ConnectionString, Me.AppInitials)
+        Dim classFooter As New frmFooters(renveNix.Enums.FooterTypes.PayReceipt, Me.ConnectionString, Me.AppInitials)
         classFooter.ShowDialog()
     End Sub
 
@@ -431,11 +431,11 @@ Public Class frmMain2
 
 
     Private Sub btnFooterEstimate_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFooterEstimate.Click
-        Dim classFooters As New frmFooters(15, Me.ConnectionString, Me.AppInitials)
+        Dim classFooters As New frmFooters(renveNix.Enums.FooterTypes.Estimate, Me.ConnectionString, Me.AppInitials)
         classFooters.ShowDialog()
     End Sub
     Private Sub btnFooterRepairOrder_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim classFooters As New frmFooters(20, Me.ConnectionString, Me.AppInitials)
+        Dim classFooters As New frmFooters(renveNix.Enums.FooterTypes.RepairOrder, Me.ConnectionString, Me.AppInitials)
         classFooters.ShowDialog()
 
     End Sub
@@ -474,7 +474,7 @@ Public Class frmMain2
     End Sub
 
     Private Sub btnCustomerStatementFooter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCustomerStatementFooter.Click
-        Dim classFooter As New frmFooters(35, Me.ConnectionString, Me.AppInitials)
+        Dim classFooter As New frmFooters(renveNix.Enums.FooterTypes.CustomerStatement, Me.ConnectionString, Me.AppInitials)
         classFooter.ShowDialog()
     End Sub
 

@@ -80,7 +80,7 @@ Public Class frmMaintenanceScheduling
         Dim myStr As String
         ' Only items with ItemType 10 are offered. The item editor is opened with the same 10, so
         ' items created there appear after the reload.
-        myStr = "SELECT ID, ItemName from ItemsMain where ItemType=" & 10 & " order by ItemName"
+        myStr = "SELECT ID, ItemName from ItemsMain where ItemType=" & renveNix.Enums.ItemTypes.Services & " order by ItemName"
         Dim ds As DataSet
         Dim thisData As renveNix.GetData
         Dim thisDataRow As DataRow
@@ -374,11 +374,11 @@ Public Class frmMaintenanceScheduling
         If optMileageMaintenance.Checked = True Then
             intMonthsInterval = 0
             intRunTimeInterval = Val(txtRunTimeInterval.Text)
-            intMaintType = 10
+            intMaintType = renveNix.Enums.MaintenanceType.RunTime
         Else
             intMonthsInterval = Val(cmbMonthsInterval.Text)
             intRunTimeInterval = 0
-            intMaintType = 5
+            intMaintType = renveNix.Enums.MaintenanceType.Months
         End If
 
         Dim thisRunSql As renveNix.RunSql
@@ -562,7 +562,7 @@ Public Class frmMaintenanceScheduling
 
         ' ShowDialog blocks until the editor closes. The combo reload then clears the current
         ' selection.
-        Dim thisForm As New Items.frmMain(ConnectionString, AppInitials, LoginID, 10, SoftwareType)
+        Dim thisForm As New Items.frmMain(ConnectionString, AppInitials, LoginID, renveNix.Enums.ItemTypes.Services, SoftwareType)
         thisForm.ShowDialog()
         PopulateMaintSchedServiceCombo()
 

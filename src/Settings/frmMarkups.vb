@@ -81,7 +81,7 @@ Public Class frmMarkups
         End If
 
         ' Any nonzero value selects actual price, but saving writes only 0 or 1.
-        If clsDBQuery.MarkupType = 0 Then
+        If clsDBQuery.MarkupType = renveNix.Enums.MarkupTypes.Percentage Then
             Me.radMarkupTypePercentage.Checked = True
         Else
             Me.radMarkupTypeActualPrice.Checked = True
@@ -113,9 +113,9 @@ Public Class frmMarkups
         End If
 
         If Me.radMarkupTypePercentage.Checked Then
-            intMarkupType = 0
+            intMarkupType = renveNix.Enums.MarkupTypes.Percentage
         Else
-            intMarkupType = 1
+            intMarkupType = renveNix.Enums.MarkupTypes.ActualPrice
         End If
 
         Dim strSql As String = String.Empty

@@ -192,7 +192,7 @@ Public Class frmTaxationSettings
         End If
 
         If Me.radPartsLabor.Checked Then
-            TaxationType = 0
+            TaxationType = Enums.TaxationTypes.PartsLabor
             ' Parts/Labor mode always saves these fixed names, whatever is in the name boxes.
             Tax1Name = "PartsTax"
             Tax2Name = "LaborTax"
@@ -200,7 +200,7 @@ Public Class frmTaxationSettings
             Tax1Rate = ValLocal(txtPartsTaxRate.Text)
             Tax2Rate = ValLocal(txtLaborTaxRate.Text)
         Else
-            TaxationType = 1
+            TaxationType = Enums.TaxationTypes.MultiLine
             Tax1Rate = ValLocal(txtTax1Rate.Text)
             Tax2Rate = ValLocal(txtTax2Rate.Text)
         End If

@@ -55,9 +55,9 @@ Public Class frmTimeClockPayroll
         ' minutes, and any other value shows as no rounding.
         sysafenSetting = New renveNix.DBGetSetSettings(ConnectionString)
         'Rounding
-        If sysafenSetting.RoundingType = 5 Then
+        If sysafenSetting.RoundingType = renveNix.Enums.RoundingTypes.Minute15 Then
             radRound15Minutes.Checked = True
-        ElseIf sysafenSetting.RoundingType = 10 Then
+        ElseIf sysafenSetting.RoundingType = renveNix.Enums.RoundingTypes.Minute30 Then
             radRound30Minutes.Checked = True
         Else
             radNoRounding.Checked = True
@@ -143,9 +143,9 @@ Public Class frmTimeClockPayroll
         'Rounding
         Dim intRound As Integer = 0
         If radRound15Minutes.Checked Then
-            intRound = 5  'In DB set to 5  
+            intRound = renveNix.Enums.RoundingTypes.Minute15  'In DB set to 5  
         ElseIf radRound30Minutes.Checked Then
-            intRound = 10  'In DB set to 10
+            intRound = renveNix.Enums.RoundingTypes.Minute30  'In DB set to 10
         End If
         'Overtime Hours
         If radPayPeriodOvertime.Checked Then
