@@ -170,9 +170,7 @@ Public Class frmLaborRates
     ''''''''''''''''''''''''''''''''''
     Private Function PassValidations() As Boolean
 
-        Dim rVal As Boolean = True
-
-        Return rVal
+        Return True
 
     End Function
 

@@ -161,9 +161,7 @@ Public Class frmMarkups
     End Sub
 
     Private Function PassValidations() As Boolean
-        Dim blnPassValidations As Boolean = True
-
-        Return blnPassValidations
+        Return True
     End Function
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

@@ -90,9 +90,7 @@ Public Class frmOrderNumbers
 
     End Sub
     Private Function PassValidations() As Boolean
-        Dim blnPassValidations As Boolean = True
-
-        Return blnPassValidations
+        Return True
 
     End Function
 

@@ -146,9 +146,7 @@ Public Class frmPartLocations
 #Region " Pass Validations "
 
     Private Function PassValidations() As Boolean
-        Dim [blnPass] As Boolean = True
-
-        Return blnPass
+        Return True
     End Function
 
 #End Region
