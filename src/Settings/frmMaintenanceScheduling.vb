@@ -7,7 +7,7 @@ Option Explicit On
 Public Class frmMaintenanceScheduling
 
     Private Property intClickedMaintSchedServiceID() As Integer
-    Private Property booAutoAddDefaultMaintenance() As Integer
+    Private Property intAutoAddDefaultMaintenance() As Integer
     Private Property intMaintSchedServiceID() As Integer
     Private Property ConnectionString() As String
     Private Property AppInitials() As String
@@ -27,7 +27,7 @@ Public Class frmMaintenanceScheduling
         LoginID = classLoginID
         SoftwareType = classSoftwareType
         ' Each added service asks whether to add it to all equipment.
-        booAutoAddDefaultMaintenance = True
+        intAutoAddDefaultMaintenance = True
 
     End Sub
 
@@ -400,11 +400,11 @@ Public Class frmMaintenanceScheduling
         thisRunSql.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name) ' update the SQL database.
 
         ' Only -1 triggers the prompt; -1 is the Integer value of True in VB.
-        If booAutoAddDefaultMaintenance = -1 Then
+        If intAutoAddDefaultMaintenance = -1 Then
             Dim thisStr As String = "Add Default Maintenance to all?" & vbNewLine
             Dim thisDialogResult As DialogResult = MessageBox.Show(thisStr, "", MessageBoxButtons.YesNo)
             If thisDialogResult.Equals(DialogResult.Yes) Then
-                If booAutoAddDefaultMaintenance = -1 Then
+                If intAutoAddDefaultMaintenance = -1 Then
                     Dim thisMaintenanceScheduling As New renveNix.MaintenanceScheduling(ConnectionString)
                     ' Passes the same intervals as the stored row, so the interval that was not
                     ' used arrives as 0.

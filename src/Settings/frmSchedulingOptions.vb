@@ -53,15 +53,15 @@ Public Class frmSchedulingOptions
             Using objConnect As New OleDb.OleDbConnection(Me.ConnectionString)
                 objConnect.Open()
                 objCmd = New OleDb.OleDbCommand(strSQL, objConnect)
-                Using colValor As OleDb.OleDbDataReader = objCmd.ExecuteReader
+                Using reader As OleDb.OleDbDataReader = objCmd.ExecuteReader
 
                     ' Only the first row is read.
-                    If colValor.Read Then
+                    If reader.Read Then
                         ' Val turns a null or missing column into 0, so the box shows "0 minutes"; 15
                         ' becomes "15 minutes".
-                        Me.cmbDefaultApptInterval.Text = Val("" & colValor("DefaultApptInterval")) & " minutes"
+                        Me.cmbDefaultApptInterval.Text = Val("" & reader("DefaultApptInterval")) & " minutes"
                     End If
-                    colValor.Close()
+                    reader.Close()
                     objConnect.Close()
                 End Using
             End Using
