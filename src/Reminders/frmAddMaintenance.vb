@@ -32,9 +32,9 @@ Public Class frmAddMaintenance
         ' Esc now triggers btnClose, which closes without saving.
         Me.CancelButton = btnClose
 
-        Dim my As DBGetSetCustomers = New DBGetSetCustomers(ConnectionString)
-        my.GetInfo(CustomerID)
-        lblCustomer.Text = my.FullName
+        Dim customer As DBGetSetCustomers = New DBGetSetCustomers(ConnectionString)
+        customer.GetInfo(CustomerID)
+        lblCustomer.Text = customer.FullName
 
         ' Each list loads in its own Try, so a failed service query still leaves the vehicle list
         ' filled.
@@ -87,10 +87,10 @@ Public Class frmAddMaintenance
                 Temp = Val("" & dRow("RunTimeCurrent"))
             Next
         Catch ex As Exception
-            Dim my As ErrorLogging = New ErrorLogging
+            Dim errorLog As ErrorLogging = New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name()
             Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name()
-            my.LogError(AppName, MethodName, ex.Message)
+            errorLog.LogError(AppName, MethodName, ex.Message)
         End Try
 
         Return Temp
@@ -109,10 +109,10 @@ Public Class frmAddMaintenance
                 Temp = Val("" & dRow("RunTimeCurrent"))
             Next
         Catch ex As Exception
-            Dim my As ErrorLogging = New ErrorLogging
+            Dim errorLog As ErrorLogging = New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name()
             Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name()
-            my.LogError(AppName, MethodName, ex.Message)
+            errorLog.LogError(AppName, MethodName, ex.Message)
         End Try
 
         Return Temp
@@ -136,10 +136,10 @@ Public Class frmAddMaintenance
                 End If
             Next
         Catch ex As Exception
-            Dim my As ErrorLogging = New ErrorLogging
+            Dim errorLog As ErrorLogging = New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name()
             Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name()
-            my.LogError(AppName, MethodName, ex.Message)
+            errorLog.LogError(AppName, MethodName, ex.Message)
         End Try
 
         'Vehicles
@@ -154,10 +154,10 @@ Public Class frmAddMaintenance
                 cmbVehicle.Items.Add(New VDPair(dRow("ID"), dRow("EquipmentName")))
             Next
         Catch ex As Exception
-            Dim my As ErrorLogging = New ErrorLogging
+            Dim errorLog As ErrorLogging = New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name()
             Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name()
-            my.LogError(AppName, MethodName, ex.Message)
+            errorLog.LogError(AppName, MethodName, ex.Message)
         End Try
 
         'Intervals
@@ -180,10 +180,10 @@ Public Class frmAddMaintenance
                 Temp = True
             Next
         Catch ex As Exception
-            Dim my As ErrorLogging = New ErrorLogging
+            Dim errorLog As ErrorLogging = New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name()
             Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name()
-            my.LogError(AppName, MethodName, ex.Message)
+            errorLog.LogError(AppName, MethodName, ex.Message)
         End Try
 
         Return Temp
