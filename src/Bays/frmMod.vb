@@ -91,9 +91,9 @@ Public Class frmMod
                     Next
                 Catch ex As Exception
                     Dim ErrorLogging As New renveNix.ErrorLogging()
-                    Dim strError As String = ex.Message.ToString
+                    Dim strError As String = ex.Message
                     Dim strName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                    Dim strMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
+                    Dim strMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name
                     ErrorLogging.LogError(strName, strMethod, strError)
                 End Try
             End If
@@ -119,7 +119,7 @@ Public Class frmMod
     Private Sub ValidateSecurity()
         Dim SecurityProcs As New renveNix.Security(PublicConnectionString)
         ' When login validation is off, Save keeps its designer state, which is enabled.
-        If Not CBool(frmMain.booValidateLogin) Then Exit Sub
+        If Not CBool(frmMain.strValidateLogin) Then Exit Sub
         If SecurityProcs.AllowModify("Bays", PublicLoginID) = True Then
             btnSaveAndClose.Enabled = True
         Else

@@ -72,8 +72,8 @@ Public Class frmMod
         Catch ex As Exception
             Dim ErrorLogging As New renveNix.ErrorLogging
             Dim AssemblyName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            ErrorLogging.LogError(AssemblyName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            ErrorLogging.LogError(AssemblyName, MethodName, ex.Message)
         End Try
     End Sub
 
@@ -110,7 +110,7 @@ Public Class frmMod
         ' Val reads only the leading number, so "12abc" is stored as 12 and blank text as 0.
         dblTransactionAmount = Val(txtAmountPaid.Text)
         ' The transaction is stamped with the current time, not the Date Paid picked on the form.
-        MyTransactionGetterSetter.ProcessTransaction(Date.Now, ExpenseID, 15, dblTransactionAmount, 0, 0, LoginID)
+        MyTransactionGetterSetter.ProcessTransaction(Date.Now, ExpenseID, renveNix.Enums.TransactionTypes.Expenses, dblTransactionAmount, 0, 0, LoginID)
     End Sub
 
     Private Sub btnClose_Click_1(sender As Object, e As EventArgs) Handles btnClose.Click

@@ -32,9 +32,9 @@ Public Class frmAddMaintenance
         ' Esc now triggers btnClose, which closes without saving.
         Me.CancelButton = btnClose
 
-        Dim my As DBGetSetCustomers = New DBGetSetCustomers(ConnectionString)
-        my.GetInfo(CustomerID)
-        lblCustomer.Text = my.FullName
+        Dim customer As DBGetSetCustomers = New DBGetSetCustomers(ConnectionString)
+        customer.GetInfo(CustomerID)
+        lblCustomer.Text = customer.FullName
 
         ' Each list loads in its own Try, so a failed service query still leaves the vehicle list
         ' filled.
@@ -59,13 +59,13 @@ Public Class frmAddMaintenance
         Dim dbSet As MaintenanceScheduling = New MaintenanceScheduling(ConnectionString)
         Dim IntervalType As Integer
         If optMileageMaintenance.Checked Then
-            IntervalType = 10
+            IntervalType = Enums.MaintenanceType.RunTime
         Else
-            IntervalType = 5
+            IntervalType = Enums.MaintenanceType.Months
         End If
         Dim CurrentMileage As Double = GetCurrentMileage(EquipmentID)
         ' Next due is the current mileage plus the interval, or today plus the months.
-        If IntervalType = 10 Then
+        If IntervalType = Enums.MaintenanceType.RunTime Then
             dbSet.WriteRunTimeMaintenanceRecord(MaintSchedServiceID, Val(txtMileageInterval.Text), CurrentMileage, CurrentMileage + Val(txtMileageInterval.Text), EquipmentID, IntervalType)
         Else
             dbSet.WriteMonthsMaintenanceRecord(MaintSchedServiceID, CInt(Val(cmbMonthsInterval.Text)), Date.Today, Date.Today.AddMonths(CInt(Val(cmbMonthsInterval.Text))), EquipmentID, IntervalType)
@@ -87,10 +87,10 @@ Public Class frmAddMaintenance
                 Temp = Val("" & dRow("RunTimeCurrent"))
             Next
         Catch ex As Exception
-            Dim my As ErrorLogging = New ErrorLogging
+            Dim errorLog As ErrorLogging = New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name()
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name().ToString
-            my.LogError(AppName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name()
+            errorLog.LogError(AppName, MethodName, ex.Message)
         End Try
 
         Return Temp
@@ -109,10 +109,10 @@ Public Class frmAddMaintenance
                 Temp = Val("" & dRow("RunTimeCurrent"))
             Next
         Catch ex As Exception
-            Dim my As ErrorLogging = New ErrorLogging
+            Dim errorLog As ErrorLogging = New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name()
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name().ToString
-            my.LogError(AppName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name()
+            errorLog.LogError(AppName, MethodName, ex.Message)
         End Try
 
         Return Temp
@@ -122,7 +122,7 @@ Public Class frmAddMaintenance
     Private Sub PopulateCombos()
         'Services
         cmbService.Items.Clear()
-        strSQL = "select ID, ItemName from ItemsMain where ItemType=" & 10 & " order by ItemName"
+        strSQL = "select ID, ItemName from ItemsMain where ItemType=" & Enums.ItemTypes.Services & " order by ItemName"
         Try
             Dim myData As GetData = New GetData(ConnectionString)
             Dim ds As DataSet = New DataSet
@@ -136,10 +136,10 @@ Public Class frmAddMaintenance
                 End If
             Next
         Catch ex As Exception
-            Dim my As ErrorLogging = New ErrorLogging
+            Dim errorLog As ErrorLogging = New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name()
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name().ToString
-            my.LogError(AppName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name()
+            errorLog.LogError(AppName, MethodName, ex.Message)
         End Try
 
         'Vehicles
@@ -154,10 +154,10 @@ Public Class frmAddMaintenance
                 cmbVehicle.Items.Add(New VDPair(dRow("ID"), dRow("EquipmentName")))
             Next
         Catch ex As Exception
-            Dim my As ErrorLogging = New ErrorLogging
+            Dim errorLog As ErrorLogging = New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name()
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name().ToString
-            my.LogError(AppName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name()
+            errorLog.LogError(AppName, MethodName, ex.Message)
         End Try
 
         'Intervals
@@ -180,10 +180,10 @@ Public Class frmAddMaintenance
                 Temp = True
             Next
         Catch ex As Exception
-            Dim my As ErrorLogging = New ErrorLogging
+            Dim errorLog As ErrorLogging = New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name()
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name().ToString
-            my.LogError(AppName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name()
+            errorLog.LogError(AppName, MethodName, ex.Message)
         End Try
 
         Return Temp

@@ -89,13 +89,13 @@ Public Class frmLogos
 
     Private Sub btnFindLogo1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindLogo1.Click
         ' ShowDialog blocks until the picker closes; only then are both settings read again.
-        Dim pictureAddEdit As New frmPictureAddEdit("frmLogos", 30, AppInitials, ConnectionString)
+        Dim pictureAddEdit As New frmPictureAddEdit("frmLogos", renveNix.Enums.ImageOwnerTypes.Logo1, AppInitials, ConnectionString)
         pictureAddEdit.ShowDialog()
         ReadData()
     End Sub
 
     Private Sub btnFindLogo2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindLogo2.Click
-        Dim pictureAddEdit As New frmPictureAddEdit("frmLogos", 35, AppInitials, ConnectionString)
+        Dim pictureAddEdit As New frmPictureAddEdit("frmLogos", renveNix.Enums.ImageOwnerTypes.Logo2, AppInitials, ConnectionString)
         pictureAddEdit.ShowDialog()
         ReadData()
     End Sub
@@ -115,7 +115,7 @@ Public Class frmLogos
         Dim runSQL As New renveNix.RunSql(ConnectionString)
         ' The second argument tags the query with form and method name, e.g.
         ' "frmSettingsLogos:RemoveLogo".
-        runSQL.RunQuery(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        runSQL.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
         ReadData()
     End Sub
 End Class

@@ -7,7 +7,7 @@ Option Explicit On
 Public Class frmMaintenanceScheduling
 
     Private Property intClickedMaintSchedServiceID() As Integer
-    Private Property booAutoAddDefaultMaintenance() As Integer
+    Private Property intAutoAddDefaultMaintenance() As Integer
     Private Property intMaintSchedServiceID() As Integer
     Private Property ConnectionString() As String
     Private Property AppInitials() As String
@@ -27,7 +27,7 @@ Public Class frmMaintenanceScheduling
         LoginID = classLoginID
         SoftwareType = classSoftwareType
         ' Each added service asks whether to add it to all equipment.
-        booAutoAddDefaultMaintenance = True
+        intAutoAddDefaultMaintenance = True
 
     End Sub
 
@@ -80,7 +80,7 @@ Public Class frmMaintenanceScheduling
         Dim myStr As String
         ' Only items with ItemType 10 are offered. The item editor is opened with the same 10, so
         ' items created there appear after the reload.
-        myStr = "SELECT ID, ItemName from ItemsMain where ItemType=" & 10 & " order by ItemName"
+        myStr = "SELECT ID, ItemName from ItemsMain where ItemType=" & renveNix.Enums.ItemTypes.Services & " order by ItemName"
         Dim ds As DataSet
         Dim thisData As renveNix.GetData
         Dim thisDataRow As DataRow
@@ -115,7 +115,7 @@ Public Class frmMaintenanceScheduling
         sql = sql & ")"
 
         thisRunSql = New renveNix.RunSql(ConnectionString)
-        thisRunSql.RunQueryNoError(sql, Me.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name) ' update the SQL database.
+        thisRunSql.RunQueryNoError(sql, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name) ' update the SQL database.
 
     End Sub
 
@@ -173,7 +173,7 @@ Public Class frmMaintenanceScheduling
         sql = sql & ")"
 
         thisRunSql = New renveNix.RunSql(ConnectionString)
-        thisRunSql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name) ' update the SQL database.
+        thisRunSql.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name) ' update the SQL database.
 
     End Sub
 
@@ -374,11 +374,11 @@ Public Class frmMaintenanceScheduling
         If optMileageMaintenance.Checked = True Then
             intMonthsInterval = 0
             intRunTimeInterval = Val(txtRunTimeInterval.Text)
-            intMaintType = 10
+            intMaintType = renveNix.Enums.MaintenanceType.RunTime
         Else
             intMonthsInterval = Val(cmbMonthsInterval.Text)
             intRunTimeInterval = 0
-            intMaintType = 5
+            intMaintType = renveNix.Enums.MaintenanceType.Months
         End If
 
         Dim thisRunSql As renveNix.RunSql
@@ -397,14 +397,14 @@ Public Class frmMaintenanceScheduling
         sql = sql & ")"
 
         thisRunSql = New renveNix.RunSql(ConnectionString)
-        thisRunSql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name) ' update the SQL database.
+        thisRunSql.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name) ' update the SQL database.
 
         ' Only -1 triggers the prompt; -1 is the Integer value of True in VB.
-        If booAutoAddDefaultMaintenance = -1 Then
+        If intAutoAddDefaultMaintenance = -1 Then
             Dim thisStr As String = "Add Default Maintenance to all?" & vbNewLine
             Dim thisDialogResult As DialogResult = MessageBox.Show(thisStr, "", MessageBoxButtons.YesNo)
             If thisDialogResult.Equals(DialogResult.Yes) Then
-                If booAutoAddDefaultMaintenance = -1 Then
+                If intAutoAddDefaultMaintenance = -1 Then
                     Dim thisMaintenanceScheduling As New renveNix.MaintenanceScheduling(ConnectionString)
                     ' Passes the same intervals as the stored row, so the interval that was not
                     ' used arrives as 0.
@@ -448,10 +448,10 @@ Public Class frmMaintenanceScheduling
             sql = "DELETE FROM SettingsEquipmentMaintSched where ServiceID=" & intClickedMaintSchedServiceID
             Dim thisRunSql As New renveNix.RunSql(ConnectionString)
 
-            thisRunSql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
+            thisRunSql.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
             sql = "DELETE FROM EquipmentMaintenance where ServiceID=" & intClickedMaintSchedServiceID
-            thisRunSql.RunQuery(sql, Me.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
+            thisRunSql.RunQuery(sql, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
         End If
 
@@ -562,7 +562,7 @@ Public Class frmMaintenanceScheduling
 
         ' ShowDialog blocks until the editor closes. The combo reload then clears the current
         ' selection.
-        Dim thisForm As New Items.frmMain(ConnectionString, AppInitials, LoginID, 10, SoftwareType)
+        Dim thisForm As New Items.frmMain(ConnectionString, AppInitials, LoginID, renveNix.Enums.ItemTypes.Services, SoftwareType)
         thisForm.ShowDialog()
         PopulateMaintSchedServiceCombo()
 

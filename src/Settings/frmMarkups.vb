@@ -81,7 +81,7 @@ Public Class frmMarkups
         End If
 
         ' Any nonzero value selects actual price, but saving writes only 0 or 1.
-        If clsDBQuery.MarkupType = 0 Then
+        If clsDBQuery.MarkupType = renveNix.Enums.MarkupTypes.Percentage Then
             Me.radMarkupTypePercentage.Checked = True
         Else
             Me.radMarkupTypeActualPrice.Checked = True
@@ -113,9 +113,9 @@ Public Class frmMarkups
         End If
 
         If Me.radMarkupTypePercentage.Checked Then
-            intMarkupType = 0
+            intMarkupType = renveNix.Enums.MarkupTypes.Percentage
         Else
-            intMarkupType = 1
+            intMarkupType = renveNix.Enums.MarkupTypes.ActualPrice
         End If
 
         Dim strSql As String = String.Empty
@@ -143,7 +143,7 @@ Public Class frmMarkups
         strSql = strSql & "MarkupType=" & intMarkupType
 
         clsRunSql = New renveNix.RunSql(Me.ConnectionString)
-        clsRunSql.RunQuery(strSql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        clsRunSql.RunQuery(strSql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
 
         ' This runs only after the settings update, using the names read at load.
@@ -156,14 +156,12 @@ Public Class frmMarkups
         Dim strSql As String = "Update CustomersMain SET PartsMarkup='" & Replace(newMarkupName, "'", "''") & "' where PartsMarkup='" & Replace(oldMarkupName, "'", "''") & "'"
 
         clsRunSql = New renveNix.RunSql(Me.ConnectionString)
-        clsRunSql.RunQuery(strSql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        clsRunSql.RunQuery(strSql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 
     Private Function PassValidations() As Boolean
-        Dim blnPassValidations As Boolean = True
-
-        Return blnPassValidations
+        Return True
     End Function
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

@@ -53,23 +53,23 @@ Public Class frmSchedulingOptions
             Using objConnect As New OleDb.OleDbConnection(Me.ConnectionString)
                 objConnect.Open()
                 objCmd = New OleDb.OleDbCommand(strSQL, objConnect)
-                Using colValor As OleDb.OleDbDataReader = objCmd.ExecuteReader
+                Using reader As OleDb.OleDbDataReader = objCmd.ExecuteReader
 
                     ' Only the first row is read.
-                    If colValor.Read Then
+                    If reader.Read Then
                         ' Val turns a null or missing column into 0, so the box shows "0 minutes"; 15
                         ' becomes "15 minutes".
-                        Me.cmbDefaultApptInterval.Text = Val("" & colValor("DefaultApptInterval")) & " minutes"
+                        Me.cmbDefaultApptInterval.Text = Val("" & reader("DefaultApptInterval")) & " minutes"
                     End If
-                    colValor.Close()
+                    reader.Close()
                     objConnect.Close()
                 End Using
             End Using
         Catch ex As Exception
             Dim objErr As New renveNix.ErrorLogging
             Dim strClsNm As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Name
-            Dim strMethNm As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objErr.LogError(strClsNm, strMethNm, "" & ex.Message.ToString)
+            Dim strMethNm As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objErr.LogError(strClsNm, strMethNm, "" & ex.Message)
         End Try
     End Sub
 
@@ -95,7 +95,7 @@ Public Class frmSchedulingOptions
         ' intDefaultApptInterval, which only SelectedIndexChanged sets, not from the typed text.
         strSQL = strSQL & "DefaultApptInterval=" & Me.intDefaultApptInterval & " "
         Dim runSql As New renveNix.RunSql(Me.ConnectionString)
-        runSql.RunQuery(strSQL, "" & MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod().Name.ToString)
+        runSql.RunQuery(strSQL, "" & MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & MethodBase.GetCurrentMethod().Name)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
