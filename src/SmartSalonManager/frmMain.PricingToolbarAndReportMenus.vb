@@ -173,8 +173,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub AppointmentSchedulingToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AppointmentSchedulingToolStripMenuItem.Click
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.WriteSingleIntegerItem("Option1Numeric", 30)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.WriteSingleIntegerItem("Option1Numeric", renveNix.Enums.HelpDocumentTypes.Scheduling)
         modProc.LoadModule("Help")
     End Sub
 
@@ -266,7 +266,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ToolStripButtonSuppliers_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButtonSuppliers.Click
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadModule("Suppliers")
     End Sub
 
@@ -281,7 +281,7 @@ Partial Public Class frmMain
             Dim expr As New UtilProcs
             expr.ExpressVersion()
         Else
-            Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
+            Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
             modProc.LoadModule("Sales Tickets")
         End If
     End Sub
@@ -293,8 +293,8 @@ Partial Public Class frmMain
                 Exit Sub
             End If
         End If
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.WriteSingleIntegerItem("Option1Numeric", 5)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.WriteSingleIntegerItem("Option1Numeric", renveNix.Enums.ItemTypes.Products)
         modProc.LoadModule("Items")
     End Sub
 
@@ -305,7 +305,7 @@ Partial Public Class frmMain
                 Exit Sub
             End If
         End If
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadModule("Employees")
     End Sub
 
@@ -320,7 +320,7 @@ Partial Public Class frmMain
             Dim expr As New UtilProcs
             expr.ExpressVersion()
         Else
-            Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
+            Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
             modProc.LoadModule("Marketing")
         End If
     End Sub
@@ -333,7 +333,7 @@ Partial Public Class frmMain
             End If
         End If
         Dim modArg As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.WriteSingleIntegerItem("Option1Numeric", 5)
         modProc.LoadModule("Customers")
     End Sub
@@ -346,7 +346,7 @@ Partial Public Class frmMain
             End If
         End If
         Dim cEnums As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.WriteSingleIntegerItem("Option1Numeric", 5)
         modProc.LoadModule("Scheduling")
 
@@ -361,8 +361,8 @@ Partial Public Class frmMain
                 Exit Sub
             End If
         End If
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.WriteSingleIntegerItem("Option1Numeric", 10)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.WriteSingleIntegerItem("Option1Numeric", renveNix.Enums.ItemTypes.Services)
         modProc.LoadModule("Items")
     End Sub
 
@@ -373,8 +373,8 @@ Partial Public Class frmMain
                 Exit Sub
             End If
         End If
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.WriteSingleIntegerItem("Option1Numeric", 45)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.WriteSingleIntegerItem("Option1Numeric", renveNix.Enums.ItemTypes.ServicePackages)
         modProc.LoadModule("Items")
     End Sub
 
@@ -385,7 +385,7 @@ Partial Public Class frmMain
                 Exit Sub
             End If
         End If
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadModule("GiftCerts")
 
     End Sub
@@ -416,86 +416,86 @@ Partial Public Class frmMain
 
     Private Sub NoShowsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles NoShowsToolStripMenuItem.Click
         Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(105)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.NoShow)
     End Sub
 
     Private Sub ClientListToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ClientListToolStripMenuItem.Click
         Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(0)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.CustomerList)
     End Sub
 
     Private Sub ToolStripMenuItem2_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem2.Click
         Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(110)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.LastVisit)
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem3.Click
         Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(120)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.DeletedAppointments)
     End Sub
 
     Private Sub ToolStripMenuItem4_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem4.Click
         Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(125)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.Visits)
     End Sub
 
     Private Sub EmployeeScheduleToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EmployeeScheduleToolStripMenuItem.Click
         Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(130)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.EmployeeSchedule)
     End Sub
 
     Private Sub LastVisitToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles LastVisitToolStripMenuItem.Click
         Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(110)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.LastVisit)
     End Sub
 
     Private Sub ToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem1.Click
         Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(105)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.NoShow)
     End Sub
 
     Private Sub VisitsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles VisitsToolStripMenuItem.Click
         Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(125)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.Visits)
     End Sub
 
     Private Sub DeletedAppointmentsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DeletedAppointmentsToolStripMenuItem.Click
         Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(120)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.DeletedAppointments)
     End Sub
 
     Private Sub ListToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ListToolStripMenuItem.Click
         Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(10)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.EmployeeList)
     End Sub
 
     Private Sub OpenAppointmentsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles OpenAppointmentsToolStripMenuItem.Click
         Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(135)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.OpenAppointments)
     End Sub
 
     Private Sub ProductListToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ProductListToolStripMenuItem.Click
         Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(20, "Parts")
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.ItemsList, "Parts")
     End Sub
 
     Private Sub ProductReorderToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ProductReorderToolStripMenuItem.Click
         Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(30)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.PartsReorder)
     End Sub
 
     Private Sub SupplierListToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SupplierListToolStripMenuItem.Click

@@ -4,7 +4,7 @@ Partial Public Class frmMain
     Private Sub ServicesListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ServicesListToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
         Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
-        aModuleArguments.LoadReportModule(20, "Labor")
+        aModuleArguments.LoadReportModule(eN.ReportNames.ItemsList, "Labor")
     End Sub
 
     Private Sub SalesByCategoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesByCategoryToolStripMenuItem.Click
@@ -26,49 +26,49 @@ Partial Public Class frmMain
     Private Sub ProductSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductSalesToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
         Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
-        aModuleArguments.LoadReportModule(42)
+        aModuleArguments.LoadReportModule(eN.ReportNames.PartsSales)
     End Sub
 
     Private Sub DailySalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DailySalesToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
         Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
-        aModuleArguments.LoadReportModule(160)
+        aModuleArguments.LoadReportModule(eN.ReportNames.TotalSalesDailySales)
     End Sub
 
     Private Sub WeeklySalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WeeklySalesToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
         Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
-        aModuleArguments.LoadReportModule(165)
+        aModuleArguments.LoadReportModule(eN.ReportNames.TotalSalesWeeklySales)
     End Sub
 
     Private Sub MonthlySalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MonthlySalesToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
         Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
-        aModuleArguments.LoadReportModule(170)
+        aModuleArguments.LoadReportModule(eN.ReportNames.TotalSalesMonthlySales)
     End Sub
 
     Private Sub QuarterlySalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuarterlySalesToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
         Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
-        aModuleArguments.LoadReportModule(175)
+        aModuleArguments.LoadReportModule(eN.ReportNames.TotalSalesQuarterlySales)
     End Sub
 
     Private Sub YearlySalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles YearlySalesToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
         Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
-        aModuleArguments.LoadReportModule(180)
+        aModuleArguments.LoadReportModule(eN.ReportNames.TotalSalesYearlySales)
     End Sub
 
     Private Sub LastCalendarMonthToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LastCalendarMonthToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
         Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
-        aModuleArguments.LoadReportModule(185)
+        aModuleArguments.LoadReportModule(eN.ReportNames.TotalSalesLastCalendarMonth)
     End Sub
 
     Private Sub LastCalendarYearToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LastCalendarYearToolStripMenuItem.Click
         Dim eN As New renveNix.Enums
         Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, eN.ApplicationName.Salon)
-        aModuleArguments.LoadReportModule(190)
+        aModuleArguments.LoadReportModule(eN.ReportNames.TotalSalesLastCalendarYear)
     End Sub
 
     Private Sub SecuritySettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecuritySettingsToolStripMenuItem.Click
@@ -87,31 +87,31 @@ Partial Public Class frmMain
 
     Private Sub ClientsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClientsToolStripMenuItem.Click
         Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
-        aModuleArguments.WriteSingleIntegerItem("Option1Numeric", 5)
+        aModuleArguments.WriteSingleIntegerItem("Option1Numeric", renveNix.Enums.HelpDocumentTypes.Customers)
         aModuleArguments.LoadModule("Help")
     End Sub
 
     Private Sub EmployeesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmployeesToolStripMenuItem.Click
         Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
-        aModuleArguments.WriteSingleIntegerItem("Option1Numeric", 10)
+        aModuleArguments.WriteSingleIntegerItem("Option1Numeric", renveNix.Enums.HelpDocumentTypes.Employees)
         aModuleArguments.LoadModule("Help")
     End Sub
 
     Private Sub ProductsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductsToolStripMenuItem.Click
         Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
-        aModuleArguments.WriteSingleIntegerItem("Option1Numeric", 25)
+        aModuleArguments.WriteSingleIntegerItem("Option1Numeric", renveNix.Enums.HelpDocumentTypes.PartsProducts)
         aModuleArguments.LoadModule("Help")
     End Sub
 
     Private Sub ServicesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ServicesToolStripMenuItem.Click
         Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
-        aModuleArguments.WriteSingleIntegerItem("Option1Numeric", 20)
+        aModuleArguments.WriteSingleIntegerItem("Option1Numeric", renveNix.Enums.HelpDocumentTypes.LaborServices)
         aModuleArguments.LoadModule("Help")
     End Sub
 
     Private Sub SuppliersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SuppliersToolStripMenuItem.Click
         Dim aModuleArguments As New renveNix.ModuleArguments(PublicVars.strPublicConnectionString, PublicVars.strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
-        aModuleArguments.WriteSingleIntegerItem("Option1Numeric", 40)
+        aModuleArguments.WriteSingleIntegerItem("Option1Numeric", renveNix.Enums.HelpDocumentTypes.Suppliers)
         aModuleArguments.LoadModule("Help")
     End Sub
 
