@@ -332,7 +332,6 @@ Partial Public Class frmMain
                 Exit Sub
             End If
         End If
-        Dim modArg As New renveNix.Enums
         Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.WriteSingleIntegerItem("Option1Numeric", 5)
         modProc.LoadModule("Customers")
@@ -345,7 +344,6 @@ Partial Public Class frmMain
                 Exit Sub
             End If
         End If
-        Dim cEnums As New renveNix.Enums
         Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.WriteSingleIntegerItem("Option1Numeric", 5)
         modProc.LoadModule("Scheduling")
@@ -415,85 +413,71 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub NoShowsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles NoShowsToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
         Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadReportModule(renveNix.Enums.ReportNames.NoShow)
     End Sub
 
     Private Sub ClientListToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ClientListToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
         Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadReportModule(renveNix.Enums.ReportNames.CustomerList)
     End Sub
 
     Private Sub ToolStripMenuItem2_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem2.Click
-        Dim cargs As New renveNix.Enums
         Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadReportModule(renveNix.Enums.ReportNames.LastVisit)
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem3.Click
-        Dim cargs As New renveNix.Enums
         Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadReportModule(renveNix.Enums.ReportNames.DeletedAppointments)
     End Sub
 
     Private Sub ToolStripMenuItem4_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem4.Click
-        Dim cargs As New renveNix.Enums
         Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadReportModule(renveNix.Enums.ReportNames.Visits)
     End Sub
 
     Private Sub EmployeeScheduleToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EmployeeScheduleToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
         Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadReportModule(renveNix.Enums.ReportNames.EmployeeSchedule)
     End Sub
 
     Private Sub LastVisitToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles LastVisitToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
         Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadReportModule(renveNix.Enums.ReportNames.LastVisit)
     End Sub
 
     Private Sub ToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem1.Click
-        Dim cargs As New renveNix.Enums
         Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadReportModule(renveNix.Enums.ReportNames.NoShow)
     End Sub
 
     Private Sub VisitsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles VisitsToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
         Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadReportModule(renveNix.Enums.ReportNames.Visits)
     End Sub
 
     Private Sub DeletedAppointmentsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DeletedAppointmentsToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
         Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadReportModule(renveNix.Enums.ReportNames.DeletedAppointments)
     End Sub
 
     Private Sub ListToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ListToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
         Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadReportModule(renveNix.Enums.ReportNames.EmployeeList)
     End Sub
 
     Private Sub OpenAppointmentsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles OpenAppointmentsToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
         Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadReportModule(renveNix.Enums.ReportNames.OpenAppointments)
     End Sub
 
     Private Sub ProductListToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ProductListToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
         Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadReportModule(renveNix.Enums.ReportNames.ItemsList, "Parts")
     End Sub
 
     Private Sub ProductReorderToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ProductReorderToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
         Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadReportModule(renveNix.Enums.ReportNames.PartsReorder)
     End Sub
