@@ -10,21 +10,21 @@ Public Class frmMain
         ' Codes step by 5; an unknown code opens nothing, and End then exits the application
         ' either way.
         Select Case documentToLoad
-            Case 5
+            Case Enums.HelpDocumentTypes.Customers
                 Dim getURL As New DisplayHelp("customers.pdf")
-            Case 10
+            Case Enums.HelpDocumentTypes.Employees
                 Dim getURL As New DisplayHelp("Employees.pdf")
-            Case 15
+            Case Enums.HelpDocumentTypes.EstimatesInvoices
                 Dim getURL As New DisplayHelp("EstimatesInvoices.pdf")
-            Case 20
+            Case Enums.HelpDocumentTypes.LaborServices
                 Dim getURL As New DisplayHelp("LaborServices.pdf")
-            Case 25
+            Case Enums.HelpDocumentTypes.PartsProducts
                 Dim getURL As New DisplayHelp("PartsProducts.pdf")
-            Case 30
+            Case Enums.HelpDocumentTypes.Scheduling
                 Dim getURL As New DisplayHelp("Scheduling.pdf")
-            Case 35
+            Case Enums.HelpDocumentTypes.Security
                 Dim getURL As New DisplayHelp("Security.pdf")
-            Case 40
+            Case Enums.HelpDocumentTypes.Suppliers
                 Dim getURL As New DisplayHelp("Suppliers.pdf")
         End Select
 
@@ -59,6 +59,6 @@ Public Class frmMain
         PublicConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=C:\SYSAFENApps\db\" & PublicAppInitials & "\SYSAFENApps.accdb;Persist Security Info=False;"
         PublicLoginID = "demoUser"
 
-        LoadHelpFile(5)
+        LoadHelpFile(Enums.HelpDocumentTypes.Customers)
     End Sub
 End Class
