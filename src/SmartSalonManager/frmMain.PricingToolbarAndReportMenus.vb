@@ -6,22 +6,22 @@ Partial Public Class frmMain
 #Region "CleanupJunk"
     Private Sub ChangeBackToNormalPrice()
         'clean out sale items
-        Dim cApptProc As New TranslateDates
+        Dim objTranslatedDates As New TranslateDates
         Try
             strSQL = "select ID, Price, SalePrice, SaleStartDate, SaleEndDate, NormalPrice, CurrentPricingType " & _
                      "from ItemsMain " & _
-                     "where ItemType='Services' and CurrentPricingType = 'Sales Pricing' and '" & cApptProc.MakeUSDate(Date.Now.ToShortDateString) & "' > SaleEndDate"
+                     "where ItemType='Services' and CurrentPricingType = 'Sales Pricing' and '" & objTranslatedDates.MakeUSDate(Date.Now.ToShortDateString) & "' > SaleEndDate"
             Using cn As New OleDb.OleDbConnection(strPublicConnectionString)
                 cn.Open()
                 Dim cmd As New OleDb.OleDbCommand(strSQL, cn)
                 Dim oRead As OleDb.OleDbDataReader
-                Dim strPrice As String
+                Dim strSQLUpdate As String
                 oRead = cmd.ExecuteReader
                 Do While oRead.Read
                     If oRead("SaleEndDate") < Date.Now Then
                         If Val(oRead("Price")) <> Val(oRead("SalePrice")) Then
-                            strPrice = ("Update ItemsMain SET Price=" & oRead("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead("ID"))
-                            RunSQL(strPrice, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+                            strSQLUpdate = ("Update ItemsMain SET Price=" & oRead("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead("ID"))
+                            RunSQL(strSQLUpdate, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
                         End If
                     End If
                 Loop
@@ -34,7 +34,7 @@ Partial Public Class frmMain
         Try
             strSQL = "select ID, Price, SalePrice, SaleStartDate, SaleEndDate, NormalPrice, CurrentPricingType " & _
                      "from ItemsMain " & _
-                     "where CurrentPricingType = 'Sales Pricing' and '" & cApptProc.MakeUSDate(Date.Now.ToShortDateString) & "' > SaleEndDate"
+                     "where CurrentPricingType = 'Sales Pricing' and '" & objTranslatedDates.MakeUSDate(Date.Now.ToShortDateString) & "' > SaleEndDate"
 
 
 
@@ -43,13 +43,13 @@ Partial Public Class frmMain
                 cn2.Open()
                 Dim cmd2 As New OleDb.OleDbCommand(strSQL, cn2)
                 Dim oRead2 As OleDb.OleDbDataReader
-                Dim strPrice2 As String
+                Dim strSQLUpdate2 As String
                 oRead2 = cmd2.ExecuteReader
                 Do While oRead2.Read
                     If oRead2("SaleEndDate") < Date.Now Then
                         If Val(oRead2("Price")) <> Val(oRead2("SalePrice")) Then
-                            strPrice2 = ("Update ItemsMain SET Price=" & oRead2("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead2("ID"))
-                            RunSQL(strPrice2, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+                            strSQLUpdate2 = ("Update ItemsMain SET Price=" & oRead2("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead2("ID"))
+                            RunSQL(strSQLUpdate2, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
                         End If
                     End If
                 Loop
@@ -62,18 +62,18 @@ Partial Public Class frmMain
         Try
             strSQL = "select ID, Price, SalePrice, SaleStartDate, SaleEndDate, NormalPrice, CurrentPricingType " & _
                      "from ItemsMain " & _
-                     "where ItemType='Product' and CurrentPricingType = 'Sales Pricing' and '" & cApptProc.MakeUSDate(Date.Now.ToShortDateString) & "' > SaleEndDate"
+                     "where ItemType='Product' and CurrentPricingType = 'Sales Pricing' and '" & objTranslatedDates.MakeUSDate(Date.Now.ToShortDateString) & "' > SaleEndDate"
             Using cn As New OleDb.OleDbConnection(strPublicConnectionString)
                 cn.Open()
                 Dim cmd As New OleDb.OleDbCommand(strSQL, cn)
                 Dim oRead As OleDb.OleDbDataReader
-                Dim strPrice As String
+                Dim strSQLUpdate As String
                 oRead = cmd.ExecuteReader
                 Do While oRead.Read
                     If oRead("SaleEndDate") < Date.Now Then
                         If Val(oRead("Price")) <> Val(oRead("SalePrice")) Then
-                            strPrice = ("Update ItemsMain SET Price=" & oRead("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead("ID"))
-                            RunSQL(strPrice, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+                            strSQLUpdate = ("Update ItemsMain SET Price=" & oRead("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead("ID"))
+                            RunSQL(strSQLUpdate, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
                         End If
                     End If
                 Loop
