@@ -341,7 +341,7 @@ Public Class frmMain
 
         Dim en As New Enums
 
-        Dim frm As New Customers.frmMain(PublicConnectionString, "se", PublicLoginID, 10, PublicSoftwareType)
+        Dim frm As New Customers.frmMain(PublicConnectionString, "se", PublicLoginID, Enums.EquipmentTypes.Equipment, PublicSoftwareType)
         frm.ShowDialog()
 
     End Sub
@@ -374,7 +374,7 @@ Public Class frmMain
             Exit Sub
         End If
 
-        Dim frm As New Items.frmMain(PublicConnectionString, "se", PublicLoginID, 10, PublicSoftwareType)
+        Dim frm As New Items.frmMain(PublicConnectionString, "se", PublicLoginID, Enums.ItemTypes.Labor, PublicSoftwareType)
         frm.ShowDialog()
 
 
@@ -391,7 +391,7 @@ Public Class frmMain
             Exit Sub
         End If
 
-        Dim frm As New Items.frmMain(PublicConnectionString, "se", PublicLoginID, 5, PublicSoftwareType)
+        Dim frm As New Items.frmMain(PublicConnectionString, "se", PublicLoginID, Enums.ItemTypes.Parts, PublicSoftwareType)
 
         frm.ShowDialog()
 
@@ -409,7 +409,7 @@ Public Class frmMain
             Exit Sub
         End If
 
-        Dim frm As New Items.frmMain(PublicConnectionString, "se", PublicLoginID, 15, PublicSoftwareType)
+        Dim frm As New Items.frmMain(PublicConnectionString, "se", PublicLoginID, Enums.ItemTypes.Sublets, PublicSoftwareType)
 
         frm.ShowDialog()
 
@@ -434,7 +434,7 @@ Public Class frmMain
         End If
 
 
-        Dim frm As New Items.frmMain(PublicConnectionString, "se", PublicLoginID, 25, PublicSoftwareType)
+        Dim frm As New Items.frmMain(PublicConnectionString, "se", PublicLoginID, Enums.ItemTypes.MiscItems, PublicSoftwareType)
 
         frm.ShowDialog()
 
@@ -498,7 +498,7 @@ Public Class frmMain
         End If
 
 
-        Dim frm As New Orders.frmMain(PublicConnectionString, "se", PublicLoginID, 5, PublicSoftwareType)
+        Dim frm As New Orders.frmMain(PublicConnectionString, "se", PublicLoginID, Enums.OrderTypes.Estimate, PublicSoftwareType)
 
         frm.ShowDialog()
     End Sub
@@ -511,7 +511,7 @@ Public Class frmMain
             Exit Sub
         End If
 
-        Dim frm As New Orders.frmMain(PublicConnectionString, "se", PublicLoginID, 10, PublicSoftwareType)
+        Dim frm As New Orders.frmMain(PublicConnectionString, "se", PublicLoginID, Enums.OrderTypes.Invoice, PublicSoftwareType)
 
         frm.ShowDialog()
 
@@ -589,7 +589,7 @@ Public Class frmMain
 
     Private Sub SettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingsToolStripMenuItem.Click
 
-        Dim frm As New Settings.frmMain2(PublicConnectionString, PublicSoftwareType, "se", 10, PublicLoginID)
+        Dim frm As New Settings.frmMain2(PublicConnectionString, PublicSoftwareType, "se", Enums.ApplicationName.EquipmentRepair, PublicLoginID)
         frm.ShowDialog()
 
     End Sub
