@@ -45,7 +45,6 @@ Public Class frmMain
 
         booExitFirstRun = False
 
-        Dim s As New Security(PublicConnectionString)
         ValidateSecurity()
 
         Me.SoftwareTypeDisables()
@@ -338,8 +337,6 @@ Public Class frmMain
             SecurityAccessDenied("Customers")
             Exit Sub
         End If
-
-        Dim en As New Enums
 
         Dim frm As New Customers.frmMain(PublicConnectionString, "se", PublicLoginID, Enums.EquipmentTypes.Equipment, PublicSoftwareType)
         frm.ShowDialog()
