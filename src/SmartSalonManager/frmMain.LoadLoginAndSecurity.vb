@@ -198,7 +198,7 @@ Partial Public Class frmMain
             myConnection.Close()
 
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
 
         Try
@@ -223,7 +223,7 @@ Partial Public Class frmMain
             myConnection.Close()
 
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
 
     End Sub
@@ -285,7 +285,7 @@ Partial Public Class frmMain
             myConnection.Close()
 
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
 
 
@@ -371,7 +371,7 @@ Partial Public Class frmMain
                         ' into 0, so a price and sale price that are both non-numeric count as equal.
                         If Val(myReader("Price")) <> Val(myReader("SalePrice")) Then
                             strSQLUpdate = "Update ItemsMain SET Price=" & myReader("SalePrice") & ", CurrentPricingType='Sales Pricing' where ID=" & myReader("ID")
-                            RunSQL(strSQLUpdate, Me.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
+                            RunSQL(strSQLUpdate, Me.Name & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
                         End If
                     End If
                 Loop
@@ -382,7 +382,7 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             strPublicProcedureName = Reflection.MethodBase.GetCurrentMethod.Name
-            LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
 
 
@@ -399,7 +399,7 @@ Partial Public Class frmMain
                     If Not (myReader("SaleEndDate") < Date.Now) Then
                         If Val(myReader("Price")) <> Val(myReader("SalePrice")) Then
                             strSQLUpdate = "Update ItemsMain SET Price=" & myReader("SalePrice") & ", CurrentPricingType='Sales Pricing' where ID=" & myReader("ID")
-                            RunSQL(strSQLUpdate, Me.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
+                            RunSQL(strSQLUpdate, Me.Name & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
                         End If
                     End If
                 Loop
@@ -410,7 +410,7 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             strPublicProcedureName = Reflection.MethodBase.GetCurrentMethod.Name
-            LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
 
 
@@ -428,7 +428,7 @@ Partial Public Class frmMain
                     If Not (myReader("SaleEndDate") < Date.Now) Then
                         If Val(myReader("Price")) <> Val(myReader("SalePrice")) Then
                             strSQLUpdate = "Update ItemsMain SET Price=" & myReader("SalePrice") & ", CurrentPricingType='Sales Pricing' where ID=" & myReader("ID")
-                            RunSQL(strSQLUpdate, Me.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
+                            RunSQL(strSQLUpdate, Me.Name & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
                         End If
                     End If
                 Loop
@@ -439,7 +439,7 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             strPublicProcedureName = Reflection.MethodBase.GetCurrentMethod.Name
-            LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
 
     End Sub

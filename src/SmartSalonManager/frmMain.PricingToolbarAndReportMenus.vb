@@ -21,7 +21,7 @@ Partial Public Class frmMain
                     If oRead("SaleEndDate") < Date.Now Then
                         If Val(oRead("Price")) <> Val(oRead("SalePrice")) Then
                             strSQLUpdate = ("Update ItemsMain SET Price=" & oRead("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead("ID"))
-                            RunSQL(strSQLUpdate, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+                            RunSQL(strSQLUpdate, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
                         End If
                     End If
                 Loop
@@ -29,7 +29,7 @@ Partial Public Class frmMain
                 cn.Close()
             End Using
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
         Try
             strSQL = "select ID, Price, SalePrice, SaleStartDate, SaleEndDate, NormalPrice, CurrentPricingType " & _
@@ -49,7 +49,7 @@ Partial Public Class frmMain
                     If oRead2("SaleEndDate") < Date.Now Then
                         If Val(oRead2("Price")) <> Val(oRead2("SalePrice")) Then
                             strSQLUpdate2 = ("Update ItemsMain SET Price=" & oRead2("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead2("ID"))
-                            RunSQL(strSQLUpdate2, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+                            RunSQL(strSQLUpdate2, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
                         End If
                     End If
                 Loop
@@ -57,7 +57,7 @@ Partial Public Class frmMain
                 cn2.Close()
             End Using
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
         Try
             strSQL = "select ID, Price, SalePrice, SaleStartDate, SaleEndDate, NormalPrice, CurrentPricingType " & _
@@ -73,7 +73,7 @@ Partial Public Class frmMain
                     If oRead("SaleEndDate") < Date.Now Then
                         If Val(oRead("Price")) <> Val(oRead("SalePrice")) Then
                             strSQLUpdate = ("Update ItemsMain SET Price=" & oRead("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead("ID"))
-                            RunSQL(strSQLUpdate, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+                            RunSQL(strSQLUpdate, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
                         End If
                     End If
                 Loop
@@ -81,7 +81,7 @@ Partial Public Class frmMain
                 cn.Close()
             End Using
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
     End Sub
 #End Region

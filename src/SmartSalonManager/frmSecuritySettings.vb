@@ -51,7 +51,7 @@ Public Class frmSecuritySettings
 
         Catch ex As Exception
             PublicVars.strPublicProcedureName = System.Reflection.MethodBase.GetCurrentMethod.Name
-            LogError(Me.Name.ToString & ": " & PublicVars.strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & PublicVars.strPublicProcedureName & ": " & ex.Message & " ")
         Finally
             aCN.Close()
         End Try
@@ -129,7 +129,7 @@ Public Class frmSecuritySettings
             strSQL = strSQL & ",AdminPassword='" & Replace("" & strAdminPassword, "'", "''") & "',"
             strSQL = strSQL & "AdminPasswordLastUpdated='" & aDTM.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "'"
         End If
-        modDataAccess.RunSQL(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+        modDataAccess.RunSQL(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 

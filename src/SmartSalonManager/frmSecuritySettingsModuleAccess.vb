@@ -100,7 +100,7 @@ Public Class frmSecuritySettingsModuleAccess
                 tmpcmdtext = tmpcmdtext + ")"
                 ' The insert goes through RunSQL, separately from tmpconS, while the existence
                 ' reader on tmpconS is still open.
-                RunSQL(tmpcmdtext, Me.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
+                RunSQL(tmpcmdtext, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
             End If
             ' Close the data reader.
             tmpDEmployees.Close()
@@ -110,7 +110,7 @@ Public Class frmSecuritySettingsModuleAccess
             ' The procedure name is set only on failure, so the log entry names this method rather
             ' than the caller.
             PublicVars.strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod.Name
-            LogError(Me.Name.ToString & ": " & PublicVars.strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & PublicVars.strPublicProcedureName & ": " & ex.Message & " ")
         End Try
 
     End Sub
@@ -154,7 +154,7 @@ Public Class frmSecuritySettingsModuleAccess
             tmpCon.Close()
 
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & PublicVars.strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & PublicVars.strPublicProcedureName & ": " & ex.Message & " ")
         End Try
     End Sub
 
@@ -186,7 +186,7 @@ Public Class frmSecuritySettingsModuleAccess
             ' Close the connection to the database.
             tmpcon.Close()
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & PublicVars.strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & PublicVars.strPublicProcedureName & ": " & ex.Message & " ")
 
         End Try
 
@@ -574,7 +574,7 @@ Public Class frmSecuritySettingsModuleAccess
             ' Close the connection to the database.
             tmpCon.Close()
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & PublicVars.strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & PublicVars.strPublicProcedureName & ": " & ex.Message & " ")
             If tmpDR IsNot Nothing Then tmpDR.Close()
             If tmpCon IsNot Nothing Then tmpCon.Close()
             ClearFields()
@@ -648,7 +648,7 @@ Public Class frmSecuritySettingsModuleAccess
         ' Single quotes in the login are doubled so they stay inside the literal, e.g. O'Neil is
         ' sent as 'O''Neil'.
         strSQL = strSQL & "where LoginID='" & Replace(cmbLoginID.Text, "'", "''") & "'"
-        RunSQL(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
+        RunSQL(strSQL, Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
         ' Shown once RunSQL returns, whatever number of rows the update touched.
         MsgBox("Security Settings Saved.")
     End Sub

@@ -36,7 +36,7 @@ Public Class frmSettingsLogos
                 db.Close()
             End Using
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
         ' This runs even when the read fails, so an unset or unreadable path just leaves that
         ' picture box empty.

@@ -102,7 +102,7 @@ Public Class frmToolsLogin
 
             Catch ex As Exception
                 booPassValidation = False
-                LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+                LogError(Me.Name & ": " & strPublicProcedureName & ": " & ex.Message & " ")
                 MsgBox("There was an error processing your login." & vbCrLf & "Please try again.", MsgBoxStyle.Information)
             End Try
 

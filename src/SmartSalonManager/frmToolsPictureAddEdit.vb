@@ -95,7 +95,7 @@ Public Class frmToolsPictureAddEdit
         strSQL = strSQL & "MainImageName='" & Replace(strImageName, "'", "''") & "'"
 
         ' The second argument names the caller, e.g. frmToolsPictureAddEdit:WriteMainImage.
-        RunSQL(strSQL, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
+        RunSQL(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
     Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
