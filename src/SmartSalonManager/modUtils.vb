@@ -32,16 +32,16 @@ Module modUtils
         Try
             Dim strSQL As String
             strSQL = "select ID from " & TableName & " where " & FieldName & "='" & "*" & strPublicLoginID & "'"
-            Dim cnCustomers As New OleDb.OleDbConnection(strPublicConnectionString)
-            cnCustomers.Open()
-            Dim myCommand As New OleDbCommand(strSQL, cnCustomers)
-            Dim dtrCustomers As OleDbDataReader
-            dtrCustomers = myCommand.ExecuteReader()
-            If dtrCustomers.Read Then
-                GetMainIDNoAppID = dtrCustomers("ID")
+            Dim cnVar As New OleDb.OleDbConnection(strPublicConnectionString)
+            cnVar.Open()
+            Dim myCommand As New OleDbCommand(strSQL, cnVar)
+            Dim dtrVar As OleDbDataReader
+            dtrVar = myCommand.ExecuteReader()
+            If dtrVar.Read Then
+                GetMainIDNoAppID = dtrVar("ID")
             End If
-            dtrCustomers.Close()
-            cnCustomers.Close()
+            dtrVar.Close()
+            cnVar.Close()
         Catch ex As Exception
             LogError("modUtils: " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
@@ -51,16 +51,16 @@ Module modUtils
         Try
             Dim strSQL As String
             strSQL = "Select ID from SettingsMain"
-            Dim cnCustomers As New OleDb.OleDbConnection(ConnectionString)
-            cnCustomers.Open()
-            Dim myCommand As New OleDbCommand(strSQL, cnCustomers)
-            Dim dtrCustomers As OleDbDataReader
-            dtrCustomers = myCommand.ExecuteReader()
-            If dtrCustomers.Read Then
+            Dim cnSettings As New OleDb.OleDbConnection(ConnectionString)
+            cnSettings.Open()
+            Dim myCommand As New OleDbCommand(strSQL, cnSettings)
+            Dim dtrSettings As OleDbDataReader
+            dtrSettings = myCommand.ExecuteReader()
+            If dtrSettings.Read Then
 
             End If
-            dtrCustomers.Close()
-            cnCustomers.Close()
+            dtrSettings.Close()
+            cnSettings.Close()
         Catch ex As Exception
             ValidDBConnection = False
         End Try
@@ -350,13 +350,13 @@ Module modUtils
     Public Sub PublicDropTable(ByVal TableName As String)
         Try
             strSQL = "DROP TABLE " & TableName
-            Dim cnCustomers As New OleDb.OleDbConnection
+            Dim cnVar As New OleDb.OleDbConnection
             Dim myCommand As New OleDbCommand
-            cnCustomers = New OleDb.OleDbConnection(strPublicConnectionString)
-            cnCustomers.Open()
-            myCommand = New OleDbCommand(strSQL, cnCustomers)
+            cnVar = New OleDb.OleDbConnection(strPublicConnectionString)
+            cnVar.Open()
+            myCommand = New OleDbCommand(strSQL, cnVar)
             myCommand.ExecuteNonQuery()
-            cnCustomers.Close()
+            cnVar.Close()
         Catch ex As Exception
             TruncateTable(TableName)
         End Try
@@ -364,13 +364,13 @@ Module modUtils
     Public Sub TruncateTable(ByVal TableName As String)
         Try
             strSQL = "DELETE from " & TableName
-            Dim cnCustomers As New OleDb.OleDbConnection
+            Dim cnVar As New OleDb.OleDbConnection
             Dim myCommand As New OleDbCommand
-            cnCustomers = New OleDb.OleDbConnection(strPublicConnectionString)
-            cnCustomers.Open()
-            myCommand = New OleDbCommand(strSQL, cnCustomers)
+            cnVar = New OleDb.OleDbConnection(strPublicConnectionString)
+            cnVar.Open()
+            myCommand = New OleDbCommand(strSQL, cnVar)
             myCommand.ExecuteNonQuery()
-            cnCustomers.Close()
+            cnVar.Close()
         Catch ex As Exception
             LogError("modUtils: " & System.Reflection.MethodBase.GetCurrentMethod.Name & ": " & ex.Message & " ")
         End Try
@@ -809,17 +809,17 @@ Module modUtils
         strPublicProcedureName = System.Reflection.MethodBase.GetCurrentMethod.Name
         GetMainID = 0
         Try
-            Dim cnCustomers As New OleDb.OleDbConnection(strPublicConnectionString)
+            Dim cnVar As New OleDb.OleDbConnection(strPublicConnectionString)
             Dim strSQL As String
             strSQL = "Insert into " & TableName & " ("
             strSQL = strSQL & FieldName & ""
             strSQL = strSQL & ") Values ( "
             strSQL = strSQL & "'" & "*" & strPublicLoginID & "'"
             strSQL = strSQL & ")"
-            Dim myCommand As New OleDbCommand(strSQL, cnCustomers)
-            cnCustomers.Open()
+            Dim myCommand As New OleDbCommand(strSQL, cnVar)
+            cnVar.Open()
             myCommand.ExecuteNonQuery()
-            cnCustomers.Close()
+            cnVar.Close()
         Catch ex As Exception
             LogError("modUtils: " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
@@ -827,16 +827,16 @@ Module modUtils
         Try
             Dim strSQL As String
             strSQL = "select ID from " & TableName & " where " & FieldName & "='" & "*" & strPublicLoginID & "'"
-            Dim cnCustomers As New OleDb.OleDbConnection(strPublicConnectionString)
-            cnCustomers.Open()
-            Dim myCommand As New OleDbCommand(strSQL, cnCustomers)
-            Dim dtrCustomers As OleDbDataReader
-            dtrCustomers = myCommand.ExecuteReader()
-            If dtrCustomers.Read Then
-                GetMainID = dtrCustomers("ID")
+            Dim cnVar As New OleDb.OleDbConnection(strPublicConnectionString)
+            cnVar.Open()
+            Dim myCommand As New OleDbCommand(strSQL, cnVar)
+            Dim dtrVar As OleDbDataReader
+            dtrVar = myCommand.ExecuteReader()
+            If dtrVar.Read Then
+                GetMainID = dtrVar("ID")
             End If
-            dtrCustomers.Close()
-            cnCustomers.Close()
+            dtrVar.Close()
+            cnVar.Close()
         Catch ex As Exception
             LogError("modUtils: " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
