@@ -46,8 +46,8 @@ Module modUtils2
     End Function
     Public Function ValidEmailAddress(ByVal EmailAddress As String) As Boolean
         Dim booValidEmailAddress As Boolean = True
-        Dim strAddress5 As String = "^[a-zA-Z][\w\.-]*[a-zA-Z0-9]@[a-zA-Z0-9][\w\.-]*[a-zA-Z0-9]\.[a-zA-Z][a-zA-Z\.]*[a-zA-Z]$"
-        Dim emailAddressMatch As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(EmailAddress, strAddress5)
+        Dim strEmailPattern As String = "^[a-zA-Z][\w\.-]*[a-zA-Z0-9]@[a-zA-Z0-9][\w\.-]*[a-zA-Z0-9]\.[a-zA-Z][a-zA-Z\.]*[a-zA-Z]$"
+        Dim emailAddressMatch As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(EmailAddress, strEmailPattern)
         If emailAddressMatch.Success Then
             booValidEmailAddress = True
             'success
@@ -216,7 +216,7 @@ Module modUtils2
 
         Dim strBackupFromFileName As String
         Dim strBackupToFileName As String
-        Dim strfso As String
+        Dim strDateStamp As String
         Try
             strLocation = GetStringSetting("SettingsMain", "AutoBackupLocation")
 
@@ -228,16 +228,16 @@ Module modUtils2
             ' The current time's string form depends on the machine culture. Slashes become dashes
             ' and spaces and colons are removed, so the name has one stamp per second and holds no
             ' characters Windows forbids in file names.
-            strfso = DateTime.Now()
-            strfso = strfso.Replace("/", "-")
-            strfso = strfso.Replace(" ", "")
+            strDateStamp = DateTime.Now()
+            strDateStamp = strDateStamp.Replace("/", "-")
+            strDateStamp = strDateStamp.Replace(" ", "")
 
-            strfso = strfso.Replace(":", "")
+            strDateStamp = strDateStamp.Replace(":", "")
 
             ' The database in use is the connection string's Data Source.
             Dim dataSource As New System.Data.Common.DbConnectionStringBuilder With {.ConnectionString = strPublicConnectionString}
             strBackupFromFileName = CStr(dataSource("Data Source")).Replace("\"c, Path.DirectorySeparatorChar)
-            strBackupToFileName = (strLocation & "\SYSAFENAppsBackup" & strfso & Path.GetExtension(strBackupFromFileName)).Replace("\"c, Path.DirectorySeparatorChar)
+            strBackupToFileName = (strLocation & "\SYSAFENAppsBackup" & strDateStamp & Path.GetExtension(strBackupFromFileName)).Replace("\"c, Path.DirectorySeparatorChar)
             If File.Exists(strBackupFromFileName) Then
                 ' Copy does not overwrite, so a second backup within the same second throws. The
                 ' Catch swallows that, as it does a missing backup folder.
