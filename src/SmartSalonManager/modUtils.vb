@@ -627,16 +627,16 @@ Module modUtils
         Try
             Dim strSQL As String
             strSQL = "Select * from SettingsMain"
-            Dim cnItems As New System.Data.OleDb.OleDbConnection(strPublicConnectionString)
-            cnItems.Open()
-            Dim myCommand As New System.Data.OleDb.OleDbCommand(strSQL, cnItems)
-            Dim dtrItems As System.Data.OleDb.OleDbDataReader
-            dtrItems = myCommand.ExecuteReader()
-            If dtrItems.Read Then
-                GetTextSetting = "" & dtrItems.Item(FieldName)
+            Dim cnSettings As New System.Data.OleDb.OleDbConnection(strPublicConnectionString)
+            cnSettings.Open()
+            Dim myCommand As New System.Data.OleDb.OleDbCommand(strSQL, cnSettings)
+            Dim dtrSettings As System.Data.OleDb.OleDbDataReader
+            dtrSettings = myCommand.ExecuteReader()
+            If dtrSettings.Read Then
+                GetTextSetting = "" & dtrSettings.Item(FieldName)
             End If
-            dtrItems.Close()
-            cnItems.Close()
+            dtrSettings.Close()
+            cnSettings.Close()
         Catch ex As Exception
             LogError("modUtils: " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
@@ -691,11 +691,11 @@ Module modUtils
     End Function
     Function SaveTextToFile(ByVal strData As String, ByVal FullPath As String, Optional ByRef ErrInfo As String = "") As Boolean
         Dim bAns As Boolean = False
-        Dim objReader As StreamWriter
+        Dim objWriter As StreamWriter
         Try
-            objReader = New StreamWriter(FullPath)
-            objReader.Write(strData)
-            objReader.Close()
+            objWriter = New StreamWriter(FullPath)
+            objWriter.Write(strData)
+            objWriter.Close()
             bAns = True
         Catch Ex As Exception
             ' Handle errors here
