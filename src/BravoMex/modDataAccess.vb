@@ -49,15 +49,15 @@ Module modDataAccess
     ''' </summary>
     Public Sub RunOnlineSQL(ByVal SQL As String, ByVal ProcedureName As String, ByVal ConnectionString As String)
         Try
-            Dim oleDBCon As New SqlClient.SqlConnection
-            Dim oleDBCmd As New SqlClient.SqlCommand
+            Dim sqlCon As New SqlClient.SqlConnection
+            Dim sqlCmd As New SqlClient.SqlCommand
 
-            oleDBCon = New SqlClient.SqlConnection(ConnectionString)
-            Using oleDBCon
-                oleDBCon.Open()
-                oleDBCmd = New SqlClient.SqlCommand(SQL, oleDBCon)
-                oleDBCmd.ExecuteNonQuery()
-                oleDBCon.Close()
+            sqlCon = New SqlClient.SqlConnection(ConnectionString)
+            Using sqlCon
+                sqlCon.Open()
+                sqlCmd = New SqlClient.SqlCommand(SQL, sqlCon)
+                sqlCmd.ExecuteNonQuery()
+                sqlCon.Close()
             End Using
         Catch ex As Exception
             Dim strProcName As String
