@@ -93,8 +93,8 @@ Public Class SecurityProcs
             ' error happened.
             Dim el As New renveNix.ErrorLogging
             Dim strAppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            el.LogError(strAppName, strMethodName, ex.Message.ToString)
+            Dim strMethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(strAppName, strMethodName, ex.Message)
         End Try
 
     End Sub

@@ -117,8 +117,8 @@ Public Class frmToolsLogin
             booPassValidation = False
             Dim el As New renveNix.ErrorLogging
             Dim source As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodType As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            el.LogError(source, methodType, excp.Message.ToString)
+            Dim methodType As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(source, methodType, excp.Message)
             MsgBox("There was an error processing your login. Please try again.")
         End Try
 

@@ -22,7 +22,7 @@ Module modDataAccess
             ' The log records the assembly name and this method's own name, alongside the
             ' exception message.
             strProcName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            objError.LogError(strProcName, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+            objError.LogError(strProcName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -63,7 +63,7 @@ Module modDataAccess
             Dim strProcName As String
             Dim objError As New renveNix.ErrorLogging
             strProcName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            objError.LogError(strProcName, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+            objError.LogError(strProcName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
         End Try
     End Sub
 End Module
