@@ -53,8 +53,8 @@ Public Class frmEmail
     Catch ex As Exception
       Dim objLog As New renveNix.ErrorLogging
       strAppName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-      strMethodName = Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-      objLog.LogError(strAppName, strMethodName, ex.Message.ToString())
+      strMethodName = Reflection.MethodBase.GetCurrentMethod.Name
+      objLog.LogError(strAppName, strMethodName, ex.Message)
     End Try
 
   End Sub
@@ -117,8 +117,8 @@ Public Class frmEmail
       Dim strMethodName As String
       Dim objLog As New renveNix.ErrorLogging
       strAppName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-      strMethodName = Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-      objLog.LogError(strAppName, strMethodName, ex.Message.ToString())
+      strMethodName = Reflection.MethodBase.GetCurrentMethod.Name
+      objLog.LogError(strAppName, strMethodName, ex.Message)
     End Try
 
     ' This runs even after an error, and then the form closes.
@@ -139,7 +139,7 @@ Public Class frmEmail
     strSQL = strSQL & ")"
 
     Dim objSQL As New renveNix.RunSql(PublicVars.PublicConnectionString)
-    objSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+    objSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
 
   End Sub
 
@@ -165,8 +165,8 @@ Public Class frmEmail
       Dim strMethodName As String
       Dim objLog As New renveNix.ErrorLogging
       strAppName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-      strMethodName = Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-      objLog.LogError(strAppName, strMethodName, ex.Message.ToString())
+      strMethodName = Reflection.MethodBase.GetCurrentMethod.Name
+      objLog.LogError(strAppName, strMethodName, ex.Message)
     End Try
 
     Dim objUtils As New renveNix.Utils
@@ -186,7 +186,7 @@ Public Class frmEmail
     strSQL = strSQL & "'" & Replace(EmailAddress, "'", "''") & "')"
 
     Dim objSQL As New renveNix.RunSql(PublicVars.PublicConnectionString)
-    objSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+    objSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
   End Sub
 
   Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -205,7 +205,7 @@ Public Class frmEmail
       ' The ID is the key of the list item selected last.
       strSQL = "DELETE FROM tmpMarketingEmail" & PublicVars.PublicLoginID & " where ID=" & intMarketingEmailID
       Dim objSQL As New renveNix.RunSql(PublicVars.PublicConnectionString)
-      objSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+      objSQL.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod.Name)
 
       Dim objUtils As New renveNix.Utils
       objUtils.PauseTime(0)

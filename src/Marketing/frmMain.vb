@@ -108,9 +108,9 @@ Public Class frmMain
             Dim objError = New ErrorLogging
 
             strProject = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+            strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name
 
-            objError.LogError(strProject, strMethod, ex.Message.ToString)
+            objError.LogError(strProject, strMethod, ex.Message)
 
         End Try
 
@@ -135,9 +135,9 @@ Public Class frmMain
             Dim objError = New ErrorLogging
 
             strProject = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+            strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name
 
-            objError.LogError(strProject, strMethod, ex.Message.ToString)
+            objError.LogError(strProject, strMethod, ex.Message)
 
         End Try
 
@@ -162,9 +162,9 @@ Public Class frmMain
             Dim objError = New ErrorLogging
 
             strProject = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+            strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name
 
-            objError.LogError(strProject, strMethod, ex.Message.ToString)
+            objError.LogError(strProject, strMethod, ex.Message)
 
         End Try
 
@@ -192,9 +192,9 @@ Public Class frmMain
             Dim objError = New ErrorLogging
 
             strProject = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+            strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name
 
-            objError.LogError(strProject, strMethod, ex.Message.ToString)
+            objError.LogError(strProject, strMethod, ex.Message)
 
         End Try
 
@@ -236,9 +236,9 @@ Public Class frmMain
                 Dim objError = New ErrorLogging
 
                 strProject = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+                strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name
 
-                objError.LogError(strProject, strMethod, ex.Message.ToString)
+                objError.LogError(strProject, strMethod, ex.Message)
 
             End Try
         ElseIf strSelectionType = "state" Then
@@ -264,9 +264,9 @@ Public Class frmMain
                 Dim objError = New ErrorLogging
 
                 strProject = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+                strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name
 
-                objError.LogError(strProject, strMethod, ex.Message.ToString)
+                objError.LogError(strProject, strMethod, ex.Message)
 
             End Try
         ElseIf strSelectionType = "postalcode" Then
@@ -292,9 +292,9 @@ Public Class frmMain
                 Dim objError = New ErrorLogging
 
                 strProject = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+                strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name
 
-                objError.LogError(strProject, strMethod, ex.Message.ToString)
+                objError.LogError(strProject, strMethod, ex.Message)
 
             End Try
         End If
@@ -336,9 +336,9 @@ Public Class frmMain
                 Dim objError = New ErrorLogging
 
                 strProject = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+                strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name
 
-                objError.LogError(strProject, strMethod, ex.Message.ToString)
+                objError.LogError(strProject, strMethod, ex.Message)
 
             End Try
         End If
@@ -377,9 +377,9 @@ Public Class frmMain
                 Dim objError = New ErrorLogging
 
                 strProject = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+                strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name
 
-                objError.LogError(strProject, strMethod, ex.Message.ToString)
+                objError.LogError(strProject, strMethod, ex.Message)
 
             End Try
         End If
@@ -421,9 +421,9 @@ Public Class frmMain
             Dim objError = New ErrorLogging
 
             strProject = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+            strMethod = System.Reflection.MethodBase.GetCurrentMethod.Name
 
-            objError.LogError(strProject, strMethod, ex.Message.ToString)
+            objError.LogError(strProject, strMethod, ex.Message)
 
         End Try
 
@@ -665,7 +665,7 @@ Public Class frmMain
         strSQL &= "[FullName] nvarchar(100),"
         strSQL &= "[Email] nvarchar(50)"
         Dim objRunSQL As New RunSql(PublicVars.PublicConnectionString)
-        objRunSQL.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        objRunSQL.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 
