@@ -45,7 +45,6 @@ Public Class frmMain
 
         booExitFirstRun = False
 
-        Dim s As New Security(PublicConnectionString)
         ValidateSecurity()
 
         Me.SoftwareTypeDisables()
@@ -339,9 +338,7 @@ Public Class frmMain
             Exit Sub
         End If
 
-        Dim en As New Enums
-
-        Dim frm As New Customers.frmMain(PublicConnectionString, "se", PublicLoginID, 10, PublicSoftwareType)
+        Dim frm As New Customers.frmMain(PublicConnectionString, "se", PublicLoginID, Enums.EquipmentTypes.Equipment, PublicSoftwareType)
         frm.ShowDialog()
 
     End Sub
@@ -374,7 +371,7 @@ Public Class frmMain
             Exit Sub
         End If
 
-        Dim frm As New Items.frmMain(PublicConnectionString, "se", PublicLoginID, 10, PublicSoftwareType)
+        Dim frm As New Items.frmMain(PublicConnectionString, "se", PublicLoginID, Enums.ItemTypes.Labor, PublicSoftwareType)
         frm.ShowDialog()
 
 
@@ -391,7 +388,7 @@ Public Class frmMain
             Exit Sub
         End If
 
-        Dim frm As New Items.frmMain(PublicConnectionString, "se", PublicLoginID, 5, PublicSoftwareType)
+        Dim frm As New Items.frmMain(PublicConnectionString, "se", PublicLoginID, Enums.ItemTypes.Parts, PublicSoftwareType)
 
         frm.ShowDialog()
 
@@ -409,7 +406,7 @@ Public Class frmMain
             Exit Sub
         End If
 
-        Dim frm As New Items.frmMain(PublicConnectionString, "se", PublicLoginID, 15, PublicSoftwareType)
+        Dim frm As New Items.frmMain(PublicConnectionString, "se", PublicLoginID, Enums.ItemTypes.Sublets, PublicSoftwareType)
 
         frm.ShowDialog()
 
@@ -434,7 +431,7 @@ Public Class frmMain
         End If
 
 
-        Dim frm As New Items.frmMain(PublicConnectionString, "se", PublicLoginID, 25, PublicSoftwareType)
+        Dim frm As New Items.frmMain(PublicConnectionString, "se", PublicLoginID, Enums.ItemTypes.MiscItems, PublicSoftwareType)
 
         frm.ShowDialog()
 
@@ -498,7 +495,7 @@ Public Class frmMain
         End If
 
 
-        Dim frm As New Orders.frmMain(PublicConnectionString, "se", PublicLoginID, 5, PublicSoftwareType)
+        Dim frm As New Orders.frmMain(PublicConnectionString, "se", PublicLoginID, Enums.OrderTypes.Estimate, PublicSoftwareType)
 
         frm.ShowDialog()
     End Sub
@@ -511,7 +508,7 @@ Public Class frmMain
             Exit Sub
         End If
 
-        Dim frm As New Orders.frmMain(PublicConnectionString, "se", PublicLoginID, 10, PublicSoftwareType)
+        Dim frm As New Orders.frmMain(PublicConnectionString, "se", PublicLoginID, Enums.OrderTypes.Invoice, PublicSoftwareType)
 
         frm.ShowDialog()
 
@@ -589,7 +586,7 @@ Public Class frmMain
 
     Private Sub SettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingsToolStripMenuItem.Click
 
-        Dim frm As New Settings.frmMain2(PublicConnectionString, PublicSoftwareType, "se", 10, PublicLoginID)
+        Dim frm As New Settings.frmMain2(PublicConnectionString, PublicSoftwareType, "se", Enums.ApplicationName.EquipmentRepair, PublicLoginID)
         frm.ShowDialog()
 
     End Sub

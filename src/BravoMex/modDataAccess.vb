@@ -22,7 +22,7 @@ Module modDataAccess
             ' The log records the assembly name and this method's own name, alongside the
             ' exception message.
             strProcName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            objError.LogError(strProcName, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+            objError.LogError(strProcName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -49,21 +49,21 @@ Module modDataAccess
     ''' </summary>
     Public Sub RunOnlineSQL(ByVal SQL As String, ByVal ProcedureName As String, ByVal ConnectionString As String)
         Try
-            Dim oleDBCon As New SqlClient.SqlConnection
-            Dim oleDBCmd As New SqlClient.SqlCommand
+            Dim sqlCon As New SqlClient.SqlConnection
+            Dim sqlCmd As New SqlClient.SqlCommand
 
-            oleDBCon = New SqlClient.SqlConnection(ConnectionString)
-            Using oleDBCon
-                oleDBCon.Open()
-                oleDBCmd = New SqlClient.SqlCommand(SQL, oleDBCon)
-                oleDBCmd.ExecuteNonQuery()
-                oleDBCon.Close()
+            sqlCon = New SqlClient.SqlConnection(ConnectionString)
+            Using sqlCon
+                sqlCon.Open()
+                sqlCmd = New SqlClient.SqlCommand(SQL, sqlCon)
+                sqlCmd.ExecuteNonQuery()
+                sqlCon.Close()
             End Using
         Catch ex As Exception
             Dim strProcName As String
             Dim objError As New renveNix.ErrorLogging
             strProcName = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            objError.LogError(strProcName, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+            objError.LogError(strProcName, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
         End Try
     End Sub
 End Module

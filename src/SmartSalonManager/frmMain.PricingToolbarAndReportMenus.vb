@@ -6,22 +6,22 @@ Partial Public Class frmMain
 #Region "CleanupJunk"
     Private Sub ChangeBackToNormalPrice()
         'clean out sale items
-        Dim cApptProc As New TranslateDates
+        Dim objTranslatedDates As New TranslateDates
         Try
             strSQL = "select ID, Price, SalePrice, SaleStartDate, SaleEndDate, NormalPrice, CurrentPricingType " & _
                      "from ItemsMain " & _
-                     "where ItemType='Services' and CurrentPricingType = 'Sales Pricing' and '" & cApptProc.MakeUSDate(Date.Now.ToShortDateString) & "' > SaleEndDate"
+                     "where ItemType='Services' and CurrentPricingType = 'Sales Pricing' and '" & objTranslatedDates.MakeUSDate(Date.Now.ToShortDateString) & "' > SaleEndDate"
             Using cn As New OleDb.OleDbConnection(strPublicConnectionString)
                 cn.Open()
                 Dim cmd As New OleDb.OleDbCommand(strSQL, cn)
                 Dim oRead As OleDb.OleDbDataReader
-                Dim strPrice As String
+                Dim strSQLUpdate As String
                 oRead = cmd.ExecuteReader
                 Do While oRead.Read
                     If oRead("SaleEndDate") < Date.Now Then
                         If Val(oRead("Price")) <> Val(oRead("SalePrice")) Then
-                            strPrice = ("Update ItemsMain SET Price=" & oRead("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead("ID"))
-                            RunSQL(strPrice, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+                            strSQLUpdate = ("Update ItemsMain SET Price=" & oRead("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead("ID"))
+                            RunSQL(strSQLUpdate, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
                         End If
                     End If
                 Loop
@@ -29,12 +29,12 @@ Partial Public Class frmMain
                 cn.Close()
             End Using
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
         Try
             strSQL = "select ID, Price, SalePrice, SaleStartDate, SaleEndDate, NormalPrice, CurrentPricingType " & _
                      "from ItemsMain " & _
-                     "where CurrentPricingType = 'Sales Pricing' and '" & cApptProc.MakeUSDate(Date.Now.ToShortDateString) & "' > SaleEndDate"
+                     "where CurrentPricingType = 'Sales Pricing' and '" & objTranslatedDates.MakeUSDate(Date.Now.ToShortDateString) & "' > SaleEndDate"
 
 
 
@@ -43,13 +43,13 @@ Partial Public Class frmMain
                 cn2.Open()
                 Dim cmd2 As New OleDb.OleDbCommand(strSQL, cn2)
                 Dim oRead2 As OleDb.OleDbDataReader
-                Dim strPrice2 As String
+                Dim strSQLUpdate2 As String
                 oRead2 = cmd2.ExecuteReader
                 Do While oRead2.Read
                     If oRead2("SaleEndDate") < Date.Now Then
                         If Val(oRead2("Price")) <> Val(oRead2("SalePrice")) Then
-                            strPrice2 = ("Update ItemsMain SET Price=" & oRead2("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead2("ID"))
-                            RunSQL(strPrice2, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+                            strSQLUpdate2 = ("Update ItemsMain SET Price=" & oRead2("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead2("ID"))
+                            RunSQL(strSQLUpdate2, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
                         End If
                     End If
                 Loop
@@ -57,23 +57,23 @@ Partial Public Class frmMain
                 cn2.Close()
             End Using
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
         Try
             strSQL = "select ID, Price, SalePrice, SaleStartDate, SaleEndDate, NormalPrice, CurrentPricingType " & _
                      "from ItemsMain " & _
-                     "where ItemType='Product' and CurrentPricingType = 'Sales Pricing' and '" & cApptProc.MakeUSDate(Date.Now.ToShortDateString) & "' > SaleEndDate"
+                     "where ItemType='Product' and CurrentPricingType = 'Sales Pricing' and '" & objTranslatedDates.MakeUSDate(Date.Now.ToShortDateString) & "' > SaleEndDate"
             Using cn As New OleDb.OleDbConnection(strPublicConnectionString)
                 cn.Open()
                 Dim cmd As New OleDb.OleDbCommand(strSQL, cn)
                 Dim oRead As OleDb.OleDbDataReader
-                Dim strPrice As String
+                Dim strSQLUpdate As String
                 oRead = cmd.ExecuteReader
                 Do While oRead.Read
                     If oRead("SaleEndDate") < Date.Now Then
                         If Val(oRead("Price")) <> Val(oRead("SalePrice")) Then
-                            strPrice = ("Update ItemsMain SET Price=" & oRead("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead("ID"))
-                            RunSQL(strPrice, Me.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
+                            strSQLUpdate = ("Update ItemsMain SET Price=" & oRead("NormalPrice") & ", CurrentPricingType='Normal Pricing' where ID=" & oRead("ID"))
+                            RunSQL(strSQLUpdate, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
                         End If
                     End If
                 Loop
@@ -81,7 +81,7 @@ Partial Public Class frmMain
                 cn.Close()
             End Using
         Catch ex As Exception
-            LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+            LogError(Me.Name & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
     End Sub
 #End Region
@@ -173,8 +173,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub AppointmentSchedulingToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AppointmentSchedulingToolStripMenuItem.Click
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.WriteSingleIntegerItem("Option1Numeric", 30)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.WriteSingleIntegerItem("Option1Numeric", renveNix.Enums.HelpDocumentTypes.Scheduling)
         modProc.LoadModule("Help")
     End Sub
 
@@ -266,7 +266,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ToolStripButtonSuppliers_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButtonSuppliers.Click
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadModule("Suppliers")
     End Sub
 
@@ -281,7 +281,7 @@ Partial Public Class frmMain
             Dim expr As New UtilProcs
             expr.ExpressVersion()
         Else
-            Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
+            Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
             modProc.LoadModule("Sales Tickets")
         End If
     End Sub
@@ -293,8 +293,8 @@ Partial Public Class frmMain
                 Exit Sub
             End If
         End If
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.WriteSingleIntegerItem("Option1Numeric", 5)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.WriteSingleIntegerItem("Option1Numeric", renveNix.Enums.ItemTypes.Products)
         modProc.LoadModule("Items")
     End Sub
 
@@ -305,7 +305,7 @@ Partial Public Class frmMain
                 Exit Sub
             End If
         End If
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadModule("Employees")
     End Sub
 
@@ -320,7 +320,7 @@ Partial Public Class frmMain
             Dim expr As New UtilProcs
             expr.ExpressVersion()
         Else
-            Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
+            Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
             modProc.LoadModule("Marketing")
         End If
     End Sub
@@ -332,8 +332,7 @@ Partial Public Class frmMain
                 Exit Sub
             End If
         End If
-        Dim modArg As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.WriteSingleIntegerItem("Option1Numeric", 5)
         modProc.LoadModule("Customers")
     End Sub
@@ -345,8 +344,7 @@ Partial Public Class frmMain
                 Exit Sub
             End If
         End If
-        Dim cEnums As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.WriteSingleIntegerItem("Option1Numeric", 5)
         modProc.LoadModule("Scheduling")
 
@@ -361,8 +359,8 @@ Partial Public Class frmMain
                 Exit Sub
             End If
         End If
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.WriteSingleIntegerItem("Option1Numeric", 10)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.WriteSingleIntegerItem("Option1Numeric", renveNix.Enums.ItemTypes.Services)
         modProc.LoadModule("Items")
     End Sub
 
@@ -373,8 +371,8 @@ Partial Public Class frmMain
                 Exit Sub
             End If
         End If
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.WriteSingleIntegerItem("Option1Numeric", 45)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.WriteSingleIntegerItem("Option1Numeric", renveNix.Enums.ItemTypes.ServicePackages)
         modProc.LoadModule("Items")
     End Sub
 
@@ -385,7 +383,7 @@ Partial Public Class frmMain
                 Exit Sub
             End If
         End If
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
         modProc.LoadModule("GiftCerts")
 
     End Sub
@@ -415,87 +413,73 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub NoShowsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles NoShowsToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(105)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.NoShow)
     End Sub
 
     Private Sub ClientListToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ClientListToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(0)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.CustomerList)
     End Sub
 
     Private Sub ToolStripMenuItem2_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem2.Click
-        Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(110)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.LastVisit)
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem3.Click
-        Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(120)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.DeletedAppointments)
     End Sub
 
     Private Sub ToolStripMenuItem4_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem4.Click
-        Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(125)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.Visits)
     End Sub
 
     Private Sub EmployeeScheduleToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EmployeeScheduleToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(130)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.EmployeeSchedule)
     End Sub
 
     Private Sub LastVisitToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles LastVisitToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(110)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.LastVisit)
     End Sub
 
     Private Sub ToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem1.Click
-        Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(105)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.NoShow)
     End Sub
 
     Private Sub VisitsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles VisitsToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(125)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.Visits)
     End Sub
 
     Private Sub DeletedAppointmentsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DeletedAppointmentsToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(120)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.DeletedAppointments)
     End Sub
 
     Private Sub ListToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ListToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(10)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.EmployeeList)
     End Sub
 
     Private Sub OpenAppointmentsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles OpenAppointmentsToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(135)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.OpenAppointments)
     End Sub
 
     Private Sub ProductListToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ProductListToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(20, "Parts")
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.ItemsList, "Parts")
     End Sub
 
     Private Sub ProductReorderToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ProductReorderToolStripMenuItem.Click
-        Dim cargs As New renveNix.Enums
-        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, 15)
-        modProc.LoadReportModule(30)
+        Dim modProc As New ModuleArguments(strPublicConnectionString, strPublicLoginID, renveNix.Enums.ApplicationName.Salon)
+        modProc.LoadReportModule(renveNix.Enums.ReportNames.PartsReorder)
     End Sub
 
     Private Sub SupplierListToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SupplierListToolStripMenuItem.Click
