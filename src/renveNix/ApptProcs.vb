@@ -107,7 +107,7 @@ Public Class ApptProcs
         End If
     End Sub
     Private Function GetRefID(ByVal ApptID As Integer)
-        Dim intResults As Object = 0
+        Dim results As Object = 0
         Dim sqlText As String = String.Empty
         sqlText = "SELECT ID, RefID from AppointmentsMain where ID=" & ApptID
         Try
@@ -116,7 +116,7 @@ Public Class ApptProcs
             ds = New DataSet
             ds = dbRead.ReadData(sqlText)
             For Each pRow As DataRow In ds.Tables(0).Rows
-                intResults = pRow("RefID")
+                results = pRow("RefID")
             Next
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
@@ -124,10 +124,10 @@ Public Class ApptProcs
             Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
             log.LogError(assemblyname, methodName, ex.Message.ToString)
         End Try
-        Return intResults
+        Return results
     End Function
     Private Function GetApptEmployeeName(ByVal ApptID As Integer)
-        Dim intResults As Object = ""
+        Dim results As Object = ""
         Dim sqlText As String = String.Empty
         sqlText = "SELECT ID, EmployeeName from AppointmentsMain where ID=" & ApptID
         Try
@@ -136,7 +136,7 @@ Public Class ApptProcs
             ds = New DataSet
             ds = dbRead.ReadData(sqlText)
             For Each pRow As DataRow In ds.Tables(0).Rows
-                intResults = pRow("EmployeeName")
+                results = pRow("EmployeeName")
             Next
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
@@ -144,7 +144,7 @@ Public Class ApptProcs
             Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
             log.LogError(assemblyname, methodName, ex.Message.ToString)
         End Try
-        Return intResults
+        Return results
     End Function
 
     Private Sub GetItemInfo(ByVal ItemID As Integer)
@@ -247,7 +247,7 @@ Public Class ApptProcs
         sql.RunQuery(sqlString, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
     End Sub
     Public Function GetCustomerContactPhone(ByVal CustomerID As Integer)
-        Dim intResults As Object = String.Empty
+        Dim results As Object = String.Empty
         Dim sqlText As String = String.Empty
         sqlText = "select ID, ContactPhone from CustomersMain where ID=" & CustomerID
         Try
@@ -256,7 +256,7 @@ Public Class ApptProcs
             ds = New DataSet
             ds = dbRead.ReadData(sqlText)
             For Each pRow As DataRow In ds.Tables(0).Rows
-                intResults = "" & pRow("ContactPhone")
+                results = "" & pRow("ContactPhone")
             Next
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
@@ -264,7 +264,7 @@ Public Class ApptProcs
             Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
             log.LogError(assemblyname, methodName, ex.Message.ToString)
         End Try
-        Return intResults
+        Return results
     End Function
     Public Function GetConstants(ByVal Data As String, ByVal CustomerName As String, ByVal ApptDate As Date, ByVal ApptTime As String, ByVal Employee As String, ByVal Phone As String, ByVal Email As String, ByVal Service1 As String, ByVal Service2 As String, ByVal Service3 As String, ByVal Service4 As String, ByVal Service5 As String)
         Dim Answer As Object = ""
@@ -305,7 +305,7 @@ Public Class ApptProcs
         Return myID
     End Function
     Public Function GetCustomerFirstVehicle(ByVal CustomerID As Integer)
-        Dim intResults As Object = String.Empty
+        Dim results As Object = String.Empty
         Dim sqlText As String = String.Empty
         sqlText = "Select ID, ImageName from CustomersVehicles where CustomerID=" & CustomerID
         Try
@@ -314,7 +314,7 @@ Public Class ApptProcs
             ds = New DataSet
             ds = dbRead.ReadData(sqlText)
             For Each pRow As DataRow In ds.Tables(0).Rows
-                intResults = "" & pRow("ImageName")
+                results = "" & pRow("ImageName")
             Next
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
@@ -322,7 +322,7 @@ Public Class ApptProcs
             Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
             log.LogError(assemblyname, methodName, ex.Message.ToString)
         End Try
-        Return intResults
+        Return results
     End Function
 
     Public Sub GetWeekMonthViewDates(ByVal DateClicked As DateTime, ByVal ViewType As Integer)
@@ -654,7 +654,7 @@ System.DateTime
     End Function
 
     Public Function GetRecurringID(ByVal refID_1 As String) As Integer
-        Dim intResults As Integer = 0
+        Dim results As Integer = 0
         Dim sqlText As String = "SELECT ID, RecurringID from AppointmentsMain where RefID='" & QuoteText(refID_1) & "'"
         Try
             Dim ds As DataSet
@@ -662,7 +662,7 @@ System.DateTime
             ds = New DataSet
             ds = dbRead.ReadData(sqlText)
             For Each pRow As DataRow In ds.Tables(0).Rows
-                intResults = CInt(Val("" & pRow("RecurringID")))
+                results = CInt(Val("" & pRow("RecurringID")))
             Next
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
@@ -670,7 +670,7 @@ System.DateTime
             Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
             log.LogError(assemblyname, methodName, ex.Message.ToString)
         End Try
-        Return intResults
+        Return results
     End Function
     Public Function GetApptMessage(ByVal customerID_1 As Object) As String
         Dim customerName As String = String.Empty
@@ -787,7 +787,7 @@ System.DateTime
     End Function
 
     Public Function GetTotals(ByVal RefID As String, ByVal TotalField As String) As Double
-        Dim intResults As Double = 0.0D
+        Dim results As Double = 0.0D
         Dim sqlText As String = String.Empty
         sqlText = "select ID, Service1ID, Service2ID, Service3ID, Service4ID, Service5ID from AppointmentsMain where RefID='" & QuoteText(RefID) & "'"
         Try
@@ -797,19 +797,19 @@ System.DateTime
             ds = dbRead.ReadData(sqlText)
             For Each pRow As DataRow In ds.Tables(0).Rows
                 If Val("" & pRow("Service1ID")) <> 0 Then
-                    intResults += GetTotals(pRow("Service1ID"), TotalField)
+                    results += GetTotals(pRow("Service1ID"), TotalField)
                 End If
                 If Val("" & pRow("Service2ID")) <> 0 Then
-                    intResults += GetTotals(pRow("Service1ID"), TotalField)
+                    results += GetTotals(pRow("Service1ID"), TotalField)
                 End If
                 If Val("" & pRow("Service3ID")) <> 0 Then
-                    intResults += GetTotals(pRow("Service1ID"), TotalField)
+                    results += GetTotals(pRow("Service1ID"), TotalField)
                 End If
                 If Val("" & pRow("Service4ID")) <> 0 Then
-                    intResults += GetTotals(pRow("Service1ID"), TotalField)
+                    results += GetTotals(pRow("Service1ID"), TotalField)
                 End If
                 If Val("" & pRow("Service5ID")) <> 0 Then
-                    intResults += GetTotals(pRow("Service1ID"), TotalField)
+                    results += GetTotals(pRow("Service1ID"), TotalField)
                 End If
 
             Next
@@ -819,7 +819,7 @@ System.DateTime
             Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
             log.LogError(assemblyname, methodName, ex.Message.ToString)
         End Try
-        Return intResults
+        Return results
     End Function
 
 End Class

@@ -22,7 +22,7 @@ Public Class DBGetSetCommon
     ''' </summary>
     Public Function GetMainID(TableName As String, FieldName As String, strLoginID As String)
         Dim strSQL As String
-        Dim strID As Object = 0
+        Dim mainID As Object = 0
 
         strSQL = "Insert into " & TableName & " ("
         strSQL = strSQL & FieldName & ""
@@ -46,7 +46,7 @@ Public Class DBGetSetCommon
             ds = rabeclass.ReadData(strSQL)
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
-                strID = dr.Item("ID")
+                mainID = dr.Item("ID")
             Next
         Catch ex As Exception
             Dim sysafenError As New ErrorLogging
@@ -54,7 +54,7 @@ Public Class DBGetSetCommon
             Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
             sysafenError.LogError(ApplicationName, MethodName, ex.Message.ToString)
         End Try
-        Return strID
+        Return mainID
 
     End Function
 
@@ -94,7 +94,7 @@ Public Class DBGetSetCommon
     ''' one wins.
     ''' </summary>
     Public Function GetSettings2(FieldName As String)
-        Dim strReturnValue As Object = ""
+        Dim returnValue As Object = ""
         Dim strSQL As String = "Select ID, " & FieldName & " from Settings2"
         Try
             Dim rabeclass As New GetData(ConnectionString)
@@ -102,7 +102,7 @@ Public Class DBGetSetCommon
             ds = rabeclass.ReadData(strSQL)
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
-                strReturnValue = "" & dr.Item(FieldName)
+                returnValue = "" & dr.Item(FieldName)
 
             Next
         Catch ex As Exception
@@ -111,7 +111,7 @@ Public Class DBGetSetCommon
             Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
             sysafenError.LogError(ApplicationName, MethodName, ex.Message.ToString)
         End Try
-        Return strReturnValue
+        Return returnValue
     End Function
 
 
@@ -120,7 +120,7 @@ Public Class DBGetSetCommon
     ''' value is returned without conversion.
     ''' </summary>
     Public Function GetBooleanSetting(Table As String, FieldName As String)
-        Dim strReturnValue As Object = False
+        Dim returnValue As Object = False
         Dim strSQL As String = "Select " & FieldName & " from " & Table
         Try
             Dim rabeclass As New GetData(ConnectionString)
@@ -129,7 +129,7 @@ Public Class DBGetSetCommon
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
                 If Not IsDBNull(dr.Item(FieldName)) Then
-                    strReturnValue = dr.Item(FieldName)
+                    returnValue = dr.Item(FieldName)
                 End If
             Next
         Catch ex As Exception
@@ -138,11 +138,11 @@ Public Class DBGetSetCommon
             Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
             sysafenError.LogError(ApplicationName, MethodName, ex.Message.ToString)
         End Try
-        Return strReturnValue
+        Return returnValue
     End Function
 
     Public Function GetNumberSetting(Table As String, FieldName As String)
-        Dim strReturnValue As Object = 0
+        Dim returnValue As Object = 0
         Dim strSQL As String = "Select " & FieldName & " from " & Table
         Try
             Dim rabeclass As New GetData(ConnectionString)
@@ -152,7 +152,7 @@ Public Class DBGetSetCommon
             For Each dr In ds.Tables(0).Rows
                 ' Val gives 0 for null or non-numeric text and reads leading digits, so
                 ' "12abc" becomes 12.
-                strReturnValue = Val("" & dr.Item(FieldName))
+                returnValue = Val("" & dr.Item(FieldName))
 
             Next
         Catch ex As Exception
@@ -161,14 +161,14 @@ Public Class DBGetSetCommon
             Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
             sysafenError.LogError(ApplicationName, MethodName, ex.Message.ToString)
         End Try
-        Return strReturnValue
+        Return returnValue
     End Function
 
     ''' <summary>
     ''' Returns "" on failure or with no rows. A null becomes "".
     ''' </summary>
     Public Function GetStringSetting(Table As String, FieldName As String)
-        Dim strReturnValue As Object = ""
+        Dim returnValue As Object = ""
         Dim strSQL As String = "Select " & FieldName & " from " & Table
         Try
             Dim rabeclass As New GetData(ConnectionString)
@@ -176,7 +176,7 @@ Public Class DBGetSetCommon
             ds = rabeclass.ReadData(strSQL)
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
-                strReturnValue = "" & dr.Item(FieldName)
+                returnValue = "" & dr.Item(FieldName)
             Next
         Catch ex As Exception
             Dim sysafenError As New ErrorLogging
@@ -184,7 +184,7 @@ Public Class DBGetSetCommon
             Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
             sysafenError.LogError(ApplicationName, MethodName, ex.Message.ToString)
         End Try
-        Return strReturnValue
+        Return returnValue
     End Function
 
     Public Sub WriteTextSetting(Tablename As String, Fieldname As String, Value As String)
