@@ -20,9 +20,9 @@ Public Class DBGetSetBays
 
         Dim strSQL As String = ("Select * from BaysMain where ID=" & bayID)
         Try
-            Dim rabeclass As New GetData(ConnectionString)
+            Dim objGetData As New GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = rabeclass.ReadData(strSQL)
+            ds = objGetData.ReadData(strSQL)
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
                 ' Joining with "" turns a DBNull into an empty string.

@@ -41,9 +41,9 @@ Public Class DBGetSetCommon
         strSQL = "select ID from " & TableName & " where " & FieldName & "='*" & Replace(strLoginID, "'", "''") & "'"
         Try
 
-            Dim rabeclass As New GetData(ConnectionString)
+            Dim objGetData As New GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = rabeclass.ReadData(strSQL)
+            ds = objGetData.ReadData(strSQL)
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
                 mainID = dr.Item("ID")
@@ -65,9 +65,9 @@ Public Class DBGetSetCommon
     Public Function GetRecordCount(SQLStatement As String)
         Dim RecordCount As Object = 0
         Try
-            Dim rabeclass As New GetData(ConnectionString)
+            Dim objGetData As New GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = rabeclass.ReadData(SQLStatement)
+            ds = objGetData.ReadData(SQLStatement)
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
                 RecordCount = RecordCount + 1
@@ -97,9 +97,9 @@ Public Class DBGetSetCommon
         Dim returnValue As Object = ""
         Dim strSQL As String = "Select ID, " & FieldName & " from Settings2"
         Try
-            Dim rabeclass As New GetData(ConnectionString)
+            Dim objGetData As New GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = rabeclass.ReadData(strSQL)
+            ds = objGetData.ReadData(strSQL)
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
                 returnValue = "" & dr.Item(FieldName)
@@ -123,9 +123,9 @@ Public Class DBGetSetCommon
         Dim returnValue As Object = False
         Dim strSQL As String = "Select " & FieldName & " from " & Table
         Try
-            Dim rabeclass As New GetData(ConnectionString)
+            Dim objGetData As New GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = rabeclass.ReadData(strSQL)
+            ds = objGetData.ReadData(strSQL)
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
                 If Not IsDBNull(dr.Item(FieldName)) Then
@@ -145,9 +145,9 @@ Public Class DBGetSetCommon
         Dim returnValue As Object = 0
         Dim strSQL As String = "Select " & FieldName & " from " & Table
         Try
-            Dim rabeclass As New GetData(ConnectionString)
+            Dim objGetData As New GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = rabeclass.ReadData(strSQL)
+            ds = objGetData.ReadData(strSQL)
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
                 ' Val gives 0 for null or non-numeric text and reads leading digits, so
@@ -171,9 +171,9 @@ Public Class DBGetSetCommon
         Dim returnValue As Object = ""
         Dim strSQL As String = "Select " & FieldName & " from " & Table
         Try
-            Dim rabeclass As New GetData(ConnectionString)
+            Dim objGetData As New GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = rabeclass.ReadData(strSQL)
+            ds = objGetData.ReadData(strSQL)
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
                 returnValue = "" & dr.Item(FieldName)
@@ -205,9 +205,9 @@ Public Class DBGetSetCommon
         Dim strSQL As String
         strSQL = "Select ID from SettingsMain"
         Try
-            Dim rabeclass As New GetData(ConnectionString)
+            Dim objGetData As New GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = rabeclass.ReadData(strSQL)
+            ds = objGetData.ReadData(strSQL)
             If ds.Tables(0).Rows.Count > 0 Then
                 Flag = True
             Else
@@ -224,8 +224,8 @@ Public Class DBGetSetCommon
         'if fails, truncate
         Try
             Dim strsql As String = "DROP TABLE " & TableName
-            Dim rabeclass As New RunSql(ConnectionString)
-            rabeclass.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+            Dim objRunSql As New RunSql(ConnectionString)
+            objRunSql.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
         Catch ex As Exception
             ' Runs only if the drop call raises an exception.
             TruncateTable(TableName)
@@ -238,8 +238,8 @@ Public Class DBGetSetCommon
     Public Sub TruncateTable(TableName As String)
         'empty table
         Dim strsql As String = "DELETE from " & TableName
-        Dim rabeclass As New RunSql(ConnectionString)
-        rabeclass.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        Dim objRunSql As New RunSql(ConnectionString)
+        objRunSql.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
     End Sub
 
     ''' <summary>
@@ -248,8 +248,8 @@ Public Class DBGetSetCommon
     ''' </summary>
     Public Sub DeleteBlankRecords(tableName As String, fieldName As String, loginID As String)
         Dim strsql As String = "DELETE from " & tableName & " where " & fieldName & "='*" & Replace(loginID, "'", "''") & "'"
-        Dim rabeclass As New RunSql(ConnectionString)
-        rabeclass.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        Dim objRunSql As New RunSql(ConnectionString)
+        objRunSql.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
     End Sub
 
 End Class

@@ -13,25 +13,25 @@ Public Class GetData
     End Sub
     '**************************************************************
     Public Function ReadData(ByVal SQL As String) As DataSet
-        Dim objRVT As New DataSet
+        Dim ds As New DataSet
         Dim intReturn As Int32 = 0
         Try
-            objRVT = GetDataSet(SQL)
+            ds = GetDataSet(SQL)
         Catch ex As Exception
             Throw ex
         End Try
-        Return objRVT
+        Return ds
     End Function
     '--------------------------------------------------------
     Public Function WriteData(ByVal SQL As String) As DataSet
-        Dim objRVT As New DataSet
+        Dim ds As New DataSet
         Dim intReturn As Int32 = 0
         Try
-            objRVT = GetDataSet(SQL)
+            ds = GetDataSet(SQL)
         Catch ex As Exception
             Throw ex
         End Try
-        Return objRVT
+        Return ds
     End Function
     '############################################################
     '##  GENERAL DATABASE FUNCTIONS

@@ -83,7 +83,7 @@ Public Class ReceivablesProcs
     ''' match, the last one read wins.
     ''' </summary>
     Public Function GetReceivablesMainID(ByVal OrderID As Integer) As Integer
-        Dim numRSID As Integer = 0
+        Dim receivablesMainID As Integer = 0
         Dim u As New Utils
         u.PauseTime(0)
         Dim sql As String
@@ -93,7 +93,7 @@ Public Class ReceivablesProcs
             Dim ds As New DataSet
             ds = gd.ReadData(sql)
             For Each dr As DataRow In ds.Tables(0).Rows
-                numRSID = CInt(Val(CStr("") & dr("ID")))
+                receivablesMainID = CInt(Val(CStr("") & dr("ID")))
             Next
         Catch ex As Exception
             Dim el As New ErrorLogging
@@ -101,7 +101,7 @@ Public Class ReceivablesProcs
             Dim mb As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
             el.LogError(at, mb, ex.Message.ToString)
         End Try
-        Return numRSID
+        Return receivablesMainID
 
     End Function
 

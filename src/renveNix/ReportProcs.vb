@@ -627,9 +627,9 @@ Public Class ReportProcs
     ''' " , " gives "", while "x," stays "x,". A Nothing Address throws on Trim.
     ''' </summary>
     Public Function RemoveComma(ByVal Address As String)
-        Dim thisMC = Address.Trim
-        If Address.Trim = "," Then thisMC = ""
-        Return thisMC
+        Dim result = Address.Trim
+        If Address.Trim = "," Then result = ""
+        Return result
     End Function
 
     ''' <summary>

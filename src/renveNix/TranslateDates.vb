@@ -21,12 +21,12 @@ Public Class TranslateDates
     ''' slash-separated patterns with a four-digit year match, so "dd.MM.yyyy" returns False.
     ''' </summary>
     Public Function IsDayMonthYear(ByVal Region As Object) As Boolean
-        Dim DollaRegion As String
+        Dim ShortDatePattern As String
         Dim returnValue As Boolean = False
         ' A missing value comes back as Nothing, which compares as empty, so the result is False.
-        DollaRegion = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", Nothing)
+        ShortDatePattern = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", Nothing)
         ' LCase makes the match case-insensitive, so "dd/MM/yyyy" matches.
-        If LCase(DollaRegion) = "dd/mm/yyyy" Or LCase(DollaRegion) = "d/mm/yyyy" Or LCase(DollaRegion) = "d/m/yyyy" Or LCase(DollaRegion) = "dd/m/yyyy" Then
+        If LCase(ShortDatePattern) = "dd/mm/yyyy" Or LCase(ShortDatePattern) = "d/mm/yyyy" Or LCase(ShortDatePattern) = "d/m/yyyy" Or LCase(ShortDatePattern) = "dd/m/yyyy" Then
             returnValue = True
         End If
         Return returnValue

@@ -541,7 +541,7 @@ Public Class WriteEstimatesInvoices
     ''' </summary>
     Public Function GetReceivablesMainID(ByVal OrderID As Integer) As Integer
         Dim u As New Utils
-        Dim memID As Integer = 0
+        Dim receivablesMainID As Integer = 0
         u.PauseTime(2)
         strSQL = "select ID from ReceivablesMain where OrderID=" & OrderID
         Try
@@ -549,7 +549,7 @@ Public Class WriteEstimatesInvoices
             Dim ds As New DataSet
             ds = g.ReadData(strSQL)
             For Each myrow As DataRow In ds.Tables(0).Rows
-                memID = CInt(Val("" & myrow.Item("ID")))
+                receivablesMainID = CInt(Val("" & myrow.Item("ID")))
             Next
         Catch Except As Exception
             Dim el As New ErrorLogging()
@@ -557,7 +557,7 @@ Public Class WriteEstimatesInvoices
             Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
             el.LogError(strAppName, strMethodName, Except.Message.ToString)
         End Try
-        GetReceivablesMainID = memID
+        GetReceivablesMainID = receivablesMainID
     End Function
 
     ''' <summary>
