@@ -326,7 +326,7 @@ Public Class ApptProcs
     End Function
 
     Public Sub GetWeekMonthViewDates(ByVal DateClicked As DateTime, ByVal ViewType As Integer)
-        If ViewType = 10 Then
+        If ViewType = Enums.SchedulingViewType.WeekView Then
             If DateClicked.DayOfWeek = DayOfWeek.Sunday Then
                 dtApptStartDate = DateClicked
             ElseIf DateClicked.DayOfWeek = DayOfWeek.Monday Then

@@ -665,19 +665,19 @@ Public Class DBGetSetSettings
         Dim OrderNumber As Integer = 0
         Dim EnumsI As New renveNix.Enums
 
-        If orderReportType = 5 Then  ' Estimate
+        If orderReportType = Enums.OrderReportTypes.Estimate Then
             OrderNumber = Me.CurrentEstimateNumber + 1
             Me.IncrementOrderNumber("CurrentEstimateNumber", OrderNumber)
-        ElseIf orderReportType = 10 Then ' Invoice
+        ElseIf orderReportType = Enums.OrderReportTypes.Invoice Then
             OrderNumber = Me.CurrentInvoiceNumber + 1
             Me.IncrementOrderNumber("CurrentInvoiceNumber", OrderNumber)
-        ElseIf orderReportType = 15 Then
+        ElseIf orderReportType = Enums.OrderReportTypes.PartialPayment Then
             OrderNumber = Me.CurrentPartialPaymentNumber + 1
             Me.IncrementOrderNumber("CurrentPartialPaymentNumber", OrderNumber)
-        ElseIf orderReportType = 20 Then
+        ElseIf orderReportType = Enums.OrderReportTypes.PurchaseOrder Then
             OrderNumber = Me.CurrentPurchaseOrderNumber + 1
             Me.IncrementOrderNumber("CurrentPurchaseOrderNumber", OrderNumber)
-        ElseIf orderReportType = 25 Then
+        ElseIf orderReportType = Enums.OrderReportTypes.SalesTicket Then
             OrderNumber = Me.CurrentSalesTicketNumber + 1
             Me.IncrementOrderNumber("CurrentSalesTicketNumber", OrderNumber)
         End If

@@ -132,13 +132,13 @@ Public Class InventoryProcs
 
         Dim sql As String = ""
         If calledFrom = "Orders" Then
-            If itemType = 5 Then
+            If itemType = Enums.ItemTypes.Parts Then
                 ' This must run before the SQL is built, because the GetItemNPartQty fields used
                 ' below come from this line item.
                 GetItemPartQtys(lineItemID)
             End If
             sql = "Update ItemsMain SET "
-            If itemType = 5 Then
+            If itemType = Enums.ItemTypes.Parts Then
                 ' For example, 4 on hand at location 1 and Loc1PartQty 2 on the line gives
                 ' Loc1QtyOnHand=6.
                 sql = sql & "Loc1QtyOnHand=" & GetLocationPartQty(itemCode, 1) + GetItem1PartQty & ", "

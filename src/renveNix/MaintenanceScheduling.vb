@@ -35,11 +35,11 @@ Public Class MaintenanceScheduling
                 ' is 0, so missing values read as zero instead of throwing.
                 If MaintenanceRecordExists(CInt(val("" & objRow("ServiceID"))), equipmentID) = False Then
                     'add new maint rec does not exist
-                    If val("" & objRow("MaintType")) = 5 Then
+                    If val("" & objRow("MaintType")) = Enums.MaintenanceType.Months Then
                         ' A new months record gets 1/1/1900 as both dates, so the date check below
                         ' finds it due on the first run until an order updates it.
                         WriteMonthsMaintenanceRecord(CInt(val("" & objRow("ServiceID"))), CInt(val("" & objRow("MonthsInterval"))), Convert.ToDateTime("1/1/1900"), Convert.ToDateTime("1/1/1900"), equipmentID, CInt(val("" & objRow("MaintType"))))
-                    ElseIf val("" & objRow("MaintType")) = 10 Then
+                    ElseIf val("" & objRow("MaintType")) = Enums.MaintenanceType.RunTime Then
                         ' A new run-time record starts with a next reading of 0, so any reading of
                         ' 0 or more counts as due until an order updates it.
                         WriteRunTimeMaintenanceRecord(CInt(val("" & objRow("ServiceID"))), val("" & objRow("runTimeInterval")), 0.0, 0.0, equipmentID, CInt(val("" & objRow("MaintType"))))
@@ -217,7 +217,7 @@ Public Class MaintenanceScheduling
         Dim sqlStr As String = "Update EquipmentMaintenance SET "
         ' Type 10 updates the run-time columns; every other type, not only 5, takes the date
         ' branch.
-        If maintType = 10 Then
+        If maintType = Enums.MaintenanceType.RunTime Then
             'run time
             sqlStr += "LastRunTimeIn=" & lastRunTimeIn.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
             sqlStr += "NextRunTimeIn=" & nextRunTimeIn.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
@@ -304,7 +304,7 @@ Public Class MaintenanceScheduling
             Dim objRow As DataRow
             For Each objRow In objDataSet.Tables(0).Rows
                 maintenanceName = GetItemNameFromID(CInt(val("" & objRow("ServiceID"))))
-                If (val("" & objRow("MaintType")) = 10) Then
+                If (val("" & objRow("MaintType")) = Enums.MaintenanceType.RunTime) Then
                     'is run time
                     'check by run time
                     If currentMileage >= val("" & objRow("NextRunTimeIn")) Then

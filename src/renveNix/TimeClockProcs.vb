@@ -216,7 +216,7 @@ Public Class TimeClockProcs
     Public Sub TimeRound(ByVal intHours As Integer, ByVal intMinutes As Integer)
         ' Settings are reloaded from the database on every call.
         Dim classDBGetSetSettings As New DBGetSetSettings(ConnectionString)
-        If classDBGetSetSettings.RoundingType = 5 Then
+        If classDBGetSetSettings.RoundingType = Enums.RoundingTypes.Minute15 Then
             If intMinutes < 8 Then
                 Me.TimeRoundMinutes = 0
                 Me.TimeRoundHours = intHours
@@ -233,7 +233,7 @@ Public Class TimeClockProcs
                 Me.TimeRoundMinutes = 0
                 Me.TimeRoundHours = intHours + 1
             End If
-        ElseIf classDBGetSetSettings.RoundingType = 10 Then
+        ElseIf classDBGetSetSettings.RoundingType = Enums.RoundingTypes.Minute30 Then
             If intMinutes < 16 Then
                 Me.TimeRoundMinutes = 0
                 Me.TimeRoundHours = intHours

@@ -97,8 +97,7 @@ Public Class Utils
             Title = webAddress & " Software Feedback"
         End If
         response = MsgBox("Would you like to give Feedback on our Software?", MsgBoxStyle.YesNo, Title)
-        ' 6 is MsgBoxResult.Yes.
-        If response = 6 Then
+        If response = MsgBoxResult.Yes Then
             ' User chose Yes.  Send to homepage
             Dim u As New Utils
             u.DisplayURL(webAddress)
