@@ -56,7 +56,7 @@ Public Class DBGetSetJobs
         sql = sql & "ProjectedCost=" & projectedCost_1.ToString(Globalization.CultureInfo.InvariantCulture) & ", "
         sql = sql & "ProjectedLaborTime=" & projectedLaborTime_1.ToString(Globalization.CultureInfo.InvariantCulture) & " "
         sql = sql & " where ID=" & iD_1
-        Dim typeName As String = DirectCast((Reflection.MethodBase.GetCurrentMethod().DeclaringType), Type).Name.ToString()
+        Dim typeName As String = Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name
         Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString()
         Dim auditing As String = typeName & ":" & methodName
         Dim runIt As New RunSql(ConnectionString)

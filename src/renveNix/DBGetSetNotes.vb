@@ -41,7 +41,7 @@ Public Class DBGetSetNotes
         sql = sql & "NoteType=" & noteType_1 & ", "
         sql = sql & "RefID=" & refID_1 & " "
         sql = sql & " where ID=" & iD_1
-        Dim typeName As String = DirectCast((Reflection.MethodBase.GetCurrentMethod().DeclaringType), Type).Name.ToString()
+        Dim typeName As String = Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name
         Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString()
         Dim auditing As String = typeName & ":" & methodName
         Dim runIt As New RunSql(ConnectionString)

@@ -36,7 +36,7 @@ Public Class DBGetSetOrdersItems
         sql = sql & "Cost='" & Cost & "', "
         sql = sql & "ExtendedDescription='" & Replace(ExtendedDescription, "'", "''") & "' "
         sql = sql & " where ID=" & ID
-        Dim typeName As String = DirectCast((Reflection.MethodBase.GetCurrentMethod().DeclaringType), Type).Name.ToString()
+        Dim typeName As String = Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name
         Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString()
         Dim auditing As String = typeName & ":" & methodName
         Dim runIt As New RunSql(ConnectionString)

@@ -93,7 +93,7 @@ Public Class ReceivablesProcs
             Dim ds As New DataSet
             ds = gd.ReadData(sql)
             For Each dr As DataRow In ds.Tables(0).Rows
-                receivablesMainID = CInt(Val(CStr("") & dr("ID")))
+                receivablesMainID = CInt(Val("" & dr("ID")))
             Next
         Catch ex As Exception
             Dim el As New ErrorLogging
