@@ -1040,12 +1040,10 @@ Public Class DBGetSetCustomers
         Return value
     End Function
     Public Function GetFirstVisit(ByVal customerID As Integer) As Date
-        Dim value As Date = Now
-        Return value
+        Return Now
     End Function
     Public Function GetLastVisit(ByVal customerID As Integer) As Date
-        Dim value As Date = Now
-        Return value
+        Return Now
     End Function
     ''' <summary>
     ''' Writes the contact columns only. SortName, CompanyNameDefault, LID, LastLogin and billing

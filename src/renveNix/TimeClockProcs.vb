@@ -270,8 +270,7 @@ Public Class TimeClockProcs
     Public Function GetBeforeAsterisk(ByVal strString As String)
 
         Dim strArray() As String = strString.Split("*")
-        Dim result = strArray(0)
-        Return result
+        Return strArray(0)
     End Function
 
     'Gets the Exp ID of this record
