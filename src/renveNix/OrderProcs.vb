@@ -13,9 +13,9 @@ Public Class OrderProcs
         sqlstring = "SELECT ID FROM " & validateItemTable & " where " & validateItemField & "='" & Replace(validateItemData, "'", "''") & "'"
 
         Try
-            Dim bds As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
+            Dim objGetData As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = bds.ReadData(sqlstring)
+            ds = objGetData.ReadData(sqlstring)
             If ds.Tables(0).Rows.Count > 0 Then
                 isItemDuplicate = True
             End If
@@ -33,9 +33,9 @@ Public Class OrderProcs
         Dim x As Double = 0.0
         Dim SumPrice As String = "select SUM(TotalPrice) as SumPrice from OrdersItems where ItemType=" & itemType & " and OrderID = " & Convert.ToString(orderID)
         Try
-            Dim bds As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
+            Dim objGetData As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = bds.ReadData(SumPrice)
+            ds = objGetData.ReadData(SumPrice)
             If ds.Tables(0).Rows.Count > 0 Then
                 For Each dr As DataRow In ds.Tables(0).Rows()
                     x = Val("" & dr.Item("SumPrice"))
@@ -57,9 +57,9 @@ Public Class OrderProcs
         End If
         Dim sumTaxQry As String = "select SUM(" & taxName & ") as SumTax from OrdersItems where ItemType=" & itemType & " and OrderID = " & Convert.ToString(orderID)
         Try
-            Dim bds As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
+            Dim objGetData As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = bds.ReadData(sumTaxQry)
+            ds = objGetData.ReadData(sumTaxQry)
             For Each dr As DataRow In ds.Tables(0).Rows()
                 n = n + Val("" & dr.Item("SumTax"))
             Next
@@ -84,9 +84,9 @@ Public Class OrderProcs
         Dim n As Double = 0.0
         Dim getTotals As String = "select sum(Amount) as SumFees from OrdersFees where OrderID=" & orderID
         Try
-            Dim bds As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
+            Dim objGetData As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = bds.ReadData(getTotals)
+            ds = objGetData.ReadData(getTotals)
             For Each dr As DataRow In ds.Tables(0).Rows()
                 n = Val("" & dr.Item("SumFees"))
             Next
@@ -106,9 +106,9 @@ Public Class OrderProcs
         End If
         Dim getTotals As String = "select sum(" & taxName & ") as SumTax from OrdersFees where OrderID=" & orderID
         Try
-            Dim bds As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
+            Dim objGetData As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = bds.ReadData(getTotals)
+            ds = objGetData.ReadData(getTotals)
             For Each dr As DataRow In ds.Tables(0).Rows()
                 tax = Val("" & dr.Item("SumTax"))
             Next
@@ -129,9 +129,9 @@ Public Class OrderProcs
         Dim lineItems As Boolean = False
         Dim qry As String = "Select ID from OrdersItems where OrderID=" & orderID
         Try
-            Dim bds As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
+            Dim objGetData As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = bds.ReadData(qry)
+            ds = objGetData.ReadData(qry)
             For Each dr As DataRow In ds.Tables(0).Rows()
                 lineItems = True
             Next
@@ -147,9 +147,9 @@ Public Class OrderProcs
         Dim saved As Boolean = False
         Dim orderID2 As String = "Select ID from OrdersMain where ID=" & orderID
         Try
-            Dim bds As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
+            Dim objGetData As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = bds.ReadData(orderID2)
+            ds = objGetData.ReadData(orderID2)
             For Each dr As DataRow In ds.Tables(0).Rows()
                 saved = True
             Next
@@ -211,9 +211,9 @@ Public Class OrderProcs
         Dim totalCost As Double = 0
         Dim CostQry As String = "select SUM(Cost) as TotalCost from OrdersItems where OrderID = " & OrderID
         Try
-            Dim bds As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
+            Dim objGetData As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = bds.ReadData(CostQry)
+            ds = objGetData.ReadData(CostQry)
             For Each dr As DataRow In ds.Tables(0).Rows()
                 totalCost = Val("" & dr.Item("TotalCost"))
             Next
@@ -229,9 +229,9 @@ Public Class OrderProcs
         Dim itemID As Integer = 0
         Dim ItemCost As String = "select ID from OrdersItems where ItemName='" & Replace(ShopMaterialName, "'", "''") & "' and OrderID=" & OrderID
         Try
-            Dim bds As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
+            Dim objGetData As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = bds.ReadData(ItemCost)
+            ds = objGetData.ReadData(ItemCost)
             For Each dr As DataRow In ds.Tables(0).Rows()
                 itemID = Val("" & dr.Item("ID"))
             Next
@@ -252,9 +252,9 @@ Public Class OrderProcs
         Dim itemCost As Double = 0.0
         Dim ItemCostQry As String = "select ID, Cost from ItemsMain where ItemCode='" & Replace(ItemCode, "'", "''") & "'"
         Try
-            Dim bds As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
+            Dim objGetData As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = bds.ReadData(ItemCostQry)
+            ds = objGetData.ReadData(ItemCostQry)
             For Each dr As DataRow In ds.Tables(0).Rows()
                 itemCost = Val("" & dr.Item("Cost"))
             Next
@@ -309,9 +309,9 @@ Public Class OrderProcs
         sqlstring = "Select ID, Loc1QtyOnHand, Loc2QtyOnHand, Loc3QtyOnHand, Loc4QtyOnHand, Loc5QtyOnHand, Loc6QtyOnHand, Loc7QtyOnHand, Loc8QtyOnHand, Loc9QtyOnHand, Loc10QtyOnHand from ItemsMain where ItemCode='" & Replace(ItemCode, "'", "''") & "' and ItemType='Parts'"
 
         Try
-            Dim bds As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
+            Dim objGetData As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = bds.ReadData(sqlstring)
+            ds = objGetData.ReadData(sqlstring)
             For Each dr As DataRow In ds.Tables(0).Rows()
                 If PartLocation = 1 Then
                     qty = Val("" & dr.Item("Loc1QtyOnHand"))
@@ -350,9 +350,9 @@ Public Class OrderProcs
         'get the contents of the Job Pack Here
         Dim getJobPackContents = "select * from JobPacksContents where ItemType='Parts' and JobPackMainID=" & JobPackID
         Try
-            Dim bds As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
+            Dim objGetData As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = bds.ReadData(getJobPackContents)
+            ds = objGetData.ReadData(getJobPackContents)
             For Each dr As DataRow In ds.Tables(0).Rows()
                 'Call remove line item from inventory here
                 RemoveLineItemFromInventoryJobPack2(dbGSJP.GetJobPackItemCode(Val("" & dr.Item("ItemID"))), Val("" & dr.Item("Quantity")))
@@ -367,9 +367,9 @@ Public Class OrderProcs
     Public Sub RemoveLineItemFromInventoryJobPack2(ByVal ItemCode As String, ByVal Qty As Integer)
         Dim sqlstring As String = "select * from ItemsMain where ItemCode='" & Replace(ItemCode, "'", "''") & "'"
         Try
-            Dim bds As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
+            Dim objGetData As MelnoToDataLibrary.GetData = New MelnoToDataLibrary.GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = bds.ReadData(sqlstring)
+            ds = objGetData.ReadData(sqlstring)
             For Each dr As DataRow In ds.Tables(0).Rows()
                 Dim rsqstring As String = "Update ItemsMain SET "
                 rsqstring += "Loc1QtyOnHand=" & GetLocationPartQty(ItemCode, 1) - Qty & " "
