@@ -19,8 +19,8 @@ Public Class DBGetSetAppointmentProviders
     ''' Fills the public properties from the row with this ID. With no match they keep their earlier
     ''' values, and errors are logged, not raised.
     ''' </summary>
-    Public Sub GetInfo(bayID As Integer)
-        Dim sql As String = "Select * from AppointmentProviders where ID=" & bayID
+    Public Sub GetInfo(providerID As Integer)
+        Dim sql As String = "Select * from AppointmentProviders where ID=" & providerID
         Try
             Dim GetData As New GetData(ConnectionString)
             Dim objds As New DataSet

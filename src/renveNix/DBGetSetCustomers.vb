@@ -995,7 +995,7 @@ Public Class DBGetSetCustomers
     ''' <summary>
     ''' Returns the stored FullName for the ID, or "" when no row matches or the query fails.
     ''' </summary>
-    Public Function GetIDByFullName(ByVal customerID As Integer) As String
+    Public Function GetFullNameByID(ByVal customerID As Integer) As String
         Dim name As String = String.Empty
         Dim sqlstring As String = "select ID, FullName from CustomersMain where ID=" & customerID
         Try

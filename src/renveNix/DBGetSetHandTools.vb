@@ -40,11 +40,11 @@ Public Class DBGetSetHandTools
         ConnectionString = classConnectionString
     End Sub
     ''' <summary>
-    ''' bayID is matched against the ID column. With no match, ToolName and Notes keep their earlier
+    ''' toolID is matched against the ID column. With no match, ToolName and Notes keep their earlier
     ''' values. Read errors are logged, not thrown.
     ''' </summary>
-    Public Sub GetInfo(ByVal bayID As Integer)
-        Dim sqlStr As String = "Select * from HandToolsMain where ID=" & bayID
+    Public Sub GetInfo(ByVal toolID As Integer)
+        Dim sqlStr As String = "Select * from HandToolsMain where ID=" & toolID
         Try
             Dim sysafenData As GetData = New GetData(ConnectionString)
             Dim myDS As DataSet = New DataSet

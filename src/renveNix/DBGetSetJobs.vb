@@ -17,8 +17,8 @@ Public Class DBGetSetJobs
         ConnectionString = classConnectionString
     End Sub
 
-    Public Sub GetInfo(bayID As Integer)
-        Dim sql As String = "Select * from JobsMain where ID=" & bayID
+    Public Sub GetInfo(jobID As Integer)
+        Dim sql As String = "Select * from JobsMain where ID=" & jobID
         Dim ds As DataSet
         Try
             Dim t As New GetData(ConnectionString)

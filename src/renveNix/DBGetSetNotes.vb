@@ -12,8 +12,8 @@ Public Class DBGetSetNotes
         ConnectionString = classConnectionString
     End Sub
 
-    Public Sub GetInfo(bayID As Integer)
-        Dim sql As String = "Select * from NotesMain where ID=" & bayID
+    Public Sub GetInfo(noteID As Integer)
+        Dim sql As String = "Select * from NotesMain where ID=" & noteID
         Dim ds As DataSet
         Try
             Dim t As New GetData(ConnectionString)

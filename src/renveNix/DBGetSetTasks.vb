@@ -92,11 +92,11 @@ Public Class DBGetSetTasks
     End Sub
 
     ''' <summary>
-    ''' bayID is matched against TasksMain.ID. With no matching row, every property keeps its
+    ''' taskID is matched against TasksMain.ID. With no matching row, every property keeps its
     ''' previous value.
     ''' </summary>
-    Public Sub GetInfo(ByVal bayID As Integer)
-        Dim SQL As String = "Select * from TasksMain where ID=" & bayID
+    Public Sub GetInfo(ByVal taskID As Integer)
+        Dim SQL As String = "Select * from TasksMain where ID=" & taskID
 
         Try
             Dim myData As New GetData(ConnectionString)
