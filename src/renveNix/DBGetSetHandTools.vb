@@ -58,8 +58,8 @@ Public Class DBGetSetHandTools
         Catch ex As Exception
             Dim myError As New ErrorLogging
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim exMessage As String = MethodBase.GetCurrentMethod.Name.ToString
-            myError.LogError(appName, exMessage, ex.Message.ToString)
+            Dim methodName As String = MethodBase.GetCurrentMethod.Name.ToString
+            myError.LogError(appName, methodName, ex.Message.ToString)
         End Try
     End Sub
     Public Sub WriteData(ByVal iD_1 As Integer, _

@@ -105,8 +105,8 @@ Public Class DBGetSetImages
         Catch ex As Exception
             Dim myError As New ErrorLogging
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim exMessage As String = MethodBase.GetCurrentMethod.Name.ToString
-            myError.LogError(appName, exMessage, ex.Message.ToString)
+            Dim methodName As String = MethodBase.GetCurrentMethod.Name.ToString
+            myError.LogError(appName, methodName, ex.Message.ToString)
         End Try
         Return s
     End Function
@@ -135,8 +135,8 @@ Public Class DBGetSetImages
         Catch ex As Exception
             Dim myError As New ErrorLogging
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim exMessage As String = MethodBase.GetCurrentMethod.Name.ToString
-            myError.LogError(appName, exMessage, ex.Message.ToString)
+            Dim methodName As String = MethodBase.GetCurrentMethod.Name.ToString
+            myError.LogError(appName, methodName, ex.Message.ToString)
         End Try
     End Sub
     ''' <summary>
@@ -166,8 +166,8 @@ Public Class DBGetSetImages
         Catch ex As Exception
             Dim myError As New ErrorLogging
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim exMessage As String = MethodBase.GetCurrentMethod.Name.ToString
-            myError.LogError(appName, exMessage, ex.Message.ToString)
+            Dim methodName As String = MethodBase.GetCurrentMethod.Name.ToString
+            myError.LogError(appName, methodName, ex.Message.ToString)
         End Try
     End Sub
     ''' <summary>
@@ -198,8 +198,8 @@ Public Class DBGetSetImages
         Catch ex As Exception
             Dim myError As New ErrorLogging
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim exMessage As String = MethodBase.GetCurrentMethod.Name.ToString
-            myError.LogError(appName, exMessage, ex.Message.ToString)
+            Dim methodName As String = MethodBase.GetCurrentMethod.Name.ToString
+            myError.LogError(appName, methodName, ex.Message.ToString)
         End Try
     End Sub
     ''' <summary>
@@ -228,8 +228,8 @@ Public Class DBGetSetImages
         Catch ex As Exception
             Dim myError As New ErrorLogging
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim exMessage As String = MethodBase.GetCurrentMethod.Name.ToString
-            myError.LogError(appName, exMessage, ex.Message.ToString)
+            Dim methodName As String = MethodBase.GetCurrentMethod.Name.ToString
+            myError.LogError(appName, methodName, ex.Message.ToString)
         End Try
     End Sub
 

@@ -296,8 +296,8 @@ Public Class TimeClockProcs
         Catch ex As Exception
             Dim classErrorLogging As New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMessage = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            classErrorLogging.LogError(AppName, errorMessage, ex.Message.ToString)
+            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+            classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
         End Try
 
         Return result
@@ -363,8 +363,8 @@ Public Class TimeClockProcs
         Catch ex As Exception
             Dim classErrorLogging As New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMessage = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            classErrorLogging.LogError(AppName, errorMessage, ex.Message.ToString)
+            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+            classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
         End Try
 
         Return result
@@ -436,8 +436,8 @@ Public Class TimeClockProcs
         Catch ex As Exception
             Dim classErrorLogging As New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMessage = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            classErrorLogging.LogError(AppName, errorMessage, ex.Message.ToString)
+            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+            classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
         End Try
         UtilsProc.PauseTime(1)
     End Sub
@@ -465,8 +465,8 @@ Public Class TimeClockProcs
         Catch ex As Exception
             Dim classErrorLogging As New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMessage = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            classErrorLogging.LogError(AppName, errorMessage, ex.Message.ToString)
+            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+            classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
         End Try
 
         Return result
@@ -501,8 +501,8 @@ Public Class TimeClockProcs
             Catch ex As Exception
                 Dim classErrorLogging As New ErrorLogging
                 Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim errorMessage = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-                classErrorLogging.LogError(AppName, errorMessage, ex.Message.ToString)
+                Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+                classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
             End Try
         End If
     End Sub
@@ -577,8 +577,8 @@ Public Class TimeClockProcs
         Catch ex As Exception
             Dim classErrorLogging As New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMessage = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            classErrorLogging.LogError(AppName, errorMessage, ex.Message.ToString)
+            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+            classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
         End Try
 
         Return result
