@@ -22,7 +22,7 @@ Public Class DBGetSetCommon
     ''' </summary>
     Public Function GetMainID(TableName As String, FieldName As String, strLoginID As String)
         Dim strSQL As String
-        Dim strID As Object = 0
+        Dim mainID As Object = 0
 
         strSQL = "Insert into " & TableName & " ("
         strSQL = strSQL & FieldName & ""
@@ -41,12 +41,12 @@ Public Class DBGetSetCommon
         strSQL = "select ID from " & TableName & " where " & FieldName & "='*" & Replace(strLoginID, "'", "''") & "'"
         Try
 
-            Dim rabeclass As New GetData(ConnectionString)
+            Dim objGetData As New GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = rabeclass.ReadData(strSQL)
+            ds = objGetData.ReadData(strSQL)
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
-                strID = dr.Item("ID")
+                mainID = dr.Item("ID")
             Next
         Catch ex As Exception
             Dim sysafenError As New ErrorLogging
@@ -54,7 +54,7 @@ Public Class DBGetSetCommon
             Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
             sysafenError.LogError(ApplicationName, MethodName, ex.Message.ToString)
         End Try
-        Return strID
+        Return mainID
 
     End Function
 
@@ -65,9 +65,9 @@ Public Class DBGetSetCommon
     Public Function GetRecordCount(SQLStatement As String)
         Dim RecordCount As Object = 0
         Try
-            Dim rabeclass As New GetData(ConnectionString)
+            Dim objGetData As New GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = rabeclass.ReadData(SQLStatement)
+            ds = objGetData.ReadData(SQLStatement)
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
                 RecordCount = RecordCount + 1
@@ -94,15 +94,15 @@ Public Class DBGetSetCommon
     ''' one wins.
     ''' </summary>
     Public Function GetSettings2(FieldName As String)
-        Dim strReturnValue As Object = ""
+        Dim returnValue As Object = ""
         Dim strSQL As String = "Select ID, " & FieldName & " from Settings2"
         Try
-            Dim rabeclass As New GetData(ConnectionString)
+            Dim objGetData As New GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = rabeclass.ReadData(strSQL)
+            ds = objGetData.ReadData(strSQL)
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
-                strReturnValue = "" & dr.Item(FieldName)
+                returnValue = "" & dr.Item(FieldName)
 
             Next
         Catch ex As Exception
@@ -111,7 +111,7 @@ Public Class DBGetSetCommon
             Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
             sysafenError.LogError(ApplicationName, MethodName, ex.Message.ToString)
         End Try
-        Return strReturnValue
+        Return returnValue
     End Function
 
 
@@ -120,16 +120,16 @@ Public Class DBGetSetCommon
     ''' value is returned without conversion.
     ''' </summary>
     Public Function GetBooleanSetting(Table As String, FieldName As String)
-        Dim strReturnValue As Object = False
+        Dim returnValue As Object = False
         Dim strSQL As String = "Select " & FieldName & " from " & Table
         Try
-            Dim rabeclass As New GetData(ConnectionString)
+            Dim objGetData As New GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = rabeclass.ReadData(strSQL)
+            ds = objGetData.ReadData(strSQL)
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
                 If Not IsDBNull(dr.Item(FieldName)) Then
-                    strReturnValue = dr.Item(FieldName)
+                    returnValue = dr.Item(FieldName)
                 End If
             Next
         Catch ex As Exception
@@ -138,21 +138,21 @@ Public Class DBGetSetCommon
             Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
             sysafenError.LogError(ApplicationName, MethodName, ex.Message.ToString)
         End Try
-        Return strReturnValue
+        Return returnValue
     End Function
 
     Public Function GetNumberSetting(Table As String, FieldName As String)
-        Dim strReturnValue As Object = 0
+        Dim returnValue As Object = 0
         Dim strSQL As String = "Select " & FieldName & " from " & Table
         Try
-            Dim rabeclass As New GetData(ConnectionString)
+            Dim objGetData As New GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = rabeclass.ReadData(strSQL)
+            ds = objGetData.ReadData(strSQL)
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
                 ' Val gives 0 for null or non-numeric text and reads leading digits, so
                 ' "12abc" becomes 12.
-                strReturnValue = Val("" & dr.Item(FieldName))
+                returnValue = Val("" & dr.Item(FieldName))
 
             Next
         Catch ex As Exception
@@ -161,22 +161,22 @@ Public Class DBGetSetCommon
             Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
             sysafenError.LogError(ApplicationName, MethodName, ex.Message.ToString)
         End Try
-        Return strReturnValue
+        Return returnValue
     End Function
 
     ''' <summary>
     ''' Returns "" on failure or with no rows. A null becomes "".
     ''' </summary>
     Public Function GetStringSetting(Table As String, FieldName As String)
-        Dim strReturnValue As Object = ""
+        Dim returnValue As Object = ""
         Dim strSQL As String = "Select " & FieldName & " from " & Table
         Try
-            Dim rabeclass As New GetData(ConnectionString)
+            Dim objGetData As New GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = rabeclass.ReadData(strSQL)
+            ds = objGetData.ReadData(strSQL)
             Dim dr As DataRow
             For Each dr In ds.Tables(0).Rows
-                strReturnValue = "" & dr.Item(FieldName)
+                returnValue = "" & dr.Item(FieldName)
             Next
         Catch ex As Exception
             Dim sysafenError As New ErrorLogging
@@ -184,7 +184,7 @@ Public Class DBGetSetCommon
             Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
             sysafenError.LogError(ApplicationName, MethodName, ex.Message.ToString)
         End Try
-        Return strReturnValue
+        Return returnValue
     End Function
 
     Public Sub WriteTextSetting(Tablename As String, Fieldname As String, Value As String)
@@ -205,9 +205,9 @@ Public Class DBGetSetCommon
         Dim strSQL As String
         strSQL = "Select ID from SettingsMain"
         Try
-            Dim rabeclass As New GetData(ConnectionString)
+            Dim objGetData As New GetData(ConnectionString)
             Dim ds As New DataSet
-            ds = rabeclass.ReadData(strSQL)
+            ds = objGetData.ReadData(strSQL)
             If ds.Tables(0).Rows.Count > 0 Then
                 Flag = True
             Else
@@ -224,8 +224,8 @@ Public Class DBGetSetCommon
         'if fails, truncate
         Try
             Dim strsql As String = "DROP TABLE " & TableName
-            Dim rabeclass As New RunSql(ConnectionString)
-            rabeclass.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+            Dim objRunSql As New RunSql(ConnectionString)
+            objRunSql.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
         Catch ex As Exception
             ' Runs only if the drop call raises an exception.
             TruncateTable(TableName)
@@ -238,8 +238,8 @@ Public Class DBGetSetCommon
     Public Sub TruncateTable(TableName As String)
         'empty table
         Dim strsql As String = "DELETE from " & TableName
-        Dim rabeclass As New RunSql(ConnectionString)
-        rabeclass.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        Dim objRunSql As New RunSql(ConnectionString)
+        objRunSql.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
     End Sub
 
     ''' <summary>
@@ -248,8 +248,8 @@ Public Class DBGetSetCommon
     ''' </summary>
     Public Sub DeleteBlankRecords(tableName As String, fieldName As String, loginID As String)
         Dim strsql As String = "DELETE from " & tableName & " where " & fieldName & "='*" & Replace(loginID, "'", "''") & "'"
-        Dim rabeclass As New RunSql(ConnectionString)
-        rabeclass.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        Dim objRunSql As New RunSql(ConnectionString)
+        objRunSql.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
     End Sub
 
 End Class

@@ -995,7 +995,7 @@ Public Class DBGetSetCustomers
     ''' <summary>
     ''' Returns the stored FullName for the ID, or "" when no row matches or the query fails.
     ''' </summary>
-    Public Function GetIDByFullName(ByVal customerID As Integer) As String
+    Public Function GetFullNameByID(ByVal customerID As Integer) As String
         Dim name As String = String.Empty
         Dim sqlstring As String = "select ID, FullName from CustomersMain where ID=" & customerID
         Try
@@ -1040,12 +1040,10 @@ Public Class DBGetSetCustomers
         Return value
     End Function
     Public Function GetFirstVisit(ByVal customerID As Integer) As Date
-        Dim value As Date = Now
-        Return value
+        Return Now
     End Function
     Public Function GetLastVisit(ByVal customerID As Integer) As Date
-        Dim value As Date = Now
-        Return value
+        Return Now
     End Function
     ''' <summary>
     ''' Writes the contact columns only. SortName, CompanyNameDefault, LID, LastLogin and billing

@@ -12,8 +12,8 @@ Public Class DBGetSetNotes
         ConnectionString = classConnectionString
     End Sub
 
-    Public Sub GetInfo(bayID As Integer)
-        Dim sql As String = "Select * from NotesMain where ID=" & bayID
+    Public Sub GetInfo(noteID As Integer)
+        Dim sql As String = "Select * from NotesMain where ID=" & noteID
         Dim ds As DataSet
         Try
             Dim t As New GetData(ConnectionString)
@@ -41,7 +41,7 @@ Public Class DBGetSetNotes
         sql = sql & "NoteType=" & noteType_1 & ", "
         sql = sql & "RefID=" & refID_1 & " "
         sql = sql & " where ID=" & iD_1
-        Dim typeName As String = DirectCast((Reflection.MethodBase.GetCurrentMethod().DeclaringType), Type).Name.ToString()
+        Dim typeName As String = Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name
         Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString()
         Dim auditing As String = typeName & ":" & methodName
         Dim runIt As New RunSql(ConnectionString)

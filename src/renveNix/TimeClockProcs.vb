@@ -216,7 +216,7 @@ Public Class TimeClockProcs
     Public Sub TimeRound(ByVal intHours As Integer, ByVal intMinutes As Integer)
         ' Settings are reloaded from the database on every call.
         Dim classDBGetSetSettings As New DBGetSetSettings(ConnectionString)
-        If classDBGetSetSettings.RoundingType = 5 Then
+        If classDBGetSetSettings.RoundingType = Enums.RoundingTypes.Minute15 Then
             If intMinutes < 8 Then
                 Me.TimeRoundMinutes = 0
                 Me.TimeRoundHours = intHours
@@ -233,7 +233,7 @@ Public Class TimeClockProcs
                 Me.TimeRoundMinutes = 0
                 Me.TimeRoundHours = intHours + 1
             End If
-        ElseIf classDBGetSetSettings.RoundingType = 10 Then
+        ElseIf classDBGetSetSettings.RoundingType = Enums.RoundingTypes.Minute30 Then
             If intMinutes < 16 Then
                 Me.TimeRoundMinutes = 0
                 Me.TimeRoundHours = intHours
@@ -270,8 +270,7 @@ Public Class TimeClockProcs
     Public Function GetBeforeAsterisk(ByVal strString As String)
 
         Dim strArray() As String = strString.Split("*")
-        Dim result = strArray(0)
-        Return result
+        Return strArray(0)
     End Function
 
     'Gets the Exp ID of this record
@@ -297,8 +296,8 @@ Public Class TimeClockProcs
         Catch ex As Exception
             Dim classErrorLogging As New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMessage = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            classErrorLogging.LogError(AppName, errorMessage, ex.Message.ToString)
+            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+            classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
         End Try
 
         Return result
@@ -364,8 +363,8 @@ Public Class TimeClockProcs
         Catch ex As Exception
             Dim classErrorLogging As New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMessage = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            classErrorLogging.LogError(AppName, errorMessage, ex.Message.ToString)
+            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+            classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
         End Try
 
         Return result
@@ -437,8 +436,8 @@ Public Class TimeClockProcs
         Catch ex As Exception
             Dim classErrorLogging As New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMessage = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            classErrorLogging.LogError(AppName, errorMessage, ex.Message.ToString)
+            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+            classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
         End Try
         UtilsProc.PauseTime(1)
     End Sub
@@ -466,8 +465,8 @@ Public Class TimeClockProcs
         Catch ex As Exception
             Dim classErrorLogging As New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMessage = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            classErrorLogging.LogError(AppName, errorMessage, ex.Message.ToString)
+            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+            classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
         End Try
 
         Return result
@@ -502,8 +501,8 @@ Public Class TimeClockProcs
             Catch ex As Exception
                 Dim classErrorLogging As New ErrorLogging
                 Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim errorMessage = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-                classErrorLogging.LogError(AppName, errorMessage, ex.Message.ToString)
+                Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+                classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
             End Try
         End If
     End Sub
@@ -578,8 +577,8 @@ Public Class TimeClockProcs
         Catch ex As Exception
             Dim classErrorLogging As New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMessage = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            classErrorLogging.LogError(AppName, errorMessage, ex.Message.ToString)
+            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
+            classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
         End Try
 
         Return result
