@@ -67,7 +67,7 @@ Public Class ApptProcs
             sqlString = sqlString & "where ID=" & ID & ""
         End If
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlString, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sql.RunQuery(sqlString, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     Private Shared Function QuoteText(ByVal value As String) As String
@@ -82,18 +82,18 @@ Public Class ApptProcs
         sqlText = sqlText & "CustomerArrived = True "
         sqlText = sqlText & "where ID=" & ApptID
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
     Public Sub CustomerArrivedRoutine(ByVal ToggleArrivedID As String)
         Dim sqlText As String = "Update AppointmentsMain SET CustomerArrived=True where ID=" & ToggleArrivedID
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
         MsgBox("Client marked as Arrived and Sales Ticket Created.")
     End Sub
     Private Sub WriteSalesTotals(ByVal FieldName As String, ByVal Amount As Double, ByVal ID As Integer)
         Dim sqlText As String = "Update SalesTicketsMainSalon SET " & FieldName & " = '" & Amount & "' where ID=" & ID
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
     Private Sub GetTaxAmounts(ByVal Amount As Double, ByVal Tax1 As Boolean, ByVal Tax2 As Boolean)
         Dim tax As New TaxProcs(ConnectionString)
@@ -121,8 +121,8 @@ Public Class ApptProcs
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
             Dim assemblyname As String = [Assembly].GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            log.LogError(assemblyname, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            log.LogError(assemblyname, methodName, ex.Message)
         End Try
         Return results
     End Function
@@ -141,8 +141,8 @@ Public Class ApptProcs
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
             Dim assemblyname As String = [Assembly].GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            log.LogError(assemblyname, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            log.LogError(assemblyname, methodName, ex.Message)
         End Try
         Return results
     End Function
@@ -173,8 +173,8 @@ Public Class ApptProcs
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
             Dim assemblyname As String = [Assembly].GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            log.LogError(assemblyname, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            log.LogError(assemblyname, methodName, ex.Message)
         End Try
     End Sub
 
@@ -194,12 +194,12 @@ Public Class ApptProcs
         sqlString = sqlString & "Ticketed=1"
         sqlString = sqlString & " where ID=" & ID
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlString, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sql.RunQuery(sqlString, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
     Public Sub RemoveAppointment(ByVal ApptID As Integer)
         Dim sqlText As String = "DELETE FROM AppointmentsMain where ID=" & ApptID
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
         Dim pauseUtils As New Utils
         pauseUtils.PauseTime(0)
     End Sub
@@ -244,7 +244,7 @@ Public Class ApptProcs
         sqlString = sqlString & "" & Status & ""
         sqlString = sqlString & ")"
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlString, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sql.RunQuery(sqlString, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
     Public Function GetCustomerContactPhone(ByVal CustomerID As Integer)
         Dim results As Object = String.Empty
@@ -261,8 +261,8 @@ Public Class ApptProcs
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
             Dim assemblyname As String = [Assembly].GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            log.LogError(assemblyname, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            log.LogError(assemblyname, methodName, ex.Message)
         End Try
         Return results
     End Function
@@ -319,8 +319,8 @@ Public Class ApptProcs
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
             Dim assemblyname As String = [Assembly].GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            log.LogError(assemblyname, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            log.LogError(assemblyname, methodName, ex.Message)
         End Try
         Return results
     End Function
@@ -387,14 +387,14 @@ System.DateTime
         sqlText = sqlText & "CustomerInService = True "
         sqlText = sqlText & "where ID=" & ApptID
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     Public Sub RemoveAppointment(ByVal ApptID As Integer, ApptTableName As String)
         Dim sqlText As String = String.Empty
         sqlText = "DELETE FROM " & ApptTableName & " where ID=" & ApptID
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
         Dim pauseUtils As New Utils
         pauseUtils.PauseTime(0)
     End Sub
@@ -408,7 +408,7 @@ System.DateTime
         sqlText = sqlText & "TypeOfRecur='" & QuoteText(TypeOfRecur) & "' "
         sqlText = sqlText & "where ID=" & RecurringID
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     Public Sub WriteGenericStartTime()
@@ -416,14 +416,14 @@ System.DateTime
         sqlText = "Update SettingsMain SET "
         sqlText = sqlText & "WorkDayStartTime='8:00 AM'"
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
     Public Sub WriteGenericEndTime()
         Dim sqlText As String = String.Empty
         sqlText = "Update SettingsMain SET "
         sqlText = sqlText & "WorkDayEndTime='6:00 PM'"
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sql.RunQuery(sqlText, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
 
@@ -440,15 +440,15 @@ System.DateTime
                 sqlUpdate = sqlUpdate & "NotebookSortOrder=" & intCounter & " "
                 sqlUpdate += "where ID=" & pRow("ID")
                 Dim sql As New RunSql(ConnectionString)
-                sql.RunQuery(sqlUpdate, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+                sql.RunQuery(sqlUpdate, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
                 intCounter = intCounter + 1
             Next
 
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
             Dim assemblyname As String = [Assembly].GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            log.LogError(assemblyname, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            log.LogError(assemblyname, methodName, ex.Message)
         End Try
 
     End Sub
@@ -466,14 +466,14 @@ System.DateTime
                 Dim sqlString As String
                 sqlString = "Update AppointmentsMain SET RefID = '" & QuoteText("" & pRow("RefID")) & "' where ID=" & pRow("ID")
                 Dim sql As New RunSql(ConnectionString)
-                sql.RunQuery(sqlString, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+                sql.RunQuery(sqlString, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
                 counter = counter + 3
             Next
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
             Dim assemblyname As String = [Assembly].GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            log.LogError(assemblyname, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            log.LogError(assemblyname, methodName, ex.Message)
         End Try
         MsgBox("Reindexing is Complete.")
     End Sub
@@ -498,13 +498,13 @@ System.DateTime
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
             Dim assemblyname As String = [Assembly].GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            log.LogError(assemblyname, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            log.LogError(assemblyname, methodName, ex.Message)
         End Try
         Dim sqlString As String
         sqlString = "Update AppointmentsMain SET NoShow=" & CBool(NewValue) & " where RefID = '" & QuoteText(refID) & "'"
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlString, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sql.RunQuery(sqlString, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
         Return NewValue
     End Function
 
@@ -513,7 +513,7 @@ System.DateTime
         sqlString = sqlString & "LastVisit= '" & TranslateDates.MakeUSDate(dateToWrite.ToShortDateString) & "'"
         sqlString = sqlString & " where ID=" & customerID
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlString, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sql.RunQuery(sqlString, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     Public Sub SendReminderEmail(ByVal refID As String, ByVal serviceDescription As String, ByVal loginID As String, ByVal appInitials As String)
@@ -554,8 +554,8 @@ System.DateTime
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
             Dim assemblyname As String = [Assembly].GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            log.LogError(assemblyname, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            log.LogError(assemblyname, methodName, ex.Message)
         End Try
     End Sub
     Public Function GetDayName(ByVal OnlineDate As DateTime) As String
@@ -624,8 +624,8 @@ System.DateTime
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
             Dim assemblyname As String = [Assembly].GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            log.LogError(assemblyname, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            log.LogError(assemblyname, methodName, ex.Message)
         End Try
 
     End Function
@@ -667,8 +667,8 @@ System.DateTime
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
             Dim assemblyname As String = [Assembly].GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            log.LogError(assemblyname, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            log.LogError(assemblyname, methodName, ex.Message)
         End Try
         Return results
     End Function
@@ -709,7 +709,7 @@ System.DateTime
         sqlString = sqlString & "ServiceDescription ='" & QuoteText(ServiceDescription_1) & "' "
         sqlString = sqlString & "where ID=" & dbID_1
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlString, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        sql.RunQuery(sqlString, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     Public Sub SetTimeOff(ByVal duration_1 As Integer, ByVal startDate_1 As DateTime, ByVal startTime_1 As DateTime, ByVal loginID_1 As String, ByVal employeeID_1 As Integer, ByVal room_1 As String)
@@ -749,8 +749,8 @@ System.DateTime
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
             Dim assemblyname As String = [Assembly].GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            log.LogError(assemblyname, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            log.LogError(assemblyname, methodName, ex.Message)
         End Try
     End Sub
 
@@ -768,8 +768,8 @@ System.DateTime
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
             Dim assemblyname As String = [Assembly].GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            log.LogError(assemblyname, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            log.LogError(assemblyname, methodName, ex.Message)
         End Try
         Return booResults
     End Function
@@ -816,8 +816,8 @@ System.DateTime
         Catch ex As Exception
             Dim log As New ErrorLogging 'else the error kills the app
             Dim assemblyname As String = [Assembly].GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            log.LogError(assemblyname, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            log.LogError(assemblyname, methodName, ex.Message)
         End Try
         Return results
     End Function

@@ -38,7 +38,7 @@ Public Class DBCleanup
         sql = "DELETE from " & tableName & " where " & fieldName & "='*" & Replace(LoginID, "'", "''") & "'"
         Dim sqlRunner As New RunSql(ConnectionString)
         ' The label passed is the class and method name, here DBCleanup:DeletEmptyRecords.
-        sqlRunner.RunQueryNoError(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString())
+        sqlRunner.RunQueryNoError(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 

@@ -36,8 +36,8 @@ Public Class DBGetSetAppointmentProviders
         Catch ex As Exception
             Dim ErrorLogging As New ErrorLogging
             Dim appName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim subName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            ErrorLogging.LogError(appName, subName, ex.Message.ToString)
+            Dim subName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            ErrorLogging.LogError(appName, subName, ex.Message)
         End Try
     End Sub
 
@@ -49,7 +49,7 @@ Public Class DBGetSetAppointmentProviders
         sql = sql & "ReferenceID=" & referenceID_1 & " "
         sql = sql & " where ID=" & iD_1
         Dim sqlRunner As New RunSql(ConnectionString)
-        sqlRunner.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString())
+        sqlRunner.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
         Dim utility As New Utils
         utility.PauseTime(0)
@@ -78,14 +78,14 @@ Public Class DBGetSetAppointmentProviders
             ' rest keep their old ones.
             For Each Row2 As DataRow In objds2.Tables(0).Rows
                 sql = "Update AppointmentProviders SET NotebookSortOrder=" & intSortOrder & " where ID=" & Val("" & Row2("ID"))
-                sqlRunner.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString())
+                sqlRunner.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
                 intSortOrder = intSortOrder + 1
             Next
         Catch ex As Exception
             Dim ErrorLogging As New ErrorLogging
             Dim appName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim subName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            ErrorLogging.LogError(appName, subName, ex.Message.ToString)
+            Dim subName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            ErrorLogging.LogError(appName, subName, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -97,6 +97,6 @@ Public Class DBGetSetAppointmentProviders
         Dim sql As String = sqlAppend
         sql = sql & "ReferenceID=" & referenceID_1 & " and ProviderType=" & providerType_1
         Dim sqlRunner As New RunSql(ConnectionString)
-        sqlRunner.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString())
+        sqlRunner.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 End Class

@@ -574,8 +574,8 @@ Public Class DBGetSetAppointmentResources
             Dim ProjectName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
             ' GetCurrentMethod names this Sub, so the log entry reads "GetInfoByID" together with
             ' the assembly name.
-            Dim Method As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            m_Logger.LogError(ProjectName, Method, ex.Message.ToString)
+            Dim Method As String = Reflection.MethodBase.GetCurrentMethod.Name
+            m_Logger.LogError(ProjectName, Method, ex.Message)
             Throw
         End Try
 
@@ -663,8 +663,8 @@ Public Class DBGetSetAppointmentResources
             ' the failure stay assigned.
             Dim m_Logger As New ErrorLogging
             Dim ProjectName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim Method As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            m_Logger.LogError(ProjectName, Method, ex.Message.ToString)
+            Dim Method As String = Reflection.MethodBase.GetCurrentMethod.Name
+            m_Logger.LogError(ProjectName, Method, ex.Message)
             Throw
         End Try
 
@@ -746,8 +746,8 @@ Public Class DBGetSetAppointmentResources
             ' failure stay assigned.
             Dim m_Logger As New ErrorLogging
             Dim ProjectName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim Method As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            m_Logger.LogError(ProjectName, Method, ex.Message.ToString)
+            Dim Method As String = Reflection.MethodBase.GetCurrentMethod.Name
+            m_Logger.LogError(ProjectName, Method, ex.Message)
             Throw
         End Try
 

@@ -588,8 +588,8 @@ Public Class DBGetSetAppointments
             Dim Project As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
             ' Called inside the handler, this gives the method's own name, such as GetInfoByID,
             ' not the class name.
-            Dim ClassName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLogging.LogError(Project, ClassName, ex.Message.ToString)
+            Dim ClassName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(Project, ClassName, ex.Message)
         End Try
 
     End Sub
@@ -674,8 +674,8 @@ Public Class DBGetSetAppointments
             ' As in GetInfoByID, the failure is only logged, and the object may be part-filled.
             Dim objErrorLogging As New ErrorLogging
             Dim Project As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ClassName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLogging.LogError(Project, ClassName, ex.Message.ToString)
+            Dim ClassName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(Project, ClassName, ex.Message)
         End Try
 
     End Sub
@@ -757,8 +757,8 @@ Public Class DBGetSetAppointments
             ' As in GetInfoByID, the failure is only logged, and the object may be part-filled.
             Dim objErrorLogging As New ErrorLogging
             Dim Project As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ClassName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objErrorLogging.LogError(Project, ClassName, ex.Message.ToString)
+            Dim ClassName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            objErrorLogging.LogError(Project, ClassName, ex.Message)
         End Try
 
     End Sub

@@ -35,8 +35,8 @@ Public Class DBGetSetBays
         Catch ex As Exception
             Dim sysafenError As New ErrorLogging
             Dim ApplicationName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            sysafenError.LogError(ApplicationName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            sysafenError.LogError(ApplicationName, MethodName, ex.Message)
         End Try
     End Sub
     Public Sub WriteData(ByVal iD_1 As Integer, ByVal bayName_1 As String, ByVal notes_1 As String, ByVal notebookSortOrder_1 As Boolean)
@@ -48,6 +48,6 @@ Public Class DBGetSetBays
         strSql += "NotebookSortOrder='" & NotebookSortOrder & "' "
         strSql += " where ID=" & iD_1
         Dim RunSql As New RunSql(ConnectionString)
-        RunSql.RunQuery(strSql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        RunSql.RunQuery(strSql, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 End Class

@@ -32,7 +32,7 @@ Public Class DBGetSetCommon
         strSQL = strSQL & "'" & "*" & Replace(strLoginID, "'", "''") & "'"
         strSQL = strSQL & ")"
         Dim RunClass As New RunSql(ConnectionString)
-        RunClass.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        RunClass.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
         Dim pauseUtils As New Utils
         pauseUtils.PauseTime(0)
@@ -51,8 +51,8 @@ Public Class DBGetSetCommon
         Catch ex As Exception
             Dim sysafenError As New ErrorLogging
             Dim ApplicationName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            sysafenError.LogError(ApplicationName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            sysafenError.LogError(ApplicationName, MethodName, ex.Message)
         End Try
         Return mainID
 
@@ -86,7 +86,7 @@ Public Class DBGetSetCommon
         Dim strSql As String
         strSql = "Update Settings2 SET " & FieldName & " = '" & Replace(Value, "'", "''") & "'"
         Dim RunSql As New RunSql(ConnectionString)
-        RunSql.RunQuery(strSql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        RunSql.RunQuery(strSql, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -108,8 +108,8 @@ Public Class DBGetSetCommon
         Catch ex As Exception
             Dim sysafenError As New ErrorLogging
             Dim ApplicationName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            sysafenError.LogError(ApplicationName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            sysafenError.LogError(ApplicationName, MethodName, ex.Message)
         End Try
         Return returnValue
     End Function
@@ -135,8 +135,8 @@ Public Class DBGetSetCommon
         Catch ex As Exception
             Dim sysafenError As New ErrorLogging
             Dim ApplicationName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            sysafenError.LogError(ApplicationName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            sysafenError.LogError(ApplicationName, MethodName, ex.Message)
         End Try
         Return returnValue
     End Function
@@ -158,8 +158,8 @@ Public Class DBGetSetCommon
         Catch ex As Exception
             Dim sysafenError As New ErrorLogging
             Dim ApplicationName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            sysafenError.LogError(ApplicationName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            sysafenError.LogError(ApplicationName, MethodName, ex.Message)
         End Try
         Return returnValue
     End Function
@@ -181,8 +181,8 @@ Public Class DBGetSetCommon
         Catch ex As Exception
             Dim sysafenError As New ErrorLogging
             Dim ApplicationName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            sysafenError.LogError(ApplicationName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            sysafenError.LogError(ApplicationName, MethodName, ex.Message)
         End Try
         Return returnValue
     End Function
@@ -192,7 +192,7 @@ Public Class DBGetSetCommon
         ' There is no WHERE clause, so every row in the table is updated.
         strSql = "Update " & Tablename & " SET " & Fieldname & " = '" & Replace(Value, "'", "''") & "'"
         Dim RunSql As New RunSql(ConnectionString)
-        RunSql.RunQuery(strSql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        RunSql.RunQuery(strSql, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -225,7 +225,7 @@ Public Class DBGetSetCommon
         Try
             Dim strsql As String = "DROP TABLE " & TableName
             Dim objRunSql As New RunSql(ConnectionString)
-            objRunSql.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+            objRunSql.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
         Catch ex As Exception
             ' Runs only if the drop call raises an exception.
             TruncateTable(TableName)
@@ -239,7 +239,7 @@ Public Class DBGetSetCommon
         'empty table
         Dim strsql As String = "DELETE from " & TableName
         Dim objRunSql As New RunSql(ConnectionString)
-        objRunSql.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        objRunSql.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -249,7 +249,7 @@ Public Class DBGetSetCommon
     Public Sub DeleteBlankRecords(tableName As String, fieldName As String, loginID As String)
         Dim strsql As String = "DELETE from " & tableName & " where " & fieldName & "='*" & Replace(loginID, "'", "''") & "'"
         Dim objRunSql As New RunSql(ConnectionString)
-        objRunSql.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        objRunSql.RunQueryNoError(strsql, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
 End Class

@@ -581,8 +581,8 @@ Public Class DBGetSetCustomers
             ' no signal and may hold a partly filled object.
             Dim el As New ErrorLogging()
             Dim assm As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim meth As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(assm, meth, ex.Message.ToString())
+            Dim meth As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(assm, meth, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -757,7 +757,7 @@ Public Class DBGetSetCustomers
         Dim rs As RunSql = New RunSql(ConnectionString)
         ' The second argument labels the call as "DBGetSetCustomers:WriteData", that is, class and
         ' method name.
-        rs.RunQuery(execSql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        rs.RunQuery(execSql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     ''' <summary>
     ''' Same contact columns as WriteData, plus LastLogin. Billing columns are left untouched.
@@ -808,7 +808,7 @@ Public Class DBGetSetCustomers
         execSql += " where ID=" & iD
 
         Dim rs As RunSql = New RunSql(ConnectionString)
-        rs.RunQuery(execSql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        rs.RunQuery(execSql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     ''' <summary>
     ''' Every value arrives as text. Discounts go through Val, so "" gives 0, "15%" gives 15, and
@@ -854,7 +854,7 @@ Public Class DBGetSetCustomers
         execSql += " where ID=" & dbID
 
         Dim rs As RunSql = New RunSql(ConnectionString)
-        rs.RunQuery(execSql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        rs.RunQuery(execSql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     ''' <summary>
     ''' Writes the salon columns. The Date arguments cannot be Nothing, so Birthday, Anniversary and
@@ -928,7 +928,7 @@ Public Class DBGetSetCustomers
         execSql += "where ID=" & dbID
 
         Dim rs As RunSql = New RunSql(ConnectionString)
-        rs.RunQuery(execSql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        rs.RunQuery(execSql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     ''' <summary>
     ''' Returns 0 when the equipment has no customer link or the query fails. With several links,
@@ -949,8 +949,8 @@ Public Class DBGetSetCustomers
         Catch ex As Exception
             Dim el As New ErrorLogging()
             Dim assm As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim meth As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(assm, meth, ex.Message.ToString())
+            Dim meth As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(assm, meth, ex.Message)
         End Try
         Return id
     End Function
@@ -977,8 +977,8 @@ Public Class DBGetSetCustomers
         Catch ex As Exception
             Dim el As New ErrorLogging()
             Dim assm As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim meth As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(assm, meth, ex.Message.ToString())
+            Dim meth As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(assm, meth, ex.Message)
         End Try
         Return name
     End Function
@@ -1010,8 +1010,8 @@ Public Class DBGetSetCustomers
         Catch ex As Exception
             Dim el As New ErrorLogging()
             Dim assm As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim meth As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(assm, meth, ex.Message.ToString())
+            Dim meth As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(assm, meth, ex.Message)
         End Try
         Return name
     End Function
@@ -1034,8 +1034,8 @@ Public Class DBGetSetCustomers
         Catch ex As Exception
             Dim el As New ErrorLogging()
             Dim assm As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim meth As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(assm, meth, ex.Message.ToString())
+            Dim meth As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(assm, meth, ex.Message)
         End Try
         Return value
     End Function
@@ -1088,7 +1088,7 @@ Public Class DBGetSetCustomers
         execSql += " where ID=" & iD
 
         Dim rs As RunSql = New RunSql(ConnectionString)
-        rs.RunQuery(execSql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        rs.RunQuery(execSql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
     ''' <summary>
@@ -1126,8 +1126,8 @@ Public Class DBGetSetCustomers
         Catch ex As Exception
             Dim el As New ErrorLogging()
             Dim assm As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim meth As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(assm, meth, ex.Message.ToString())
+            Dim meth As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(assm, meth, ex.Message)
         End Try
         Return value
     End Function
@@ -1155,8 +1155,8 @@ Public Class DBGetSetCustomers
         Catch ex As Exception
             Dim el As New ErrorLogging()
             Dim assm As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim meth As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(assm, meth, ex.Message.ToString())
+            Dim meth As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(assm, meth, ex.Message)
         End Try
 
     End Sub
@@ -1172,7 +1172,7 @@ Public Class DBGetSetCustomers
         execSql += " where ID=" & customerID_1
 
         Dim rs As RunSql = New RunSql(ConnectionString)
-        rs.RunQuery(execSql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        rs.RunQuery(execSql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     ''' <summary>
     ''' Overwrites LastVisit on every call, so passing an older date after a newer one moves
@@ -1186,6 +1186,6 @@ Public Class DBGetSetCustomers
         execSql += " where ID=" & customerID_1
 
         Dim rs As RunSql = New RunSql(ConnectionString)
-        rs.RunQuery(execSql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        rs.RunQuery(execSql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 End Class

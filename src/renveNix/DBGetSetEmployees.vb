@@ -338,8 +338,8 @@ Public Class DBGetSetEmployees
         Catch ex As Exception
             Dim oErrorLog As New ErrorLogging
             Dim AssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            Dim ErrString As String = ex.Message.ToString
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            Dim ErrString As String = ex.Message
             oErrorLog.LogError(AssemblyName, MethodName, ErrString)
         End Try
     End Sub
@@ -355,15 +355,15 @@ Public Class DBGetSetEmployees
             For Each row As DataRow In dsEmployeeInfo.Tables(0).Rows
                 UpdateQuery = "Update EmployeesMain SET NotebookSortOrder=" & Index & " where ID=" & Val("" & row("ID"))
                 oRunSql.RunQuery(UpdateQuery,
-                                 Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & _
-                                 Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+                                 Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & _
+                                 Reflection.MethodBase.GetCurrentMethod.Name)
                 Index = Index + 1
             Next
         Catch ex As Exception
             Dim oErrorLog As New ErrorLogging
             Dim AssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            Dim ErrString As String = ex.Message.ToString
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            Dim ErrString As String = ex.Message
             oErrorLog.LogError(AssemblyName, MethodName, ErrString)
         End Try
     End Sub
@@ -380,8 +380,8 @@ Public Class DBGetSetEmployees
         Catch ex As Exception
             Dim oErrorLog As New ErrorLogging
             Dim AssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            Dim ErrString As String = ex.Message.ToString
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            Dim ErrString As String = ex.Message
             oErrorLog.LogError(AssemblyName, MethodName, ErrString)
         End Try
         Return blnResult
@@ -412,8 +412,8 @@ Public Class DBGetSetEmployees
 
         Dim oRunSql As New RunSql(ConnectionString)
         oRunSql.RunQuery(MY_QUERY,
-                         Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & _
-                         Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+                         Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & _
+                         Reflection.MethodBase.GetCurrentMethod.Name)
 
         oDBGetSetAppointmentProviders = New DBGetSetAppointmentProviders(ConnectionString)
         oDBGetSetCommon = New DBGetSetCommon(ConnectionString)
@@ -447,8 +447,8 @@ Public Class DBGetSetEmployees
 
         Dim oRunSql As New RunSql(ConnectionString)
         oRunSql.RunQuery(MY_QUERY,
-                         Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" &
-                         Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+                         Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" &
+                         Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Private Sub UpdateSecuritySettingsLogin(ByVal EmployeeID As Integer, ByVal LoginID As String)
@@ -457,8 +457,8 @@ Public Class DBGetSetEmployees
         MY_QUERY = MY_QUERY & "where TechnicianID=" & EmployeeID
         Dim oRunSql As New RunSql(ConnectionString)
         oRunSql.RunQuery(MY_QUERY,
-                         Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & _
-                         Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+                         Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & _
+                         Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Public Sub GetDepartmentInfoByID(ByVal departmentID As Integer)
@@ -474,8 +474,8 @@ Public Class DBGetSetEmployees
         Catch ex As Exception
             Dim oErrorLog As New ErrorLogging
             Dim AssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            Dim ErrString As String = ex.Message.ToString
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            Dim ErrString As String = ex.Message
             oErrorLog.LogError(AssemblyName, MethodName, ErrString)
         End Try
     End Sub
@@ -486,8 +486,8 @@ Public Class DBGetSetEmployees
         MY_QUERY = MY_QUERY & " where ID=" & ID
         Dim oRunSql As New RunSql(ConnectionString)
         oRunSql.RunQuery(MY_QUERY,
-                         Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & _
-                         Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+                         Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & _
+                         Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Public Function GetEmployeeName(ByVal employeeID As Integer) As String
@@ -503,8 +503,8 @@ Public Class DBGetSetEmployees
         Catch ex As Exception
             Dim oErrorLog As New ErrorLogging
             Dim AssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            Dim ErrString As String = ex.Message.ToString
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            Dim ErrString As String = ex.Message
             oErrorLog.LogError(AssemblyName, MethodName, ErrString)
         End Try
         Return employeeName
@@ -523,8 +523,8 @@ Public Class DBGetSetEmployees
         Catch ex As Exception
             Dim oErrorLog As New ErrorLogging
             Dim AssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            Dim ErrString As String = ex.Message.ToString
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            Dim ErrString As String = ex.Message
             oErrorLog.LogError(AssemblyName, MethodName, ErrString)
         End Try
         Return employeeID
@@ -557,8 +557,8 @@ Public Class DBGetSetEmployees
         Catch ex As Exception
             Dim oErrorLog As New ErrorLogging
             Dim AssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            Dim ErrString As String = ex.Message.ToString
+            Dim MethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            Dim ErrString As String = ex.Message
             oErrorLog.LogError(AssemblyName, MethodName, ErrString)
         End Try
         Return sortIndex
@@ -569,8 +569,8 @@ Public Class DBGetSetEmployees
         DeleteQuery = "delete from EmployeesMain where ID=" & employeeID_1
         Dim oRunSql As New RunSql(ConnectionString)
         oRunSql.RunQuery(DeleteQuery,
-                         Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & _
-                         Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+                         Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & _
+                         Reflection.MethodBase.GetCurrentMethod.Name)
         Dim oGetSetEmployeeSchedules As DBGetSetEmployeesSchedules
         oGetSetEmployeeSchedules = New DBGetSetEmployeesSchedules(ConnectionString)
         oGetSetEmployeeSchedules.DeleteSchedule(employeeID_1)

@@ -77,8 +77,8 @@ Public Class DBGetSetEmployeesSchedules
         Catch ex As Exception
             Dim err As New ErrorLogging()
             Dim callingAssemblyName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim pathName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            err.LogError(callingAssemblyName, pathName, ex.Message.ToString)
+            Dim pathName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            err.LogError(callingAssemblyName, pathName, ex.Message)
         End Try
     End Sub
 
@@ -153,7 +153,7 @@ Public Class DBGetSetEmployeesSchedules
         Sql &= " where ID=" & dbID
 
         Dim dbUpdater As New RunSql(ConnectionString)
-        dbUpdater.RunQuery(Sql, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        dbUpdater.RunQuery(Sql, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     Public Function IsWorkingToday(ByVal employeeID As Integer, ByVal dayName As String) As Boolean
@@ -198,8 +198,8 @@ Public Class DBGetSetEmployeesSchedules
         Catch ex As Exception
             Dim err As New ErrorLogging()
             Dim callingAssemblyName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim pathName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            err.LogError(callingAssemblyName, pathName, ex.Message.ToString)
+            Dim pathName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            err.LogError(callingAssemblyName, pathName, ex.Message)
         End Try
         Return working
     End Function
@@ -210,7 +210,7 @@ Public Class DBGetSetEmployeesSchedules
     Public Sub DeleteSchedule(employeeID As Integer)
         Dim sql As String = "delete from EmployeesSchedules where EmployeeID=" & employeeID
         Dim DBUpdater As New RunSql(ConnectionString)
-        DBUpdater.RunQuery(sql, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        DBUpdater.RunQuery(sql, Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodInfo.GetCurrentMethod.Name)
 
     End Sub
 
@@ -234,8 +234,8 @@ Public Class DBGetSetEmployeesSchedules
         Catch ex As Exception
             Dim err As New ErrorLogging()
             Dim callingAssemblyName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim pathName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            err.LogError(callingAssemblyName, pathName, ex.Message.ToString)
+            Dim pathName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            err.LogError(callingAssemblyName, pathName, ex.Message)
         End Try
     End Sub
 
@@ -256,8 +256,8 @@ Public Class DBGetSetEmployeesSchedules
         Catch ex As Exception
             Dim err As New ErrorLogging()
             Dim callingAssemblyName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim pathName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            err.LogError(callingAssemblyName, pathName, ex.Message.ToString)
+            Dim pathName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            err.LogError(callingAssemblyName, pathName, ex.Message)
         End Try
         Return result
     End Function

@@ -154,8 +154,8 @@ Public Class DBGetSetEquipment
         Catch ex As Exception
             Dim objErrorLog As New ErrorLogging
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objErrorLog.LogError(assemblyName, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objErrorLog.LogError(assemblyName, methodName, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -217,7 +217,7 @@ Public Class DBGetSetEquipment
 
         Dim runsql As New RunSql(ConnectionString)
         ' The label is built as class:method, e.g. "DBGetSetEquipment:WriteData".
-        runsql.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        runsql.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     ''' <summary>
     ''' Writes only RunTimeCurrent; RunTimePrevious is left as stored.
@@ -231,7 +231,7 @@ Public Class DBGetSetEquipment
         sql = sql & "where ID=" & equipmentID_1
 
         Dim runsql As New RunSql(ConnectionString)
-        runsql.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        runsql.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     ''' <summary>
     ''' Returns the stored counter with a prefix and saves counter + 1. For example, a stored EIN
@@ -275,8 +275,8 @@ Public Class DBGetSetEquipment
         Catch ex As Exception
             Dim objErrorLog As New ErrorLogging
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objErrorLog.LogError(assemblyName, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objErrorLog.LogError(assemblyName, methodName, ex.Message)
         End Try
 
         Return genericIDs
@@ -295,7 +295,7 @@ Public Class DBGetSetEquipment
             sql = "Update SettingsMain SET GenericEquipmentTagNumber = " & IncrementedNumber
         End If
         Dim runsql As New RunSql(ConnectionString)
-        runsql.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        runsql.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
     ''' <summary>
@@ -321,8 +321,8 @@ Public Class DBGetSetEquipment
         Catch ex As Exception
             Dim objErrorLog As New ErrorLogging
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objErrorLog.LogError(assemblyName, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objErrorLog.LogError(assemblyName, methodName, ex.Message)
         End Try
 
         Return returnValue
@@ -349,8 +349,8 @@ Public Class DBGetSetEquipment
         Catch ex As Exception
             Dim objErrorLog As New ErrorLogging
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            objErrorLog.LogError(assemblyName, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            objErrorLog.LogError(assemblyName, methodName, ex.Message)
         End Try
 
         Return returnValue

@@ -57,8 +57,8 @@ Public Class DBGetSetEquipmentMakesModels
             ' empty one.
             Dim objError As New renveNix.ErrorLogging
             Dim currentAssembly As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim currentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(currentAssembly, currentMethod, ex.Message.ToString)
+            Dim currentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(currentAssembly, currentMethod, ex.Message)
         End Try
     End Sub
     Public Sub WriteData(ByVal dbID As Integer, ByVal make_1 As String, ByVal model_1 As String, ByVal equipType_1 As Integer)
@@ -70,6 +70,6 @@ Public Class DBGetSetEquipmentMakesModels
         SQL &= "EquipType=" & equipType_1 & " "
         SQL &= "where ID=" & dbID
         Dim obj As New RunSql(ConnectionString)
-        obj.RunQuery(SQL, Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        obj.RunQuery(SQL, Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 End Class

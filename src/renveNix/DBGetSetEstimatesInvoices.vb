@@ -37,7 +37,7 @@ Public Class DBGetSetEstimatesInvoices
     Public Sub DeleteOldEstimate(ByVal TableName As String, ByVal OrderID As Integer)
         Dim strSql As String = "DELETE FROM " & TableName & " where OrderID=" & OrderID
         Dim objSql As New Tools.RunSql(ConnectionString)
-        objSql.RunQuery(strSql, Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        objSql.RunQuery(strSql, Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod().Name)
         Dim objUtils As New Tools.Utils
         objUtils.PauseTime(2)  'Pause so it can be processed
     End Sub
@@ -77,7 +77,7 @@ Public Class DBGetSetEstimatesInvoices
                 ' The old row is removed before GetMainID runs. A failure after this point is only
                 ' logged, leaving the order with no row in TableName.
                 Dim objSqlDel As New Tools.RunSql(ConnectionString)
-                objSqlDel.RunQuery(strSqlDel, Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+                objSqlDel.RunQuery(strSqlDel, Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod().Name)
                 'Get EstimateID
                 Dim objGetSetCommon As New DBGetSetCommon(ConnectionString)
                 Dim intParentId As Integer = objGetSetCommon.GetMainID(TableName, "BusinessName", loginID)
@@ -111,8 +111,8 @@ Public Class DBGetSetEstimatesInvoices
             ' the caller no sign of failure.
             Dim objError As New renveNix.ErrorLogging
             Dim currentAssembly As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim currentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(currentAssembly, currentMethod, ex.Message.ToString)
+            Dim currentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(currentAssembly, currentMethod, ex.Message)
         End Try
     End Sub
     Public Sub WriteEstimatesOrInvoicesMain(ByVal booDoNotWriteDate As Boolean, ByVal TableName As String, ByVal EstimatesInvoicesID As Integer, ByVal OrderID As Integer, ByVal OrderNumber As String, ByVal OrderType As Integer, ByVal CustomerID As Integer, ByVal EquipmentID As Integer, ByVal CustomerName As String, ByVal CustomerStreet As String, ByVal CustomerCityStatePostalCode As String, ByVal CustomerEmail As String, ByVal CustomerPhone As String, ByVal EmployeeName As String, ByVal EquipmentName As String, ByVal EIN As String, ByVal TagNumber As String, ByVal Tax1Name As String, ByVal Tax2Name As String, ByVal BusinessName As String, ByVal BusinessStreet As String, ByVal BusinessCityStatePostalCode As String, ByVal BusinessPhoneFax As String, ByVal BusinessEmailAddress As String, ByVal BusinessWebsite As String, ByVal RunTimeCurrent As Double, ByVal TTLLabor As Double, ByVal TTLParts As Double, ByVal TTLFuelOil As Double, ByVal TTLMisc As Double, ByVal TTLSublets As Double, ByVal TTLShopMats As Double, ByVal TTLTax1 As Double, ByVal TTLTax2 As Double, ByVal TTLTotal As Double, ByVal Notes As String, ByVal PaidText As String, ByVal TTLJobPacks As Double)
@@ -173,7 +173,7 @@ Public Class DBGetSetEstimatesInvoices
         ' If no row has this ID, the update changes nothing.
         SQL &= "where ID=" & EstimatesInvoicesID
         Dim obj As New RunSql(ConnectionString)
-        obj.RunQuery(SQL, Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        obj.RunQuery(SQL, Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     ''' <summary>
     ''' Inserts one row per OrdersItems row for the order; an order with no items inserts nothing.
@@ -192,8 +192,8 @@ Public Class DBGetSetEstimatesInvoices
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim currentAssembly As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim currentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(currentAssembly, currentMethod, ex.Message.ToString)
+            Dim currentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(currentAssembly, currentMethod, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -230,7 +230,7 @@ Public Class DBGetSetEstimatesInvoices
         SQL &= "'" & Replace(PartCondition, "'", "''") & "'"
         SQL &= ")"
         Dim obj As New RunSql(ConnectionString)
-        obj.RunQuery(SQL, Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        obj.RunQuery(SQL, Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     ''' <summary>
     ''' True only for InvoicesMain when a row with that ID already exists. Any other table, no row
@@ -252,8 +252,8 @@ Public Class DBGetSetEstimatesInvoices
             Catch ex As Exception
                 Dim objError As New renveNix.ErrorLogging
                 Dim currentAssembly As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim currentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-                objError.LogError(currentAssembly, currentMethod, ex.Message.ToString)
+                Dim currentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+                objError.LogError(currentAssembly, currentMethod, ex.Message)
             End Try
         End If
         Return booDoNotWriteDate
@@ -275,8 +275,8 @@ Public Class DBGetSetEstimatesInvoices
         Catch ex As Exception
             Dim objError As New renveNix.ErrorLogging
             Dim currentAssembly As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim currentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            objError.LogError(currentAssembly, currentMethod, ex.Message.ToString)
+            Dim currentMethod As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            objError.LogError(currentAssembly, currentMethod, ex.Message)
         End Try
     End Sub
     Public Sub PopulateVars(ByVal orderID As Integer)

@@ -120,8 +120,8 @@ Public Class DBGetSetExpenses
         Catch ex As Exception
             Dim myError As New ErrorLogging
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = MethodBase.GetCurrentMethod.Name.ToString
-            myError.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = MethodBase.GetCurrentMethod.Name
+            myError.LogError(appName, methodName, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -155,6 +155,6 @@ Public Class DBGetSetExpenses
 
         Dim sysafenSql As New RunSql(ConnectionString)
         ' The label passed along reads "DBGetSetExpenses:WriteData".
-        sysafenSql.RunQuery(sqlstr, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        sysafenSql.RunQuery(sqlstr, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 End Class

@@ -48,8 +48,8 @@ Public Class DBGetSetGiftCerts
         Catch ex As Exception
             Dim myError As New ErrorLogging
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = MethodBase.GetCurrentMethod.Name.ToString
-            myError.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = MethodBase.GetCurrentMethod.Name
+            myError.LogError(appName, methodName, ex.Message)
         End Try
     End Sub
 End Class

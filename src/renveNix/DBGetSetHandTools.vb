@@ -58,8 +58,8 @@ Public Class DBGetSetHandTools
         Catch ex As Exception
             Dim myError As New ErrorLogging
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = MethodBase.GetCurrentMethod.Name.ToString
-            myError.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = MethodBase.GetCurrentMethod.Name
+            myError.LogError(appName, methodName, ex.Message)
         End Try
     End Sub
     Public Sub WriteData(ByVal iD_1 As Integer, _
@@ -74,7 +74,7 @@ Public Class DBGetSetHandTools
         sqlstr = sqlstr & " where ID=" & iD_1
 
         Dim sysafenSql As New RunSql(ConnectionString)
-        sysafenSql.RunQuery(sqlstr, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        sysafenSql.RunQuery(sqlstr, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
 End Class

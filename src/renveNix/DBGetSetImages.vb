@@ -105,8 +105,8 @@ Public Class DBGetSetImages
         Catch ex As Exception
             Dim myError As New ErrorLogging
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = MethodBase.GetCurrentMethod.Name.ToString
-            myError.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = MethodBase.GetCurrentMethod.Name
+            myError.LogError(appName, methodName, ex.Message)
         End Try
         Return s
     End Function
@@ -135,8 +135,8 @@ Public Class DBGetSetImages
         Catch ex As Exception
             Dim myError As New ErrorLogging
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = MethodBase.GetCurrentMethod.Name.ToString
-            myError.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = MethodBase.GetCurrentMethod.Name
+            myError.LogError(appName, methodName, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -166,8 +166,8 @@ Public Class DBGetSetImages
         Catch ex As Exception
             Dim myError As New ErrorLogging
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = MethodBase.GetCurrentMethod.Name.ToString
-            myError.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = MethodBase.GetCurrentMethod.Name
+            myError.LogError(appName, methodName, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -198,8 +198,8 @@ Public Class DBGetSetImages
         Catch ex As Exception
             Dim myError As New ErrorLogging
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = MethodBase.GetCurrentMethod.Name.ToString
-            myError.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = MethodBase.GetCurrentMethod.Name
+            myError.LogError(appName, methodName, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -228,8 +228,8 @@ Public Class DBGetSetImages
         Catch ex As Exception
             Dim myError As New ErrorLogging
             Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = MethodBase.GetCurrentMethod.Name.ToString
-            myError.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = MethodBase.GetCurrentMethod.Name
+            myError.LogError(appName, methodName, ex.Message)
         End Try
     End Sub
 
@@ -257,7 +257,7 @@ Public Class DBGetSetImages
         Dim sysafenSql As New RunSql(ConnectionString)
         ' The label passed along reads "DBGetSetImages:WriteData". Errors from the update are not
         ' caught here.
-        sysafenSql.RunQuery(sqlstr, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        sysafenSql.RunQuery(sqlstr, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
 End Class

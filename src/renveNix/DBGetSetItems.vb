@@ -146,8 +146,8 @@ Public Class DBGetSetItems
         Catch ex As Exception
             Dim el As New sysafenDatabase.ErrorLogging
             Dim m As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim proc As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            el.LogError(m, proc, ex.Message.ToString)
+            Dim proc As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(m, proc, ex.Message)
         End Try
     End Sub
 
@@ -169,8 +169,8 @@ Public Class DBGetSetItems
         Catch ex As Exception
             Dim el As New sysafenDatabase.ErrorLogging
             Dim m As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim proc As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            el.LogError(m, proc, ex.Message.ToString)
+            Dim proc As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(m, proc, ex.Message)
         End Try
         Return returnValue
     End Function 'GetIDFromItemName
@@ -192,8 +192,8 @@ Public Class DBGetSetItems
         Catch ex As Exception
             Dim el As New sysafenDatabase.ErrorLogging
             Dim m As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim proc As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            el.LogError(m, proc, ex.Message.ToString)
+            Dim proc As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(m, proc, ex.Message)
         End Try
         Return returnValue
     End Function 
@@ -214,8 +214,8 @@ Public Class DBGetSetItems
         Catch ex As Exception
             Dim el As New sysafenDatabase.ErrorLogging
             Dim m As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim proc As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            el.LogError(m, proc, ex.Message.ToString)
+            Dim proc As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(m, proc, ex.Message)
         End Try
         Return returnValue
     End Function 'GetNameFromID
@@ -233,7 +233,7 @@ Public Class DBGetSetItems
         ' text.
         sqlstring &= "where ItemType=" & 10 & " and CategoryID=" & categoryId & ""
         Dim runsql As New RunSql(connectionString)
-        runsql.RunQuery(sqlstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        runsql.RunQuery(sqlstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
     ''' <summary>
@@ -363,7 +363,7 @@ Public Class DBGetSetItems
         sqlstring &= "where ID=" & ID
 
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        sql.RunQuery(sqlstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
 
@@ -401,7 +401,7 @@ Public Class DBGetSetItems
         ' Val of a value like "12abc" gives 12, so only the leading digits of dbID choose the row.
         sqlstring &= "where ID=" & Val(dbID)
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        sql.RunQuery(sqlstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     ''' <summary>
     ''' Builds the same UPDATE as WriteLaborItem, so a column added to one has to be added to the
@@ -436,7 +436,7 @@ Public Class DBGetSetItems
         sqlstring &= "Notes='" & SqlText(Notes) & "' "
         sqlstring &= "where ID=" & Val(dbID)
         Dim sql As New RunSql(ConnectionString)
-        sql.RunQuery(sqlstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        sql.RunQuery(sqlstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
 
@@ -460,8 +460,8 @@ Public Class DBGetSetItems
         Catch ex As Exception
             Dim el As New sysafenDatabase.ErrorLogging
             Dim m As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim proc As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            el.LogError(m, proc, ex.Message.ToString)
+            Dim proc As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(m, proc, ex.Message)
         End Try
         Return returnValue
     End Function
@@ -485,8 +485,8 @@ Public Class DBGetSetItems
         Catch ex As Exception
             Dim el As New sysafenDatabase.ErrorLogging
             Dim m As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim proc As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            el.LogError(m, proc, ex.Message.ToString)
+            Dim proc As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(m, proc, ex.Message)
         End Try
         Return returnValue
     End Function 'GetJobPackItemCode
@@ -508,8 +508,8 @@ Public Class DBGetSetItems
         Catch ex As Exception
             Dim el As New sysafenDatabase.ErrorLogging
             Dim m As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim proc As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            el.LogError(m, proc, ex.Message.ToString)
+            Dim proc As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(m, proc, ex.Message)
         End Try
         Return returnValue
     End Function 'ItemExists
@@ -546,8 +546,8 @@ Public Class DBGetSetItems
         Catch ex As Exception
             Dim el As New sysafenDatabase.ErrorLogging
             Dim m As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim proc As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            el.LogError(m, proc, ex.Message.ToString)
+            Dim proc As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(m, proc, ex.Message)
         End Try
         Return validateTax
     End Function 'IsItemTaxed

@@ -31,8 +31,8 @@ Public Class DBGetSetJobPacks
         Catch ex As Exception
             Dim loger As New ErrorLogging
             Dim appName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            loger.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            loger.LogError(appName, methodName, ex.Message)
         End Try
     End Sub
     Public Function GetJobPackID(jobPackCode__1 As String) As Integer
@@ -50,8 +50,8 @@ Public Class DBGetSetJobPacks
         Catch ex As Exception
             Dim loger As New ErrorLogging
             Dim appName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            loger.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            loger.LogError(appName, methodName, ex.Message)
         End Try
         Return result
     End Function
@@ -70,8 +70,8 @@ Public Class DBGetSetJobPacks
         Catch ex As Exception
             Dim loger As New ErrorLogging
             Dim appName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            loger.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            loger.LogError(appName, methodName, ex.Message)
         End Try
         Return result
     End Function

@@ -39,8 +39,8 @@ Public Class DBGetSetJobs
         Catch ex As Exception
             Dim loger As New ErrorLogging
             Dim appName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            loger.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            loger.LogError(appName, methodName, ex.Message)
         End Try
     End Sub
     Public Sub WriteData(iD_1 As Integer, job_1 As String, jobType_1 As Integer, refID_1 As Integer, equipmentID_1 As Integer, startDate_1 As Date, completionDate_1 As Date, complete_1 As Boolean, projectedCost_1 As Double, projectedLaborTime_1 As Double)
@@ -57,7 +57,7 @@ Public Class DBGetSetJobs
         sql = sql & "ProjectedLaborTime=" & projectedLaborTime_1.ToString(Globalization.CultureInfo.InvariantCulture) & " "
         sql = sql & " where ID=" & iD_1
         Dim typeName As String = Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name
-        Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString()
+        Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name
         Dim auditing As String = typeName & ":" & methodName
         Dim runIt As New RunSql(ConnectionString)
         runIt.RunQuery(sql, auditing)

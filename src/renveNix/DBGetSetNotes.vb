@@ -29,8 +29,8 @@ Public Class DBGetSetNotes
         Catch ex As Exception
             Dim loger As New ErrorLogging
             Dim appName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            loger.LogError(appName, methodName, ex.Message.ToString)
+            Dim methodName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            loger.LogError(appName, methodName, ex.Message)
         End Try
     End Sub
     Public Sub WriteData(iD_1 As Integer, subject_1 As String, details_1 As String, noteType_1 As Integer, refID_1 As Integer)
@@ -42,7 +42,7 @@ Public Class DBGetSetNotes
         sql = sql & "RefID=" & refID_1 & " "
         sql = sql & " where ID=" & iD_1
         Dim typeName As String = Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name
-        Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString()
+        Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name
         Dim auditing As String = typeName & ":" & methodName
         Dim runIt As New RunSql(ConnectionString)
         runIt.RunQuery(sql, auditing)

@@ -37,7 +37,7 @@ Public Class DBGetSetOrdersItems
         sql = sql & "ExtendedDescription='" & Replace(ExtendedDescription, "'", "''") & "' "
         sql = sql & " where ID=" & ID
         Dim typeName As String = Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name
-        Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name.ToString()
+        Dim methodName As String = Reflection.MethodBase.GetCurrentMethod().Name
         Dim auditing As String = typeName & ":" & methodName
         Dim runIt As New RunSql(ConnectionString)
         runIt.RunQuery(sql, auditing)

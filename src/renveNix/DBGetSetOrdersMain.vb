@@ -132,8 +132,8 @@ Public Class DBGetSetOrdersMain
         Catch ex As Exception
             Dim element As New ErrorLogging
             Dim AppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            element.LogError(AppName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            element.LogError(AppName, MethodName, ex.Message)
         End Try
     End Sub
 End Class

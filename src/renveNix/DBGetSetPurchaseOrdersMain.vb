@@ -100,9 +100,9 @@ Public Class DBGetSetPurchaseOrdersMain
         Catch ex As Exception
             Dim thisError As New ErrorLogging
             Dim assemblyName = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
 
-            thisError.LogError(assemblyName, methodName, ex.Message.ToString)
+            thisError.LogError(assemblyName, methodName, ex.Message)
         End Try
 
 
@@ -153,7 +153,7 @@ Public Class DBGetSetPurchaseOrdersMain
         sqlString &= "where ID=" & dbID
 
         Dim ds As New RunSql(Me.ConnectionString)
-        ds.RunQuery(sqlString, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        ds.RunQuery(sqlString, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
 
     End Sub

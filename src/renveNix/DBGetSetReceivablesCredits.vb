@@ -42,9 +42,9 @@ Public Class DBGetSetReceivablesCredits
         Catch ex As Exception
             Dim thisError As New ErrorLogging
             Dim assemblyName = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
 
-            thisError.LogError(assemblyName, methodName, ex.Message.ToString)
+            thisError.LogError(assemblyName, methodName, ex.Message)
             Throw
         End Try
     End Sub
@@ -81,7 +81,7 @@ Public Class DBGetSetReceivablesCredits
 
 
         Dim ds As New RunSql(Me.ConnectionString)
-        ds.RunQuery(sqlString, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        ds.RunQuery(sqlString, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 

@@ -130,9 +130,9 @@ Public Class DBGetSetReceivablesMain
         Catch ex As Exception
             Dim ErrorReport As ErrorLogging = New ErrorLogging()
             Dim strApplicationName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strRoutineName As String = (System.Reflection.MethodInfo.GetCurrentMethod()).Name.ToString
+            Dim strRoutineName As String = (System.Reflection.MethodInfo.GetCurrentMethod()).Name
 
-            ErrorReport.LogError(strApplicationName, strRoutineName, ex.Message.ToString)
+            ErrorReport.LogError(strApplicationName, strRoutineName, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -158,7 +158,7 @@ Public Class DBGetSetReceivablesMain
         mySQL &= "where ID=" & dbID
 
         Dim myAction As RunSql = New RunSql(ConnectionString)
-        myAction.RunQuery(mySQL, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name.ToString & ":" & (System.Reflection.MethodInfo.GetCurrentMethod()).Name.ToString)
+        myAction.RunQuery(mySQL, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name & ":" & (System.Reflection.MethodInfo.GetCurrentMethod()).Name)
 
     End Sub
     ''' <summary>
@@ -187,9 +187,9 @@ Public Class DBGetSetReceivablesMain
         Catch ex As Exception
             Dim ErrorReport As ErrorLogging = New ErrorLogging()
             Dim strApplicationName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strRoutineName As String = (System.Reflection.MethodInfo.GetCurrentMethod()).Name.ToString
+            Dim strRoutineName As String = (System.Reflection.MethodInfo.GetCurrentMethod()).Name
 
-            ErrorReport.LogError(strApplicationName, strRoutineName, ex.Message.ToString)
+            ErrorReport.LogError(strApplicationName, strRoutineName, ex.Message)
         End Try
 
         Return GetTotal
@@ -227,9 +227,9 @@ Public Class DBGetSetReceivablesMain
         Catch ex As Exception
             Dim ErrorReport As ErrorLogging = New ErrorLogging()
             Dim strApplicationName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strRoutineName As String = (System.Reflection.MethodInfo.GetCurrentMethod()).Name.ToString
+            Dim strRoutineName As String = (System.Reflection.MethodInfo.GetCurrentMethod()).Name
 
-            ErrorReport.LogError(strApplicationName, strRoutineName, ex.Message.ToString)
+            ErrorReport.LogError(strApplicationName, strRoutineName, ex.Message)
         End Try
 
         Return InstallOrFull
@@ -256,9 +256,9 @@ Public Class DBGetSetReceivablesMain
         Catch ex As Exception
             Dim ErrorReport As ErrorLogging = New ErrorLogging()
             Dim strApplicationName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strRoutineName As String = (System.Reflection.MethodInfo.GetCurrentMethod()).Name.ToString
+            Dim strRoutineName As String = (System.Reflection.MethodInfo.GetCurrentMethod()).Name
 
-            ErrorReport.LogError(strApplicationName, strRoutineName, ex.Message.ToString)
+            ErrorReport.LogError(strApplicationName, strRoutineName, ex.Message)
         End Try
 
         Return TotalPayments

@@ -149,9 +149,9 @@ Public Class DBGetSetReminders
         Catch ex As Exception
             Dim ErrorReport As ErrorLogging = New ErrorLogging()
             Dim strApplicationName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strRoutineName As String = (System.Reflection.MethodInfo.GetCurrentMethod()).Name.ToString
+            Dim strRoutineName As String = (System.Reflection.MethodInfo.GetCurrentMethod()).Name
 
-            ErrorReport.LogError(strApplicationName, strRoutineName, ex.Message.ToString)
+            ErrorReport.LogError(strApplicationName, strRoutineName, ex.Message)
         End Try
     End Sub
 
@@ -176,7 +176,7 @@ Public Class DBGetSetReminders
         mySQL &= " where ID=" & iD_1
 
         Dim myAction As RunSql = New RunSql(ConnectionString)
-        myAction.RunQuery(mySQL, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name.ToString & ":" & (System.Reflection.MethodInfo.GetCurrentMethod()).Name.ToString)
+        myAction.RunQuery(mySQL, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name & ":" & (System.Reflection.MethodInfo.GetCurrentMethod()).Name)
 
     End Sub
 

@@ -93,9 +93,9 @@ Public Class DBGetSetResources
         Catch ex As Exception
             Dim ErrorReport As ErrorLogging = New ErrorLogging()
             Dim strApplicationName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strRoutineName As String = (System.Reflection.MethodInfo.GetCurrentMethod()).Name.ToString
+            Dim strRoutineName As String = (System.Reflection.MethodInfo.GetCurrentMethod()).Name
 
-            ErrorReport.LogError(strApplicationName, strRoutineName, ex.Message.ToString)
+            ErrorReport.LogError(strApplicationName, strRoutineName, ex.Message)
             Throw
         End Try
     End Sub
@@ -119,7 +119,7 @@ Public Class DBGetSetResources
         mySQL &= " where ID=" & iD_1
 
         Dim myAction As RunSql = New RunSql(ConnectionString)
-        myAction.RunQuery(mySQL, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name.ToString & ":" & (System.Reflection.MethodInfo.GetCurrentMethod()).Name.ToString)
+        myAction.RunQuery(mySQL, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name & ":" & (System.Reflection.MethodInfo.GetCurrentMethod()).Name)
         'not writing to security settings, just appointment providers from the appointment types tabs
 
         Dim myAppointmentProviders As New DBGetSetAppointmentProviders(ConnectionString)
@@ -154,7 +154,7 @@ Public Class DBGetSetResources
                 myUpdateSQL = "Update ResourcesMain SET " _
                     & "NotebookSortOrder=" & mySortOrder _
                     & " where ID=" & Val("" & dr("ID"))
-                myAction.RunQuery(myUpdateSQL, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name.ToString & ":" & (System.Reflection.MethodInfo.GetCurrentMethod()).Name.ToString)
+                myAction.RunQuery(myUpdateSQL, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name & ":" & (System.Reflection.MethodInfo.GetCurrentMethod()).Name)
                 ' The step is one per row, so the numbers have no gaps and the highest equals the
                 ' count of included resources.
                 mySortOrder = mySortOrder + 1
@@ -162,9 +162,9 @@ Public Class DBGetSetResources
         Catch ex As Exception
             Dim ErrorReport As ErrorLogging = New ErrorLogging()
             Dim strApplicationName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strRoutineName As String = (System.Reflection.MethodInfo.GetCurrentMethod()).Name.ToString
+            Dim strRoutineName As String = (System.Reflection.MethodInfo.GetCurrentMethod()).Name
 
-            ErrorReport.LogError(strApplicationName, strRoutineName, ex.Message.ToString)
+            ErrorReport.LogError(strApplicationName, strRoutineName, ex.Message)
         End Try
 
     End Sub

@@ -48,7 +48,7 @@ Public Class DBGetSetSales
         SQL = SQL & "where ID=" & CStr(salesID)
         MyRunSql = New RunSql(ConnectionString)
         ' The second argument tags the query with "DBGetSetSales:WriteSalesMain".
-        MyRunSql.RunQuery(SQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        MyRunSql.RunQuery(SQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
 
@@ -89,8 +89,8 @@ Public Class DBGetSetSales
         Catch ex As Exception
             Dim xErrorLogging As New ErrorLogging
             Dim ThisProjectName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            xErrorLogging.LogError(ThisProjectName, sProcName, ex.Message.ToString)
+            Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            xErrorLogging.LogError(ThisProjectName, sProcName, ex.Message)
         End Try
 
     End Sub
@@ -131,7 +131,7 @@ Public Class DBGetSetSales
         SQL = SQL & "" & CStr(tax2) & ","
         SQL = SQL & "" & CStr(laborHours) & ")"
         MyRunSql = New RunSql(ConnectionString)
-        MyRunSql.RunQuery(SQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        MyRunSql.RunQuery(SQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name + ":" + System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
 

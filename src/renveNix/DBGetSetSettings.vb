@@ -599,8 +599,8 @@ Public Class DBGetSetSettings
         Catch ex As Exception
             Dim ErrLogging As New ErrorLogging
             Dim AssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim MethodName As String = MethodBase.GetCurrentMethod().Name.ToString
-            ErrLogging.LogError(AssemblyName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = MethodBase.GetCurrentMethod().Name
+            ErrLogging.LogError(AssemblyName, MethodName, ex.Message)
         End Try
     End Sub
 
@@ -617,7 +617,7 @@ Public Class DBGetSetSettings
 
         Dim RunSql As New RunSql(connectionString)
 
-        RunSql.RunQuery(SQL, MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod().Name.ToString)
+        RunSql.RunQuery(SQL, MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & MethodBase.GetCurrentMethod().Name)
 
     End Sub
 
@@ -696,7 +696,7 @@ Public Class DBGetSetSettings
 
         Dim RunSql As New RunSql(ConnectionString)
 
-        RunSql.RunQuery(SQL, MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod().Name.ToString)
+        RunSql.RunQuery(SQL, MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & MethodBase.GetCurrentMethod().Name)
 
     End Sub
 
@@ -709,7 +709,7 @@ Public Class DBGetSetSettings
     Public Sub WriteSettings2Setting(ByVal fieldName As String, ByVal value As String)
         Dim SQL As String = "Update Settings2 SET " & fieldName & " = '" & Replace(value, "'", "''") & "'"
         Dim RunSql As New RunSql(ConnectionString)
-        RunSql.RunQuery(SQL, MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod().Name.ToString)
+        RunSql.RunQuery(SQL, MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & MethodBase.GetCurrentMethod().Name)
     End Sub
 
     ''' <summary>
@@ -719,7 +719,7 @@ Public Class DBGetSetSettings
     Public Sub WriteSettingsMainSetting(ByVal fieldName As String, ByVal value As String)
         Dim SQL As String = "Update SettingsMain SET " & fieldName & " = '" & Replace(value, "'", "''") & "'"
         Dim RunSql As New RunSql(ConnectionString)
-        RunSql.RunQuery(SQL, MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod().Name.ToString)
+        RunSql.RunQuery(SQL, MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & MethodBase.GetCurrentMethod().Name)
     End Sub
 
     ''' <summary>
@@ -755,7 +755,7 @@ Public Class DBGetSetSettings
 
         Dim RunSql As New RunSql(ConnectionString)
 
-        RunSql.RunQuery(SQL, MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod().Name.ToString)
+        RunSql.RunQuery(SQL, MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & MethodBase.GetCurrentMethod().Name)
 
     End Sub
 
@@ -770,7 +770,7 @@ Public Class DBGetSetSettings
 
         Dim RunSql As New RunSql(ConnectionString)
 
-        RunSql.RunQuery(SQL, MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod().Name.ToString)
+        RunSql.RunQuery(SQL, MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & MethodBase.GetCurrentMethod().Name)
 
     End Sub
 
@@ -902,7 +902,7 @@ Public Class DBGetSetSettings
 
         Dim RunSql As New RunSql(ConnectionString)
 
-        RunSql.RunQuery(SqlIns, MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod().Name.ToString)
+        RunSql.RunQuery(SqlIns, MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & MethodBase.GetCurrentMethod().Name)
 
     End Sub
 
@@ -918,7 +918,7 @@ Public Class DBGetSetSettings
         SQL = SQL & "BusinessName='" & Replace(businessName_1, "'", "''") & "' "
 
         Dim RunSql As New RunSql(ConnectionString)
-        RunSql.RunQuery(SQL, MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod().Name.ToString)
+        RunSql.RunQuery(SQL, MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & MethodBase.GetCurrentMethod().Name)
 
     End Sub
 

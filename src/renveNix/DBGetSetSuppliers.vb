@@ -52,8 +52,8 @@ Public Class DBGetSetSuppliers
         Catch ex As Exception
             Dim MyLogging As New ErrorLogging
             Dim AppInitials As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim CallingMethod As String = MethodInfo.GetCurrentMethod.Name.ToString
-            MyLogging.LogError(AppInitials, CallingMethod, ex.Message.ToString)
+            Dim CallingMethod As String = MethodInfo.GetCurrentMethod.Name
+            MyLogging.LogError(AppInitials, CallingMethod, ex.Message)
         End Try
     End Sub
 
@@ -73,8 +73,8 @@ Public Class DBGetSetSuppliers
         Catch ex As Exception
             Dim MyLogging As New ErrorLogging
             Dim AppInitials As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim CallingMethod As String = MethodInfo.GetCurrentMethod.Name.ToString
-            MyLogging.LogError(AppInitials, CallingMethod, ex.Message.ToString)
+            Dim CallingMethod As String = MethodInfo.GetCurrentMethod.Name
+            MyLogging.LogError(AppInitials, CallingMethod, ex.Message)
         End Try
         Return sName
     End Function
@@ -106,7 +106,7 @@ Public Class DBGetSetSuppliers
 
         Dim myRunSQL = New RunSql(ConnectionString)
         ' The caller label comes from reflection and reads "DBGetSetSuppliers:WriteData".
-        myRunSQL.RunQuery(SQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString() & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+        myRunSQL.RunQuery(SQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
     End Sub
 
@@ -130,8 +130,8 @@ Public Class DBGetSetSuppliers
         Catch ex As Exception
             Dim MyLogging As New ErrorLogging
             Dim AppInitials As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim CallingMethod As String = MethodInfo.GetCurrentMethod.Name.ToString
-            MyLogging.LogError(AppInitials, CallingMethod, ex.Message.ToString)
+            Dim CallingMethod As String = MethodInfo.GetCurrentMethod.Name
+            MyLogging.LogError(AppInitials, CallingMethod, ex.Message)
         End Try
         Return thisID
     End Function

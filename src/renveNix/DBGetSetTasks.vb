@@ -119,8 +119,8 @@ Public Class DBGetSetTasks
         Catch ex As Exception
             Dim myLogging As New ErrorLogging()
             Dim applicationName = Assembly.GetExecutingAssembly().GetName().Name
-            Dim CallingMethod = MethodInfo.GetCurrentMethod().Name.ToString()
-            myLogging.LogError(applicationName, CallingMethod, ex.Message.ToString())
+            Dim CallingMethod = MethodInfo.GetCurrentMethod().Name
+            myLogging.LogError(applicationName, CallingMethod, ex.Message)
         End Try
     End Sub
 
@@ -144,7 +144,7 @@ Public Class DBGetSetTasks
         SQL &= " where ID=" & iD_1
 
         Dim myRunSQL = New RunSql(ConnectionString)
-        myRunSQL.RunQuery(SQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString() & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+        myRunSQL.RunQuery(SQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
 End Class

@@ -165,8 +165,8 @@ Public Class DBGetSetTimeTransactions
         Catch ex As Exception
             Dim MyLogging As New ErrorLogging
             Dim AppInitials As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim CallingMethod As String = MethodInfo.GetCurrentMethod.Name.ToString
-            MyLogging.LogError(AppInitials, CallingMethod, ex.Message.ToString)
+            Dim CallingMethod As String = MethodInfo.GetCurrentMethod.Name
+            MyLogging.LogError(AppInitials, CallingMethod, ex.Message)
         End Try
     End Sub
 

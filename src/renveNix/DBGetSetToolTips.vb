@@ -74,8 +74,8 @@ Public Class DBGetSetToolTips
       Dim errorLog As ErrorLogging = New ErrorLogging()
 
       Dim appName1 As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-      Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-      errorLog.LogError(appName1, methodName, ex.Message.ToString)
+      Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+      errorLog.LogError(appName1, methodName, ex.Message)
     End Try
   End Sub
 
@@ -91,7 +91,7 @@ Public Class DBGetSetToolTips
     strSql = strSql & "where ToolTipNumber=" & toolTipNumber_1
 
     Dim runQuery As RunSql = New RunSql(ConnectionString)
-    runQuery.RunQuery(strSql, MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+    runQuery.RunQuery(strSql, MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
   End Sub
 

@@ -40,8 +40,8 @@ Public Class DBGetSetTransactions
       Dim errorLog As ErrorLogging = New ErrorLogging()
 
       Dim appName1 As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-      Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-      errorLog.LogError(appName1, methodName, ex.Message.ToString)
+      Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+      errorLog.LogError(appName1, methodName, ex.Message)
     End Try
   End Sub
 
@@ -63,7 +63,7 @@ Public Class DBGetSetTransactions
     strSql = strSql & "where ID=" & dbID
 
     Dim runQuery As RunSql = New RunSql(ConnectionString)
-    runQuery.RunQuery(strSql, MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+    runQuery.RunQuery(strSql, MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
   End Sub
 
   ''' <summary>
@@ -97,6 +97,6 @@ Public Class DBGetSetTransactions
     Dim strNotes As String = String.Empty
     Dim strSql As String = "DELETE from TransactionsMain where TransactionType=" & transactionType_1 & " and ReferenceID=" & referenceID_1
     Dim runQuery As RunSql = New RunSql(ConnectionString)
-    runQuery.RunQuery(strSql, MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+    runQuery.RunQuery(strSql, MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
   End Sub
 End Class

@@ -76,8 +76,8 @@ Public Class EmailProcs
       Dim errorLog As ErrorLogging = New ErrorLogging()
 
       Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-      Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-      errorLog.LogError(appName, methodName, ex.Message.ToString)
+      Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+      errorLog.LogError(appName, methodName, ex.Message)
     Finally
       If oMsg IsNot Nothing Then oMsg.Dispose()
       If oSmtp IsNot Nothing Then oSmtp.Dispose()

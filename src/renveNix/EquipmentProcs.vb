@@ -21,8 +21,8 @@ Public Class EquipmentProcs
       Dim errorLog As ErrorLogging = New ErrorLogging()
 
       Dim appName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-      Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-      errorLog.LogError(appName, methodName, ex.Message.ToString)
+      Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+      errorLog.LogError(appName, methodName, ex.Message)
     End Try
 
   End Sub
@@ -44,7 +44,7 @@ Public Class EquipmentProcs
     strSql = strSql & ")"
 
     Dim runQuery As RunSql = New RunSql(connectionString)
-    runQuery.RunQuery(strSql, MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+    runQuery.RunQuery(strSql, MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
   End Sub
 
 End Class

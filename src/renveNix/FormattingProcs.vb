@@ -47,8 +47,8 @@ Public Class FormattingProcs
         Catch ex As Exception
             Dim objError As New ErrorLogging
             Dim AppName As String = Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            objError.LogError(AppName, MethodName, ex.Message.ToString)
+            Dim MethodName As String = Reflection.MethodBase.GetCurrentMethod.Name
+            objError.LogError(AppName, MethodName, ex.Message)
         End Try
         Return tempnumber
     End Function

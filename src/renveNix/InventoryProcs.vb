@@ -50,8 +50,8 @@ Public Class InventoryProcs
         Catch ex As Exception
             Dim gErrorLogging As New ErrorLogging
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            gErrorLogging.LogError(assemblyName, MethodName, ex.Message.ToString())
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            gErrorLogging.LogError(assemblyName, MethodName, ex.Message)
         End Try
     End Sub
 
@@ -69,7 +69,7 @@ Public Class InventoryProcs
         ' Doubling single quotes keeps the code inside the literal: AB'1 becomes 'AB''1'.
         sql = sql & "where ItemType=" & 5 & " and ItemCode='" & Replace(ItemCode, "'", "''") & "'"
         Dim sqlRunner As New RunSql(ConnectionString)
-        sqlRunner.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        sqlRunner.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
     ''' <summary>
@@ -114,8 +114,8 @@ Public Class InventoryProcs
         Catch ex As Exception
             Dim gErrorLogging As New ErrorLogging
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            gErrorLogging.LogError(assemblyName, MethodName, ex.Message.ToString())
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            gErrorLogging.LogError(assemblyName, MethodName, ex.Message)
         End Try
         Return PartQty
     End Function
@@ -163,7 +163,7 @@ Public Class InventoryProcs
         End If
 
         Dim sqlRunner As New RunSql(ConnectionString)
-        sqlRunner.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        sqlRunner.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
     ''' <summary>
@@ -201,8 +201,8 @@ Public Class InventoryProcs
         Catch ex As Exception
             Dim gErrorLogging As New ErrorLogging
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            gErrorLogging.LogError(assemblyName, MethodName, ex.Message.ToString())
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            gErrorLogging.LogError(assemblyName, MethodName, ex.Message)
         End Try
     End Sub
 
@@ -226,8 +226,8 @@ Public Class InventoryProcs
         Catch ex As Exception
             Dim gErrorLogging As New ErrorLogging
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            gErrorLogging.LogError(assemblyName, MethodName, ex.Message.ToString())
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            gErrorLogging.LogError(assemblyName, MethodName, ex.Message)
         End Try
 
         Return Qty
@@ -255,8 +255,8 @@ Public Class InventoryProcs
         Catch ex As Exception
             Dim gErrorLogging As New ErrorLogging
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            gErrorLogging.LogError(assemblyName, MethodName, ex.Message.ToString())
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            gErrorLogging.LogError(assemblyName, MethodName, ex.Message)
         End Try
     End Sub
 
@@ -277,15 +277,15 @@ Public Class InventoryProcs
                 subSQL = subSQL & "Loc1QtyOnHand=" & newQty & " "
                 subSQL = subSQL & "where ItemCode='" & Replace(ItemCode, "'", "''") & "'"
                 Dim sqlRunner As New RunSql(ConnectionString)
-                sqlRunner.RunQuery(subSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+                sqlRunner.RunQuery(subSQL, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
                 ' The update matches every row with this code, so it runs once, not once per row.
                 Exit For
             Next
         Catch ex As Exception
             Dim gErrorLogging As New ErrorLogging
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            gErrorLogging.LogError(assemblyName, MethodName, ex.Message.ToString())
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            gErrorLogging.LogError(assemblyName, MethodName, ex.Message)
         End Try
     End Sub
 
@@ -307,8 +307,8 @@ Public Class InventoryProcs
         Catch ex As Exception
             Dim gErrorLogging As New ErrorLogging
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            gErrorLogging.LogError(assemblyName, MethodName, ex.Message.ToString())
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            gErrorLogging.LogError(assemblyName, MethodName, ex.Message)
         End Try
         Return Qty
     End Function
@@ -330,8 +330,8 @@ Public Class InventoryProcs
         Catch ex As Exception
             Dim gErrorLogging As New ErrorLogging
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            gErrorLogging.LogError(assemblyName, MethodName, ex.Message.ToString())
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            gErrorLogging.LogError(assemblyName, MethodName, ex.Message)
         End Try
         Return Qty
     End Function
@@ -356,8 +356,8 @@ Public Class InventoryProcs
         Catch ex As Exception
             Dim gErrorLogging As New ErrorLogging
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            gErrorLogging.LogError(assemblyName, MethodName, ex.Message.ToString())
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            gErrorLogging.LogError(assemblyName, MethodName, ex.Message)
         End Try
         Return Exists
     End Function

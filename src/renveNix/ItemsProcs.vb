@@ -38,8 +38,8 @@ Public Class ItemsProcs
         Catch ex As Exception
             Dim gErrorLogging As New ErrorLogging
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            gErrorLogging.LogError(assemblyName, MethodName, ex.Message.ToString())
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            gErrorLogging.LogError(assemblyName, MethodName, ex.Message)
         End Try
 
         Return ItemNameCoodeValidation
@@ -63,8 +63,8 @@ Public Class ItemsProcs
         Catch ex As Exception
             Dim gErrorLogging As New ErrorLogging
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            gErrorLogging.LogError(assemblyName, MethodName, ex.Message.ToString())
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            gErrorLogging.LogError(assemblyName, MethodName, ex.Message)
         End Try
         Return ItemsFound
     End Function
@@ -86,8 +86,8 @@ Public Class ItemsProcs
         Catch ex As Exception
             Dim gErrorLogging As New ErrorLogging
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            gErrorLogging.LogError(assemblyName, MethodName, ex.Message.ToString())
+            Dim MethodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            gErrorLogging.LogError(assemblyName, MethodName, ex.Message)
         End Try
         Return actualPrice
     End Function

@@ -50,8 +50,8 @@ Public Class MaintenanceScheduling
             ' Errors are logged and not rethrown, so the caller carries on as if the step had run.
             Dim objError As New ErrorLogging
             Dim sClassName = GetExecutingAssembly().GetName.Name
-            Dim sMethodName As String = GetCurrentMethod.Name.ToString
-            objError.LogError(sClassName, sMethodName, ex.Message.ToString)
+            Dim sMethodName As String = GetCurrentMethod.Name
+            objError.LogError(sClassName, sMethodName, ex.Message)
         End Try
         Dim objUtils As New Utils
         objUtils.PauseTime(0)
@@ -81,7 +81,7 @@ Public Class MaintenanceScheduling
         Dim objSql As New RunSql(ConnectionString)
         ' The second argument names the caller, e.g.
         ' "MaintenanceScheduling:WriteMonthsMaintenanceRecord".
-        objSql.RunQuery(SQLText, GetCurrentMethod.DeclaringType.Name.ToString & ":" & GetCurrentMethod.Name.ToString)
+        objSql.RunQuery(SQLText, GetCurrentMethod.DeclaringType.Name & ":" & GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -105,7 +105,7 @@ Public Class MaintenanceScheduling
         SQLText += "" & maintType & ""
         SQLText += ")"
         Dim objSql As New RunSql(ConnectionString)
-        objSql.RunQuery(SQLText, GetCurrentMethod.DeclaringType.Name.ToString & ":" & GetCurrentMethod.Name.ToString)
+        objSql.RunQuery(SQLText, GetCurrentMethod.DeclaringType.Name & ":" & GetCurrentMethod.Name)
     End Sub
 
     Private Function MaintenanceRecordExists(ByVal serviceID As Integer, ByVal equipmentID As Integer) As Boolean
@@ -127,8 +127,8 @@ Public Class MaintenanceScheduling
         Catch ex As Exception
             Dim objError As New ErrorLogging
             Dim sClassName = GetExecutingAssembly().GetName.Name
-            Dim sMethodName As String = GetCurrentMethod.Name.ToString
-            objError.LogError(sClassName, sMethodName, ex.Message.ToString)
+            Dim sMethodName As String = GetCurrentMethod.Name
+            objError.LogError(sClassName, sMethodName, ex.Message)
         End Try
         Return bResult
     End Function
@@ -153,8 +153,8 @@ Public Class MaintenanceScheduling
         Catch ex As Exception
             Dim objError As New ErrorLogging
             Dim sClassName = GetExecutingAssembly().GetName.Name
-            Dim sMethodName As String = GetCurrentMethod.Name.ToString
-            objError.LogError(sClassName, sMethodName, ex.Message.ToString)
+            Dim sMethodName As String = GetCurrentMethod.Name
+            objError.LogError(sClassName, sMethodName, ex.Message)
         End Try
     End Sub
 
@@ -181,7 +181,7 @@ Public Class MaintenanceScheduling
         SQLText += "" & maintType & ""
         SQLText += ")"
         Dim objSql As New RunSql(ConnectionString)
-        objSql.RunQuery(SQLText, GetCurrentMethod.DeclaringType.Name.ToString & ":" & GetCurrentMethod.Name.ToString)
+        objSql.RunQuery(SQLText, GetCurrentMethod.DeclaringType.Name & ":" & GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -208,8 +208,8 @@ Public Class MaintenanceScheduling
         Catch ex As Exception
             Dim objError As New ErrorLogging
             Dim sClassName = GetExecutingAssembly().GetName.Name
-            Dim sMethodName As String = GetCurrentMethod.Name.ToString
-            objError.LogError(sClassName, sMethodName, ex.Message.ToString)
+            Dim sMethodName As String = GetCurrentMethod.Name
+            objError.LogError(sClassName, sMethodName, ex.Message)
         End Try
     End Sub
 
@@ -235,7 +235,7 @@ Public Class MaintenanceScheduling
         sqlStr += " where ID=" & Convert.ToString(equipmentMaintenanceID)
 
         Dim objSql As New RunSql(ConnectionString)
-        objSql.RunQuery(sqlStr, GetCurrentMethod.DeclaringType.Name.ToString & ":" & GetCurrentMethod.Name.ToString)
+        objSql.RunQuery(sqlStr, GetCurrentMethod.DeclaringType.Name & ":" & GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -258,8 +258,8 @@ Public Class MaintenanceScheduling
         Catch ex As Exception
             Dim objError As New ErrorLogging
             Dim sClassName = GetExecutingAssembly().GetName.Name
-            Dim sMethodName As String = GetCurrentMethod.Name.ToString
-            objError.LogError(sClassName, sMethodName, ex.Message.ToString)
+            Dim sMethodName As String = GetCurrentMethod.Name
+            objError.LogError(sClassName, sMethodName, ex.Message)
         End Try
         Return result
     End Function
@@ -279,8 +279,8 @@ Public Class MaintenanceScheduling
         Catch ex As Exception
             Dim objError As New ErrorLogging
             Dim sClassName = GetExecutingAssembly().GetName.Name
-            Dim sMethodName As String = GetCurrentMethod.Name.ToString
-            objError.LogError(sClassName, sMethodName, ex.Message.ToString)
+            Dim sMethodName As String = GetCurrentMethod.Name
+            objError.LogError(sClassName, sMethodName, ex.Message)
         End Try
         Return result
     End Function
@@ -332,8 +332,8 @@ Public Class MaintenanceScheduling
         Catch ex As Exception
             Dim objError As New ErrorLogging
             Dim sClassName = GetExecutingAssembly().GetName.Name
-            Dim sMethodName As String = GetCurrentMethod.Name.ToString
-            objError.LogError(sClassName, sMethodName, ex.Message.ToString)
+            Dim sMethodName As String = GetCurrentMethod.Name
+            objError.LogError(sClassName, sMethodName, ex.Message)
         End Try
         Return result
     End Function
@@ -354,8 +354,8 @@ Public Class MaintenanceScheduling
         Catch ex As Exception
             Dim objError As New ErrorLogging
             Dim sClassName = GetExecutingAssembly().GetName.Name
-            Dim sMethodName As String = GetCurrentMethod.Name.ToString
-            objError.LogError(sClassName, sMethodName, ex.Message.ToString)
+            Dim sMethodName As String = GetCurrentMethod.Name
+            objError.LogError(sClassName, sMethodName, ex.Message)
         End Try
         Return result
     End Function
@@ -375,8 +375,8 @@ Public Class MaintenanceScheduling
         Catch ex As Exception
             Dim objError As New ErrorLogging
             Dim sClassName = GetExecutingAssembly().GetName.Name
-            Dim sMethodName As String = GetCurrentMethod.Name.ToString
-            objError.LogError(sClassName, sMethodName, ex.Message.ToString)
+            Dim sMethodName As String = GetCurrentMethod.Name
+            objError.LogError(sClassName, sMethodName, ex.Message)
         End Try
         Return result
     End Function
@@ -398,8 +398,8 @@ Public Class MaintenanceScheduling
         Catch ex As Exception
             Dim objError As New ErrorLogging
             Dim sClassName = GetExecutingAssembly().GetName.Name
-            Dim sMethodName As String = GetCurrentMethod.Name.ToString
-            objError.LogError(sClassName, sMethodName, ex.Message.ToString)
+            Dim sMethodName As String = GetCurrentMethod.Name
+            objError.LogError(sClassName, sMethodName, ex.Message)
         End Try
     End Sub
 End Class

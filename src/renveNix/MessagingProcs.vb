@@ -75,7 +75,7 @@ Public Class MessagingProcs
             Dim NameOfThisDll As String
             Dim ErrorLogging As New ErrorLogging
             NameOfThisDll = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            ErrorLogging.LogError(NameOfThisDll, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex.Message.ToString)
+            ErrorLogging.LogError(NameOfThisDll, System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message)
         Finally
             If Reader IsNot Nothing Then Reader.Close()
             If oleDBConn IsNot Nothing Then oleDBConn.Close()
@@ -159,7 +159,7 @@ Public Class MessagingProcs
             Else
                 ErrorText = ex.ToString
             End If
-            ErrorLogging.LogError(NameOfThisDll, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ErrorText)
+            ErrorLogging.LogError(NameOfThisDll, System.Reflection.MethodBase.GetCurrentMethod.Name, ErrorText)
         Finally
             If SmtpTextMessage IsNot Nothing Then SmtpTextMessage.Dispose()
             If smtpClient IsNot Nothing Then smtpClient.Dispose()

@@ -187,7 +187,7 @@ Public Class ModuleArguments
         'Delete any arguments out there for the user
         Dim sql As String = "DELETE from ModuleArguments where LoginID='*" & SqlText(LoginID) & "'"
         Dim sqlRunner As New RunSql(ConnectionString)
-        sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
 
         'If a record doesn't exist for this login ID, create one and set the application name
         If Not RecordExistsForThisUser(LoginID) Then
@@ -210,7 +210,7 @@ Public Class ModuleArguments
         'Delete any arguments out there for the user
         Dim sql As String = "DELETE from ModuleArguments where LoginID='*" & SqlText(LoginID) & "'"
         Dim sqlRunner As New RunSql(ConnectionString)
-        sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
 
         'If a record doesn't exist for this login ID, create one
         If Not RecordExistsForThisUser(LoginID) Then
@@ -293,8 +293,8 @@ Public Class ModuleArguments
         Catch ex As Exception
             Dim cl As New ErrorLogging
             Dim projectName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            Dim errorMessage As String = ex.Message.ToString
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            Dim errorMessage As String = ex.Message
 
             cl.LogError(projectName, methodName, errorMessage)
         End Try
@@ -354,7 +354,7 @@ Public Class ModuleArguments
         sql &= "LoginID='" & SqlText(userLoginID) & "' "
         sql &= " where ID=" & ModuleArgumentsID
         Dim sqlRunner As New RunSql(ConnectionString)
-        sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -368,7 +368,7 @@ Public Class ModuleArguments
             If ds.Tables(0).Rows.Count > 0 Then rowID = Val("" & ds.Tables(0).Rows(0)("ID"))
         Catch ex As Exception
             Dim cl As New ErrorLogging
-            cl.LogError(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString, ex.Message.ToString)
+            cl.LogError(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message)
         End Try
         Return rowID
     End Function
@@ -378,7 +378,7 @@ Public Class ModuleArguments
         sql &= "ReportName='" & SqlText(reportNameValue) & "' "
         sql &= " where ID=" & ArgumentsRowID(LoginID)
         Dim sqlRunner As New RunSql(ConnectionString)
-        sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -392,7 +392,7 @@ Public Class ModuleArguments
         sql &= fieldName & "='" & SqlText(value) & "' "
         sql &= " where LoginID='" & SqlText(LoginID) & "'"
         Dim sqlRunner As New RunSql(ConnectionString)
-        sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
     Public Sub WriteSingleBooleanItem(ByVal fieldName As String, ByVal value As Boolean)
         Dim sql As String = "Update ModuleArguments SET "
@@ -400,7 +400,7 @@ Public Class ModuleArguments
         sql &= fieldName & "=" & value & " "
         sql &= " where LoginID='" & SqlText(LoginID) & "'"
         Dim sqlRunner As New RunSql(ConnectionString)
-        sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Public Sub WriteSingleIntegerItem(ByVal fieldName As String, ByVal value As Integer)
@@ -408,7 +408,7 @@ Public Class ModuleArguments
         sql &= fieldName & "=" & value & " "
         sql &= " where LoginID='" & SqlText(LoginID) & "'"
         Dim sqlRunner As New RunSql(ConnectionString)
-        sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Private Sub CreateRecord(ByVal userLoginID As String)
@@ -418,7 +418,7 @@ Public Class ModuleArguments
         sql &= "'" & SqlText(userLoginID) & "'"
         sql &= ")"
         Dim sqlRunner As New RunSql(ConnectionString)
-        sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        sqlRunner.RunQuery(sql, Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -464,8 +464,8 @@ Public Class ModuleArguments
         Catch ex As Exception
             Dim cl As New ErrorLogging
             Dim projectName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
-            Dim errorMessage As String = ex.Message.ToString
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            Dim errorMessage As String = ex.Message
 
             cl.LogError(projectName, methodName, errorMessage)
         End Try

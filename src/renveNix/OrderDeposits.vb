@@ -12,7 +12,7 @@ Public Class OrderDeposits
         Dim sb As String = "Update OrdersDeposits SET AppliedToBill = 1 where OrderID=" & orderID
         Dim sqlRunner As New RunSql(connectionString)
         ' Tag reads "OrderDeposits:SetAppliedToBill" and follows any rename.
-        sqlRunner.RunQuery(sb, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)
+        sqlRunner.RunQuery(sb, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
 End Class

@@ -22,8 +22,8 @@ Public Class OrderProcs
         Catch ex As Exception 'For generic exception
             Dim el As New MelnoToDataLibrary.ErrorLogging
             className = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            methodName = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            el.LogError(className, methodName, ex.Message.ToString)
+            methodName = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(className, methodName, ex.Message)
             Throw
         End Try
         Return isItemDuplicate
@@ -44,8 +44,8 @@ Public Class OrderProcs
         Catch ex As Exception 'For generic exception
             Dim el As New MelnoToDataLibrary.ErrorLogging
             Dim className As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            el.LogError(className, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(className, methodName, ex.Message)
         End Try
         Return x
     End Function
@@ -66,8 +66,8 @@ Public Class OrderProcs
         Catch ex As Exception 'For generic exception
             Dim el As New MelnoToDataLibrary.ErrorLogging
             Dim className As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            el.LogError(className, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(className, methodName, ex.Message)
         End Try
         Return n
     End Function
@@ -78,7 +78,7 @@ Public Class OrderProcs
         sqlstring = sqlstring & "TotalTax2=" & GetFeesTotalTax(orderID, True) & " "
         sqlstring = sqlstring & "where ID=" & orderID
         Dim rsq As New MelnoToDataLibrary.RunSql(ConnectionString)
-        rsq.RunQuery(sqlstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString() & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+        rsq.RunQuery(sqlstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     Public Function GetFees(ByVal orderID As Integer) As Double
         Dim n As Double = 0.0
@@ -93,8 +93,8 @@ Public Class OrderProcs
         Catch ex As Exception 'For generic exception
             Dim el As New MelnoToDataLibrary.ErrorLogging
             Dim className As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            el.LogError(className, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(className, methodName, ex.Message)
         End Try
         Return n
     End Function
@@ -115,8 +115,8 @@ Public Class OrderProcs
         Catch ex As Exception 'For generic exception
             Dim el As New MelnoToDataLibrary.ErrorLogging
             Dim className As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            el.LogError(className, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(className, methodName, ex.Message)
         End Try
         Return tax
     End Function
@@ -138,8 +138,8 @@ Public Class OrderProcs
         Catch ex As Exception 'For generic exception
             Dim el As New MelnoToDataLibrary.ErrorLogging
             Dim className As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            el.LogError(className, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(className, methodName, ex.Message)
         End Try
         Return lineItems
     End Function
@@ -156,8 +156,8 @@ Public Class OrderProcs
         Catch ex As Exception 'For generic exception
             Dim el As New MelnoToDataLibrary.ErrorLogging
             Dim className As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            el.LogError(className, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(className, methodName, ex.Message)
         End Try
         Return saved
     End Function
@@ -205,7 +205,7 @@ Public Class OrderProcs
         sqlstring = sqlstring & "Notes='" & Replace(Notes, "'", "''") & "' "
         sqlstring = sqlstring & "where ID=" & OrderID
         Dim rsq As New MelnoToDataLibrary.RunSql(ConnectionString)
-        rsq.RunQuery(sqlstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString() & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+        rsq.RunQuery(sqlstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     Public Function GetTotalCost(ByVal OrderID As Integer) As Double
         Dim totalCost As Double = 0
@@ -220,8 +220,8 @@ Public Class OrderProcs
         Catch ex As Exception 'For generic exception
             Dim el As New MelnoToDataLibrary.ErrorLogging
             Dim className As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            el.LogError(className, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(className, methodName, ex.Message)
         End Try
         Return totalCost
     End Function
@@ -238,8 +238,8 @@ Public Class OrderProcs
         Catch ex As Exception 'For generic exception
             Dim el As New MelnoToDataLibrary.ErrorLogging
             Dim className As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            el.LogError(className, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(className, methodName, ex.Message)
             Throw
         End Try
         If itemID = 0 Then
@@ -261,8 +261,8 @@ Public Class OrderProcs
         Catch ex As Exception 'For generic exception
             Dim el As New MelnoToDataLibrary.ErrorLogging
             Dim className As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            el.LogError(className, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(className, methodName, ex.Message)
         End Try
         Return itemCost
     End Function
@@ -301,7 +301,7 @@ Public Class OrderProcs
         sqlstring = sqlstring & "ExtendedDescription='" & Replace(ExtendedDescription, "'", "''") & "' "
         sqlstring = sqlstring & " where ID=" & ID
         Dim rsq As New MelnoToDataLibrary.RunSql(ConnectionString)
-        rsq.RunQuery(sqlstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString() & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+        rsq.RunQuery(sqlstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
     Public Function GetLocationPartQty(ByVal ItemCode, ByVal PartLocation)
         Dim qty As Object = 0
@@ -338,8 +338,8 @@ Public Class OrderProcs
         Catch ex As Exception 'For generic exception
             Dim el As New MelnoToDataLibrary.ErrorLogging
             Dim className As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            el.LogError(className, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(className, methodName, ex.Message)
         End Try
         Return qty
     End Function
@@ -360,8 +360,8 @@ Public Class OrderProcs
         Catch ex As Exception 'For generic exception
             Dim el As New MelnoToDataLibrary.ErrorLogging
             Dim className As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            el.LogError(className, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(className, methodName, ex.Message)
         End Try
     End Sub
     Public Sub RemoveLineItemFromInventoryJobPack2(ByVal ItemCode As String, ByVal Qty As Integer)
@@ -375,15 +375,15 @@ Public Class OrderProcs
                 rsqstring += "Loc1QtyOnHand=" & GetLocationPartQty(ItemCode, 1) - Qty & " "
                 rsqstring = rsqstring & "where ItemCode='" & Replace(ItemCode, "'", "''") & "'"
                 Dim rsq As New MelnoToDataLibrary.RunSql(ConnectionString)
-                rsq.RunQuery(rsqstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString() & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+                rsq.RunQuery(rsqstring, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
                 ' The update matches every row with this code, so it runs once, not once per row.
                 Exit For
             Next
         Catch ex As Exception 'For generic exception
             Dim el As New MelnoToDataLibrary.ErrorLogging
             Dim className As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            el.LogError(className, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+            el.LogError(className, methodName, ex.Message)
         End Try
 
     End Sub
@@ -406,7 +406,7 @@ Public Class OrderProcs
         sqlstring = sqlstring & "TotalTotal=" & totalTotal & " "
         sqlstring = sqlstring & "where ID=" & dbID
         Dim rsq As New MelnoToDataLibrary.RunSql(ConnectionString)
-        rsq.RunQuery(sqlstring, System.Reflection.MethodBase.GetCurrentMethod().Name.ToString())
+        rsq.RunQuery(sqlstring, System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
 End Class

@@ -20,7 +20,7 @@ Public Class PurchaseOrderProcs
 
         Dim runQuery As New RunSql(ConnectionString)
         ' The tag passed to RunQuery is Class:Method, for example PurchaseOrderProcs:UpdateMain.
-        Call runQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        Call runQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
 
     End Sub
     Public Sub SetDateCreated(ByVal PurchaseOrderMainID As Integer, ByVal DateCreated As Date)
@@ -31,7 +31,7 @@ Public Class PurchaseOrderProcs
         strSQL = strSQL & " where ID=" & PurchaseOrderMainID
 
         Dim runQuery As New RunSql(ConnectionString)
-        Call runQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        Call runQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
 
     End Sub
     ''' <summary>
@@ -66,8 +66,8 @@ Public Class PurchaseOrderProcs
             ' Read errors are logged under the assembly name and the method name, not the class
             ' name.
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return Count
     End Function
@@ -81,7 +81,7 @@ Public Class PurchaseOrderProcs
         strSQL = strSQL & "QtyReceived=" & GetPurchaseOrderQtyReceived(ID) + QtyToReceive & ""
         strSQL = strSQL & " where ID=" & ID
         Dim runQuery As New RunSql(ConnectionString)
-        Call runQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        Call runQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
 
 
     End Sub
@@ -102,8 +102,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return qty
     End Function
@@ -124,8 +124,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return inInventory
     End Function
@@ -139,7 +139,7 @@ Public Class PurchaseOrderProcs
         strSQL = strSQL & " where ItemCode='" & SqlText(ItemCode) & "' and ItemType='Parts'"
 
         Dim runQuery As New RunSql(ConnectionString)
-        Call runQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        Call runQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
     End Sub
     Private Function GetInventoryQty(ByVal ItemCode As String) As Integer
         Dim tempInt As Integer = 0
@@ -158,8 +158,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return tempInt
     End Function
@@ -179,8 +179,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return tempInt
     End Function
@@ -218,7 +218,7 @@ Public Class PurchaseOrderProcs
         strSQL = strSQL & " where ID=" & ID
 
         Dim runQuery As New RunSql(ConnectionString)
-        Call runQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        Call runQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
 
     End Sub
     Public Sub WritePartItemInsert(ByVal PurchaseOrderMainID As Integer, ByVal ItemCode As String, ByVal ItemName As String, ByVal LaborHours As Double, ByVal SinglePrice As Double, ByVal TotalPrice As Double, ByVal Comments As String, ByVal Tax1 As Double, ByVal Tax2 As Double, ByVal Cost As Double, ByVal loginID As Integer)
@@ -238,7 +238,7 @@ Public Class PurchaseOrderProcs
         strSQL = strSQL & "Cost='" & Cost & "'"
 
         Dim runQuery As New RunSql(ConnectionString)
-        Call runQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        Call runQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
 
     End Sub
 #End Region
@@ -273,8 +273,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return SumCost
     End Function
@@ -301,8 +301,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return sumResults
     End Function
@@ -321,8 +321,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return TotalCost
     End Function
@@ -340,8 +340,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return bolLines
     End Function
@@ -358,8 +358,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return bolLines
     End Function
@@ -399,8 +399,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return dblLocPartQty
     End Function
@@ -419,8 +419,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return dblQty
     End Function
@@ -431,7 +431,7 @@ Public Class PurchaseOrderProcs
         strSQL = "Update SettingsMain SET " & SqlName(FieldName) & " = " & NewOrderNumber
 
         Dim runQuery As New RunSql(ConnectionString)
-        Call runQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        Call runQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
 
 
     End Sub
@@ -450,8 +450,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return ItemIsDuplicate
     End Function
@@ -468,8 +468,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return exist
     End Function
@@ -486,8 +486,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return exist
     End Function
@@ -520,8 +520,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         ' The stored rate is a plain multiplier: a rate of 0.05 on 200 gives 10. This runs outside
         ' the Try, so a failed lookup gives 0.
@@ -537,7 +537,7 @@ Public Class PurchaseOrderProcs
         strSQL = strSQL & " where ID=" & PurchaseOrderMainID
 
         Dim runQuery As New RunSql(ConnectionString)
-        Call runQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        Call runQuery.RunQuery(strSQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
 
     End Sub
     Public Function GetItemCost(ByVal ItemCode As String) As Double
@@ -554,8 +554,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return itemCost
     End Function
@@ -574,8 +574,8 @@ Public Class PurchaseOrderProcs
         Catch ex As Exception
             Dim errorlog As New ErrorLogging
             Dim errorName As String = Assembly.GetExecutingAssembly.GetName.Name
-            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name.ToString
-            errorlog.LogError(errorName, errorMethod, ex.Message.ToString)
+            Dim errorMethod As String = MethodBase.GetCurrentMethod.Name
+            errorlog.LogError(errorName, errorMethod, ex.Message)
         End Try
         Return empty
 

@@ -36,7 +36,7 @@ Public Class ReceivablesProcs
         sql = sql & ")"
 
         Dim rs As New RunSql(ConnectionString)
-        rs.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        rs.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 
@@ -61,8 +61,8 @@ Public Class ReceivablesProcs
         Catch ex As Exception
             Dim el As New ErrorLogging
             Dim at As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim mb As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            el.LogError(at, mb, ex.Message.ToString)
+            Dim mb As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            el.LogError(at, mb, ex.Message)
             Exit Sub
         End Try
 
@@ -74,7 +74,7 @@ Public Class ReceivablesProcs
         sql = sql & "where OrderID=" & OrderID
 
         Dim rs As New RunSql(ConnectionString)
-        rs.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        rs.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 
@@ -98,8 +98,8 @@ Public Class ReceivablesProcs
         Catch ex As Exception
             Dim el As New ErrorLogging
             Dim at As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim mb As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            el.LogError(at, mb, ex.Message.ToString)
+            Dim mb As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            el.LogError(at, mb, ex.Message)
         End Try
         Return receivablesMainID
 
@@ -131,7 +131,7 @@ Public Class ReceivablesProcs
         sql = sql & " where ID=" & ID
 
         Dim rs As New RunSql(ConnectionString)
-        rs.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        rs.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
     End Sub
 

@@ -28,7 +28,7 @@ Public Class RemindersProcs
             sql = sql & ")"
 
             Dim rs As New RunSql(ConnectionString)
-            rs.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+            rs.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -49,8 +49,8 @@ Public Class RemindersProcs
         Catch ex As Exception
             Dim el As New ErrorLogging
             Dim at As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim mb As String = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
-            el.LogError(at, mb, ex.Message.ToString)
+            Dim mb As String = System.Reflection.MethodBase.GetCurrentMethod.Name
+            el.LogError(at, mb, ex.Message)
         End Try
         Return boolIsReminders
 
@@ -79,7 +79,7 @@ Public Class RemindersProcs
 
         Dim sql As String = "Update RemindersMain set Dismissed=1 where ID=" & reminderID_1
         Dim rs As New RunSql(ConnectionString)
-        rs.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString)
+        rs.RunQuery(sql, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
 
     End Sub

@@ -89,9 +89,9 @@ Public Class ReportProcs
             ' ProcName is the enclosing method.
             Dim clsError As New ErrorLogging
             Dim clsName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            clsError.LogError(clsName, ProcName, ex.Message.ToString)
+            clsError.LogError(clsName, ProcName, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -111,9 +111,9 @@ Public Class ReportProcs
         Catch ex As Exception
             Dim clsError As New ErrorLogging
             Dim clsName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            clsError.LogError(clsName, ProcName, ex.Message.ToString)
+            clsError.LogError(clsName, ProcName, ex.Message)
         End Try
     End Sub
     Public Sub PopulateReportSales(ByVal reportName As String)
@@ -141,9 +141,9 @@ Public Class ReportProcs
         Catch ex As Exception
             Dim clsError As New ErrorLogging
             Dim clsName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            clsError.LogError(clsName, ProcName, ex.Message.ToString)
+            clsError.LogError(clsName, ProcName, ex.Message)
         End Try
     End Sub
 
@@ -164,9 +164,9 @@ Public Class ReportProcs
         Catch ex As Exception
             Dim clsError As New ErrorLogging
             Dim clsName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            clsError.LogError(clsName, ProcName, ex.Message.ToString)
+            clsError.LogError(clsName, ProcName, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -200,9 +200,9 @@ Public Class ReportProcs
         Catch ex As Exception
             Dim clsError As New ErrorLogging
             Dim clsName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            clsError.LogError(clsName, ProcName, ex.Message.ToString)
+            clsError.LogError(clsName, ProcName, ex.Message)
         End Try
     End Sub
     Public Sub PopulateReportCustomerList()
@@ -226,9 +226,9 @@ Public Class ReportProcs
         Catch ex As Exception
             Dim clsError As New ErrorLogging
             Dim clsName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            clsError.LogError(clsName, ProcName, ex.Message.ToString)
+            clsError.LogError(clsName, ProcName, ex.Message)
         End Try
     End Sub
 
@@ -251,9 +251,9 @@ Public Class ReportProcs
         Catch ex As Exception
             Dim clsError As New ErrorLogging
             Dim clsName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            clsError.LogError(clsName, ProcName, ex.Message.ToString)
+            clsError.LogError(clsName, ProcName, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -281,9 +281,9 @@ Public Class ReportProcs
         Catch ex As Exception
             Dim clsError As New ErrorLogging
             Dim clsName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            clsError.LogError(clsName, ProcName, ex.Message.ToString)
+            clsError.LogError(clsName, ProcName, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -310,9 +310,9 @@ Public Class ReportProcs
         Catch ex As Exception
             Dim clsError As New ErrorLogging
             Dim clsName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            clsError.LogError(clsName, ProcName, ex.Message.ToString)
+            clsError.LogError(clsName, ProcName, ex.Message)
         End Try
     End Sub
 
@@ -339,9 +339,9 @@ Public Class ReportProcs
         Catch ex As Exception
             Dim clsError As New ErrorLogging
             Dim clsName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            clsError.LogError(clsName, ProcName, ex.Message.ToString)
+            clsError.LogError(clsName, ProcName, ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -364,7 +364,7 @@ Public Class ReportProcs
         Dim run As New RunSql(ConnectionString)
         ' The second argument labels the query with "ReportProcs:" and the method name, for
         ' example "ReportProcs:PopulateTableInventoryList".
-        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Private Sub PopulateTablePartsList(ByVal ItemCode As String, ByVal ItemName As String, ByVal InStock As Integer, ByVal Cost As Double, ByVal Price As Double)
@@ -382,7 +382,7 @@ Public Class ReportProcs
         SQL += "" & Price.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
         SQL += ")"
         Dim run As New RunSql(ConnectionString)
-        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -404,7 +404,7 @@ Public Class ReportProcs
         SQL += "'" & Replace(Supplier, "'", "''") & "'"
         SQL += ")"
         Dim run As New RunSql(ConnectionString)
-        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Private Sub PopulateTableCustomerList(ByVal CustomerName As String, ByVal CompanyName As String, ByVal Phone As String, ByVal Email As String)
@@ -420,7 +420,7 @@ Public Class ReportProcs
         SQL += "'" & Replace(Email, "'", "''") & "'"
         SQL += ")"
         Dim run As New RunSql(ConnectionString)
-        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
     End Sub
     Private Sub PopulateTableSales(ByVal DateOfSale As Date)
         Dim SQL As String = "Insert into rptReport" & LoginID & " ("
@@ -431,7 +431,7 @@ Public Class ReportProcs
         SQL += "'" & DateOfSale & "'"
         SQL += ")"
         Dim run As New RunSql(ConnectionString)
-        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
     End Sub
     Private Sub PopulateTableCost(ByVal DateOfSale As Date)
         Dim SQL As String = "Insert into rptReport" & LoginID & " ("
@@ -440,7 +440,7 @@ Public Class ReportProcs
         SQL += "'" & DateOfSale & "'"
         SQL += ")"
         Dim run As New RunSql(ConnectionString)
-        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Private Sub PopulateTableTechnicianList(ByVal TechnicianName As String, ByVal HomePhone As String, ByVal CellPhone As String, ByVal Email As String)
@@ -456,7 +456,7 @@ Public Class ReportProcs
         SQL += "'" & Replace(Email, "'", "''") & "'"
         SQL += ")"
         Dim run As New RunSql(ConnectionString)
-        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Private Sub PopulateTableServicesList(ByVal ItemCode As String, ByVal ItemName As String, ByVal InStock As Integer, ByVal Cost As Double, ByVal Price As Double)
@@ -474,7 +474,7 @@ Public Class ReportProcs
         SQL += "" & Price.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
         SQL += ")"
         Dim run As New RunSql(ConnectionString)
-        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Private Sub PopulateTableEquipmentHistory(ByVal EquipmentName As String)
@@ -484,7 +484,7 @@ Public Class ReportProcs
         SQL += "'" & Replace(EquipmentName, "'", "''") & "'"
         SQL += ")"
         Dim run As New RunSql(ConnectionString)
-        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+        run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -507,7 +507,7 @@ Public Class ReportProcs
             SQL += "[Email] nvarchar(50)"
             SQL += ")"
             Dim run = New RunSql(ConnectionString)
-            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
         ElseIf ReportTye = "Services List" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
@@ -518,7 +518,7 @@ Public Class ReportProcs
             SQL += "[Price] numeric(18,2)"
             SQL += ")"
             Dim run = New RunSql(ConnectionString)
-            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
         ElseIf ReportTye = "Parts List" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
@@ -529,7 +529,7 @@ Public Class ReportProcs
             SQL += "[Price] numeric(18,2)"
             SQL += ")"
             Dim run = New RunSql(ConnectionString)
-            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
         ElseIf ReportTye = "Technician List" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
@@ -539,7 +539,7 @@ Public Class ReportProcs
             SQL += "[Email] nvarchar(50)"
             SQL += ")"
             Dim run = New RunSql(ConnectionString)
-            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
         ElseIf ReportTye = "Sales" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
@@ -557,7 +557,7 @@ Public Class ReportProcs
             SQL += "[GrossProfit] money,"
             SQL += "[NetProfit] money)"
             Dim run = New RunSql(ConnectionString)
-            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
         ElseIf ReportTye = "Cost" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
@@ -569,7 +569,7 @@ Public Class ReportProcs
             SQL += "[SalesPrice] money"
             SQL += ")"
             Dim run = New RunSql(ConnectionString)
-            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
         ElseIf ReportTye = "Inventory List" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
@@ -578,14 +578,14 @@ Public Class ReportProcs
             SQL += "[Qty] numeric(18,2)"
             SQL += ")"
             Dim run = New RunSql(ConnectionString)
-            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
         ElseIf ReportTye = "Equipment History" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
             SQL += "[EquipmentName] nvarchar(250)"
             SQL += ")"
             Dim run = New RunSql(ConnectionString)
-            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
         ElseIf ReportTye = "Parts Reorder" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
@@ -596,7 +596,7 @@ Public Class ReportProcs
             SQL += "[Supplier] nvarchar(100)"
             SQL += ")"
             Dim run = New RunSql(ConnectionString)
-            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & MethodBase.GetCurrentMethod.Name.ToString)
+            run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
         End If
     End Sub
 
@@ -614,9 +614,9 @@ Public Class ReportProcs
         Catch ex As Exception
             Dim clsError As New ErrorLogging
             Dim clsName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            clsError.LogError(clsName, ProcName, ex.Message.ToString)
+            clsError.LogError(clsName, ProcName, ex.Message)
         End Try
 
         Return DoesContain
@@ -655,9 +655,9 @@ Public Class ReportProcs
         Catch ex As Exception
             Dim clsError As New ErrorLogging
             Dim clsName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            clsError.LogError(clsName, ProcName, ex.Message.ToString)
+            clsError.LogError(clsName, ProcName, ex.Message)
         End Try
 
         Return CustomerName
@@ -683,9 +683,9 @@ Public Class ReportProcs
         Catch ex As Exception
             Dim clsError As New ErrorLogging
             Dim clsName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            clsError.LogError(clsName, ProcName, ex.Message.ToString)
+            clsError.LogError(clsName, ProcName, ex.Message)
         End Try
 
         Return CustomerID
@@ -710,9 +710,9 @@ Public Class ReportProcs
         Catch ex As Exception
             Dim clsError As New ErrorLogging
             Dim clsName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            Dim ProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
 
-            clsError.LogError(clsName, ProcName, ex.Message.ToString)
+            clsError.LogError(clsName, ProcName, ex.Message)
         End Try
 
         Return PaymentType

@@ -53,8 +53,8 @@ Public Class RunSql
             Dim iAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
             Dim iName As System.Reflection.AssemblyName = iAssembly.GetName()
             Dim assemblyName As String = iName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            errorLog.LogError(assemblyName, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            errorLog.LogError(assemblyName, methodName, ex.Message)
         End Try
 
     End Sub
@@ -110,8 +110,8 @@ Public Class RunSql
             Dim iAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
             Dim iName As System.Reflection.AssemblyName = iAssembly.GetName()
             Dim assemblyName As String = iName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            errorLog.LogError(assemblyName, methodName, ex.Message.ToString)
+            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
+            errorLog.LogError(assemblyName, methodName, ex.Message)
         End Try
 
     End Sub

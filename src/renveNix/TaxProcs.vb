@@ -146,8 +146,8 @@ Public Class TaxProcs
 
         Dim RunSqlProc As RunSql
         RunSqlProc = New RunSql(ConnectionString)
-        RunSqlProc.RunQuery(strSqlQuery, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & _
-                System.Reflection.MethodBase.GetCurrentMethod.Name.ToString())
+        RunSqlProc.RunQuery(strSqlQuery, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & _
+                System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
 #End Region 'Methods

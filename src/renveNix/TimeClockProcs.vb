@@ -37,7 +37,7 @@ Public Class TimeClockProcs
         'Execute query
         Dim RunSqlProc As RunSql
         RunSqlProc = New RunSql(ConnectionString)
-        RunSqlProc.RunQuery(sqlQuery, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString())
+        RunSqlProc.RunQuery(sqlQuery, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     Public Sub ClockOut(ByVal id_1 As Integer, _
@@ -71,8 +71,8 @@ Public Class TimeClockProcs
         'Execute query
         Dim RunSqlProc As RunSql
         RunSqlProc = New RunSql(ConnectionString)
-        RunSqlProc.RunQuery(sqlQuery, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & _
-                System.Reflection.MethodBase.GetCurrentMethod.Name.ToString())
+        RunSqlProc.RunQuery(sqlQuery, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & _
+                System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -296,8 +296,8 @@ Public Class TimeClockProcs
         Catch ex As Exception
             Dim classErrorLogging As New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
+            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name
+            classErrorLogging.LogError(AppName, methodName, ex.Message)
         End Try
 
         Return result
@@ -363,8 +363,8 @@ Public Class TimeClockProcs
         Catch ex As Exception
             Dim classErrorLogging As New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
+            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name
+            classErrorLogging.LogError(AppName, methodName, ex.Message)
         End Try
 
         Return result
@@ -436,8 +436,8 @@ Public Class TimeClockProcs
         Catch ex As Exception
             Dim classErrorLogging As New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
+            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name
+            classErrorLogging.LogError(AppName, methodName, ex.Message)
         End Try
         UtilsProc.PauseTime(1)
     End Sub
@@ -465,8 +465,8 @@ Public Class TimeClockProcs
         Catch ex As Exception
             Dim classErrorLogging As New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
+            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name
+            classErrorLogging.LogError(AppName, methodName, ex.Message)
         End Try
 
         Return result
@@ -501,8 +501,8 @@ Public Class TimeClockProcs
             Catch ex As Exception
                 Dim classErrorLogging As New ErrorLogging
                 Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-                Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-                classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
+                Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name
+                classErrorLogging.LogError(AppName, methodName, ex.Message)
             End Try
         End If
     End Sub
@@ -577,8 +577,8 @@ Public Class TimeClockProcs
         Catch ex As Exception
             Dim classErrorLogging As New ErrorLogging
             Dim AppName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name.ToString()
-            classErrorLogging.LogError(AppName, methodName, ex.Message.ToString)
+            Dim methodName = System.Reflection.MethodBase.GetCurrentMethod.Name
+            classErrorLogging.LogError(AppName, methodName, ex.Message)
         End Try
 
         Return result
@@ -626,8 +626,8 @@ Public Class TimeClockProcs
         strSqlQuery &= "Minutes='" & minutes_1 & "' "
         strSqlQuery &= "WHERE ID = " & id_1
         Dim RunSqlProc As New RunSql(ConnectionString)
-        RunSqlProc.RunQuery(strSqlQuery, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name.ToString & ":" & _
-                System.Reflection.MethodBase.GetCurrentMethod.Name.ToString())
+        RunSqlProc.RunQuery(strSqlQuery, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & ":" & _
+                System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
 End Class

@@ -54,7 +54,7 @@ Public Class WriteEstimatesInvoices
         ' TableName is put into the SQL as given, and only OrderID is numeric.
         strSQL = "DELETE FROM " & TableName & " where OrderID=" & OrderID
         Dim r As New RunSql(ConnectionString)
-        r.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        r.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
         Dim u As New Utils
         u.PauseTime(2)
     End Sub
@@ -113,7 +113,7 @@ Public Class WriteEstimatesInvoices
                 ' that ID gets filled.
                 Dim strDeleteSQL As String = "Delete from " & TableName & " where OrderID=" & OrderID
                 Dim r As New RunSql(ConnectionString)
-                r.RunQuery(strDeleteSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+                r.RunQuery(strDeleteSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
                 objGetSetCommon = New DBGetSetCommon(ConnectionString)
                 intMainID = objGetSetCommon.GetMainID(TableName, "OrderType", LoginID)
                 Dim strNotes As String = ""
@@ -152,8 +152,8 @@ Public Class WriteEstimatesInvoices
         Catch Except As Exception
             Dim el As New ErrorLogging()
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(strAppName, strMethodName, Except.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(strAppName, strMethodName, Except.Message)
         End Try
     End Sub
 
@@ -187,8 +187,8 @@ Public Class WriteEstimatesInvoices
         Catch Except As Exception
             Dim el As New ErrorLogging()
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(strAppName, strMethodName, Except.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(strAppName, strMethodName, Except.Message)
         End Try
         GetCustomerIDFromOrder = intCustomerID
     End Function
@@ -215,8 +215,8 @@ Public Class WriteEstimatesInvoices
         Catch Except As Exception
             Dim el As New ErrorLogging()
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(strAppName, strMethodName, Except.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(strAppName, strMethodName, Except.Message)
         End Try
         GetCustomerOrCompanyName = strCustomerName
     End Function
@@ -241,8 +241,8 @@ Public Class WriteEstimatesInvoices
             Catch Except As Exception
                 Dim el As New ErrorLogging()
                 Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-                Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-                el.LogError(strAppName, strMethodName, Except.Message.ToString)
+                Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name
+                el.LogError(strAppName, strMethodName, Except.Message)
             End Try
         End If
     End Function
@@ -273,8 +273,8 @@ Public Class WriteEstimatesInvoices
         Catch Except As Exception
             Dim el As New ErrorLogging()
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(strAppName, strMethodName, Except.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(strAppName, strMethodName, Except.Message)
         End Try
     End Sub
 
@@ -295,8 +295,8 @@ Public Class WriteEstimatesInvoices
         Catch Except As Exception
             Dim el As New ErrorLogging()
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(strAppName, strMethodName, Except.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(strAppName, strMethodName, Except.Message)
         End Try
 
     End Sub
@@ -316,8 +316,8 @@ Public Class WriteEstimatesInvoices
         Catch Except As Exception
             Dim el As New ErrorLogging()
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(strAppName, strMethodName, Except.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(strAppName, strMethodName, Except.Message)
         End Try
     End Sub
 
@@ -384,7 +384,7 @@ Public Class WriteEstimatesInvoices
         strSQL += "Footer='" & SqlText("" & o.GetStringSetting("SettingsMain", "InvoiceFooter")) & "' "
         strSQL += "where ID=" & EstimatesInvoicesID
         r = New RunSql(ConnectionString)
-        r.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        r.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -405,8 +405,8 @@ Public Class WriteEstimatesInvoices
         Catch Except As Exception
             Dim el As New ErrorLogging()
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(strAppName, strMethodName, Except.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(strAppName, strMethodName, Except.Message)
         End Try
 
     End Sub
@@ -441,7 +441,7 @@ Public Class WriteEstimatesInvoices
         strSQL += "'" & SqlText(PartCondition) & "'"
         strSQL += ")"
         Dim r As New RunSql(ConnectionString)
-        r.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        r.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -464,7 +464,7 @@ Public Class WriteEstimatesInvoices
         strSQL += "QuickbooksSynchronized=0 "
         strSQL += " where ID=" & ID
         r = New RunSql(ConnectionString)
-        r.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        r.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -494,7 +494,7 @@ Public Class WriteEstimatesInvoices
         strSQL += "0"
         strSQL += ")"
         r = New RunSql(ConnectionString)
-        r.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        r.RunQuery(strSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -520,8 +520,8 @@ Public Class WriteEstimatesInvoices
         Catch Except As Exception
             Dim el As New ErrorLogging()
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(strAppName, strMethodName, Except.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(strAppName, strMethodName, Except.Message)
         End Try
 
         Dim r As RunSql
@@ -532,7 +532,7 @@ Public Class WriteEstimatesInvoices
         ' Every ReceivablesMain row with this OrderID gets the same new amounts.
         strUpdateSQL += "where OrderID=" & OrderID
         r = New RunSql(ConnectionString)
-        r.RunQuery(strUpdateSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name.ToString & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        r.RunQuery(strUpdateSQL, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
 
     ''' <summary>
@@ -554,8 +554,8 @@ Public Class WriteEstimatesInvoices
         Catch Except As Exception
             Dim el As New ErrorLogging()
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(strAppName, strMethodName, Except.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(strAppName, strMethodName, Except.Message)
         End Try
         GetReceivablesMainID = receivablesMainID
     End Function
@@ -581,8 +581,8 @@ Public Class WriteEstimatesInvoices
         Catch Except As Exception
             Dim el As New ErrorLogging()
             Dim strAppName As String = Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name.ToString
-            el.LogError(strAppName, strMethodName, Except.Message.ToString)
+            Dim strMethodName As String = Reflection.MethodInfo.GetCurrentMethod.Name
+            el.LogError(strAppName, strMethodName, Except.Message)
         End Try
     End Sub
 
