@@ -491,14 +491,14 @@ Public Class ReportProcs
     ''' Every layout starts with an ID INTEGER PRIMARY KEY that the inserts never supply. Column
     ''' names must match the ones used by the PopulateTable methods for the same report.
     ''' </summary>
-    Public Sub CreateTables(ByVal ReportTye)
+    Public Sub CreateTables(ByVal ReportType)
         Dim tbls = New DBGetSetCommon(ConnectionString)
-        ' The drop always runs before the match on ReportTye, so each call discards this login's
+        ' The drop always runs before the match on ReportType, so each call discards this login's
         ' previous report, and a name that matches no branch below leaves no table at all. Any
         ' later insert then has nothing to write into.
         tbls.PublicDropTable("rptReport" & LoginID)
 
-        If ReportTye = "Customer List" Then
+        If ReportType = "Customer List" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
             SQL += "[CustomerName] nvarchar(150),"
@@ -508,7 +508,7 @@ Public Class ReportProcs
             SQL += ")"
             Dim run = New RunSql(ConnectionString)
             run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
-        ElseIf ReportTye = "Services List" Then
+        ElseIf ReportType = "Services List" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
             SQL += "[ItemCode] nvarchar(50),"
@@ -519,7 +519,7 @@ Public Class ReportProcs
             SQL += ")"
             Dim run = New RunSql(ConnectionString)
             run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
-        ElseIf ReportTye = "Parts List" Then
+        ElseIf ReportType = "Parts List" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
             SQL += "[ItemCode] nvarchar(50),"
@@ -530,7 +530,7 @@ Public Class ReportProcs
             SQL += ")"
             Dim run = New RunSql(ConnectionString)
             run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
-        ElseIf ReportTye = "Technician List" Then
+        ElseIf ReportType = "Technician List" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
             SQL += "[Technician] nvarchar(150),"
@@ -540,7 +540,7 @@ Public Class ReportProcs
             SQL += ")"
             Dim run = New RunSql(ConnectionString)
             run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
-        ElseIf ReportTye = "Sales" Then
+        ElseIf ReportType = "Sales" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
             SQL += "[SalesDate] datetime,"
@@ -558,7 +558,7 @@ Public Class ReportProcs
             SQL += "[NetProfit] money)"
             Dim run = New RunSql(ConnectionString)
             run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
-        ElseIf ReportTye = "Cost" Then
+        ElseIf ReportType = "Cost" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
             SQL += "[SalesDate] datetime,"
@@ -570,7 +570,7 @@ Public Class ReportProcs
             SQL += ")"
             Dim run = New RunSql(ConnectionString)
             run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
-        ElseIf ReportTye = "Inventory List" Then
+        ElseIf ReportType = "Inventory List" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
             SQL += "[ItemCode] nvarchar(50),"
@@ -579,14 +579,14 @@ Public Class ReportProcs
             SQL += ")"
             Dim run = New RunSql(ConnectionString)
             run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
-        ElseIf ReportTye = "Equipment History" Then
+        ElseIf ReportType = "Equipment History" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
             SQL += "[EquipmentName] nvarchar(250)"
             SQL += ")"
             Dim run = New RunSql(ConnectionString)
             run.RunQuery(SQL, MethodBase.GetCurrentMethod.DeclaringType.Name & ":" & MethodBase.GetCurrentMethod.Name)
-        ElseIf ReportTye = "Parts Reorder" Then
+        ElseIf ReportType = "Parts Reorder" Then
             Dim SQL As String = "CREATE TABLE rptReport" & LoginID & " ("
             SQL += "ID INTEGER PRIMARY KEY,"
             SQL += "[ItemCode] nvarchar(50),"
