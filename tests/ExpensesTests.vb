@@ -113,16 +113,19 @@ Public Class ExpensesTests
         Dim cs = TestDb.NewDatabase()
         NewExpense(cs, "Rent", "Building", #3/1/2024#, 900)
         Call New renveNix.DBGetSetCommon(cs).WriteTextSetting("SettingsMain", "ValidateLogin", New renveNix.NcryptDcrypt().Ncrypt("validateloginyes"))
-        Dim list As New Expenses.frmMain(cs, "se", "jane")
-        UI.Open(list)
-        Assert.False(UI.Ctl(Of Button)(list, "btnAdd").Enabled)
-        Assert.False(UI.Ctl(Of Button)(list, "btnDelete").Enabled)
-        PickRow(list, 0)
-        UI.Click(list, "btnEdit", Sub(editor)
-                                      Assert.False(UI.Ctl(Of Button)(editor, "btnSaveAndClose").Enabled)
-                                      UI.Click(editor, "btnClose")
-                                  End Sub)
-        list.Close()
+        ' An employee whose login ID is "devlogin" has no rights either.
+        For Each login In {"jane", "devlogin"}
+            Dim list As New Expenses.frmMain(cs, "se", login)
+            UI.Open(list)
+            Assert.False(UI.Ctl(Of Button)(list, "btnAdd").Enabled)
+            Assert.False(UI.Ctl(Of Button)(list, "btnDelete").Enabled)
+            PickRow(list, 0)
+            UI.Click(list, "btnEdit", Sub(editor)
+                                          Assert.False(UI.Ctl(Of Button)(editor, "btnSaveAndClose").Enabled)
+                                          UI.Click(editor, "btnClose")
+                                      End Sub)
+            list.Close()
+        Next
     End Sub
 
 End Class

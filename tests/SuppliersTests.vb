@@ -94,11 +94,22 @@ Public Class SuppliersTests
     <Fact>
     Public Sub AddAndDeleteFollowTheLoginsSuppliersRight()
         Dim cs = TestDb.NewDatabase("ss")
-        Dim list As New Suppliers.frmMain(cs, "ss", "jane")
-        UI.Open(list)
-        Assert.False(UI.Ctl(Of Button)(list, "btnAdd").Enabled)
-        Assert.False(UI.Ctl(Of Button)(list, "btnDelete").Enabled)
-        list.Close()
+        AddSupplier(cs, "Acme Parts", "Springfield")
+        Call New renveNix.DBGetSetCommon(cs).WriteTextSetting("SettingsMain", "ValidateLogin", New renveNix.NcryptDcrypt().Ncrypt("validateloginyes"))
+        ' Employees whose login IDs are "sysdev" or "devuser" have no rights either.
+        Dim list As Form
+        For Each login In {"jane", "sysdev", "devuser"}
+            list = New Suppliers.frmMain(cs, "ss", login)
+            UI.Open(list)
+            Assert.False(UI.Ctl(Of Button)(list, "btnAdd").Enabled)
+            Assert.False(UI.Ctl(Of Button)(list, "btnDelete").Enabled)
+            UI.Ctl(Of ListBox)(list, "ListBox1").SelectedIndex = 0
+            UI.Click(list, "btnEdit", Sub(editor)
+                                          Assert.False(UI.Ctl(Of Button)(editor, "btnSaveAndClose").Enabled)
+                                          UI.Click(editor, "btnClose")
+                                      End Sub)
+            list.Close()
+        Next
 
         Dim common As New renveNix.DBGetSetCommon(cs)
         common.GetMainID("SecuritySettings", "LoginID", "jane")

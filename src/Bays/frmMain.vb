@@ -32,9 +32,9 @@ Public Class frmMain
         DataGridSQL = "select ID, BayName, Notes from BaysMain order by BayName"
         FillDataGrid(DataGridSQL)
         PopulateCombos()
-        ' These two logins skip the check, so Add and Delete keep their designer state, which is
+        ' The admin login skips the check, so Add and Delete keep their designer state, which is
         ' enabled.
-        If PublicLoginID <> "devlogin" And PublicLoginID <> "admin" Then
+        If PublicLoginID <> "admin" Then
             ValidateSecurity()
         End If
         ' This runs after GetIcon, so an icon file in the working folder replaces the embedded

@@ -39,8 +39,8 @@ Public Class frmMod
             intBayID = DBGetSetCommon.GetMainID("BaysMain", "BayName", PublicLoginID)
         End If
 
-        ' These two login IDs skip the permission check, so Save stays enabled for them.
-        If PublicLoginID <> "MAGIC_LOGIN_ID_PLACEHOLDER" And PublicLoginID <> "admin" Then ValidateSecurity()
+        ' The admin login skips the permission check, so Save stays enabled for it.
+        If PublicLoginID <> "admin" Then ValidateSecurity()
         SetFormProperties()
     End Sub
 

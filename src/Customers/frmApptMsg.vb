@@ -4,8 +4,8 @@ Public Class frmApptMsg
         CancelButton = btnClose
         ReadData()
 
-        ' These two logins skip the rights check, so Save stays enabled for them.
-        If PublicLoginID <> "supportuser" And PublicLoginID <> "admin" Then
+        ' The admin login skips the rights check, so Save stays enabled for it.
+        If PublicLoginID <> "admin" Then
             ValidateSecurity()
         End If
 

@@ -26,7 +26,7 @@ Public Class frmBillingInfo
         ' PUT IN FOR ADMIN RIGHTS BECAUSE THIS FORM WAS ADDED AFTER THE SECURITY FORM
         '   SO ON THE THIS FORM THE ADMIN CANNOT TURN OFF HIS OWN ADMIN RIGHTS
         '   THIS WAY IS BULLETPROOF ON THIS FORM
-        If PublicLoginID <> "supportlogin" And PublicLoginID <> "admin" Then Call ValidateSecurity()
+        If PublicLoginID <> "admin" Then Call ValidateSecurity()
 
     End Sub
 

@@ -70,9 +70,9 @@ Public Class frmMain
         If PublicSoftwareType = 10 Then
             ExpressDisables()
         End If
-        ' The logins "superuser" and "admin" skip the check and keep Add and Delete as the
+        ' The login "admin" skips the check and keep Add and Delete as the
         ' designer left them. Other logins get both from AllowModify.
-        If PublicLoginID <> "superuser" And PublicLoginID <> "admin" Then ValidateSecurity()
+        If PublicLoginID <> "admin" Then ValidateSecurity()
         Me.LoadTitle()
 
         Me.Text = PublicAppTitle

@@ -64,8 +64,8 @@ Public Class frmMod
         Dim appID As New renveNix.ApplicationIdentity
 
         SetSoftwareTypeDisables()
-        ' These two logins skip the permission check and keep the designer's enabled buttons.
-        If PublicLoginID <> "svcadmin" And PublicLoginID <> "admin" Then
+        ' The admin login skips the permission check and keeps the designer's enabled buttons.
+        If PublicLoginID <> "admin" Then
             ValidateSecurity()
         End If
     End Sub

@@ -37,8 +37,8 @@ Public Class frmModSalon
             Dim GetMainID As New renveNix.DBGetSetCommon(PublicConnectionString)
             frmMain.intCustomerID = GetMainID.GetMainID("CustomersMain", "FullName", PublicLoginID)
         End If
-        ' These two logins skip the permission check, as in frmMod.
-        If PublicLoginID <> "svcadmin" And PublicLoginID <> "admin" Then
+        ' The admin login skips the permission check, as in frmMod.
+        If PublicLoginID <> "admin" Then
             ValidateSecurity()
         End If
     End Sub

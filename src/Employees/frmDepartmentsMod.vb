@@ -32,9 +32,9 @@ Public Class frmDepartmentsMod
             intDepartmentID = dbGetSet.GetMainID("DepartmentsMain", "DepartmentName", PublicLoginID)
         End If
         SetFormProperties()
-        ' Only logins other than superuser and admin go through ValidateSecurity; those two keep
+        ' Only logins other than admin go through ValidateSecurity; admin keeps
         ' the save button as it is.
-        If PublicLoginID <> "superuser" And PublicLoginID <> "admin" Then ValidateSecurity()
+        If PublicLoginID <> "admin" Then ValidateSecurity()
     End Sub
 
     Private Sub SetFormProperties()

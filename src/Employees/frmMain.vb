@@ -38,9 +38,9 @@ Public Class frmMain
         FillDataGrid(DataGridSQL)
         PopulateCombos()
 
-        ' The devlogin and admin logins skip the permission check, so Add and Delete keep their
+        ' The admin login skips the permission check, so Add and Delete keep their
         ' designer state, which is enabled.
-        If Not modPublicVars.PublicLoginID = "devlogin" And Not modPublicVars.PublicLoginID = "admin" Then
+        If Not modPublicVars.PublicLoginID = "admin" Then
             ValidateSecurity()
         End If
         SetFormProperties()

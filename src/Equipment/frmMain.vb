@@ -71,8 +71,8 @@ Public Class frmMain
         FillDataGrid(DataGridSQL)
         PopulateCombos()
 
-        ' The devlogin and admin logins keep Add and Delete as set in the designer.
-        If PublicVars.PublicLoginID <> "devlogin" And PublicVars.PublicLoginID <> "admin" Then
+        ' The admin login keeps Add and Delete as set in the designer.
+        If PublicVars.PublicLoginID <> "admin" Then
             ValidateSecurity()
         End If
         SetupLabels()
@@ -261,9 +261,6 @@ Public Class frmMain
     ''' initials is checked against "Vehicles".
     ''' </summary>
     Private Sub ValidateSecurity()
-        If PublicVars.PublicLoginID = "devlogin" Then
-            Exit Sub
-        End If
         If PublicVars.PublicLoginID <> "admin" Then
             Dim securityCheck As New renveNix.Security(PublicVars.PublicConnectionString)
             If securityCheck.AllowModify("Vehicles", PublicVars.PublicLoginID) Then

@@ -22,8 +22,8 @@ Public Class frmMain
 
         End Try
         FillDataGrid()
-        ' These two logins skip the permission check, as in frmMod.
-        If LoginID <> "devlogin" And LoginID <> "admin" Then
+        ' The admin login skips the permission check, as in frmMod.
+        If LoginID <> "admin" Then
             ValidateSecurity()
         End If
     End Sub

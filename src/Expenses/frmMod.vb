@@ -36,8 +36,8 @@ Public Class frmMod
             ' share it.
             ExpenseID = GetMainID.GetMainID("ExpensesMain", "ExpenseName", LoginID)
         End If
-        ' These two logins skip the permission check, so Save stays enabled for them.
-        If LoginID <> "devlogin" And LoginID <> "admin" Then
+        ' The admin login skips the permission check, so Save stays enabled for it.
+        If LoginID <> "admin" Then
             ValidateSecurity()
         End If
     End Sub

@@ -68,9 +68,9 @@ Public Class frmLaborPackagesMod
         intItemID = frmMain.intItemID
         SetFormProperties()
         Me.Text = frmMain.GetItemType(PublicItemType)
-        ' The supportlogin and admin logins skip the permission check, so Save stays enabled for
-        ' them.
-        If PublicLoginID <> "supportlogin" And PublicLoginID <> "admin" Then
+        ' The admin login skips the permission check, so Save stays enabled for
+        ' it.
+        If PublicLoginID <> "admin" Then
             ValidateSecurity()
         End If
         If booReadFailed Then

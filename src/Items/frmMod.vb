@@ -64,8 +64,8 @@ Public Class frmMod
         If PublicVars.PublicSoftwareType = 10 Then ExpressDisables()
         SetFormProperties()
         Text = frmMain.GetItemType(PublicVars.PublicItemType)
-        ' supportlogin and admin skip the rights check, so Save stays enabled for them.
-        If PublicVars.PublicLoginID <> "supportlogin" And PublicVars.PublicLoginID <> "admin" Then ValidateSecurity()
+        ' admin skips the rights check, so Save stays enabled for it.
+        If PublicVars.PublicLoginID <> "admin" Then ValidateSecurity()
     End Sub
 
     Private Sub SetFormProperties()

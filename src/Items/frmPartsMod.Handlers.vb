@@ -400,7 +400,7 @@ Partial Public Class frmPartsMod
         LoadPicture(frmMain.intItemID)
         TotalQuantities()
         If PublicSoftwareType = 10 Then ExpressDisables()
-        If PublicLoginID <> "supportlogin" And PublicLoginID <> "admin" Then ValidateSecurity()
+        If PublicLoginID <> "admin" Then ValidateSecurity()
     End Sub
     Private Sub frmPartsMod_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim MainForm As New frmMain(PublicConnectionString, PublicAppInitials, PublicLoginID, PublicItemType, PublicSoftwareType)

@@ -72,8 +72,8 @@ Public Class frmContents
         SetFormProperties()
 
 
-        ' These two logins skip ValidateSecurity, so Add and Delete keep their designer state.
-        If PublicLoginID <> "svcmaint" And PublicLoginID <> "admin" Then
+        ' The admin login skips ValidateSecurity, so Add and Delete keep their designer state.
+        If PublicLoginID <> "admin" Then
             ValidateSecurity()
         End If
     End Sub

@@ -37,9 +37,9 @@ Public Class frmEditCustomer
         ReadData()
 
         objAppID = New renveNix.ApplicationIdentity
-        ' The supportlogin and admin logins skip the permission check, so Save stays enabled for
-        ' them.
-        If Not PublicVars.PublicLoginID = "supportlogin" And Not PublicVars.PublicLoginID = "admin" Then
+        ' The admin login skips the permission check, so Save stays enabled for
+        ' it.
+        If Not PublicVars.PublicLoginID = "admin" Then
             ValidateSecurity()
         End If
 

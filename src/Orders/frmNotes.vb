@@ -10,9 +10,9 @@ Public Class frmNotes
         ' no row is found, both fields stay empty.
         ClearFields()
         ReadData()
-        ' The sysdev and admin logins skip the rights check, so the save button keeps its designer
+        ' The admin login skips the rights check, so the save button keeps its designer
         ' default of enabled.
-        If PublicLoginID <> "sysdev" And PublicLoginID <> "admin" Then
+        If PublicLoginID <> "admin" Then
             ValidateSecurity()
         End If
 

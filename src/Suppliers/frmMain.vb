@@ -48,8 +48,8 @@ Public Class frmMain
         FillListBox()
         PopulateCombos()
 
-        ' The sysdev and admin logins skip the rights check and keep Add and Delete as designed.
-        If PublicVars.PublicLoginID <> "sysdev" And PublicVars.PublicLoginID <> "admin" Then
+        ' The admin login skips the rights check and keeps Add and Delete as designed.
+        If PublicVars.PublicLoginID <> "admin" Then
             ValidateSecurity()
         End If
 

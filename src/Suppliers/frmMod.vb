@@ -30,8 +30,8 @@ Public Class frmMod
 
         SetFormProperties()
 
-        ' The devuser and admin logins skip the rights check, so Save stays enabled for them.
-        If PublicLoginID <> "devuser" And PublicLoginID <> "admin" Then
+        ' The admin login skips the rights check, so Save stays enabled for it.
+        If PublicLoginID <> "admin" Then
             Call ValidateSecurity()
         End If
 
