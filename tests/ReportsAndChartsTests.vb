@@ -116,6 +116,26 @@ Public Class ReportsAndChartsTests
     End Sub
 
     <Fact>
+    Public Sub ItemsSalesOpensTheSalesOfTheChosenKind()
+        Sale()
+        For Each item As String In {"15, 'S1', 'Towing'", "30, 'F1', 'Motor Oil'", "25, 'M1', 'Shop Rags'"}
+            Sql("insert into SalesItems (SalesID, ItemType, ItemCode, ItemName, Qty, SinglePrice, TotalPrice, Tax1, Tax2) values (1, " & item & ", 1, 5, 5, 0, 0)")
+        Next
+        Dim menu As New ReportsAndCharts.frmItemsSales(cs, "se")
+        UI.Open(menu)
+        Try
+            Dim seen As String() = {"btnAll", "btnParts", "btnLabor", "btnSublets", "btnFuelOil", "btnMiscItems"}.Select(
+                Function(b) Opened(menu, b, Function(f)
+                                                UI.Click(f, "btnRunReport")
+                                                Return Shown(f, "rptSales", "Product")
+                                            End Function, True)).ToArray()
+            Assert.Equal({"Oil Filter,Tune-up,Towing,Motor Oil,Shop Rags", "Oil Filter", "Tune-up", "Towing", "Motor Oil", "Shop Rags"}, seen)
+        Finally
+            menu.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ItemsListTheItemsOfEachKind()
         For Each item As String In {"5, 'Oil Filter'", "10, 'Tune-up'", "15, 'Towing'", "30, 'Motor Oil'", "25, 'Shop Rags'"}
             Sql("insert into ItemsMain (ItemType, ItemName) values (" & item & ")")

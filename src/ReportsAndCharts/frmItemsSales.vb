@@ -63,31 +63,31 @@ Public Class frmItemsSales
     End Sub
 
     Private Sub btnParts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnParts.Click
-        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ReportNames.AllSales)
+        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ReportNames.PartsSales)
         reports.ShowDialog()
         reports.Dispose()
     End Sub
 
     Private Sub btnLabor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLabor.Click
-        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ReportNames.AllSales)
+        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ReportNames.ServicesSales)
         reports.ShowDialog()
         reports.Dispose()
     End Sub
 
     Private Sub btnSublets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSublets.Click
-        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ReportNames.AllSales)
+        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ReportNames.SubletsSales)
         reports.ShowDialog()
         reports.Dispose()
     End Sub
 
     Private Sub btnFuelOil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFuelOil.Click
-        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ReportNames.AllSales)
+        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ReportNames.FuelOilSales)
         reports.ShowDialog()
         reports.Dispose()
     End Sub
 
     Private Sub btnMiscItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMiscItems.Click
-        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ReportNames.AllSales)
+        Dim reports As New Sales(Me.ConnectionString, Me.AppInitials, renveNix.Enums.ReportNames.MiscItemsSales)
         reports.ShowDialog()
         reports.Dispose()
     End Sub
