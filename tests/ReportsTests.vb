@@ -229,6 +229,16 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub SalesByCategoryListsEachItemSoldWithItsOwnAmount()
+        Sales()
+        Sql("update ItemsMain set Category='Retail'",
+            "insert into ItemsMain (ItemCode, ItemName, ItemType, Category) values ('P2', 'Comb', 5, 'Retail')")
+        Dim report As New Reports.SalesByCategory(cs, "ss")
+        Dim rows As DataTable = Run(report, "rptSalesByCategory", "btnGenerate", Sub() UI.SetText(report, "cmbCategory", "Retail"))
+        Assert.Equal("Shampoo:9.5,Haircut:25", String.Join(",", rows.Rows.Cast(Of DataRow)().Select(Function(r) r("ItemName") & ":" & r("AmtPaid"))))
+    End Sub
+
+    <Fact>
     Public Sub SalesTicketsContainingListsTheTicketsWithTheItem()
         Sales()
         Dim report As New Reports.SalesTicketsContaining(cs, "ss", renveNix.Enums.ReportNames.SalesTicketsContainingSpecificProduct)

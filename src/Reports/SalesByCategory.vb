@@ -99,20 +99,21 @@ Public Class SalesByCategory
                                     Do While objReader2.Read()
                                         Try
                                             Dim strItemsSQL As String
-                                            strItemsSQL = "select * from ItemsMain where Category=?"
+                                            strItemsSQL = "select * from ItemsMain where Category=? and ItemCode=?"
                                             Using cnItems As New OleDb.OleDbConnection(ConnectionString)
                                                 cnItems.Open()
                                                 Dim objCommand3 As New OleDb.OleDbCommand(strItemsSQL, cnItems)
                                                 objCommand3.Parameters.AddWithValue("@Category", cmbCategory.Text)
+                                                objCommand3.Parameters.AddWithValue("@ItemCode", "" & objReader2("ItemCode"))
                                                 Using objReader3 As OleDb.OleDbDataReader = objCommand3.ExecuteReader()
-                                                    ' If the selected category has no items, nothing is written for this
-                                                    ' sales item.
+                                                    ' If the sales item is not an item of the selected category, nothing
+                                                    ' is written for it.
                                                     If objReader3.Read() Then
                                                         ' VB treats DBNull as an empty string in concatenation, so each
                                                         ' field reads as "" when null. An empty DateOfSale then fails the
                                                         ' Date conversion, and the inner Catch logs it and skips that row.
                                                         WriteReportInfo("" & objReader("DateOfSale"), "" & objReader3("ItemName"), _
-                                                                        "" & objReader3("ItemCode"), Val("" & objReader("TotalAmountWithTax")), _
+                                                                        "" & objReader3("ItemCode"), Val("" & objReader2("TotalPrice")), _
                                                                         CD.BusinessName, "")
                                                     End If
                                                     objReader3.Close()
