@@ -146,7 +146,7 @@ Public Class ReportProcs
                 ' An item is listed only when the total on hand is strictly below StockLevel; at
                 ' exactly StockLevel it is left out. A null StockLevel reads as 0, so such an item
                 ' appears only when its total is negative.
-                If InStock < Val(dr("StockLevel")) Then PopulateTablePartsReorder("" & dr("ItemCode"), "" & dr("ItemName"), "" & dr("Brand"), Val("" & dr("ReorderQty")), "" & dr("Supplier"))
+                If InStock < Val(dr("StockLevel")) Then PopulateTablePartsReorder("" & dr("ItemCode"), "" & dr("ItemName"), "" & dr("Brand"), Val("" & dr("ReorderQty")), New DBGetSetSuppliers(ConnectionString).GetSupplierName(Val("" & dr("SupplierID"))))
             Next
         Catch ex As Exception
             LogError("ReportProcs: " & System.Reflection.MethodInfo.GetCurrentMethod.Name & ": " & ex.Message & " ")
