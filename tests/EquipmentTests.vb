@@ -181,6 +181,18 @@ Public Class EquipmentTests
     End Sub
 
     <Fact>
+    Public Sub DeleteOnceTheScheduleIsShownAgainDeletesNoUnseenRecord()
+        Dim cs = TestDb.NewDatabase()
+        Dim frm = ItemWithDefaultSchedule(cs)
+        UI.ClickCell(UI.Ctl(Of DataGridView)(frm, "dgMaintenanceScheduling"), 1, 0)
+        UI.Ctl(Of RadioButton)(frm, "radMonthsMaintenance").Checked = True
+        UI.Click(frm, "btnDelMaintRecord")
+        Assert.Equal({"Inspection"}, Schedule(frm))
+        Assert.Equal(2, Rows(cs, "select ID from EquipmentMaintenance").Length)
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub DueMaintenanceIsShownForTheCustomersItem()
         Dim cs = TestDb.NewDatabase()
         Dim frm = ItemWithDefaultSchedule(cs)

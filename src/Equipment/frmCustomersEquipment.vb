@@ -150,7 +150,7 @@ Public Class frmCustomersEquipment
         Dim Result As DialogResult = MessageBox.Show(strMessage, "", MessageBoxButtons.YesNo)
         If Result.Equals(DialogResult.Yes) Then
             ' MaintenanceID holds the column 0 value captured by the last CellClick, or 0 before
-            ' any click.
+            ' any click since the grid was last filled.
             Dim strSQL As String = "DELETE from EquipmentMaintenance where ID=" & MaintenanceID
             Dim cls As New renveNix.RunSql(PublicVars.PublicConnectionString)
             cls.RunQuery(strSQL, Reflection.MethodBase.GetCurrentMethod().Name)
@@ -442,11 +442,12 @@ Public Class frmCustomersEquipment
 
     End Sub
     ''' <summary>
-    ''' Clearing the selection does not reset MaintenanceID, which still holds the ID from the last
-    ''' row clicked.
+    ''' Clearing the selection also resets MaintenanceID, so Del Maint Record deletes no row that is
+    ''' no longer chosen or shown.
     ''' </summary>
     Private Sub dgMaintenanceScheduling_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles dgMaintenanceScheduling.DataBindingComplete
         dgMaintenanceScheduling.ClearSelection()
+        MaintenanceID = 0
     End Sub
     Private Sub CheckIfRequiresMaintenance()
         If PublicVars.PublicSoftwareTypeEnum <> 5 Then
