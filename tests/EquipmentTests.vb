@@ -129,6 +129,22 @@ Public Class EquipmentTests
         frm.Close()
     End Sub
 
+    <Fact>
+    Public Sub ItemsOfTheSameNameShowTheirOwnDetails()
+        Dim cs = TestDb.NewDatabase()
+        Dim frm = Open(cs)
+        AddItems(frm, {"Tractor", "Mower"})
+        Call New renveNix.RunSql(cs).RunQuery("update EquipmentMain set EquipmentName='Tractor'", "")
+        CType(frm, Equipment.frmCustomersEquipment).PopulateVehicles()
+        Dim shown As New List(Of String)
+        For i = 0 To 1
+            UI.Ctl(Of ComboBox)(frm, "cmbVehicle").SelectedIndex = i
+            shown.Add(UI.Ctl(Of TextBox)(frm, "txtVehicleInfo").Text.Split(CChar(vbLf))(1).Trim())
+        Next
+        Assert.Equal({"License: T-Mower", "License: T-Tractor"}, shown.OrderBy(Function(l) l))
+        frm.Close()
+    End Sub
+
     ''' <summary>
     ''' Two services with a default interval (Oil change every 1000 of run time, Inspection every 12 months) and
     ''' a third, Tyres; one item, picked, given the default schedule.

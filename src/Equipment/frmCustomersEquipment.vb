@@ -160,10 +160,9 @@ Public Class frmCustomersEquipment
         FillMaintenanceDataGrid()
     End Sub
     Private Sub GetVehicleInfo()
-        ' The row is found by the displayed name, not by EquipmentID, with single quotes doubled
-        ' for the SQL literal. If several rows share the name, each pass overwrites the text and
-        ' the last row wins. If none match, the box keeps its previous text.
-        Dim strSQL As String = "select * from EquipmentMain where EquipmentName='" & cmbVehicle.Text.Replace("'", "''") & "' and EquipType=" & EquipType & " and CustomerID=" & CustomerID
+        ' The row is found by EquipmentID, so items that share a name each show their own details.
+        ' If none match, the box keeps its previous text.
+        Dim strSQL As String = "select * from EquipmentMain where ID=" & EquipmentID & " and EquipType=" & EquipType & " and CustomerID=" & CustomerID
         Try
             Dim cls As New renveNix.GetData(PublicVars.PublicConnectionString)
             Dim ds As New DataSet
