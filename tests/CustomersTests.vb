@@ -286,6 +286,31 @@ Public Class CustomersTests
     End Sub
 
     <Fact>
+    Public Sub InvoiceChooserListsTheCustomersOutstandingAndAllInvoices()
+        Dim cs = TwoCustomers()
+        Sql(cs, "insert into OrdersMain (CustomerID, OrderNumber, Closed, CreationDateTime) values (1, 1001, True, #3/4/2024#)",
+            "insert into OrdersMain (CustomerID, OrderNumber, Closed, CreationDateTime) values (1, 1002, True, #3/5/2024#)",
+            "insert into OrdersMain (CustomerID, OrderNumber, Closed, CreationDateTime) values (1, 1003, False, #3/6/2024#)",
+            "insert into OrdersMain (CustomerID, OrderNumber, Closed, CreationDateTime) values (2, 1004, True, #3/7/2024#)")
+        For Each entry In {(1, 150, 0), (1, 0, 60), (2, 80, 0), (2, 0, 80), (4, 90, 0)}
+            Sql(cs, "insert into ReceivablesMain (RefID, DebitAmount, CreditAmount) values (" & entry.Item1 & ", " & entry.Item2 & ", " & entry.Item3 & ")")
+        Next
+        Dim frm = OpenMain(cs)
+        Dim chooser As New Customers.frmInvoiceStatementChooseInvoice
+        UI.Open(chooser)
+        UI.Ctl(Of ComboBox)(chooser, "cmbFind").SelectedIndex = 0
+        Dim invoices = Function()
+                           UI.Click(chooser, "btnGetInfo")
+                           Return UI.Ctl(Of DataGridView)(chooser, "DataGridView1").Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells("InvoiceNo").Value)).ToArray()
+                       End Function
+        Assert.Equal({1001}, invoices())
+        UI.Ctl(Of RadioButton)(chooser, "radAllInvoices").Checked = True
+        Assert.Equal({1001, 1002}, invoices())
+        chooser.Close()
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub NotesAreWrittenAndChangedForTheCustomer()
         Dim cs = TwoCustomers()
         Dim frm = OpenMain(cs)

@@ -116,8 +116,9 @@ Public Class frmInvoiceStatementChooseInvoice
     End Sub
     Private Sub PopulateTable()
         If Me.radOutstandingInvoices.Checked = True Then
+            strSQL = "select * from OrdersMain where CustomerID=" & CStr(intCustomerID) & " and Closed=True and ID in (select RefID from ReceivablesMain group by RefID having sum(DebitAmount) > sum(CreditAmount))"
         Else
-            strSQL = "select * from OrdersMain where CustomerID=" & CStr(intCustomerID) & " and Closed=1"
+            strSQL = "select * from OrdersMain where CustomerID=" & CStr(intCustomerID) & " and Closed=True"
         End If
         Dim b As New renveNix.DBGetSetCommon(PublicConnectionString)
         ' With no matching orders, the freshly created table stays empty and the grid shows no
