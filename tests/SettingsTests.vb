@@ -92,6 +92,20 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub SalonHubSavesTheColorDayOffOptionAsTickedAndShowsItAgain()
+        Dim cs = TestDb.NewDatabase("ss")
+        For Each ticked In {True, False}
+            Dim hub = SalonHub(cs)
+            UI.Ctl(Of CheckBox)(hub, "chkColorDayOff").Checked = ticked
+            UI.Click(hub, "btnSaveAndClose")
+            Assert.Equal(ticked, CBool(Row(cs)("ColorDayOff")))
+            Dim again = SalonHub(cs)
+            Assert.Equal(ticked, UI.Ctl(Of CheckBox)(again, "chkColorDayOff").Checked)
+            again.Close()
+        Next
+    End Sub
+
+    <Fact>
     Public Sub TaxationIsSavedThroughTaxProcsAndReadBack()
         Dim cs = TestDb.NewDatabase()
         Dim hub = ShopHub(cs)

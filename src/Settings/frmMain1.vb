@@ -99,7 +99,7 @@ Public Class frmMain1
         intOriginalTimeOffColor = intTimeOffColor
 
         If Not IsDBNull(clsDBGetSetSettings1.ColorDayOff) Then
-            If clsDBGetSetSettings1.ColorDayOff = True Then chkColorDayOff2.Checked = True
+            If clsDBGetSetSettings1.ColorDayOff = True Then chkColorDayOff.Checked = True
         End If
         If Not IsDBNull(clsDBGetSetSettings1.ColorTimeOff) Then
             If clsDBGetSetSettings1.ColorTimeOff = True Then chkColorTimeOff.Checked = True
@@ -152,9 +152,9 @@ Public Class frmMain1
 
         strSQL = "Update SettingsMain SET "
         If chkColorDayOff.Checked = True Then
-            strSQL = strSQL & "ColorDayOff=False"
-        Else
             strSQL = strSQL & "ColorDayOff=True"
+        Else
+            strSQL = strSQL & "ColorDayOff=False"
         End If
 
         clsDataIn.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
