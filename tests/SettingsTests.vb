@@ -92,15 +92,16 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub SalonHubSavesTheColorDayOffOptionAsTickedAndShowsItAgain()
+    Public Sub SalonHubSavesTheColorDayOffAndTimeOffOptionsAsTickedAndShowsThemAgain()
         Dim cs = TestDb.NewDatabase("ss")
         For Each ticked In {True, False}
             Dim hub = SalonHub(cs)
             UI.Ctl(Of CheckBox)(hub, "chkColorDayOff").Checked = ticked
+            UI.Ctl(Of CheckBox)(hub, "chkColorTimeOff").Checked = ticked
             UI.Click(hub, "btnSaveAndClose")
-            Assert.Equal(ticked, CBool(Row(cs)("ColorDayOff")))
+            Assert.Equal({ticked, ticked}, {CBool(Row(cs)("ColorDayOff")), CBool(Row(cs)("ColorTimeOff"))})
             Dim again = SalonHub(cs)
-            Assert.Equal(ticked, UI.Ctl(Of CheckBox)(again, "chkColorDayOff").Checked)
+            Assert.Equal({ticked, ticked}, {UI.Ctl(Of CheckBox)(again, "chkColorDayOff").Checked, UI.Ctl(Of CheckBox)(again, "chkColorTimeOff").Checked})
             again.Close()
         Next
     End Sub

@@ -156,6 +156,7 @@ Public Class frmMain1
         Else
             strSQL = strSQL & "ColorDayOff=False"
         End If
+        strSQL = strSQL & ", ColorTimeOff=" & chkColorTimeOff.Checked
 
         clsDataIn.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
