@@ -92,16 +92,19 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub SalonHubSavesTheColorDayOffAndTimeOffOptionsAsTickedAndShowsThemAgain()
+    Public Sub SalonHubSavesItsOptionBoxesAsTickedAndShowsThemAgain()
         Dim cs = TestDb.NewDatabase("ss")
+        Dim boxes = {"chkColorDayOff", "chkColorTimeOff", "chkUpdateInventory", "chkUseEmployeeSchedule"}
         For Each ticked In {True, False}
             Dim hub = SalonHub(cs)
-            UI.Ctl(Of CheckBox)(hub, "chkColorDayOff").Checked = ticked
-            UI.Ctl(Of CheckBox)(hub, "chkColorTimeOff").Checked = ticked
+            For Each box In boxes
+                UI.Ctl(Of CheckBox)(hub, box).Checked = ticked
+            Next
             UI.Click(hub, "btnSaveAndClose")
-            Assert.Equal({ticked, ticked}, {CBool(Row(cs)("ColorDayOff")), CBool(Row(cs)("ColorTimeOff"))})
+            Dim r = Row(cs)
+            Assert.Equal(boxes.Select(Function(b) ticked), boxes.Select(Function(b) CBool(r(b.Substring(3)))))
             Dim again = SalonHub(cs)
-            Assert.Equal({ticked, ticked}, {UI.Ctl(Of CheckBox)(again, "chkColorDayOff").Checked, UI.Ctl(Of CheckBox)(again, "chkColorTimeOff").Checked})
+            Assert.Equal(boxes.Select(Function(b) ticked), boxes.Select(Function(b) UI.Ctl(Of CheckBox)(again, b).Checked))
             again.Close()
         Next
     End Sub

@@ -157,6 +157,8 @@ Public Class frmMain1
             strSQL = strSQL & "ColorDayOff=False"
         End If
         strSQL = strSQL & ", ColorTimeOff=" & chkColorTimeOff.Checked
+        strSQL = strSQL & ", UpdateInventory=" & chkUpdateInventory.Checked
+        strSQL = strSQL & ", UseEmployeeSchedule=" & chkUseEmployeeSchedule.Checked
 
         clsDataIn.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod().Name)
 
