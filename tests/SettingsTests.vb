@@ -386,6 +386,20 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub NamingAnEmptyMarkupSlotLeavesCustomersWithoutAMarkupAlone()
+        Dim cs = TestDb.NewDatabase()
+        Dim run As New renveNix.RunSql(cs)
+        Dim hub = ShopHub(cs)
+        ClickOnTab(hub, "btnMarkups", SaveWith("txtMarkup1Name", "Retail"))
+        run.RunQuery("insert into CustomersMain (LastName, PartsMarkup) values ('Lee', 'Retail')", "test")
+        run.RunQuery("insert into CustomersMain (LastName, PartsMarkup) values ('Kim', '')", "test")
+        ClickOnTab(hub, "btnMarkups", SaveWith("txtMarkup2Name", "Wholesale"))
+        hub.Close()
+        Dim customers = New renveNix.GetData(cs).ReadData("select LastName, PartsMarkup from CustomersMain order by LastName").Tables(0).Rows.Cast(Of DataRow)()
+        Assert.Equal({"Kim ", "Lee Retail"}, customers.Select(Function(c) String.Join(" ", c.ItemArray)))
+    End Sub
+
+    <Fact>
     Public Sub FractionalRateAndMarkupTypedWithADecimalCommaAreSavedWhole()
         Dim cs = TestDb.NewDatabase()
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture

@@ -189,23 +189,23 @@ Public Class frmMarkups
     ''' between slots keep their customers apart.
     ''' </summary>
     Private Sub CheckIfChangedMarkups()
-        If Not Me.MarkupName1 = Me.txtMarkup1Name.Text Then
+        If Not Me.MarkupName1 = Me.txtMarkup1Name.Text And Me.MarkupName1 <> "" Then
             ChangeCustomerDefaultMarkups(Me.MarkupName1, ChrW(1) & "1")
         End If
 
-        If Not Me.MarkupName2 = Me.txtMarkup2Name.Text Then
+        If Not Me.MarkupName2 = Me.txtMarkup2Name.Text And Me.MarkupName2 <> "" Then
             ChangeCustomerDefaultMarkups(Me.MarkupName2, ChrW(1) & "2")
         End If
 
-        If Not Me.MarkupName3 = Me.txtMarkup3Name.Text Then
+        If Not Me.MarkupName3 = Me.txtMarkup3Name.Text And Me.MarkupName3 <> "" Then
             ChangeCustomerDefaultMarkups(Me.MarkupName3, ChrW(1) & "3")
         End If
 
-        If Not Me.MarkupName4 = Me.txtMarkup4Name.Text Then
+        If Not Me.MarkupName4 = Me.txtMarkup4Name.Text And Me.MarkupName4 <> "" Then
             ChangeCustomerDefaultMarkups(Me.MarkupName4, ChrW(1) & "4")
         End If
 
-        If Not Me.MarkupName5 = Me.txtMarkup5Name.Text Then
+        If Not Me.MarkupName5 = Me.txtMarkup5Name.Text And Me.MarkupName5 <> "" Then
             ChangeCustomerDefaultMarkups(Me.MarkupName5, ChrW(1) & "5")
         End If
 
