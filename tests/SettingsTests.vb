@@ -386,17 +386,19 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub NamingAnEmptyMarkupSlotLeavesCustomersWithoutAMarkupAlone()
+    Public Sub NamingAnEmptyMarkupOrLaborRateSlotLeavesCustomersWithoutOneAlone()
         Dim cs = TestDb.NewDatabase()
         Dim run As New renveNix.RunSql(cs)
         Dim hub = ShopHub(cs)
         ClickOnTab(hub, "btnMarkups", SaveWith("txtMarkup1Name", "Retail"))
-        run.RunQuery("insert into CustomersMain (LastName, PartsMarkup) values ('Lee', 'Retail')", "test")
-        run.RunQuery("insert into CustomersMain (LastName, PartsMarkup) values ('Kim', '')", "test")
+        ClickOnTab(hub, "btnLaborRates", SaveWith("txtLaborRate1Name", "Shop"))
+        run.RunQuery("insert into CustomersMain (LastName, PartsMarkup, LaborRate) values ('Lee', 'Retail', 'Shop')", "test")
+        run.RunQuery("insert into CustomersMain (LastName, PartsMarkup, LaborRate) values ('Kim', '', '')", "test")
         ClickOnTab(hub, "btnMarkups", SaveWith("txtMarkup2Name", "Wholesale"))
+        ClickOnTab(hub, "btnLaborRates", SaveWith("txtLaborRate2Name", "Field"))
         hub.Close()
-        Dim customers = New renveNix.GetData(cs).ReadData("select LastName, PartsMarkup from CustomersMain order by LastName").Tables(0).Rows.Cast(Of DataRow)()
-        Assert.Equal({"Kim ", "Lee Retail"}, customers.Select(Function(c) String.Join(" ", c.ItemArray)))
+        Dim customers = New renveNix.GetData(cs).ReadData("select LastName, PartsMarkup, LaborRate from CustomersMain order by LastName").Tables(0).Rows.Cast(Of DataRow)()
+        Assert.Equal({"Kim  ", "Lee Retail Shop"}, customers.Select(Function(c) String.Join(" ", c.ItemArray)))
     End Sub
 
     <Fact>

@@ -246,23 +246,23 @@ Public Class frmLaborRates
     ''' </summary>
     Private Sub CheckIfChangedLaborRates()
 
-        If Me.LaborRateName1 <> Me.txtLaborRate1Name.Text Then
+        If Me.LaborRateName1 <> Me.txtLaborRate1Name.Text And Me.LaborRateName1 <> "" Then
             Me.ChangeCustomerLaborRates(ChrW(1) & "1", Me.LaborRateName1)
         End If
 
-        If Me.LaborRateName2 <> Me.txtLaborRate2Name.Text Then
+        If Me.LaborRateName2 <> Me.txtLaborRate2Name.Text And Me.LaborRateName2 <> "" Then
             Me.ChangeCustomerLaborRates(ChrW(1) & "2", Me.LaborRateName2)
         End If
 
-        If Me.LaborRateName3 <> Me.txtLaborRate3Name.Text Then
+        If Me.LaborRateName3 <> Me.txtLaborRate3Name.Text And Me.LaborRateName3 <> "" Then
             Me.ChangeCustomerLaborRates(ChrW(1) & "3", Me.LaborRateName3)
         End If
 
-        If Me.LaborRateName4 <> Me.txtLaborRate4Name.Text Then
+        If Me.LaborRateName4 <> Me.txtLaborRate4Name.Text And Me.LaborRateName4 <> "" Then
             Me.ChangeCustomerLaborRates(ChrW(1) & "4", Me.LaborRateName4)
         End If
 
-        If Me.LaborRateName5 <> Me.txtLaborRate5Name.Text Then
+        If Me.LaborRateName5 <> Me.txtLaborRate5Name.Text And Me.LaborRateName5 <> "" Then
             Me.ChangeCustomerLaborRates(ChrW(1) & "5", Me.LaborRateName5)
         End If
 
