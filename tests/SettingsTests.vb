@@ -92,6 +92,24 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub SalonHubSavesItsOptionBoxesAsTickedAndShowsThemAgain()
+        Dim cs = TestDb.NewDatabase("ss")
+        Dim boxes = {"chkColorDayOff", "chkColorTimeOff", "chkUpdateInventory", "chkUseEmployeeSchedule"}
+        For Each ticked In {True, False}
+            Dim hub = SalonHub(cs)
+            For Each box In boxes
+                UI.Ctl(Of CheckBox)(hub, box).Checked = ticked
+            Next
+            UI.Click(hub, "btnSaveAndClose")
+            Dim r = Row(cs)
+            Assert.Equal(boxes.Select(Function(b) ticked), boxes.Select(Function(b) CBool(r(b.Substring(3)))))
+            Dim again = SalonHub(cs)
+            Assert.Equal(boxes.Select(Function(b) ticked), boxes.Select(Function(b) UI.Ctl(Of CheckBox)(again, b).Checked))
+            again.Close()
+        Next
+    End Sub
+
+    <Fact>
     Public Sub TaxationIsSavedThroughTaxProcsAndReadBack()
         Dim cs = TestDb.NewDatabase()
         Dim hub = ShopHub(cs)
@@ -365,6 +383,22 @@ Public Class SettingsTests
         hub.Close()
         Dim customers = New renveNix.GetData(cs).ReadData("select LastName, PartsMarkup, LaborRate from CustomersMain order by LastName").Tables(0).Rows.Cast(Of DataRow)()
         Assert.Equal({"Kim Fleet Shop", "Lee Retail Field"}, customers.Select(Function(c) String.Join(" ", c.ItemArray)))
+    End Sub
+
+    <Fact>
+    Public Sub NamingAnEmptyMarkupOrLaborRateSlotLeavesCustomersWithoutOneAlone()
+        Dim cs = TestDb.NewDatabase()
+        Dim run As New renveNix.RunSql(cs)
+        Dim hub = ShopHub(cs)
+        ClickOnTab(hub, "btnMarkups", SaveWith("txtMarkup1Name", "Retail"))
+        ClickOnTab(hub, "btnLaborRates", SaveWith("txtLaborRate1Name", "Shop"))
+        run.RunQuery("insert into CustomersMain (LastName, PartsMarkup, LaborRate) values ('Lee', 'Retail', 'Shop')", "test")
+        run.RunQuery("insert into CustomersMain (LastName, PartsMarkup, LaborRate) values ('Kim', '', '')", "test")
+        ClickOnTab(hub, "btnMarkups", SaveWith("txtMarkup2Name", "Wholesale"))
+        ClickOnTab(hub, "btnLaborRates", SaveWith("txtLaborRate2Name", "Field"))
+        hub.Close()
+        Dim customers = New renveNix.GetData(cs).ReadData("select LastName, PartsMarkup, LaborRate from CustomersMain order by LastName").Tables(0).Rows.Cast(Of DataRow)()
+        Assert.Equal({"Kim  ", "Lee Retail Shop"}, customers.Select(Function(c) String.Join(" ", c.ItemArray)))
     End Sub
 
     <Fact>
