@@ -800,16 +800,16 @@ System.DateTime
                     results += GetTotals(pRow("Service1ID"), TotalField)
                 End If
                 If Val("" & pRow("Service2ID")) <> 0 Then
-                    results += GetTotals(pRow("Service1ID"), TotalField)
+                    results += GetTotals(pRow("Service2ID"), TotalField)
                 End If
                 If Val("" & pRow("Service3ID")) <> 0 Then
-                    results += GetTotals(pRow("Service1ID"), TotalField)
+                    results += GetTotals(pRow("Service3ID"), TotalField)
                 End If
                 If Val("" & pRow("Service4ID")) <> 0 Then
-                    results += GetTotals(pRow("Service1ID"), TotalField)
+                    results += GetTotals(pRow("Service4ID"), TotalField)
                 End If
                 If Val("" & pRow("Service5ID")) <> 0 Then
-                    results += GetTotals(pRow("Service1ID"), TotalField)
+                    results += GetTotals(pRow("Service5ID"), TotalField)
                 End If
 
             Next
