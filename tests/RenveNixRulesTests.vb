@@ -29,4 +29,13 @@ Public Class RenveNixRulesTests
         Assert.Equal(ids.Length, ids.Distinct().Count())
     End Sub
 
+    <Fact>
+    Public Sub SettingsReadTheEstimateFooterFromItsOwnColumn()
+        Dim cs = TestDb.NewDatabase()
+        Dim settings As New renveNix.DBGetSetSettings(cs)
+        settings.WriteSettingsMainSetting("InvoiceFooter", "Thank you for your business")
+        settings.WriteSettingsMainSetting("EstimateFooter", "Good for 30 days")
+        Assert.Equal("Good for 30 days", New renveNix.DBGetSetSettings(cs).EstimateFooter)
+    End Sub
+
 End Class

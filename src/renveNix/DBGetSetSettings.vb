@@ -540,7 +540,7 @@ Public Class DBGetSetSettings
 
 
                 Me.InvoiceFooter = "" & r("InvoiceFooter")
-                Me.EstimateFooter = "" & r("InvoiceFooter")
+                Me.EstimateFooter = "" & r("EstimateFooter")
                 ' Val makes a null or non-numeric value 0 before CInt, so this line cannot throw
                 ' on null.
                 Me.InvoiceType = CInt(Val("" & r("InvoiceType")))
