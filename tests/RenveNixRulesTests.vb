@@ -38,4 +38,15 @@ Public Class RenveNixRulesTests
         Assert.Equal("Good for 30 days", New renveNix.DBGetSetSettings(cs).EstimateFooter)
     End Sub
 
+    <Fact>
+    Public Sub TaskLoadsItsDatesAndTheColumnsAfterThem()
+        Dim cs = TestDb.NewDatabase()
+        Call New renveNix.RunSql(cs).RunQuery("insert into TasksMain (TaskName) values ('Paint')", "RenveNixRulesTests")
+        Dim task As New renveNix.DBGetSetTasks(cs)
+        task.WriteData(1, "Paint", 2, 7, #3/4/2027#, #3/9/2027#, True, 120.5, 6)
+        UI.Run(Sub() task.GetInfo(1), {})
+        Dim us = Globalization.CultureInfo.InvariantCulture
+        Assert.Equal("3/4/2027 3/9/2027 True 120.5 6", String.Join(" ", task.StartDate.ToString("M/d/yyyy", us), task.CompletionDate.ToString("M/d/yyyy", us), task.Complete, task.ProjectedCost.ToString(us), task.ProjectedLaborTime))
+    End Sub
+
 End Class

@@ -41,21 +41,21 @@ Public Class DBGetSetTasks
             Me._RefID = value
         End Set
     End Property
-    Private _StartDate As Integer
-    Public Property StartDate() As Integer
+    Private _StartDate As Date
+    Public Property StartDate() As Date
         Get
             Return Me._StartDate
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As Date)
             Me._StartDate = value
         End Set
     End Property
-    Private _CompletionDate As Integer
-    Public Property CompletionDate() As Integer
+    Private _CompletionDate As Date
+    Public Property CompletionDate() As Date
         Get
             Return Me._CompletionDate
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As Date)
             Me._CompletionDate = value
         End Set
     End Property
