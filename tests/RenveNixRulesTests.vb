@@ -14,6 +14,28 @@ Public Class RenveNixRulesTests
     End Sub
 
     <Fact>
+    Public Sub MakeUSDateLongDateKeepsTheAfternoonMarker()
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", "M/d/yyyy")
+        Dim dates As New renveNix.TranslateDates
+        Assert.Equal("12/14/2026 1:05:00 PM", dates.MakeUSDateLongDate("12/14/2026 1:05:00 PM"))
+        Assert.Equal("12/14/2026 1:05:00 PM", dates.MakeUSDateLongDate("12/14/2026 1:05:00 p.m."))
+    End Sub
+
+    <Fact>
+    Public Sub MakeNonUSDatesReadAMonthFirstDateUnderAMonthFirstCulture()
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", "M/d/yyyy")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Dim dates As New renveNix.TranslateDates
+            Assert.Equal("14/Mar/2027 00:00:00", dates.MakeNonUSDate("3/14/2027"))
+            Assert.Equal("2027/03/04 00:00:00", dates.MakeNonUSDateLongDate("3/4/2027 1:05:00 PM"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub WildCardReplacementFillsEveryWildCard()
         Dim f As New renveNix.FormattingProcs
         Dim text As String = f.WildCardReplacement("<**customer**>: <**service**> on <**date**> at <**time**> with <**employee**>, call <**phone**> or <**email**>",

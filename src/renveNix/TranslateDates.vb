@@ -156,6 +156,7 @@ Public Class TranslateDates
             End Try
         End If
         returnValue = RDBDay & "/" & RDBMonth & "/" & RDBYear & " " & DateTimeParts(1)
+        If DateTimeParts.Length > 2 Then returnValue &= " " & DateTimeParts(2)
         Return returnValue
     End Function
 
@@ -192,7 +193,7 @@ Public Class TranslateDates
                 RDBDay = Val("" & DateParts(0))
                 RDBMonth = Val("" & DateParts(1))
                 RDBYear = Val("" & DateParts(2))
-                returnValue = RDBMonth & "/" & RDBDay & "/" & RDBYear
+                returnValue = RDBDay & "/" & RDBMonth & "/" & RDBYear
             Catch ex As Exception
                 returnValue = DateToChange
             End Try
@@ -244,7 +245,7 @@ Public Class TranslateDates
                 RDBMonth = Val("" & DateParts(1))
                 RDBYear = Val("" & DateParts(2))
                 returnValue = RDBMonth & "/" & RDBDay & "/" & RDBYear & " " & DateTimeParts(1)
-                returnValue = RDBMonth & "/" & RDBDay & "/" & RDBYear
+                returnValue = RDBDay & "/" & RDBMonth & "/" & RDBYear
             Catch ex As Exception
                 returnValue = DateToChange
             End Try
