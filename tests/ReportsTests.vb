@@ -418,4 +418,19 @@ Public Class ReportsTests
         Assert.Equal("Haircut", Column(rows, "ItemName"))
     End Sub
 
+    <Fact>
+    Public Sub TranslateDatesKeepTheAfternoonAndReadAMonthFirstDate()
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", "M/d/yyyy")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Dim dates As New Reports.TranslateDates
+            Assert.Equal("12/14/2026 1:05:00 PM", dates.MakeUSDateLongDate("12/14/2026 1:05:00 p.m."))
+            Assert.Equal("14/Mar/2027 00:00:00", dates.MakeNonUSDate("3/14/2027"))
+            Assert.Equal("04/Mar/2027 00:00:00", dates.MakeNonUSDate("3/4/2027"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
 End Class

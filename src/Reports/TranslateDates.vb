@@ -151,9 +151,11 @@ Public Class TranslateDates
         ' partly set parts, not from the input; with no space in the input, arrOut(1) throws to
         ' the caller.
         MakeUSDateLongDate = intMonth & "/" & intDay & "/" & intYear & " " & arrOut(1)
+        If arrOut.Length > 2 Then MakeUSDateLongDate &= " " & arrOut(2)
     End Function
     ''' <summary>
-    ''' Rebuilds D/M/YYYY, then CDate parses it with the current culture and reformats it outside
+    ''' Rebuilds D/M/YYYY (M/D/YYYY under a month-first pattern, as a month-first culture reads
+    ''' it), then CDate parses it with the current culture and reformats it outside
     ''' any Try, so an unparsable result throws. In en-GB with pattern dd/MM/yyyy, "05/03/2024"
     ''' becomes "05/Mar/2024 00:00:00".
     ''' </summary>
@@ -195,7 +197,7 @@ Public Class TranslateDates
                 intMonth = arrOut(0)
                 intDay = arrOut(1)
                 intYear = arrOut(2)
-                MakeNonUSDate = intDay & "/" & intMonth & "/" & intYear
+                MakeNonUSDate = intMonth & "/" & intDay & "/" & intYear
             Catch ex As Exception
                 MakeNonUSDate = DateToChange
             End Try
