@@ -14,6 +14,28 @@ Public Class RenveNixRulesTests
     End Sub
 
     <Fact>
+    Public Sub MakeUSDateLongDateKeepsTheAfternoonMarker()
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", "M/d/yyyy")
+        Dim dates As New renveNix.TranslateDates
+        Assert.Equal("12/14/2026 1:05:00 PM", dates.MakeUSDateLongDate("12/14/2026 1:05:00 PM"))
+        Assert.Equal("12/14/2026 1:05:00 PM", dates.MakeUSDateLongDate("12/14/2026 1:05:00 p.m."))
+    End Sub
+
+    <Fact>
+    Public Sub MakeNonUSDatesReadAMonthFirstDateUnderAMonthFirstCulture()
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", "M/d/yyyy")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Dim dates As New renveNix.TranslateDates
+            Assert.Equal("14/Mar/2027 00:00:00", dates.MakeNonUSDate("3/14/2027"))
+            Assert.Equal("2027/03/04 00:00:00", dates.MakeNonUSDateLongDate("3/4/2027 1:05:00 PM"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub WildCardReplacementFillsEveryWildCard()
         Dim f As New renveNix.FormattingProcs
         Dim text As String = f.WildCardReplacement("<**customer**>: <**service**> on <**date**> at <**time**> with <**employee**>, call <**phone**> or <**email**>",
@@ -27,6 +49,26 @@ Public Class RenveNixRulesTests
         Dim appointments As New renveNix.ApptProcs("")
         Dim ids As String() = Enumerable.Range(1, 200).Select(Function(i) CStr(appointments.CreateUniqueID("admin"))).ToArray()
         Assert.Equal(ids.Length, ids.Distinct().Count())
+    End Sub
+
+    <Fact>
+    Public Sub SettingsReadTheEstimateFooterFromItsOwnColumn()
+        Dim cs = TestDb.NewDatabase()
+        Dim settings As New renveNix.DBGetSetSettings(cs)
+        settings.WriteSettingsMainSetting("InvoiceFooter", "Thank you for your business")
+        settings.WriteSettingsMainSetting("EstimateFooter", "Good for 30 days")
+        Assert.Equal("Good for 30 days", New renveNix.DBGetSetSettings(cs).EstimateFooter)
+    End Sub
+
+    <Fact>
+    Public Sub TaskLoadsItsDatesAndTheColumnsAfterThem()
+        Dim cs = TestDb.NewDatabase()
+        Call New renveNix.RunSql(cs).RunQuery("insert into TasksMain (TaskName) values ('Paint')", "RenveNixRulesTests")
+        Dim task As New renveNix.DBGetSetTasks(cs)
+        task.WriteData(1, "Paint", 2, 7, #3/4/2027#, #3/9/2027#, True, 120.5, 6)
+        UI.Run(Sub() task.GetInfo(1), {})
+        Dim us = Globalization.CultureInfo.InvariantCulture
+        Assert.Equal("3/4/2027 3/9/2027 True 120.5 6", String.Join(" ", task.StartDate.ToString("M/d/yyyy", us), task.CompletionDate.ToString("M/d/yyyy", us), task.Complete, task.ProjectedCost.ToString(us), task.ProjectedLaborTime))
     End Sub
 
 End Class
