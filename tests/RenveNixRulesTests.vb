@@ -14,14 +14,6 @@ Public Class RenveNixRulesTests
     End Sub
 
     <Fact>
-    Public Sub MakeUSDateLongDateKeepsTheAfternoonMarker()
-        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", "M/d/yyyy")
-        Dim dates As New renveNix.TranslateDates
-        Assert.Equal("12/14/2026 1:05:00 PM", dates.MakeUSDateLongDate("12/14/2026 1:05:00 PM"))
-        Assert.Equal("12/14/2026 1:05:00 PM", dates.MakeUSDateLongDate("12/14/2026 1:05:00 p.m."))
-    End Sub
-
-    <Fact>
     Public Sub MakeNonUSDatesReadAMonthFirstDateUnderAMonthFirstCulture()
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", "M/d/yyyy")
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture

@@ -156,7 +156,6 @@ Public Class TranslateDates
             End Try
         End If
         returnValue = RDBDay & "/" & RDBMonth & "/" & RDBYear & " " & DateTimeParts(1)
-        If DateTimeParts.Length > 2 Then returnValue &= " " & DateTimeParts(2)
         Return returnValue
     End Function
 
