@@ -408,5 +408,6 @@ Public Class frmMain1
     Private Sub btnSchedulingSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSchedulingSettings.Click
         Dim Main As New frmScheduling(ConnectionString, AppInitials)
         Main.ShowDialog()
+        intTimeOffColor = New renveNix.DBGetSetSettings(ConnectionString).TimeOffColor
     End Sub
 End Class

@@ -532,6 +532,7 @@ Public Class frmMain2
     Private Sub btnSettingsScheduling_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSettingsScheduling.Click
         Dim classScheduling As New frmScheduling(Me.ConnectionString, Me.AppInitials)
         classScheduling.ShowDialog()
+        intTimeOffColor = New renveNix.DBGetSetSettings(Me.ConnectionString).TimeOffColor
     End Sub
 
     Private Sub btnToolTips_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnToolTips.Click
