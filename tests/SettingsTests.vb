@@ -324,6 +324,7 @@ Public Class SettingsTests
         UI.Ctl(Of RadioButton)(clock, "radRound30Minutes").Checked = True
         UI.Ctl(Of CheckBox)(clock, "chkAllowViewPrintHours").Checked = True
         UI.SetText(clock, "txtPayPeriodOvertimeHours", "40")
+        UI.Ctl(Of RadioButton)(clock, "radUsePIN").Checked = True
         UI.Click(clock, "btnSaveAndClose")
         Dim tips As New Settings.frmToolTips(cs, "se")
         UI.Open(tips)
@@ -338,8 +339,8 @@ Public Class SettingsTests
         Shown(texts, "cmbLaborChoice", "chkTax2")(import)
         clock = New Settings.frmTimeClockPayroll(cs)
         UI.Open(clock)
-        Shown(texts, "radRound30Minutes", "chkAllowViewPrintHours")(clock)
-        Assert.Equal({"Average", "True", "True", "True"}, texts)
+        Shown(texts, "radRound30Minutes", "chkAllowViewPrintHours", "txtPayPeriodOvertimeHours", "radUsePIN")(clock)
+        Assert.Equal({"Average", "True", "True", "True", "40", "True"}, texts)
     End Sub
 
     <Fact>

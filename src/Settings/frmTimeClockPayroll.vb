@@ -64,6 +64,13 @@ Public Class frmTimeClockPayroll
         End If
         'Allow USers to View/Print Hours
         chkAllowViewPrintHours.Checked = sysafenSetting.AllowViewPrintHours
+        'Overtime Hours (only pay period overtime is offered) and SSN or PIN
+        txtPayPeriodOvertimeHours.Text = Val(sysafenSetting.OvertimeHours)
+        If sysafenSetting.UseSSN Then
+            radUseSSN.Checked = True
+        Else
+            radUsePIN.Checked = True
+        End If
     End Sub
 
     Private Sub radPayPeriodOvertime_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radPayPeriodOvertime.CheckedChanged

@@ -117,6 +117,8 @@ Public Class DBGetSetSettings
     Public EstimateFooter As String
     Public InvoiceType As Integer
     Public AllowViewPrintHours As Boolean
+    Public OvertimeHours As String
+    Public UseSSN As Boolean
 
     Private _Logo1 As String
     Public Property Logo1() As String
@@ -595,6 +597,8 @@ Public Class DBGetSetSettings
                     Me.ShopMaterialsTax2 = CBool(r("ShopMaterialsTax2"))
                 End If
                 Me.DayOffColor = Val("" & r("DayOffColor"))
+                Me.OvertimeHours = "" & r("OvertimeHours")
+                Me.UseSSN = CBool(r("UseSSN"))
             Next
         Catch ex As Exception
             Dim ErrLogging As New ErrorLogging
