@@ -106,15 +106,18 @@ Public Class ItemsTests
                                      UI.SetText(part, "txtLoc2QtyOnHand", "3")
                                      LeaveField(part, "txtLoc2QtyOnHand")
                                      UI.SetText(part, "txtLoc1QtyBackOrdered", "2")
+                                     Dim box = UI.Ctl(Of TextBox)(part, "txtLoc6QtyBackOrdered")
+                                     box.SelectAll() : box.SelectedText = "" : box.SelectedText = "3"
+                                     LeaveField(part, "txtLoc6QtyBackOrdered")
                                      UI.SetText(part, "txtLoc3QtyOnHand", "5")
                                      LeaveField(part, "txtLoc3QtyOnHand")
-                                     Assert.Equal({"12", "2"}, {UI.Ctl(Of TextBox)(part, "txtTotalQtyOnHand").Text, UI.Ctl(Of TextBox)(part, "txtTotalQtyBackOrd").Text})
+                                     Assert.Equal({"12", "5"}, {UI.Ctl(Of TextBox)(part, "txtTotalQtyOnHand").Text, UI.Ctl(Of TextBox)(part, "txtTotalQtyBackOrd").Text})
                                      UI.Ctl(Of ComboBox)(part, "cmbSupplier").SelectedIndex = 0
                                      UI.Click(part, "btnSaveAndClose")
                                  End Sub)
         Dim row = Rows(cs, "select * from ItemsMain").Single()
-        Assert.Equal({"5", "AF-1", "Air filter", CStr(supplierID), "10", "12.5", "25", "4", "3", "5", "2"},
-                     {"ItemType", "ItemCode", "ItemName", "SupplierID", "Cost", "Markup1Price", "Markup1Percentage", "Loc1QtyOnHand", "Loc2QtyOnHand", "Loc3QtyOnHand", "Loc1QtyBackOrdered"}.Select(Function(c) CStr(row(c))))
+        Assert.Equal({"5", "AF-1", "Air filter", CStr(supplierID), "10", "12.5", "25", "4", "3", "5", "2", "3"},
+                     {"ItemType", "ItemCode", "ItemName", "SupplierID", "Cost", "Markup1Price", "Markup1Percentage", "Loc1QtyOnHand", "Loc2QtyOnHand", "Loc3QtyOnHand", "Loc1QtyBackOrdered", "Loc6QtyBackOrdered"}.Select(Function(c) CStr(row(c))))
         Assert.Equal({"Air filter"}, Listed(list))
 
         ClickRow(list, 0)

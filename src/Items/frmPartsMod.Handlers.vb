@@ -166,26 +166,23 @@ Partial Public Class frmPartsMod
         txtLoc10QtyOnHand.Text = Val(txtLoc10QtyOnHand.Text)
         TotalQuantities()
     End Sub
-    Private Sub txtLoc6QtyBackOrdered_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc6QtyBackOrdered.TextChanged
-        ' This runs on every keystroke, not when focus leaves. A blank box becomes "0" at once,
-        ' and trailing non-numeric text is cut off as it is typed. Writing Text raises TextChanged
-        ' again only when the value differs, and the second pass makes no change, so it settles.
+    Private Sub txtLoc6QtyBackOrdered_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc6QtyBackOrdered.LostFocus
         txtLoc6QtyBackOrdered.Text = Val(txtLoc6QtyBackOrdered.Text)
         TotalQuantities()
     End Sub
-    Private Sub txtLoc7QtyBackOrdered_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc7QtyBackOrdered.TextChanged
+    Private Sub txtLoc7QtyBackOrdered_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc7QtyBackOrdered.LostFocus
         txtLoc7QtyBackOrdered.Text = Val(txtLoc7QtyBackOrdered.Text)
         TotalQuantities()
     End Sub
-    Private Sub txtLoc8QtyBackOrdered_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc8QtyBackOrdered.TextChanged
+    Private Sub txtLoc8QtyBackOrdered_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc8QtyBackOrdered.LostFocus
         txtLoc8QtyBackOrdered.Text = Val(txtLoc8QtyBackOrdered.Text)
         TotalQuantities()
     End Sub
-    Private Sub txtLoc9QtyBackOrdered_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc9QtyBackOrdered.TextChanged
+    Private Sub txtLoc9QtyBackOrdered_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc9QtyBackOrdered.LostFocus
         txtLoc9QtyBackOrdered.Text = Val(txtLoc9QtyBackOrdered.Text)
         TotalQuantities()
     End Sub
-    Private Sub txtLoc10QtyBackOrdered_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc10QtyBackOrdered.TextChanged
+    Private Sub txtLoc10QtyBackOrdered_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc10QtyBackOrdered.LostFocus
         txtLoc10QtyBackOrdered.Text = Val(txtLoc10QtyBackOrdered.Text)
         TotalQuantities()
     End Sub
