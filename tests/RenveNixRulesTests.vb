@@ -63,4 +63,14 @@ Public Class RenveNixRulesTests
         Assert.Equal("3/4/2027 3/9/2027 True 120.5 6", String.Join(" ", task.StartDate.ToString("M/d/yyyy", us), task.CompletionDate.ToString("M/d/yyyy", us), task.Complete, task.ProjectedCost.ToString(us), task.ProjectedLaborTime))
     End Sub
 
+    <Fact>
+    Public Sub ServiceInfoTaxesAServiceByItsTaxBoxes()
+        Dim cs = TestDb.NewDatabase()
+        Call New renveNix.TaxProcs(cs).WriteData(0, 1, 0, "GST", "PST", 5, 7)
+        Call New renveNix.RunSql(cs).RunQuery("insert into ItemsMain (ItemName, Price, Tax1, Tax2) values ('Brakes', 100, True, True)", "RenveNixRulesTests")
+        Dim appointments As New renveNix.ApptProcs(cs)
+        appointments.GetServiceInfo("1")
+        Assert.Equal({5.0, 7.0}, {appointments.CreateOrderLaborTax1, appointments.CreateOrderLaborTax2})
+    End Sub
+
 End Class

@@ -739,10 +739,10 @@ System.DateTime
                 CreateOrderServicePrice = Val("" & pRow("Price"))
                 CreateOrderServiceCost = Val("" & pRow("Cost"))
                 CreateOrderLaborHrs = Val("" & pRow("EstimatedLaborHours"))
-                If Val("" & pRow("Tax1")) = 1 Then
+                If pRow("Tax1") = True Then
                     CreateOrderLaborTax1 = pTax.GetTax1(CreateOrderServicePrice)
                 End If
-                If Val("" & pRow("Tax1")) = 2 Then
+                If pRow("Tax2") = True Then
                     CreateOrderLaborTax2 = pTax.GetTax2(CreateOrderServicePrice)
                 End If
             Next
