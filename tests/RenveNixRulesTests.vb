@@ -73,4 +73,14 @@ Public Class RenveNixRulesTests
         Assert.Equal({5.0, 7.0}, {appointments.CreateOrderLaborTax1, appointments.CreateOrderLaborTax2})
     End Sub
 
+    <Fact>
+    Public Sub GetTotalsAddsThePricesOfTheAppointmentsServices()
+        Dim cs = TestDb.NewDatabase()
+        Dim sql As New renveNix.RunSql(cs)
+        sql.RunQuery("insert into ItemsMain (ItemName, Price) values ('Cut', 30)", "RenveNixRulesTests")
+        sql.RunQuery("insert into ItemsMain (ItemName, Price) values ('Color', 45.5)", "RenveNixRulesTests")
+        sql.RunQuery("insert into AppointmentsMain (RefID, Service1ID, Service2ID) values ('R1', 1, 2)", "RenveNixRulesTests")
+        Assert.Equal(75.5, New renveNix.ApptProcs(cs).GetTotals("R1", "Price"))
+    End Sub
+
 End Class

@@ -797,19 +797,19 @@ System.DateTime
             ds = dbRead.ReadData(sqlText)
             For Each pRow As DataRow In ds.Tables(0).Rows
                 If Val("" & pRow("Service1ID")) <> 0 Then
-                    results += GetTotals(pRow("Service1ID"), TotalField)
+                    results += GetServiceTotal(pRow("Service1ID"), TotalField)
                 End If
                 If Val("" & pRow("Service2ID")) <> 0 Then
-                    results += GetTotals(pRow("Service2ID"), TotalField)
+                    results += GetServiceTotal(pRow("Service2ID"), TotalField)
                 End If
                 If Val("" & pRow("Service3ID")) <> 0 Then
-                    results += GetTotals(pRow("Service3ID"), TotalField)
+                    results += GetServiceTotal(pRow("Service3ID"), TotalField)
                 End If
                 If Val("" & pRow("Service4ID")) <> 0 Then
-                    results += GetTotals(pRow("Service4ID"), TotalField)
+                    results += GetServiceTotal(pRow("Service4ID"), TotalField)
                 End If
                 If Val("" & pRow("Service5ID")) <> 0 Then
-                    results += GetTotals(pRow("Service5ID"), TotalField)
+                    results += GetServiceTotal(pRow("Service5ID"), TotalField)
                 End If
 
             Next
@@ -820,6 +820,18 @@ System.DateTime
             log.LogError(assemblyname, methodName, ex.Message)
         End Try
         Return results
+    End Function
+
+    ''' <summary>
+    ''' The TotalField column (such as Price or Cost) of the service's ItemsMain row; 0 when there is none.
+    ''' </summary>
+    Private Function GetServiceTotal(ByVal ServiceID As Integer, ByVal TotalField As String) As Double
+        Using conn As New OleDb.OleDbConnection(ConnectionString)
+            conn.Open()
+            Dim cmd As New OleDb.OleDbCommand("select " & TotalField & " from ItemsMain where ID=?", conn)
+            cmd.Parameters.AddWithValue("@ID", ServiceID)
+            Return Val("" & cmd.ExecuteScalar())
+        End Using
     End Function
 
 End Class
