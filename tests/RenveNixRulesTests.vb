@@ -83,4 +83,14 @@ Public Class RenveNixRulesTests
         Assert.Equal(75.5, New renveNix.ApptProcs(cs).GetTotals("R1", "Price"))
     End Sub
 
+    <Fact>
+    Public Sub ItemValidationRefusesACodeOrNameInUse()
+        Dim cs = TestDb.NewDatabase()
+        Call New renveNix.RunSql(cs).RunQuery("insert into ItemsMain (ItemCode, ItemName) values ('BR-1', 'Brakes')", "RenveNixRulesTests")
+        Dim passed As Boolean = True
+        Dim items As New renveNix.ItemsProcs(cs)
+        UI.Run(Sub() passed = items.PassItemNameCodeValidation(False, "BR-1") Or items.PassItemNameCodeValidation(True, "Brakes"), {})
+        Assert.False(passed)
+    End Sub
+
 End Class

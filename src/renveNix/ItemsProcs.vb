@@ -10,7 +10,7 @@ Public Class ItemsProcs
     End Sub
 
     ''' <summary>
-    ''' Returns False and shows one message when the item name is already used. It returns True
+    ''' Returns False and shows one message when the item name (or code) is already used. It returns True
     ''' otherwise, including when the read fails.
     ''' </summary>
     Public Function PassItemNameCodeValidation(ByVal itemName_1 As Boolean, ByVal itemNameOrCode_1 As String) As Boolean
@@ -19,16 +19,18 @@ Public Class ItemsProcs
         Dim errorType As String = String.Empty
 
         If itemName_1 Then
-            sql = "SELECT ID, ItemName from ItemsMain where ItemName='" & Replace(itemNameOrCode_1, "'", "''") & "'"
+            sql = "SELECT ID, ItemName from ItemsMain where ItemName=?"
             errorType = "Name"
         Else
+            sql = "SELECT ID, ItemCode from ItemsMain where ItemCode=?"
             errorType = "Code"
         End If
 
         Try
-            Dim gData As New GetData(ConnectionString)
+            Dim gData As New OleDb.OleDbCommand(sql, New OleDb.OleDbConnection(ConnectionString))
+            gData.Parameters.AddWithValue("@Value", itemNameOrCode_1)
             Dim ds As New DataSet
-            ds = gData.ReadData(sql)
+            Call New OleDb.OleDbDataAdapter(gData).Fill(ds)
             For Each dr As DataRow In ds.Tables(0).Rows
                 ItemNameCoodeValidation = False
                 MsgBox("Invalid " & errorType & ". Item exists.")
