@@ -63,4 +63,34 @@ Public Class RenveNixRulesTests
         Assert.Equal("3/4/2027 3/9/2027 True 120.5 6", String.Join(" ", task.StartDate.ToString("M/d/yyyy", us), task.CompletionDate.ToString("M/d/yyyy", us), task.Complete, task.ProjectedCost.ToString(us), task.ProjectedLaborTime))
     End Sub
 
+    <Fact>
+    Public Sub ServiceInfoTaxesAServiceByItsTaxBoxes()
+        Dim cs = TestDb.NewDatabase()
+        Call New renveNix.TaxProcs(cs).WriteData(0, 1, 0, "GST", "PST", 5, 7)
+        Call New renveNix.RunSql(cs).RunQuery("insert into ItemsMain (ItemName, Price, Tax1, Tax2) values ('Brakes', 100, True, True)", "RenveNixRulesTests")
+        Dim appointments As New renveNix.ApptProcs(cs)
+        appointments.GetServiceInfo("1")
+        Assert.Equal({5.0, 7.0}, {appointments.CreateOrderLaborTax1, appointments.CreateOrderLaborTax2})
+    End Sub
+
+    <Fact>
+    Public Sub GetTotalsAddsThePricesOfTheAppointmentsServices()
+        Dim cs = TestDb.NewDatabase()
+        Dim sql As New renveNix.RunSql(cs)
+        sql.RunQuery("insert into ItemsMain (ItemName, Price) values ('Cut', 30)", "RenveNixRulesTests")
+        sql.RunQuery("insert into ItemsMain (ItemName, Price) values ('Color', 45.5)", "RenveNixRulesTests")
+        sql.RunQuery("insert into AppointmentsMain (RefID, Service1ID, Service2ID) values ('R1', 1, 2)", "RenveNixRulesTests")
+        Assert.Equal(75.5, New renveNix.ApptProcs(cs).GetTotals("R1", "Price"))
+    End Sub
+
+    <Fact>
+    Public Sub ItemValidationRefusesACodeOrNameInUse()
+        Dim cs = TestDb.NewDatabase()
+        Call New renveNix.RunSql(cs).RunQuery("insert into ItemsMain (ItemCode, ItemName) values ('BR-1', 'Brakes')", "RenveNixRulesTests")
+        Dim passed As Boolean = True
+        Dim items As New renveNix.ItemsProcs(cs)
+        UI.Run(Sub() passed = items.PassItemNameCodeValidation(False, "BR-1") Or items.PassItemNameCodeValidation(True, "Brakes"), {})
+        Assert.False(passed)
+    End Sub
+
 End Class
