@@ -571,7 +571,7 @@ Public Class DBGetSet
         ValidDBConnection = False
         strSQL = "Select ID from SettingsMain"
         Try
-            Dim objData As New GetData
+            Dim objData As New renveNix.GetData(ConnectionString)
             Dim rsData As New DataSet
             rsData = objData.ReadData(strSQL)
             If rsData.Tables(0).Rows.Count > 0 Then
