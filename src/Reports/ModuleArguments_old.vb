@@ -45,6 +45,7 @@ Public Class ModuleArguments_old
             Dim ds As New DataSet
             ds = getdata.ReadData(strSql)
             If ds.Tables(0).Rows.Count > 0 Then
+                ModuleArgumentsID = ds.Tables(0).Rows(0)("ID")
                 RecordExistsForThisUser = True
             End If
         Catch ex As Exception
