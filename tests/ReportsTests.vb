@@ -436,6 +436,8 @@ Public Class ReportsTests
         Try
             Dim dates As New Reports.TranslateDates
             Assert.Equal("12/14/2026 1:05:00 PM", dates.MakeUSDateLongDate("12/14/2026 1:05:00 p.m."))
+            Assert.Equal("2026-12-14 13:05", dates.MakeUSDateLongDate("2026-12-14 13:05"))
+            Assert.Equal("12/14/2026", dates.MakeUSDateLongDate("12/14/2026"))
             Assert.Equal("14/Mar/2027 00:00:00", dates.MakeNonUSDate("3/14/2027"))
             Assert.Equal("04/Mar/2027 00:00:00", dates.MakeNonUSDate("3/4/2027"))
         Finally

@@ -147,11 +147,13 @@ Public Class TranslateDates
                 MakeUSDateLongDate = DateToChange
             End Try
         End If
-        ' Runs on every path, so after no match or a failed parse the result is built from zero or
-        ' partly set parts, not from the input; with no space in the input, arrOut(1) throws to
-        ' the caller.
-        MakeUSDateLongDate = intMonth & "/" & intDay & "/" & intYear & " " & arrOut(1)
-        If arrOut.Length > 2 Then MakeUSDateLongDate &= " " & arrOut(2)
+        ' Only a date whose three parts were all read is rebuilt; after no match or a failed parse
+        ' the input comes back unchanged. The time follows when the input has one.
+        If intMonth > 0 And intDay > 0 And intYear > 0 Then
+            MakeUSDateLongDate = intMonth & "/" & intDay & "/" & intYear
+            If arrOut.Length > 1 Then MakeUSDateLongDate &= " " & arrOut(1)
+            If arrOut.Length > 2 Then MakeUSDateLongDate &= " " & arrOut(2)
+        End If
     End Function
     ''' <summary>
     ''' Rebuilds D/M/YYYY (M/D/YYYY under a month-first pattern, as a month-first culture reads
