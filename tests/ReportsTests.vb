@@ -429,6 +429,19 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub ViewHoursEmployeeWritesTheTotalHoursOnEachRow()
+        For Each hoursMinutes In {"1, 45", "1, 30"}
+            Sql("insert into TimeTransactions (TransactionDate, EmployeeID, TimeIn, TimeOut, Hours, Minutes) values (" & Day(0) & ", 0, #8:00:00 AM#, #9:45:00 AM#, " & hoursMinutes & ")")
+        Next
+        Dim report As New Reports.ViewHoursEmployee(cs, "ss")
+        UI.Open(report)
+        UI.Click(report, "btnRunReport")
+        report.Close()
+        Dim row As DataRow = New renveNix.GetData(cs).ReadData("select * from rptViewHoursEmployee").Tables(0).Rows(0)
+        Assert.Equal("3:15", row("TTLTimeHours") & ":" & row("TTLTimeMinutes"))
+    End Sub
+
+    <Fact>
     Public Sub TranslateDatesKeepTheAfternoonAndReadAMonthFirstDate()
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", "M/d/yyyy")
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture

@@ -52,6 +52,8 @@ Public Class ViewHoursEmployee
             ' The totals are read before the rows so that intTTLTimeMinutes and intTTLTimeHours
             ' are set before any row is written.
             GetTotals()
+            intTimeRoundHours = intTTLTimeHours + intTTLTimeMinutes \ 60
+            intTimeRoundMinutes = intTTLTimeMinutes Mod 60
 
             Dim intRecordsAffected As Integer
             Dim strSqlText As String = "select * from TimeTransactions where TransactionDate >= ? and TransactionDate <= ?"
