@@ -429,6 +429,19 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub ViewHoursEmployeeWritesTheTotalHoursOnEachRow()
+        For Each hoursMinutes In {"1, 45", "1, 30"}
+            Sql("insert into TimeTransactions (TransactionDate, EmployeeID, TimeIn, TimeOut, Hours, Minutes) values (" & Day(0) & ", 0, #8:00:00 AM#, #9:45:00 AM#, " & hoursMinutes & ")")
+        Next
+        Dim report As New Reports.ViewHoursEmployee(cs, "ss")
+        UI.Open(report)
+        UI.Click(report, "btnRunReport")
+        report.Close()
+        Dim row As DataRow = New renveNix.GetData(cs).ReadData("select * from rptViewHoursEmployee").Tables(0).Rows(0)
+        Assert.Equal("3:15", row("TTLTimeHours") & ":" & row("TTLTimeMinutes"))
+    End Sub
+
+    <Fact>
     Public Sub TranslateDatesKeepTheAfternoonAndReadAMonthFirstDate()
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", "M/d/yyyy")
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
@@ -436,6 +449,8 @@ Public Class ReportsTests
         Try
             Dim dates As New Reports.TranslateDates
             Assert.Equal("12/14/2026 1:05:00 PM", dates.MakeUSDateLongDate("12/14/2026 1:05:00 p.m."))
+            Assert.Equal("2026-12-14 13:05", dates.MakeUSDateLongDate("2026-12-14 13:05"))
+            Assert.Equal("12/14/2026", dates.MakeUSDateLongDate("12/14/2026"))
             Assert.Equal("14/Mar/2027 00:00:00", dates.MakeNonUSDate("3/14/2027"))
             Assert.Equal("04/Mar/2027 00:00:00", dates.MakeNonUSDate("3/4/2027"))
         Finally
