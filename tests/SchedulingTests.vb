@@ -146,6 +146,25 @@ Public Class SchedulingTests
     End Sub
 
     <Fact>
+    Public Sub SimpleAppointmentsEditKeepsTheServices()
+        Dim id As Integer = New renveNix.DBGetSetCommon(cs).GetMainID("AppointmentsMain", "Notes", "admin")
+        Call New renveNix.ApptProcs(cs).UpdateApptRecord(False, id, "R1", #3/1/2027#, "9:00 AM", 1, "Ann Ray", 1, "Bo Lee", 0, 45, False, 5, False, False, 1, 1, "Cut", 0, "", 0, "", 0, "", 0, "", False, False, False, 0, "", "9:00 AM Ann Ray Cut", False)
+        Dim page As Form = OpenBook(#3/1/2027#)
+        UI.Ctl(Of CheckBox)(page, "chkSimpleAppointments").Checked = True
+        Try
+            DoubleClickSlot(page, 4, Sub(edit)
+                                         UI.SetText(edit, "cmbDuration", "60")
+                                         UI.Click(edit, "btnSaveAndClose")
+                                     End Sub)
+        Finally
+            UI.Ctl(Of CheckBox)(page, "chkSimpleAppointments").Checked = False
+        End Try
+        Dim appt As DataRow = Rows("select * from AppointmentsMain")(0)
+        Assert.Equal({"60", "1", "Cut"}, {"" & appt("Length"), "" & appt("Service1ID"), "" & appt("Service1Name")})
+        page.Close()
+    End Sub
+
+    <Fact>
     Public Sub SimpleAppointmentsAddTheTypedCustomerAndLength()
         Call New renveNix.RunSql(cs).RunQuery("insert into CustomersMain (FirstName, LastName, FullName) values ('Cy', 'Dean', 'Cy Dean')", "test")
         Dim page As Form = OpenBook(#3/1/2027#)

@@ -115,6 +115,18 @@ Public Class frmEditSimple
         Me.cmbCustomerName.Text = objAppt.CustomerName
         Me.cmbDuration.Text = objAppt.Length
         Me.txtNotes.Text = objAppt.Notes
+        ' This form has no service fields, so the record's services are kept for the save.
+        frmMainPage1.intServiceCategory1ID = objAppt.ServiceCategoryID
+        frmMainPage1.intService1IDAdd = objAppt.Service1ID
+        frmMainPage1.strService1NameAdd = objAppt.Service1Name
+        frmMainPage1.intService2IDAdd = objAppt.Service2ID
+        frmMainPage1.strService2NameAdd = objAppt.Service2Name
+        frmMainPage1.intService3IDAdd = objAppt.Service3ID
+        frmMainPage1.strService3NameAdd = objAppt.Service3Name
+        frmMainPage1.intService4IDAdd = objAppt.Service4ID
+        frmMainPage1.strService4NameAdd = objAppt.Service4Name
+        frmMainPage1.intService5IDAdd = objAppt.Service5ID
+        frmMainPage1.strService5NameAdd = objAppt.Service5Name
 
     End Sub
 
