@@ -237,6 +237,18 @@ Public Class SchedulingTests
     End Sub
 
     <Fact>
+    Public Sub RecurringMonthlyOnTheSecondMondayKeepsThatWeekday()
+        AddRecurring(#3/1/2027#, Sub(recur)
+                                     UI.Ctl(Of RadioButton)(recur, "radRecurMonthly").Checked = True
+                                     UI.Ctl(Of RadioButton)(recur, "radDayEveryMonth").Checked = True
+                                     UI.Ctl(Of ComboBox)(recur, "cmbWhichWeek").Text = "2nd"
+                                     UI.Ctl(Of RadioButton)(recur, "radEndBy").Checked = True
+                                     UI.Ctl(Of DateTimePicker)(recur, "dtEndBy").Value = #6/30/2027#
+                                 End Sub)
+        Assert.Equal({"2027-03-01", "2027-04-12", "2027-05-10", "2027-06-14"}, Dates())
+    End Sub
+
+    <Fact>
     Public Sub QuickAddsACustomerAndAServiceFromTheAppointment()
         Dim page As Form = OpenBook(#3/1/2027#)
         DoubleClickSlot(page, 4, Sub(edit)

@@ -444,8 +444,7 @@ Public Class frmRecurring
 
     ''' <summary>
     ''' Returns the date for one monthly occurrence. The date-every-month path keeps NewDate's month
-    ''' and replaces only the day. The other path finds a week and weekday in the month after
-    ''' NewDate.
+    ''' and replaces only the day. The other path finds a week and weekday in NewDate's month.
     ''' </summary>
     Private Function GetNextMonthScheduledDate(ByVal NewDate As DateTime) As DateTime
         ' Get next month's scheduled date
@@ -456,12 +455,11 @@ Public Class frmRecurring
             GetNextMonthScheduledDate = GetNextMonthsScheduledDateDateEveryMonth(NewDate)
         Else
             ' Check if the date belongs to the dayofeachmonth category
-            ' Get the beginning of the next month
+            ' Get the beginning of the month
             datDateToWorkWith = NewDate
-            ' datTempDate keeps the target month for the month check at the end. Example: from the
-            ' 20th, AddMonths(1) gives the 20th of the next month, intDayNum is 19, and
+            ' datTempDate keeps the target month. Example: from the 20th, intDayNum is 19, and
             ' subtracting 19 days gives that month's 1st.
-            Dim datTempDate As Date = datDateToWorkWith.AddMonths(1)
+            Dim datTempDate As Date = datDateToWorkWith
             ' Get back to the beginning of the month
             Dim intDayNum As Integer = DatePart(DateInterval.Day, datTempDate) - 1
             datDateToWorkWith = DateAdd("d", 0 - intDayNum, datTempDate)
@@ -478,6 +476,8 @@ Public Class frmRecurring
             ' So far we have only covered Sundays.  Functionality needs to be added so that the date
             ' found becomes the FIRST OF THAT WEEK
             GetWeekNumber()
+            ' The 1st of the month is in week 1.
+            intWeekNumber = 1
 
             ' Now we need to get to:
             ' 1.  Number of weeks (matches coombo combobox selection)
@@ -497,13 +497,14 @@ Public Class frmRecurring
             Do Until Weekday(datDateToWorkWith, vbSunday) = intTargetWeekDayNumber
                 datDateToWorkWith = DateAdd("d", 1, datDateToWorkWith)
             Loop
-            ' Walking back to Sunday can land in the previous month. Example: the 1st is a
+            ' Walking back to Sunday can land before the week's start day. Example: the 1st is a
             ' Wednesday and Monday of week 1 is wanted. The walk back reaches the Sunday three
-            ' days earlier, and the forward search stops on the Monday before the 1st. That month
-            ' differs from datTempDate's, so one week is added, giving Monday the 6th.
-            If DatePart("m", datDateToWorkWith, vbSunday) <> DatePart("m", datTempDate, vbSunday) Then
+            ' days earlier, and the forward search stops on the Monday before the 1st, so one
+            ' week is added, giving Monday the 6th (and Monday the 13th for week 2).
+            If datDateToWorkWith < DateAdd("ww", intTargetWeekNumber - 1, DateAdd("d", 0 - intDayNum, datTempDate)) Then
                 datDateToWorkWith = DateAdd("ww", 1, datDateToWorkWith)
             End If
+            GetNextMonthScheduledDate = datDateToWorkWith
         End If
     End Function
 
