@@ -133,6 +133,11 @@ Public Class RemindersTests
         UI.Open(again)
         Assert.Empty(UI.Ctl(Of ComboBox)(again, "cmbService").Items)
         again.Close()
+        ' It is still offered for another vehicle.
+        Dim other As New Reminders.frmAddMaintenance(cs, 0, equipmentID + 1, "se")
+        UI.Open(other)
+        Assert.Single(UI.Ctl(Of ComboBox)(other, "cmbService").Items)
+        other.Close()
     End Sub
 
     <Fact>

@@ -129,8 +129,8 @@ Public Class frmAddMaintenance
             ds = myData.ReadData(strSQL)
 
             For Each dRow As DataRow In ds.Tables(0).Rows
-                ' A service is left out if any EquipmentMaintenance row has its ServiceID,
-                ' whatever the vehicle. This runs one extra query per service.
+                ' A service is left out if an EquipmentMaintenance row of this vehicle has its
+                ' ServiceID. This runs one extra query per service.
                 If Not ServiceExistsInMaintenanceList(dRow("ID")) Then
                     cmbService.Items.Add(New VDPair(dRow("ID"), dRow("ItemName")))
                 End If
@@ -170,7 +170,7 @@ Public Class frmAddMaintenance
     Private Function ServiceExistsInMaintenanceList(ByVal ServiceId As Integer) As Boolean
         Dim Temp As Boolean = False
 
-        strSQL = "select ID from EquipmentMaintenance where ServiceID=" & ServiceId
+        strSQL = "select ID from EquipmentMaintenance where ServiceID=" & ServiceId & " and EquipmentID=" & EquipmentID
         Try
             Dim myData As GetData = New GetData(ConnectionString)
             Dim ds As DataSet = New DataSet
