@@ -146,6 +146,25 @@ Public Class SchedulingTests
     End Sub
 
     <Fact>
+    Public Sub SimpleAppointmentsEditKeepsTheServices()
+        Dim id As Integer = New renveNix.DBGetSetCommon(cs).GetMainID("AppointmentsMain", "Notes", "admin")
+        Call New renveNix.ApptProcs(cs).UpdateApptRecord(False, id, "R1", #3/1/2027#, "9:00 AM", 1, "Ann Ray", 1, "Bo Lee", 0, 45, False, 5, False, False, 1, 1, "Cut", 0, "", 0, "", 0, "", 0, "", False, False, False, 0, "", "9:00 AM Ann Ray Cut", False)
+        Dim page As Form = OpenBook(#3/1/2027#)
+        UI.Ctl(Of CheckBox)(page, "chkSimpleAppointments").Checked = True
+        Try
+            DoubleClickSlot(page, 4, Sub(edit)
+                                         UI.SetText(edit, "cmbDuration", "60")
+                                         UI.Click(edit, "btnSaveAndClose")
+                                     End Sub)
+        Finally
+            UI.Ctl(Of CheckBox)(page, "chkSimpleAppointments").Checked = False
+        End Try
+        Dim appt As DataRow = Rows("select * from AppointmentsMain")(0)
+        Assert.Equal({"60", "1", "Cut"}, {"" & appt("Length"), "" & appt("Service1ID"), "" & appt("Service1Name")})
+        page.Close()
+    End Sub
+
+    <Fact>
     Public Sub SimpleAppointmentsAddTheTypedCustomerAndLength()
         Call New renveNix.RunSql(cs).RunQuery("insert into CustomersMain (FirstName, LastName, FullName) values ('Cy', 'Dean', 'Cy Dean')", "test")
         Dim page As Form = OpenBook(#3/1/2027#)
@@ -215,6 +234,18 @@ Public Class SchedulingTests
                                        UI.Ctl(Of DateTimePicker)(recur, "dtEndBy").Value = #1/20/2028#
                                    End Sub)
         Assert.Equal({"2027-11-10", "2027-12-10", "2028-01-10"}, Dates())
+    End Sub
+
+    <Fact>
+    Public Sub RecurringMonthlyOnTheSecondMondayKeepsThatWeekday()
+        AddRecurring(#3/1/2027#, Sub(recur)
+                                     UI.Ctl(Of RadioButton)(recur, "radRecurMonthly").Checked = True
+                                     UI.Ctl(Of RadioButton)(recur, "radDayEveryMonth").Checked = True
+                                     UI.Ctl(Of ComboBox)(recur, "cmbWhichWeek").Text = "2nd"
+                                     UI.Ctl(Of RadioButton)(recur, "radEndBy").Checked = True
+                                     UI.Ctl(Of DateTimePicker)(recur, "dtEndBy").Value = #6/30/2027#
+                                 End Sub)
+        Assert.Equal({"2027-03-01", "2027-04-12", "2027-05-10", "2027-06-14"}, Dates())
     End Sub
 
     <Fact>
