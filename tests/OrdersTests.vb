@@ -152,6 +152,9 @@ Public Class OrdersTests
 
     <Fact>
     Public Sub AddsAnInvoiceForANewCustomerWithNewEquipment()
+        ' Invoice 7, which has no equipment, was the last order opened.
+        Sql("insert into OrdersMain (CreationDateTime, OrderNumber, OrderType, CustomerID, EquipmentID, Closed) values (#12/14/2026#, 7, 10, 1, 0, 0)")
+        frmMain.intOrderID = 1
         UI.Click(Main(10), "btnAdd",
                  Sub(find)
                      UI.SetText(find, "cmbFind", "John Smith")
@@ -168,6 +171,7 @@ Public Class OrdersTests
         Assert.Equal(2, CInt(Value("select CustomerID from EquipmentMain where TagNumber='T2' and EquipmentName='2020 Honda HRX'")))
         Assert.Equal(1, CInt(Value("select count(*) from EquipmentMakesModels where Make='Honda' and Model='HRX'")))
         Assert.Equal(1, CInt(Value("select count(*) from OrdersMain o inner join EquipmentMain e on o.EquipmentID=e.ID where o.CustomerID=2 and e.TagNumber='T2' and o.OrderType=10")))
+        Assert.Equal(0, CInt(Value("select EquipmentID from OrdersMain where ID=1")))
     End Sub
 
     <Fact>

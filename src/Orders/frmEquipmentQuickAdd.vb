@@ -48,8 +48,9 @@ Public Class frmEquipmentQuickAdd
     End Sub
 
     Private Sub frmCustomersVehiclesQuickAdd_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        Dim frmOrders As New frmMod
-        frmOrders.PopulateEquipmentCombo()
+        For Each frmOrders As Form In Application.OpenForms
+            If TypeOf frmOrders Is frmMod Then DirectCast(frmOrders, frmMod).PopulateEquipmentCombo()
+        Next
     End Sub
 
     Private Sub ClearFields()
