@@ -148,6 +148,9 @@ Public Class ToolsTests
         Dim cs As String = TestDb.NewDatabase()
         Dim form As New Tools.frmImport(cs, "se", "admin")
         UI.Open(form)
+        ' Import before a file is chosen is refused.
+        UI.Click(form, "btnImport")
+        Assert.Equal("Please select a file to import.", UI.Messages.Last())
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
         IO.File.WriteAllText(file, "header" & vbCrLf & "L-1,Brake Job,1.5,120,60" & vbCrLf)
         UI.Ctl(Of RadioButton)(form, "radLabor").Checked = True

@@ -374,6 +374,10 @@ Public Class frmImport
     End Sub
     Private Sub btnImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImport.Click
 
+        If strFileName = "" Then
+            MsgBox("Please select a file to import.")
+            Exit Sub
+        End If
         ReadFile()
         lblImportCount.Text = intImportCount & " records imported."
         MsgBox("Import Complete.")
