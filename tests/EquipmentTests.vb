@@ -126,6 +126,7 @@ Public Class EquipmentTests
         Assert.StartsWith("Tractor" & vbCrLf & "License: T-Tractor" & vbCrLf, info)
         Assert.Contains("RunTime: 1200" & vbCrLf & "EIN: E-Tractor", info)
         Assert.NotNull(UI.Ctl(Of PictureBox)(frm, "PictureBox2").Image)
+        Assert.False(UI.Ctl(Of Button)(frm, "btnMaintenanceRequired").Enabled)
         frm.Close()
     End Sub
 
@@ -253,7 +254,9 @@ Public Class EquipmentTests
                                             End Sub)
         Assert.Equal({"Upgrade to the Express or Pro version to save unlimited items per customer.", "Please enter the required information (in red)"}, UI.Messages)
         Assert.Equal({"Tractor"}, Rows(cs, "select EquipmentName from EquipmentMain").Select(Function(r) CStr(r(0))))
+        UI.Ctl(Of ComboBox)(frm, "cmbVehicle").SelectedIndex = 0
         Assert.False(UI.Ctl(Of RadioButton)(frm, "radMonthsMaintenance").Enabled)
+        Assert.False(UI.Ctl(Of Button)(frm, "btnAddMaintRecord").Enabled)
         frm.Close()
     End Sub
 

@@ -87,7 +87,7 @@ Public Class frmCustomersEquipment
             EquipmentID = CInt(CType(cmbVehicle.SelectedItem, VDPair).Value)
             If EquipmentID > 0 Then
                 GetVehicleInfo()
-                EnableDispableMaintenanceButtons(True)
+                EnableDispableMaintenanceButtons(PublicVars.PublicSoftwareTypeEnum = 5)
             Else
                 EnableDispableMaintenanceButtons(False)
             End If
@@ -217,7 +217,7 @@ Public Class frmCustomersEquipment
     Private Sub EnableDispableMaintenanceButtons(ByVal Enable As Boolean)
         btnAddDefaultMaint.Enabled = Enable
         btnAddMaintRecord.Enabled = Enable
-        btnMaintenanceRequired.Enabled = Enable
+        btnMaintenanceRequired.Enabled = Enable And MaintServicesRequired <> ""
         btnDelMaintRecord.Enabled = Enable
     End Sub
     Public Sub FillMaintenanceDataGrid()
