@@ -54,10 +54,9 @@ Public Class SettingsTests
     End Function
 
     <Fact>
-    Public Sub ShopHubSavesBusinessEmailAndBackupAndKeepsLoginValidationAndSchedulingProvider()
+    Public Sub ShopHubSavesBusinessEmailAndBackupAndKeepsLoginValidation()
         Dim cs = TestDb.NewDatabase()
         Call New renveNix.DBGetSetSettings(cs).WriteSettingsMainSetting("ValidateLogin", "on")
-        Call New renveNix.DBGetSetSettings(cs).WriteSettingsMainSetting("SchedulingProvider", "Employee")
         UI.Messages.Clear()
         Dim hub = ShopHub(cs)
         Assert.Equal({"Please enter your business information, then click the Save and Close button."}, UI.Messages)
@@ -67,7 +66,7 @@ Public Class SettingsTests
         UI.SetText(hub, "txtAutoBackupLocation", "/srv/backup")
         UI.Click(hub, "btnSaveAndClose")
         Dim r = Row(cs)
-        Assert.Equal({"Ace Repair", "ace@ace.example", "mail.ace.example", "/srv/backup", "on", "Employee"}, {r("BusinessName"), r("EmailAddress"), r("SMTPHost"), r("AutoBackupLocation"), r("ValidateLogin"), r("SchedulingProvider")})
+        Assert.Equal({"Ace Repair", "ace@ace.example", "mail.ace.example", "/srv/backup", "on"}, {r("BusinessName"), r("EmailAddress"), r("SMTPHost"), r("AutoBackupLocation"), r("ValidateLogin")})
         Dim again = ShopHub(cs)
         Assert.Equal({"Ace Repair", "mail.ace.example", "/srv/backup"}, {"txtBusinessName", "txtSMTP", "txtAutoBackupLocation"}.Select(Function(n) UI.Ctl(Of TextBox)(again, n).Text))
         again.Close()

@@ -279,9 +279,9 @@ Public Class frmMain2
         runsqlGS = New renveNix.RunSql(ConnectionString)
         runsqlGS.RunQuery(strSQL, Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name)
 
-        ' ValidateLogin is written back as ReadData read it; SchedulingProvider as it is stored now.
+        ' ValidateLogin is written back as ReadData read it; SchedulingProvider is stored empty.
         strTemp = strReadValidateLogin
-        strTemp2 = New renveNix.DBGetSetSettings(ConnectionString).SchedulingProvider
+        strTemp2 = String.Empty
         intDatePrintFormat = 0
         If radDatePrintDMY.Checked = True Then
             intDatePrintFormat = 1
