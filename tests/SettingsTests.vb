@@ -242,7 +242,6 @@ Public Class SettingsTests
         Dim hub = SalonHub(cs)
         ClickOnTab(hub, "btnSchedulingSettings", Sub(f)
                                                       UI.Ctl(Of CheckBox)(f, "chkUseEmployeeSchedule").Checked = True
-                                                      UI.Ctl(Of RadioButton)(f, "radProviderEmployee").Checked = True
                                                       SaveWith("cmbWorkdayStartTime", "9:00 AM", "cmbWorkdayLength", "6")(f)
                                                   End Sub)
         ClickOnTab(hub, "btnApptOptions", Sub(f)
@@ -250,13 +249,13 @@ Public Class SettingsTests
                                               UI.Click(f, "btnSaveAndClose")
                                           End Sub)
         Dim r = Row(cs)
-        Assert.Equal({"9:00 AM", "6", "True", "30", "Employee", "-65536"}, {"WorkdayStartTime", "WorkdayLength", "UseEmployeeSchedule", "DefaultApptInterval", "SchedulingProvider", "TimeOffColor"}.Select(Function(c) CStr(r(c))))
+        Assert.Equal({"9:00 AM", "6", "True", "30", "-65536"}, {"WorkdayStartTime", "WorkdayLength", "UseEmployeeSchedule", "DefaultApptInterval", "TimeOffColor"}.Select(Function(c) CStr(r(c))))
         Assert.Equal(New TimeSpan(15, 0, 0), CDate(r("WorkdayEndTime")).TimeOfDay)
         Dim texts As New List(Of String)
-        ClickOnTab(hub, "btnSchedulingSettings", Shown(texts, "cmbWorkdayStartTime", "cmbWorkdayLength", "chkUseEmployeeSchedule", "radProviderEmployee"))
+        ClickOnTab(hub, "btnSchedulingSettings", Shown(texts, "cmbWorkdayStartTime", "cmbWorkdayLength", "chkUseEmployeeSchedule"))
         ClickOnTab(hub, "btnApptOptions", Shown(texts, "cmbDefaultApptInterval"))
         hub.Close()
-        Assert.Equal({"9:00 AM", "6", "True", "True", "30 minutes"}, texts)
+        Assert.Equal({"9:00 AM", "6", "True", "30 minutes"}, texts)
     End Sub
 
     <Fact>

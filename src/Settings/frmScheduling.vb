@@ -220,7 +220,6 @@ Public Class frmScheduling
         ' indeterminate.
         strSql = strSql & "UseEmployeeSchedule=" & chkUseEmployeeSchedule.CheckState & ","
         strSql = strSql + "RoundedCorners=" & chkRoundedCorners.CheckState & ","
-        strSql = strSql & "SchedulingProvider='" & If(radProviderEmployee.Checked, "Employee", "Bay") & "', "
         strSql = strSql & "TimeOffColor=" & intTimeOffColor & ","
         ' There is no WHERE clause, so every row in SettingsMain receives these values.
         strSql = strSql + "GradientBackground=" & chkGradientBackground.CheckState & ""
