@@ -93,4 +93,18 @@ Public Class RenveNixRulesTests
         Assert.False(passed)
     End Sub
 
+    <Fact>
+    Public Sub JobPackPartsGoBackToStockByTheirItemCode()
+        Dim cs = TestDb.NewDatabase()
+        Dim sql As New renveNix.RunSql(cs)
+        sql.RunQuery("insert into ItemsMain (ItemCode, ItemName, ItemType, Loc1QtyOnHand) values ('OF-1', 'Oil filter', 5, 4)", "RenveNixRulesTests")
+        sql.RunQuery("insert into JobPacksMain (JobPackCode, JobPackName) values ('JP-1', 'Oil change')", "RenveNixRulesTests")
+        sql.RunQuery("insert into JobPacksContents (JobPackMainID, ItemType, ItemID, Quantity) values (1, 5, 1, 2)", "RenveNixRulesTests")
+        Dim inventory As New renveNix.InventoryProcs(cs)
+        inventory.RemoveLineItemFromInventoryJobPack1("JP-1")
+        Assert.Equal(2, inventory.GetLocationPartQty("OF-1", 1))
+        inventory.AddPartBackToInventoryJobPacks1("JP-1")
+        Assert.Equal(4, inventory.GetLocationPartQty("OF-1", 1))
+    End Sub
+
 End Class

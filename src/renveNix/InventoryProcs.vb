@@ -44,8 +44,7 @@ Public Class InventoryProcs
             For Each dr As DataRow In ds.Tables(0).Rows
                 ' The "" & turns a DBNull column into an empty string, and Val of an empty string
                 ' is 0, so null values count as 0.
-                gJobPack.GetInfoByID(Val("" & dr.Item("ItemID")))
-                AddPartBackToInventoryJobPacks2(gJobPack.JobPackName, Val("" & dr.Item("Quantity")))
+                AddPartBackToInventoryJobPacks2(gJobPack.GetJobPackItemCode(Val("" & dr.Item("ItemID"))), Val("" & dr.Item("Quantity")))
             Next
         Catch ex As Exception
             Dim gErrorLogging As New ErrorLogging
