@@ -107,4 +107,22 @@ Public Class RenveNixRulesTests
         Assert.Equal(4, inventory.GetLocationPartQty("OF-1", 1))
     End Sub
 
+    <Fact>
+    Public Sub DailyTotalsSumTwoClockInsOfOneDayIntoOneRow()
+        Dim cs = TestDb.NewDatabase()
+        Dim sql As New renveNix.RunSql(cs)
+        sql.RunQuery("create table tmpRptDailyTotalsadmin ([ID] AUTOINCREMENT PRIMARY KEY, [Employee] varchar(75), [EmployeeID] int, [WorkDate] datetime, [TotalMinutes] double)", "RenveNixRulesTests")
+        sql.RunQuery("insert into TimeTransactions (EmployeeID, TimeIn, TimeOut, Hours, Minutes) values (1, #3/4/2027 9:00:00 AM#, #3/4/2027 11:00:00 AM#, 2, 0)", "RenveNixRulesTests")
+        sql.RunQuery("insert into TimeTransactions (EmployeeID, TimeIn, TimeOut, Hours, Minutes) values (1, #3/4/2027 1:00:00 PM#, #3/4/2027 2:30:00 PM#, 1, 30)", "RenveNixRulesTests")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Call New renveNix.TimeClockProcs(cs).PopulateRptDailyTempTable(1, #3/4/2027#, #3/4/2027#, "admin")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Dim rows = New renveNix.GetData(cs).ReadData("select WorkDate, TotalMinutes from tmpRptDailyTotalsadmin").Tables(0).Rows
+        Assert.Equal("3/4/2027 210", String.Join(";", rows.Cast(Of Data.DataRow).Select(Function(r) CDate(r("WorkDate")).ToString("M/d/yyyy", Globalization.CultureInfo.InvariantCulture) & " " & r("TotalMinutes"))))
+    End Sub
+
 End Class

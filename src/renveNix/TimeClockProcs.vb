@@ -425,12 +425,12 @@ Public Class TimeClockProcs
                 intTotalTransactions += 1
 
                 ' The row is created before the update below, because the update only changes a
-                ' row that already matches EmployeeID and WorkDate. WorkDate here is the full
-                ' TimeIn value, time of day included. An error on one transaction ends the loop,
-                ' and rows written up to then remain.
-                CreateTempTableRecords(Employee, EmployeeID, dr("TimeIn"), loginID)
+                ' row that already matches EmployeeID and WorkDate. WorkDate here is the day of
+                ' TimeIn, time of day dropped, so all of a day's transactions share one row. An
+                ' error on one transaction ends the loop, and rows written up to then remain.
+                CreateTempTableRecords(Employee, EmployeeID, CDate(dr("TimeIn")).Date, loginID)
                 UtilsProc.PauseTime(1)
-                UpdateTempTableWithSummedMinutes(EmployeeID, dr("TimeIn"), loginID)
+                UpdateTempTableWithSummedMinutes(EmployeeID, CDate(dr("TimeIn")).Date, loginID)
                 UtilsProc.PauseTime(1)
             Next
         Catch ex As Exception
@@ -474,16 +474,16 @@ Public Class TimeClockProcs
 
     Private Sub CreateTempTableRecords(ByVal Employee As String, ByVal EmployeeID As Integer, ByVal WorkDate As Date, ByVal loginID As String)
         ' The existence check keeps one report row per employee and WorkDate, even when several
-        ' transactions share the same TimeIn.
+        ' transactions fall on the same day.
         If IsTempTableRecordAlreadyCreated(EmployeeID, WorkDate, loginID) = True Then
             'record created earlier, do nothing
             Exit Sub
         Else
             'Create the temp table record if not yet created
             Dim query As String = String.Empty
-            ' This matches TimeIn exactly, and DISTINCT over a single EmployeeID yields at most
-            ' one row, so at most one record is inserted.
-            query = "select DISTINCT EmployeeID from TimeTransactions where TimeIn=#" & WorkDate & "# AND EmployeeID=" & EmployeeID
+            ' This matches any TimeIn on the WorkDate day, and DISTINCT over a single EmployeeID
+            ' yields at most one row, so at most one record is inserted.
+            query = "select DISTINCT EmployeeID from TimeTransactions where TimeIn>=#" & WorkDate & "# AND TimeIn<#" & WorkDate.AddDays(1) & "# AND EmployeeID=" & EmployeeID
 
             Try
                 'Create dataset
@@ -552,9 +552,9 @@ Public Class TimeClockProcs
         'Get data from main table
         Dim query As String = String.Empty
 
-        ' Only transactions whose TimeIn equals WorkDate exactly are summed. With no match SUM
+        ' All transactions whose TimeIn falls on the WorkDate day are summed. With no match SUM
         ' gives Null, which Val reads as 0.
-        query = "select SUM(Hours) as SummedHours, SUM(Minutes) as SummedMinutes from TimeTransactions where TimeIn = #" & WorkDate & "# and EmployeeID=" & EmployeeID
+        query = "select SUM(Hours) as SummedHours, SUM(Minutes) as SummedMinutes from TimeTransactions where TimeIn >= #" & WorkDate & "# and TimeIn < #" & WorkDate.AddDays(1) & "# and EmployeeID=" & EmployeeID
 
 
         Try
