@@ -458,4 +458,22 @@ Public Class ReportsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub MakeNonUSDatesReadMonthAndYearFirstDatesAndKeepTheTime()
+        Dim dates As New Reports.TranslateDates
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", "M/d/yyyy")
+            Assert.Equal("14/3/2027 1:05:00 PM", dates.MakeNonUSDateLongDate("3/14/2027 1:05:00 PM"))
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", "yyyy/MM/dd")
+            Assert.Equal("14/3/2027 13:05:00", dates.MakeNonUSDateLongDate("2027/03/14 13:05:00"))
+            ' A year-first culture, as such a pattern comes with, reads the rebuilt date year-first.
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ja-JP")
+            Assert.Equal(New Date(2027, 3, 4).ToString("dd/MMM/yyyy HH:mm:ss"), dates.MakeNonUSDate("2027/03/04"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", "M/d/yyyy")
+        End Try
+    End Sub
+
 End Class

@@ -156,10 +156,10 @@ Public Class TranslateDates
         End If
     End Function
     ''' <summary>
-    ''' Rebuilds D/M/YYYY (M/D/YYYY under a month-first pattern, as a month-first culture reads
-    ''' it), then CDate parses it with the current culture and reformats it outside
-    ''' any Try, so an unparsable result throws. In en-GB with pattern dd/MM/yyyy, "05/03/2024"
-    ''' becomes "05/Mar/2024 00:00:00".
+    ''' Rebuilds D/M/YYYY (M/D/YYYY under a month-first pattern and YYYY/M/D under a year-first
+    ''' one, as a culture of that order reads it), then CDate parses it with the current culture
+    ''' and reformats it outside any Try, so an unparsable result throws. In en-GB with pattern
+    ''' dd/MM/yyyy, "05/03/2024" becomes "05/Mar/2024 00:00:00".
     ''' </summary>
     Public Function MakeNonUSDate(ByVal DateToChange As String) As String
         Dim arrOut() As String
@@ -189,7 +189,7 @@ Public Class TranslateDates
                 intYear = arrOut(0)
                 intMonth = arrOut(1)
                 intDay = arrOut(2)
-                MakeNonUSDate = intDay & "/" & intMonth & "/" & intYear
+                MakeNonUSDate = intYear & "/" & intMonth & "/" & intDay
             Catch ex As Exception
                 MakeNonUSDate = DateToChange
             End Try
@@ -207,10 +207,11 @@ Public Class TranslateDates
         MakeNonUSDate = CDate(MakeNonUSDate).ToString("dd/MMM/yyyy HH:mm:ss")
     End Function
     ''' <summary>
-    ''' Only some branches keep the time. For en-GB the day-first branch appends the second
-    ''' space-separated part. Any other day-first culture appends the second and third parts, and
-    ''' falls back to the input when there is no third. Year-first drops the time; month-first keeps
-    ''' US order.
+    ''' Every branch rebuilds the date day-first and keeps the time. For en-GB the day-first branch
+    ''' appends the second space-separated part. Any other day-first culture appends the second and
+    ''' third parts, and falls back to the input when there is no third. Year-first and month-first
+    ''' append the time and its AM/PM marker as the input has them; month-first falls back to the
+    ''' input when there is no time.
     ''' </summary>
     Public Function MakeNonUSDateLongDate(ByVal DateToChange As String) As String       'This function strips down the date to a date format a SQL Server database can store
         Dim arrOut() As String, arrOut1() As String
@@ -252,6 +253,8 @@ Public Class TranslateDates
                 intMonth = arrOut1(1)
                 intDay = arrOut1(2)
                 MakeNonUSDateLongDate = intDay & "/" & intMonth & "/" & intYear
+                If arrOut.Length > 1 Then MakeNonUSDateLongDate &= " " & arrOut(1)
+                If arrOut.Length > 2 Then MakeNonUSDateLongDate &= " " & arrOut(2)
             Catch ex As Exception
                 MakeNonUSDateLongDate = DateToChange
             End Try
@@ -260,7 +263,8 @@ Public Class TranslateDates
                 intMonth = arrOut1(0)
                 intDay = arrOut1(1)
                 intYear = arrOut1(2)
-                MakeNonUSDateLongDate = intMonth & "/" & intDay & "/" & intYear & " " & arrOut(1)
+                MakeNonUSDateLongDate = intDay & "/" & intMonth & "/" & intYear & " " & arrOut(1)
+                If arrOut.Length > 2 Then MakeNonUSDateLongDate &= " " & arrOut(2)
             Catch ex As Exception
                 MakeNonUSDateLongDate = DateToChange
             End Try
