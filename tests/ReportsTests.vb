@@ -220,6 +220,28 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub SalesAndCommissionsKeepFractionalAmountsUnderADecimalComma()
+        Sales()
+        Sql("update SalesMain set Employee1Commission=2.5")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Dim comma = CType(Globalization.CultureInfo.GetCultureInfo("en-US").Clone(), Globalization.CultureInfo)
+        comma.NumberFormat.NumberDecimalSeparator = ","
+        comma.NumberFormat.NumberGroupSeparator = "."
+        Dim sold, commissions As DataTable
+        Threading.Thread.CurrentThread.CurrentCulture = comma
+        Try
+            sold = Run(New Reports.Sales(cs, "ss", renveNix.Enums.ReportNames.AllSales, Date.Today, Date.Today), "rptSales", "btnRunReport")
+            Dim report As New Reports.Commissions(cs, "ss")
+            commissions = Run(report, "rptEmployeeCommissions", "btnGenerate", Sub() Choose(report, "ComboBox1", "Cy Diaz"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Equal("Shampoo,Haircut", Column(sold, "Product"))
+        Assert.Equal("9.5:0.25:30.5", sold.Rows(0)("PerItem") & ":" & sold.Rows(1)("Tax2") & ":" & sold.Rows(0)("GrossProfit"))
+        Assert.Equal("Ann Lee:2.5", String.Join(",", commissions.Rows.Cast(Of DataRow)().Select(Function(r) r("CustomerName") & ":" & r("CommissionAmt"))))
+    End Sub
+
+    <Fact>
     Public Sub SalesByCategoryListsTheSalesOfTheCategory()
         Sales()
         Sql("update ItemsMain set Category='Retail' where ItemCode='P1'")

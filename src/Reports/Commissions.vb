@@ -73,7 +73,7 @@ Public Class Commissions
                 dcCustomers.GetInfo(Val("" & rdr("CustomerID")))
                 ' Only the date, customer and commission are known here, so the other columns are
                 ' written as blanks and zeros.
-                WriteReportInfo(rdr("DateOfSale"), dcCustomers.FullName, "", "", 0, 0, 0, 0, Val("" & rdr("Employee1Commission")), "", BusinessName, "")
+                WriteReportInfo(rdr("DateOfSale"), dcCustomers.FullName, "", "", 0, 0, 0, 0, Val(Convert.ToString(rdr("Employee1Commission"), Globalization.CultureInfo.InvariantCulture)), "", BusinessName, "")
 
             End While
             rdr.Close()
@@ -97,7 +97,7 @@ Public Class Commissions
             rdr = com.ExecuteReader
             While rdr.Read
                 dcCustomers.GetInfo(Val("" & rdr("CustomerID")))
-                WriteReportInfo(rdr("DateOfSale"), dcCustomers.FullName, "", "", 0, 0, 0, 0, Val("" & rdr("Employee2Commission")), "", BusinessName, "")
+                WriteReportInfo(rdr("DateOfSale"), dcCustomers.FullName, "", "", 0, 0, 0, 0, Val(Convert.ToString(rdr("Employee2Commission"), Globalization.CultureInfo.InvariantCulture)), "", BusinessName, "")
             End While
             rdr.Close()
             con.Close()
@@ -135,10 +135,10 @@ Public Class Commissions
         strSQL &= "'" & Replace(ItemType, "'", "''") & "',"
         strSQL &= "'" & Replace(ItemName, "'", "''") & "',"
         strSQL &= "" & Quantity & ","
-        strSQL &= "" & SalePrice & ","
-        strSQL &= "" & totalsale & ","
-        strSQL &= "" & CommissionRate & ","
-        strSQL &= "" & CommissionAmt & ","
+        strSQL &= "" & SalePrice.ToString(Globalization.CultureInfo.InvariantCulture) & ","
+        strSQL &= "" & totalsale.ToString(Globalization.CultureInfo.InvariantCulture) & ","
+        strSQL &= "" & CommissionRate.ToString(Globalization.CultureInfo.InvariantCulture) & ","
+        strSQL &= "" & CommissionAmt.ToString(Globalization.CultureInfo.InvariantCulture) & ","
         strSQL &= "'" & Replace(BusinessName, "'", "''") & "',"
         strSQL &= "'" & Replace(Logo1, "'", "''") & "'"
         strSQL &= ")"

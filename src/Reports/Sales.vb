@@ -118,7 +118,7 @@ ByVal classEndDate As Date)
                 ' Val("" & ...) turns a null into 0. CInt on a null TransactionType or CustomerID
                 ' throws, which ends the loop; the catch logs it and the remaining sales are not
                 ' added.
-                PopulateTable2(Val("" & DR("ID")), CDate(DR("DateOfSale")), Val("" & DR("OrderID")), CInt(DR("TransactionType")), CInt(DR("CustomerID")), Val("" & DR("GrossProfit")))
+                PopulateTable2(Val("" & DR("ID")), CDate(DR("DateOfSale")), Val("" & DR("OrderID")), CInt(DR("TransactionType")), CInt(DR("CustomerID")), Val(Convert.ToString(DR("GrossProfit"), Globalization.CultureInfo.InvariantCulture)))
             Next
 
         Catch Ex As Exception
@@ -203,11 +203,11 @@ CustomerInfo.GetInfo(CustomerID)
         strSQL = strSQL & "'" & Replace(ItemCode, "'", "''") & "',"
         strSQL = strSQL & "'" & Replace(Product, "'", "''") & "',"
         strSQL = strSQL & "" & Qty & ","
-        strSQL = strSQL & "" & PerItem & ","
-        strSQL = strSQL & "" & TTLPrice & ","
-        strSQL = strSQL & "" & Tax1 & ","
-        strSQL = strSQL & "" & Tax2 & ","
-        strSQL = strSQL & "" & Gross & ","
+        strSQL = strSQL & "" & PerItem.ToString(Globalization.CultureInfo.InvariantCulture) & ","
+        strSQL = strSQL & "" & TTLPrice.ToString(Globalization.CultureInfo.InvariantCulture) & ","
+        strSQL = strSQL & "" & Tax1.ToString(Globalization.CultureInfo.InvariantCulture) & ","
+        strSQL = strSQL & "" & Tax2.ToString(Globalization.CultureInfo.InvariantCulture) & ","
+        strSQL = strSQL & "" & Gross.ToString(Globalization.CultureInfo.InvariantCulture) & ","
         strSQL = strSQL & "" & OrderNumber & ""
         strSQL = strSQL & ")"
 
