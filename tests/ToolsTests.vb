@@ -172,6 +172,34 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub ImportKeepsFractionalPricesUnderADecimalComma()
+        Dim cs As String = TestDb.NewDatabase()
+        Dim form As New Tools.frmImport(cs, "se", "admin")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Dim comma = CType(Globalization.CultureInfo.GetCultureInfo("en-US").Clone(), Globalization.CultureInfo)
+        comma.NumberFormat.NumberDecimalSeparator = ","
+        comma.NumberFormat.NumberGroupSeparator = "."
+        Threading.Thread.CurrentThread.CurrentCulture = comma
+        Try
+            UI.Open(form)
+            For Each import In {({"radParts", "P-1,Oil Filter,9.5,4.25,12,0"}), ({"radLabor", "L-1,Brake Job,0.51,120.5,60.75"})}
+                Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
+                IO.File.WriteAllText(file, "header" & vbCrLf & import(1) & vbCrLf)
+                UI.Ctl(Of RadioButton)(form, import(0)).Checked = True
+                UI.Click(form, "btnGetCSVFile", Sub(dialog) UI.ChooseFile(dialog, file))
+                UI.Click(form, "btnImport")
+            Next
+            form.Close()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Dim row As DataRow = New renveNix.GetData(cs).ReadData("select Price, Cost from ItemsMain where ItemName='Oil Filter'").Tables(0).Rows(0)
+        Assert.Equal("9.5:4.25", row("Price") & ":" & row("Cost"))
+        row = New renveNix.GetData(cs).ReadData("select Price, Cost, EstimatedLaborHours from ItemsMain where ItemName='Brake Job'").Tables(0).Rows(0)
+        Assert.Equal("120.5:60.75:30.6", row("Price") & ":" & row("Cost") & ":" & Math.Round(CDbl(row("EstimatedLaborHours")), 6))
+    End Sub
+
+    <Fact>
     Public Sub MakesAndModelsAreAddedAndDeleted()
         Dim cs As String = TestDb.NewDatabase()
         Dim form As New Tools.frmEquipmentMakesModels(cs, "se")
