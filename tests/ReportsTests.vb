@@ -220,6 +220,28 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub SalesAndCommissionsKeepFractionalAmountsUnderADecimalComma()
+        Sales()
+        Sql("update SalesMain set Employee1Commission=2.5")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Dim comma = CType(Globalization.CultureInfo.GetCultureInfo("en-US").Clone(), Globalization.CultureInfo)
+        comma.NumberFormat.NumberDecimalSeparator = ","
+        comma.NumberFormat.NumberGroupSeparator = "."
+        Dim sold, commissions As DataTable
+        Threading.Thread.CurrentThread.CurrentCulture = comma
+        Try
+            sold = Run(New Reports.Sales(cs, "ss", renveNix.Enums.ReportNames.AllSales, Date.Today, Date.Today), "rptSales", "btnRunReport")
+            Dim report As New Reports.Commissions(cs, "ss")
+            commissions = Run(report, "rptEmployeeCommissions", "btnGenerate", Sub() Choose(report, "ComboBox1", "Cy Diaz"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Equal("Shampoo,Haircut", Column(sold, "Product"))
+        Assert.Equal("9.5:0.25:30.5", sold.Rows(0)("PerItem") & ":" & sold.Rows(1)("Tax2") & ":" & sold.Rows(0)("GrossProfit"))
+        Assert.Equal("Ann Lee:2.5", String.Join(",", commissions.Rows.Cast(Of DataRow)().Select(Function(r) r("CustomerName") & ":" & r("CommissionAmt"))))
+    End Sub
+
+    <Fact>
     Public Sub SalesByCategoryListsTheSalesOfTheCategory()
         Sales()
         Sql("update ItemsMain set Category='Retail' where ItemCode='P1'")
@@ -455,6 +477,24 @@ Public Class ReportsTests
             Assert.Equal("04/Mar/2027 00:00:00", dates.MakeNonUSDate("3/4/2027"))
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MakeNonUSDatesReadMonthAndYearFirstDatesAndKeepTheTime()
+        Dim dates As New Reports.TranslateDates
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", "M/d/yyyy")
+            Assert.Equal("14/3/2027 1:05:00 PM", dates.MakeNonUSDateLongDate("3/14/2027 1:05:00 PM"))
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", "yyyy/MM/dd")
+            Assert.Equal("14/3/2027 13:05:00", dates.MakeNonUSDateLongDate("2027/03/14 13:05:00"))
+            ' A year-first culture, as such a pattern comes with, reads the rebuilt date year-first.
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ja-JP")
+            Assert.Equal(New Date(2027, 3, 4).ToString("dd/MMM/yyyy HH:mm:ss"), dates.MakeNonUSDate("2027/03/04"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sShortDate", "M/d/yyyy")
         End Try
     End Sub
 
