@@ -249,6 +249,22 @@ Public Class SchedulingTests
     End Sub
 
     <Fact>
+    Public Sub RecurringWeeklyRefusesAnEmptyOrZeroInterval()
+        AddRecurring(#3/1/2027#, Sub(recur)
+                                     UI.SetText(recur, "txtNumOfOccurances", "2")
+                                     UI.Messages.Clear()
+                                     For Each interval As String In {"0", ""}
+                                         UI.SetText(recur, "cmbEveryNumOfMonths", interval)
+                                         UI.Click(recur, "btnSaveAndClose")
+                                     Next
+                                     Assert.Equal({"Invalid Number of Weeks.", "Invalid Number of Weeks."}, UI.Messages)
+                                     Assert.Equal({"2027-03-01"}, Dates())
+                                     UI.SetText(recur, "cmbEveryNumOfMonths", "2")
+                                 End Sub)
+        Assert.Equal({"2027-03-01", "2027-03-15", "2027-03-29"}, Dates())
+    End Sub
+
+    <Fact>
     Public Sub QuickAddsACustomerAndAServiceFromTheAppointment()
         Dim page As Form = OpenBook(#3/1/2027#)
         DoubleClickSlot(page, 4, Sub(edit)

@@ -416,7 +416,7 @@ Public Class frmRecurring
         End If
 
         ' Number of weeks has to be between 1st and 4th
-        If strTypeOfRecur = "EveryNumOfMonths" Then
+        If strTypeOfRecur = "Monthly" Then
             If cmbWhichWeek.Text <> "1st" And cmbWhichWeek.Text <> "2nd" And cmbWhichWeek.Text <> "3rd" And cmbWhichWeek.Text <> "4th" Then
                 MsgBox("Invalid Number of Week.", vbInformation, "'")
                 booPassValidations = False
@@ -427,7 +427,7 @@ Public Class frmRecurring
                 booPassValidations = False
                 Exit Sub
             End If
-        ElseIf strTypeOfRecur = "EveryNumOfWeeks" Then
+        ElseIf strTypeOfRecur = "Weekly" Then
             If cmbEveryNumOfMonths.Text <> "1" And cmbEveryNumOfMonths.Text <> "2" And cmbEveryNumOfMonths.Text <> "3" And _
             cmbEveryNumOfMonths.Text <> "4" And cmbEveryNumOfMonths.Text <> "5" And cmbEveryNumOfMonths.Text <> "6" And _
             cmbEveryNumOfMonths.Text <> "7" And cmbEveryNumOfMonths.Text <> "8" And cmbEveryNumOfMonths.Text <> "9" And _
