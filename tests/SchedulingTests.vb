@@ -249,6 +249,19 @@ Public Class SchedulingTests
     End Sub
 
     <Fact>
+    Public Sub RecurringMonthlyStartsOnTheAppointmentsWeekAndTakesTheChosenDay()
+        AddRecurring(#3/10/2027#, Sub(recur)
+                                      UI.Ctl(Of RadioButton)(recur, "radRecurMonthly").Checked = True
+                                      Assert.Equal("2nd", UI.Ctl(Of ComboBox)(recur, "cmbWhichWeek").Text)
+                                      UI.Ctl(Of RadioButton)(recur, "radDayEveryMonth").Checked = True
+                                      UI.Ctl(Of ComboBox)(recur, "cmbMonthlyWhichDay").Text = "Friday"
+                                      UI.Ctl(Of RadioButton)(recur, "radEndBy").Checked = True
+                                      UI.Ctl(Of DateTimePicker)(recur, "dtEndBy").Value = #6/30/2027#
+                                  End Sub)
+        Assert.Equal({"2027-03-10", "2027-04-09", "2027-05-14", "2027-06-11"}, Dates())
+    End Sub
+
+    <Fact>
     Public Sub RecurringWeeklyRefusesAnEmptyOrZeroInterval()
         AddRecurring(#3/1/2027#, Sub(recur)
                                      UI.SetText(recur, "txtNumOfOccurances", "2")

@@ -211,6 +211,8 @@ Public Class frmRecurring
         cmbMonthlyWhichDay.Items.Add("Thursday")
         cmbMonthlyWhichDay.Items.Add("Friday")
         cmbMonthlyWhichDay.Items.Add("Saturday")
+        ' Starts on the appointment's weekday, as cmbDayEveryWeek does.
+        cmbMonthlyWhichDay.Text = cmbDayEveryWeek.Text
 
         ' Create the dropdown list for the combobox
         Dim intLogDuration As Integer = 15
@@ -350,7 +352,7 @@ Public Class frmRecurring
     Private Sub MakeControlsInvisible()
     End Sub
     Private Sub FigureOutWhichWeek()
-        Dim datWorkDate As DateTime = Nothing
+        Dim datWorkDate As DateTime = frmMainPage1.dtStartTime
         Dim intFirstWeekDay As Integer
         Dim intFirstWeekNumber As Integer
         Dim FirstOfTheMonth As String = datWorkDate.Month & "-1-" & datWorkDate.Year
@@ -493,7 +495,7 @@ Public Class frmRecurring
             GetToBeginningOfTheWeek()
 
             ' Moves forward at most six days. It relies on intTargetWeekDayNumber holding 1 to 7,
-            ' which GetTargetWeekDayNumber sets only when cmbDayEveryWeek holds a full day name.
+            ' which GetTargetWeekDayNumber sets only when cmbMonthlyWhichDay holds a full day name.
             Do Until Weekday(datDateToWorkWith, vbSunday) = intTargetWeekDayNumber
                 datDateToWorkWith = DateAdd("d", 1, datDateToWorkWith)
             Loop
@@ -720,19 +722,19 @@ Public Class frmRecurring
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub GetTargetWeekDayNumber()
-        If cmbDayEveryWeek.Text = "Sunday" Then
+        If cmbMonthlyWhichDay.Text = "Sunday" Then
             intTargetWeekDayNumber = 1
-        ElseIf cmbDayEveryWeek.Text = "Monday" Then
+        ElseIf cmbMonthlyWhichDay.Text = "Monday" Then
             intTargetWeekDayNumber = 2
-        ElseIf cmbDayEveryWeek.Text = "Tuesday" Then
+        ElseIf cmbMonthlyWhichDay.Text = "Tuesday" Then
             intTargetWeekDayNumber = 3
-        ElseIf cmbDayEveryWeek.Text = "Wednesday" Then
+        ElseIf cmbMonthlyWhichDay.Text = "Wednesday" Then
             intTargetWeekDayNumber = 4
-        ElseIf cmbDayEveryWeek.Text = "Thursday" Then
+        ElseIf cmbMonthlyWhichDay.Text = "Thursday" Then
             intTargetWeekDayNumber = 5
-        ElseIf cmbDayEveryWeek.Text = "Friday" Then
+        ElseIf cmbMonthlyWhichDay.Text = "Friday" Then
             intTargetWeekDayNumber = 6
-        ElseIf cmbDayEveryWeek.Text = "Saturday" Then
+        ElseIf cmbMonthlyWhichDay.Text = "Saturday" Then
             intTargetWeekDayNumber = 7
         End If
     End Sub
