@@ -261,6 +261,34 @@ Public Class SchedulingTests
         Assert.Equal({"2027-03-10", "2027-04-09", "2027-05-14", "2027-06-11"}, Dates())
     End Sub
 
+    ''' <summary>
+    ''' The dates are taken from the form itself: the database writes follow the registry's short-date
+    ''' pattern (README), which stays month first here.
+    ''' </summary>
+    <Fact>
+    Public Sub RecurringMonthlyDatesHoldUnderADayFirstCulture()
+        OpenBook(#4/7/2027#).Close()
+        Scheduling.frmMainPage1.dtStartTime = #4/7/2027 9:00:00 AM#
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Dim recur As New Scheduling.frmRecurring
+            UI.Open(recur)
+            UI.Ctl(Of RadioButton)(recur, "radRecurMonthly").Checked = True
+            Assert.Equal("1st", UI.Ctl(Of ComboBox)(recur, "cmbWhichWeek").Text)
+            Dim nextDate As Reflection.MethodInfo = GetType(Scheduling.frmRecurring).GetMethod("GetNextMonthsScheduledDateDateEveryMonth", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim found As New List(Of Date)
+            For Each pick As String In {"15th", "10th", "31st"}
+                UI.SetText(recur, "cmbWhichDate", pick)
+                found.Add(CDate(nextDate.Invoke(recur, {#4/7/2027#})))
+            Next
+            recur.Close()
+            Assert.Equal({#4/15/2027#, #4/10/2027#, #4/30/2027#}, found)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
     <Fact>
     Public Sub RecurringWeeklyRefusesAnEmptyOrZeroInterval()
         AddRecurring(#3/1/2027#, Sub(recur)

@@ -355,7 +355,7 @@ Public Class frmRecurring
         Dim datWorkDate As DateTime = frmMainPage1.dtStartTime
         Dim intFirstWeekDay As Integer
         Dim intFirstWeekNumber As Integer
-        Dim FirstOfTheMonth As String = datWorkDate.Month & "-1-" & datWorkDate.Year
+        Dim FirstOfTheMonth As Date = DateSerial(datWorkDate.Year, datWorkDate.Month, 1)
         intFirstWeekDay = DatePart("w", FirstOfTheMonth, vbSunday)
         intWeekNumber = 1
 
@@ -519,90 +519,89 @@ Public Class frmRecurring
         GetNextMonthsScheduledDateDateEveryMonth = NewDate
         Dim strYear As String = NewDate.Year.ToString
 
-        ' The date is built as text and parsed with the current culture, so it reads as
-        ' month/day/year only where that culture orders dates that way. A day the month lacks,
-        ' such as "4/31", fails to parse and goes to the Catch.
+        ' The date is built as month/day/year text and parsed as such whatever the culture. A
+        ' day the month lacks, such as "4/31", fails to parse and goes to the Catch.
         Try
             If cmbWhichDate.Text = "1st" Then
-                NewDate = CType(NewDate.Month.ToString & "/1/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/1/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "2nd" Then
-                NewDate = CType(NewDate.Month.ToString & "/2/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/2/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "3rd" Then
-                NewDate = CType(NewDate.Month.ToString & "/3/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/3/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "4th" Then
-                NewDate = CType(NewDate.Month.ToString & "/4/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/4/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "5th" Then
-                NewDate = CType(NewDate.Month.ToString & "/5/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/5/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "6th" Then
-                NewDate = CType(NewDate.Month.ToString & "/6/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/6/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "7th" Then
-                NewDate = CType(NewDate.Month.ToString & "/7/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/7/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "8th" Then
-                NewDate = CType(NewDate.Month.ToString & "/8/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/8/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "9th" Then
-                NewDate = CType(NewDate.Month.ToString & "/9/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/9/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "10th" Then
-                NewDate = CType(NewDate.Month.ToString & "/10/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/10/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "11th" Then
-                NewDate = CType(NewDate.Month.ToString & "/11/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/11/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "12th" Then
-                NewDate = CType(NewDate.Month.ToString & "/12/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/12/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "13th" Then
-                NewDate = CType(NewDate.Month.ToString & "/13/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/13/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "14th" Then
-                NewDate = CType(NewDate.Month.ToString & "/14/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/14/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "15th" Then
-                NewDate = CType(NewDate.Month.ToString & "/15/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/15/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "16th" Then
-                NewDate = CType(NewDate.Month.ToString & "/16/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/16/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "17th" Then
-                NewDate = CType(NewDate.Month.ToString & "/17/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/17/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "18th" Then
-                NewDate = CType(NewDate.Month.ToString & "/18/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/18/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "19th" Then
-                NewDate = CType(NewDate.Month.ToString & "/19/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/19/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "20th" Then
-                NewDate = CType(NewDate.Month.ToString & "/20/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/20/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "21st" Then
-                NewDate = CType(NewDate.Month.ToString & "/21/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/21/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "22nd" Then
-                NewDate = CType(NewDate.Month.ToString & "/22/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/22/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "23rd" Then
-                NewDate = CType(NewDate.Month.ToString & "/23/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/23/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "24th" Then
-                NewDate = CType(NewDate.Month.ToString & "/24/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/24/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "25th" Then
-                NewDate = CType(NewDate.Month.ToString & "/25/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/25/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "26th" Then
-                NewDate = CType(NewDate.Month.ToString & "/26/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/26/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "27th" Then
-                NewDate = CType(NewDate.Month.ToString & "/27/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/27/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "28th" Then
-                NewDate = CType(NewDate.Month.ToString & "/28/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/28/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "29th" Then
-                NewDate = CType(NewDate.Month.ToString & "/29/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/29/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "30th" Then
-                NewDate = CType(NewDate.Month.ToString & "/30/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/30/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf cmbWhichDate.Text = "31st" Then
-                NewDate = CType(NewDate.Month.ToString & "/31/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/31/" & strYear, Globalization.CultureInfo.InvariantCulture)
             End If
             Return (NewDate)
         Catch ex As Exception
             ' Handle non-existant dates by moving them to the 30th or 28th when needed
             If NewDate.Month.ToString = "6" And cmbWhichDate.Text = "31st" Then
-                NewDate = CType(NewDate.Month.ToString & "/30/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/30/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf NewDate.Month.ToString = "9" And cmbWhichDate.Text = "31st" Then
-                NewDate = CType(NewDate.Month.ToString & "/30/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/30/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf NewDate.Month.ToString = "4" And cmbWhichDate.Text = "31st" Then
-                NewDate = CType(NewDate.Month.ToString & "/30/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/30/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf NewDate.Month.ToString = "11" And cmbWhichDate.Text = "31st" Then
-                NewDate = CType(NewDate.Month.ToString & "/30/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/30/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf NewDate.Month.ToString = "2" And cmbWhichDate.Text = "31st" Then
-                NewDate = CType(NewDate.Month.ToString & "/28/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/28/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf NewDate.Month.ToString = "2" And cmbWhichDate.Text = "30th" Then
-                NewDate = CType(NewDate.Month.ToString & "/28/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/28/" & strYear, Globalization.CultureInfo.InvariantCulture)
             ElseIf NewDate.Month.ToString = "2" And cmbWhichDate.Text = "29th" Then
-                NewDate = CType(NewDate.Month.ToString & "/28/" & strYear, DateTime)
+                NewDate = Date.Parse(NewDate.Month.ToString & "/28/" & strYear, Globalization.CultureInfo.InvariantCulture)
             End If
             GetNextMonthsScheduledDateDateEveryMonth = NewDate
         End Try
