@@ -249,6 +249,63 @@ Public Class SchedulingTests
     End Sub
 
     <Fact>
+    Public Sub RecurringMonthlyStartsOnTheAppointmentsWeekAndTakesTheChosenDay()
+        AddRecurring(#3/10/2027#, Sub(recur)
+                                      UI.Ctl(Of RadioButton)(recur, "radRecurMonthly").Checked = True
+                                      Assert.Equal("2nd", UI.Ctl(Of ComboBox)(recur, "cmbWhichWeek").Text)
+                                      UI.Ctl(Of RadioButton)(recur, "radDayEveryMonth").Checked = True
+                                      UI.Ctl(Of ComboBox)(recur, "cmbMonthlyWhichDay").Text = "Friday"
+                                      UI.Ctl(Of RadioButton)(recur, "radEndBy").Checked = True
+                                      UI.Ctl(Of DateTimePicker)(recur, "dtEndBy").Value = #6/30/2027#
+                                  End Sub)
+        Assert.Equal({"2027-03-10", "2027-04-09", "2027-05-14", "2027-06-11"}, Dates())
+    End Sub
+
+    ''' <summary>
+    ''' The dates are taken from the form itself: the database writes follow the registry's short-date
+    ''' pattern (README), which stays month first here.
+    ''' </summary>
+    <Fact>
+    Public Sub RecurringMonthlyDatesHoldUnderADayFirstCulture()
+        OpenBook(#4/7/2027#).Close()
+        Scheduling.frmMainPage1.dtStartTime = #4/7/2027 9:00:00 AM#
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Dim recur As New Scheduling.frmRecurring
+            UI.Open(recur)
+            UI.Ctl(Of RadioButton)(recur, "radRecurMonthly").Checked = True
+            Assert.Equal("1st", UI.Ctl(Of ComboBox)(recur, "cmbWhichWeek").Text)
+            Dim nextDate As Reflection.MethodInfo = GetType(Scheduling.frmRecurring).GetMethod("GetNextMonthsScheduledDateDateEveryMonth", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim found As New List(Of Date)
+            For Each pick As String In {"15th", "10th", "31st"}
+                UI.SetText(recur, "cmbWhichDate", pick)
+                found.Add(CDate(nextDate.Invoke(recur, {#4/7/2027#})))
+            Next
+            recur.Close()
+            Assert.Equal({#4/15/2027#, #4/10/2027#, #4/30/2027#}, found)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RecurringWeeklyRefusesAnEmptyOrZeroInterval()
+        AddRecurring(#3/1/2027#, Sub(recur)
+                                     UI.SetText(recur, "txtNumOfOccurances", "2")
+                                     UI.Messages.Clear()
+                                     For Each interval As String In {"0", ""}
+                                         UI.SetText(recur, "cmbEveryNumOfMonths", interval)
+                                         UI.Click(recur, "btnSaveAndClose")
+                                     Next
+                                     Assert.Equal({"Invalid Number of Weeks.", "Invalid Number of Weeks."}, UI.Messages)
+                                     Assert.Equal({"2027-03-01"}, Dates())
+                                     UI.SetText(recur, "cmbEveryNumOfMonths", "2")
+                                 End Sub)
+        Assert.Equal({"2027-03-01", "2027-03-15", "2027-03-29"}, Dates())
+    End Sub
+
+    <Fact>
     Public Sub QuickAddsACustomerAndAServiceFromTheAppointment()
         Dim page As Form = OpenBook(#3/1/2027#)
         DoubleClickSlot(page, 4, Sub(edit)
