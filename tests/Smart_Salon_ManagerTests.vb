@@ -262,6 +262,22 @@ Public Class Smart_Salon_ManagerTests
     End Sub
 
     <Fact>
+    Public Sub LoyaltyPointsAreWorthNothingWithoutARedemptionPointAndKeepTheirCents()
+        PublicVars.strPublicConnectionString = TestDb.NewDatabase()
+        Dim run As New renveNix.RunSql(PublicVars.strPublicConnectionString)
+        Dim dollars As New List(Of Double)
+        ' No RedemptionPoint column (its read fails and is shown), then one left empty, then 100 points a dollar.
+        UI.Run(Sub()
+                   dollars.Add(modUtils.GetDollarAmountOfLoyaltyPoints(150))
+                   run.RunQuery("ALTER TABLE SettingsMain ADD RedemptionPoint long", "")
+                   dollars.Add(modUtils.GetDollarAmountOfLoyaltyPoints(150))
+                   run.RunQuery("Update SettingsMain SET RedemptionPoint=100", "")
+                   dollars.Add(modUtils.GetDollarAmountOfLoyaltyPoints(150))
+               End Sub, {})
+        Assert.Equal({0.0, 0.0, 1.5}, dollars)
+    End Sub
+
+    <Fact>
     Public Sub ExitLogsOutAndBacksUpTheDatabaseInUse()
         Dim main As frmMain = Start()
         Dim backups As String = Path.Combine(Environment.CurrentDirectory, "backups")

@@ -1054,11 +1054,11 @@ Module modUtils
             End If
         End If
     End Sub
-    Function GetDollarAmountOfLoyaltyPoints(ByVal NumberOfPoints As Integer) As Integer
+    Function GetDollarAmountOfLoyaltyPoints(ByVal NumberOfPoints As Integer) As Double
         GetDollarAmountOfLoyaltyPoints = 0
         Dim intRedemptionPoint As Integer = 0
         intRedemptionPoint = GetNumberSetting("SettingsMain", "RedemptionPoint")
-        GetDollarAmountOfLoyaltyPoints = FormatNumber2(NumberOfPoints / intRedemptionPoint)
+        If intRedemptionPoint <> 0 Then GetDollarAmountOfLoyaltyPoints = FormatNumber2(NumberOfPoints / intRedemptionPoint)
     End Function
     Function GetNumberOfLoyaltyPointsForThisCustomer(ByVal CustomerID As Integer) As Integer
         GetNumberOfLoyaltyPointsForThisCustomer = 0
