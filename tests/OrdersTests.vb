@@ -175,6 +175,27 @@ Public Class OrdersTests
     End Sub
 
     <Fact>
+    Public Sub QuickAddWithNoCustomerSaysSoAndStaysOpen()
+        ' As Scheduling's frmEdit opens it, with no customer chosen in this part's frmMain.
+        Main(10)
+        frmMain.CustomerID = 0
+        Dim stayedOpen As Boolean
+        UI.Run(Sub() Call New frmEquipmentQuickAdd().ShowDialog(),
+               {Sub(quickAdd)
+                    UI.SetText(quickAdd, "txtTagNumber", "T2")
+                    UI.SetText(quickAdd, "txtYear", "2020")
+                    UI.SetText(quickAdd, "cmbMake", "Honda")
+                    UI.SetText(quickAdd, "cmbModel", "HRX")
+                    UI.Click(quickAdd, "btnSaveAndClose")
+                    stayedOpen = quickAdd.Visible
+                    quickAdd.Close()
+                End Sub})
+        Assert.Equal({"Invalid Customer."}, UI.Messages)
+        Assert.True(stayedOpen)
+        Assert.Equal(0, CInt(Value("select count(*) from EquipmentMain where TagNumber='T2'")))
+    End Sub
+
+    <Fact>
     Public Sub EditsAnOrder()
         Dim shown As String = ""
         EditOrder(10, Sub(order) shown = order.Text & "|" & UI.Ctl(Of Label)(order, "lblCustomerInfo").Text.Split(CChar(vbLf))(0).Trim() & "|" & UI.Ctl(Of ComboBox)(order, "cmbEquipment").Text)

@@ -118,8 +118,8 @@ Public Class frmEquipmentQuickAdd
     End Sub
 
     Private Sub WriteData()
-        ' A customer ID of 0 equals Nothing here, so no record is written, yet the caller still
-        ' closes the dialog.
+        ' A customer ID of 0 equals Nothing here, so no record is written. Validations has
+        ' already refused that case, so the dialog does not close on it.
         If intCustomerID = Nothing Then Exit Sub
         Dim objUtils As New renveNix.Utils
         Dim objDBGet As New renveNix.DBGetSetCommon(PublicVars.PublicConnectionString)
@@ -134,6 +134,13 @@ Public Class frmEquipmentQuickAdd
     Private Sub Validations()
         ' Reset on every run so an earlier failed attempt does not block a later one.
         booPassValidations = True
+
+        ' With no customer nothing could be written, so the dialog stays open instead.
+        If intCustomerID = 0 Then
+            MsgBox("Invalid Customer.")
+            booPassValidations = False
+            Exit Sub
+        End If
 
         ' Trim makes whitespace-only entries count as empty. Mileage is not required.
         If Trim(txtTagNumber.Text) = "" Or Trim(txtYear.Text) = "" Or Trim(cmbMake.Text) = "" Or Trim(cmbModel.Text) = "" Then
