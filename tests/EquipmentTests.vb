@@ -240,6 +240,11 @@ Public Class EquipmentTests
                                                     UI.Click(dlg, "btnClose")
                                                 End Sub)
         Assert.EndsWith(vbCrLf & "Oil change" & vbNewLine & "Inspection" & vbNewLine & "Tyres" & vbNewLine, shown)
+        ' The schedule by months lists that record too, with no error.
+        UI.Messages.Clear()
+        UI.Run(Sub() UI.Ctl(Of RadioButton)(frm, "radMonthsMaintenance").Checked = True, {})
+        Assert.Equal({"Inspection", "Tyres"}, Schedule(frm))
+        Assert.Empty(UI.Messages)
         frm.Close()
     End Sub
 

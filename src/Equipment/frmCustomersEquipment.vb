@@ -335,8 +335,10 @@ Public Class frmCustomersEquipment
             Dim cls As New renveNix.GetData(PublicVars.PublicConnectionString)
             Dim ds As New DataSet
             ds = cls.ReadData(strSQL)
-            ' A null in LastRunTimeIn, NextRunTimeIn, LastDate or NextDate makes CDbl or CDate
-            ' throw. The Catch logs it, and the rows after that one are not copied.
+            ' A null in LastRunTimeIn or NextRunTimeIn makes CDbl throw. The Catch logs it, and
+            ' the rows after that one are not copied. A null LastDate or NextDate, as on a
+            ' by-months record added from the maintenance settings, is copied as 1/1/1900, the
+            ' date a new default record starts with.
             For Each dRow As DataRow In ds.Tables(0).Rows
                 clsItem.GetInfoByID(CInt(Val("" & dRow.Item("ServiceID"))))
                 If MaintType = CInt(renveNix.Enums.MaintenanceType.RunTime) Then
@@ -344,7 +346,7 @@ Public Class frmCustomersEquipment
                     ' 2500 and 2501.5 becomes 2502, though the table column keeps two decimals.
                     PopulateTableMaintenanceRunTime(CInt(dRow.Item("ID")), clsItem.ItemName, CInt(dRow.Item("RunTimeInterval")), CDbl(dRow.Item("LastRunTimeIn")), CDbl(dRow.Item("NextRunTimeIn")))
                 ElseIf MaintType = CInt(renveNix.Enums.MaintenanceType.Months) Then
-                    PopulateTableMaintenanceMonths(CInt(dRow.Item("ID")), clsItem.ItemName, CInt(Val("" & dRow.Item("MonthsInterval"))), CDate(dRow.Item("LastDate")), CDate(dRow.Item("NextDate")))
+                    PopulateTableMaintenanceMonths(CInt(dRow.Item("ID")), clsItem.ItemName, CInt(Val("" & dRow.Item("MonthsInterval"))), If(IsDBNull(dRow.Item("LastDate")), #1/1/1900#, CDate(dRow.Item("LastDate"))), If(IsDBNull(dRow.Item("NextDate")), #1/1/1900#, CDate(dRow.Item("NextDate"))))
                 End If
             Next
         Catch ex As Exception
