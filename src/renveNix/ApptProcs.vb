@@ -226,7 +226,7 @@ Public Class ApptProcs
         sqlString = sqlString & ") Values ( "
         sqlString = sqlString & "'" & EmployeeID & "',"
         sqlString = sqlString & "'" & CustomerID & "',"
-        sqlString = sqlString & "?,"
+        sqlString = sqlString & "'" & QuoteText(ApptTime) & "',"
         sqlString = sqlString & "'" & LastAppt & "',"
         sqlString = sqlString & "'" & NextAppt & "',"
         sqlString = sqlString & "'" & Service1ID & "',"
@@ -235,30 +235,16 @@ Public Class ApptProcs
         sqlString = sqlString & "'" & Service4ID & "',"
         sqlString = sqlString & "'" & Service5ID & "',"
         sqlString = sqlString & "'" & TotalDurationAmount & "',"
-        sqlString = sqlString & "? ,"
+        sqlString = sqlString & "'" & QuoteText(RecurType) & "',"
         sqlString = sqlString & "" & WeekNumber & ","
         sqlString = sqlString & "'" & QuoteText(DayName) & "',"
         sqlString = sqlString & "" & NumOfMonths & ","
         sqlString = sqlString & "" & NumOfWeeks & ","
         sqlString = sqlString & "'" & EndRecur & "',"
-        sqlString = sqlString & "?"
+        sqlString = sqlString & "'" & QuoteText(Status) & "'"
         sqlString = sqlString & ")"
-        Try
-            Using conn As New OleDb.OleDbConnection(ConnectionString)
-                conn.Open()
-                Dim cmd As New OleDb.OleDbCommand(sqlString, conn)
-                ' The text values fill the ? markers in order: ApptTime, RecurType, Status.
-                cmd.Parameters.AddWithValue("@ApptTime", If(ApptTime, String.Empty))
-                cmd.Parameters.AddWithValue("@RecurType", If(RecurType, String.Empty))
-                cmd.Parameters.AddWithValue("@Status", If(Status, String.Empty))
-                cmd.ExecuteNonQuery()
-            End Using
-        Catch ex As Exception
-            Dim log As New ErrorLogging 'else the error kills the app
-            Dim assemblyname As String = [Assembly].GetExecutingAssembly.GetName.Name
-            Dim methodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
-            log.LogError(assemblyname, methodName, ex.Message)
-        End Try
+        Dim sql As New RunSql(ConnectionString)
+        sql.RunQuery(sqlString, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
     End Sub
     Public Function GetCustomerContactPhone(ByVal CustomerID As Integer)
         Dim results As Object = String.Empty
